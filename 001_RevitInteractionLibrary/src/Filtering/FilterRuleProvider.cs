@@ -1,0 +1,105 @@
+using System.Globalization;
+using Autodesk.Revit.DB;
+using RevitInteractionContracts.Enums;
+
+namespace RevitInteractionLibrary.Filtering
+{
+    /// <summary>
+    /// Maps the contract's comparison kinds onto the API's rule evaluators and builds a single
+    /// parameter rule from a text value.
+    /// </summary>
+    public class FilterRuleProvider
+    {
+        public static FilterNumericRuleEvaluator GetNumericRuleEvaluator(CompareType compareType)
+        {
+            switch (compareType)
+            {
+                case CompareType.Equal:
+                    return new FilterNumericEquals();
+
+                case CompareType.GreaterThan:
+                    return new FilterNumericGreater();
+
+                case CompareType.GreaterThanOrEqual:
+                    return new FilterNumericGreaterOrEqual();
+
+                case CompareType.LessThan:
+                    return new FilterNumericLess();
+
+                case CompareType.LessThanOrEqual:
+                    return new FilterNumericLessOrEqual();
+            }
+
+            // Any comparison the switch does not cover, such as NotEqual or the string-only kinds,
+            // falls back to equality.
+            return new FilterNumericEquals();
+        }
+
+        public static FilterStringRuleEvaluator GetStringRuleEvaluator(CompareType compareType)
+        {
+            switch (compareType)
+            {
+                case CompareType.Equal:
+                    return new FilterStringEquals();
+
+                case CompareType.BeginsWith:
+                    return new FilterStringBeginsWith();
+
+                case CompareType.Contains:
+                    return new FilterStringContains();
+
+                case CompareType.EndsWith:
+                    return new FilterStringEndsWith();
+
+                case CompareType.GreaterThan:
+                    return new FilterStringGreater();
+
+                case CompareType.GreaterThanOrEqual:
+                    return new FilterStringGreaterOrEqual();
+
+                case CompareType.LessThan:
+                    return new FilterStringLess();
+
+                case CompareType.LessThanOrEqual:
+                    return new FilterStringLessOrEqual();
+            }
+
+            // Any comparison not listed, such as NotEqual, falls back to string equality.
+            return new FilterStringEquals();
+        }
+
+        /// <summary>
+        /// The value is parsed according to the parameter's storage type; text that does not parse
+        /// throws FormatException from int.Parse or double.Parse.
+        /// </summary>
+        public static FilterRule GetFilterRule(
+            string value, FilterableValueProvider fvp, StorageType storageType, CompareType compareType)
+        {
+            switch (storageType)
+            {
+                case StorageType.Integer:
+                    return new FilterIntegerRule(
+                        fvp, GetNumericRuleEvaluator(compareType), int.Parse(value));
+
+                case StorageType.Double:
+                    // Doubles are parsed with the invariant culture, so "1.5" reads the same
+                    // whatever the user's locale is.
+                    return new FilterDoubleRule(
+                        fvp, GetNumericRuleEvaluator(compareType),
+                        double.Parse(value, NumberStyles.Any, CultureInfo.InvariantCulture), double.Epsilon);
+
+                case StorageType.String:
+                    // The final false makes the string comparison case-insensitive.
+                    return new FilterStringRule(
+                        fvp, GetStringRuleEvaluator(compareType), value, false);
+
+                case StorageType.ElementId:
+                    return new FilterElementIdRule(
+                        fvp, GetNumericRuleEvaluator(compareType), new ElementId(int.Parse(value)));
+            }
+
+            // Any other storage type, for example None, yields no rule.
+            return null;
+        }
+    }
+}

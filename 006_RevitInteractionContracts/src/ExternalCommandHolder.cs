@@ -1,0 +1,9 @@
+using System;
+
+namespace RevitInteractionContracts
+{
+    public static class ExternalCommandHolder
+    {
+        public static Object ExternalCommand { get; set; }
+    }
+}

@@ -1,0 +1,9 @@
+using System;
+
+namespace RevitInteractionContracts.LightModels
+{
+    [Serializable]
+    public class CW_PipingSystemLight : CW_MEPSystemLight
+    {
+    }
+}

@@ -1,0 +1,12 @@
+using System;
+
+namespace RevitInteractionContracts.LightModels
+{
+#pragma warning disable CS0612 // Type or member is obsolete
+
+    [Serializable]
+    public class CW_ViewSheetLight : CW_ViewLight
+    {
+    }
+#pragma warning restore CS0612 // Type or member is obsolete
+}

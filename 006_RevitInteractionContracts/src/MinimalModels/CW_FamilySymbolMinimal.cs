@@ -1,0 +1,10 @@
+using System;
+
+namespace RevitInteractionContracts.MinimalModels
+{
+    [Serializable]
+    public class CW_FamilySymbolMinimal : CW_ElementMinimal
+    {
+        public string FamilyName { get; set; }
+    }
+}

@@ -1,0 +1,9 @@
+using System;
+
+namespace RevitInteractionContracts.MinimalModels
+{
+    [Serializable]
+    public class CW_PipingSystemMinimal : CW_MEPSystemMinimal
+    {
+    }
+}

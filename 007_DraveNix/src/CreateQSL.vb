@@ -1,0 +1,224 @@
+Public Class CreateQSL
+
+    Private Sub BtnSaveImage_Click(sender As Object, e As EventArgs) Handles BtnSaveImage.Click
+        For Each ctrl As Control In QSLPanel.Controls
+            ctrl.BringToFront()
+        Next
+        QSLPanel.Refresh()
+        ' The bitmap matches the 570 by 350 panel, so anything dragged past its edges is cut off.
+        Dim page = New Bitmap(QSLPanel.Width, QSLPanel.Height)
+        QSLPanel.DrawToBitmap(page, New Rectangle(0, 0, page.Width, page.Height))
+        ' The relative path resolves against the process working directory, and every save
+        ' overwrites the same file.
+        page.Save("./QSL_CREATE.bmp")
+        OpenFileDialog1.SafeFileName.Clone()
+
+        For Each ctrl As Control In QSLPanel.Controls
+            ctrl.BringToFront()
+        Next
+        QSLPanel.Refresh()
+    End Sub
+
+
+    Private Sub btnInsertImage_Click(sender As Object, e As EventArgs) Handles btnInsertImage.Click
+        Dim result = OpenFileDialog1.ShowDialog
+
+        If result = (DialogResult.Cancel) Then Exit Sub
+
+        Dim picaux = New PictureBox
+        ' Image.FromFile keeps the file open for as long as the image lives.
+        picaux.Image = Image.FromFile(OpenFileDialog1.FileName)
+        picaux.Location = PointToClient(New Point(QSLPanel.Location.X + 100, QSLPanel.Location.Y + 100))
+        ' The picture is stretched to a fixed 600 by 400, larger than the panel.
+        picaux.Height = 400
+        picaux.Width = 600
+        picaux.SizeMode = PictureBoxSizeMode.StretchImage
+
+        picaux.Location = Me.Location
+
+        AddHandler picaux.MouseMove, AddressOf control_Event_MouseMove
+        AddHandler picaux.MouseDown, AddressOf control_Event_MouseDown
+        AddHandler picaux.MouseUp, AddressOf Control_Event_MouseUp
+        QSLPanel.Controls.Add(picaux)
+
+        picaux.BringToFront()
+
+        AddMyLayerToList(picaux, System.IO.Path.GetFileName(OpenFileDialog1.FileName))
+        ' Clearing the drag state stops an earlier drag from moving the new item.
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+    ''' <summary>
+    ''' Keys are the list text, and LayerNumber makes each one unique, so Add does not throw when
+    ''' the same file is inserted twice.
+    ''' </summary>
+    Private LayerHasMap As New Hashtable
+    Private LayerNumber As Integer = 1
+    Private Sub AddMyLayerToList(control As Control, value As String)
+        ' Example: the third insert of "logo.png" gives the key "Layer 3: logo.png".
+        Dim key = "Layer " + LayerNumber.ToString + ": " + value
+
+        LayerHasMap.Add(key, control)
+        LayerList.Items.Add(key)
+        LayerNumber += 1
+    End Sub
+
+    Private currentControl As Control = Nothing
+    Private dragPoint As New Point()
+
+    Private Sub Control_Event_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+    ''' <summary>
+    ''' Only a PictureBox or Label starts a drag, so a press on the form itself is ignored.
+    ''' </summary>
+    Private Sub control_Event_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+        If TypeOf sender Is System.Windows.Forms.PictureBox Or TypeOf sender Is System.Windows.Forms.Label Then
+            currentControl = DirectCast(sender, Control)
+            currentControl.BringToFront()
+            dragPoint = New Point(e.X, e.Y)
+        End If
+    End Sub
+
+    Private Sub control_Event_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        If currentControl IsNot Nothing Then
+            ' Cursor.Position is in screen coordinates and is converted relative to the form's
+            ' client area; the grab offset from MouseDown is then subtracted.
+            Dim dragScreenPosition As Point = PointToClient(Cursor.Position)
+            currentControl.Location = New Point(dragScreenPosition.X - dragPoint.X, dragScreenPosition.Y - dragPoint.Y)
+        End If
+    End Sub
+    Private Sub BtnInsertText_Click(sender As Object, e As EventArgs) Handles BtnInsertText.Click
+
+        Dim textaux = New Label
+
+        textaux.Location = PointToClient(New Point(QSLPanel.Location.X + 500, QSLPanel.Location.Y + 500))
+        ' Implicit String to Integer conversion: empty or non-numeric text throws
+        ' InvalidCastException.
+        textaux.Height = TextBox5.Text
+        textaux.Width = TextBox4.Text
+        textaux.Text = TextBox3.Text.ToString
+        ' The NumericUpDown minimum is 0 by default, and a Font of size 0 throws
+        ' ArgumentException.
+        textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown2.Value))
+        textaux.ForeColor = Color.Black
+        textaux.BackColor = Color.White
+
+        textaux.Location = Me.Location
+
+        AddHandler textaux.MouseMove, AddressOf control_Event_MouseMove
+        AddHandler textaux.MouseDown, AddressOf control_Event_MouseDown
+        AddHandler textaux.MouseUp, AddressOf Control_Event_MouseUp
+
+        QSLPanel.Controls.Add(textaux)
+
+        textaux.BringToFront()
+
+        AddMyLayerToList(textaux, "Text")
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+    Private Sub BtninsertCall_Click(sender As Object, e As EventArgs) Handles BtninsertCall.Click
+
+        Dim textaux = New Label
+
+        textaux.Location = PointToClient(New Point(QSLPanel.Location.X + 500, QSLPanel.Location.Y + 500))
+        textaux.Height = TextBox2.Text
+        textaux.Width = TextBox1.Text
+        textaux.Text = TextBoxCall.Text
+        textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown1.Value))
+        textaux.ForeColor = Color.Black
+
+        textaux.Location = Me.Location
+
+        AddHandler textaux.MouseMove, AddressOf control_Event_MouseMove
+        AddHandler textaux.MouseDown, AddressOf control_Event_MouseDown
+        AddHandler textaux.MouseUp, AddressOf Control_Event_MouseUp
+
+        QSLPanel.Controls.Add(textaux)
+        textaux.BringToFront()
+
+        AddMyLayerToList(textaux, "Text")
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+
+    Private Sub BtnInfoQSO_Click(sender As Object, e As EventArgs) Handles BtnInfoQSO.Click
+        Dim textaux = New Label
+
+        textaux.Location = PointToClient(New Point(QSLPanel.Location.X + 500, QSLPanel.Location.Y + 500))
+        textaux.Height = 50
+        textaux.Width = 600
+        textaux.Text = TextBoxiNFOQso.Text
+        textaux.Font = New Font("Arial", 11)
+
+        textaux.ForeColor = Color.Black
+
+        AddHandler textaux.MouseMove, AddressOf control_Event_MouseMove
+        AddHandler textaux.MouseDown, AddressOf control_Event_MouseDown
+        AddHandler textaux.MouseUp, AddressOf Control_Event_MouseUp
+        QSLPanel.Controls.Add(textaux)
+        textaux.BringToFront()
+        AddMyLayerToList(textaux, "Text")
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+    ''' <summary>
+    ''' The interval is the default 100 ms, so text typed in these two boxes is overwritten from the
+    ''' other forms on every tick.
+    ''' </summary>
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+
+
+        TextBoxCall.Text = NewLogSQLite.TXTMYCalsign.Text
+        TextBoxiNFOQso.Text = Emailmain.TxtBody.Text
+    End Sub
+
+    Private Sub CreateQSL_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Timer1.Start()
+    End Sub
+
+    Private Sub Btnimage2_Click(sender As Object, e As EventArgs) Handles Btnimage2.Click
+        Dim result = OpenFileDialog1.ShowDialog
+
+        If result = (DialogResult.Cancel) Then Exit Sub
+
+        Dim picaux = New PictureBox
+        picaux.Image = Image.FromFile(OpenFileDialog1.FileName)
+        picaux.Location = PointToClient(New Point(QSLPanel.Location.X + 100, QSLPanel.Location.Y + 100))
+        picaux.Height = TextBox7.Text
+        picaux.Width = TextBox6.Text
+        picaux.SizeMode = PictureBoxSizeMode.StretchImage
+
+        picaux.Location = Me.Location
+
+        AddHandler picaux.MouseMove, AddressOf control_Event_MouseMove
+        AddHandler picaux.MouseDown, AddressOf control_Event_MouseDown
+        AddHandler picaux.MouseUp, AddressOf Control_Event_MouseUp
+
+        QSLPanel.Controls.Add(picaux)
+        picaux.BringToFront()
+        AddMyLayerToList(picaux, System.IO.Path.GetFileName(OpenFileDialog1.FileName))
+        currentControl = Nothing
+        dragPoint = New Point()
+    End Sub
+
+    ''' <summary>
+    ''' LayerList keeps its entries and LayerNumber keeps counting, so the next layer is not
+    ''' numbered 1.
+    ''' </summary>
+    Private Sub btncancel_Click(sender As Object, e As EventArgs) Handles btncancel.Click
+        QSLPanel.Controls.Clear()
+        LayerHasMap.Clear()
+        TextBoxCall.Clear()
+
+    End Sub
+
+
+End Class
