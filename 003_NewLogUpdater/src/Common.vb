@@ -17,11 +17,11 @@ Module Common
                     ByVal nSize As Integer, _
                     ByVal lpFileName As String) As Integer
 
-    ''' <summary>
-    ''' Built once from AppPath when the module is initialized; assigning AppPath later does not
-    ''' change it.
-    ''' </summary>
-    Public iniFilename As String = AppPath & "\Settings.ini"
+    Public ReadOnly Property iniFilename As String
+        Get
+            Return AppPath & "\Settings.ini"
+        End Get
+    End Property
 
     <DllImport("user32.dll", CharSet:=CharSet.Auto, SetLastError:=True)>
     Public Function FindWindow(ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
@@ -65,8 +65,7 @@ Module Common
     End Function
 
     Public Sub SaveSettings(ByRef key As String, ByRef Setting As String)
-        Dim iniFileName As String = AppPath & "\L32LogSync.ini"
-        writeIni(iniFileName, "Settings", key, Setting)
+        writeIni(iniFilename, "Settings", key, Setting)
 
     End Sub
 
