@@ -32,6 +32,9 @@ namespace RevitInteractionLibrary
             // also be a service factory, or the cast throws at resolve time rather than at
             // composition time.
             serviceRegistry.Register<ICommandExecutor>(factory => new CommandExecutor((IServiceFactory)serviceRegistry));
+            // The same executors serve the contracts' async interfaces that 004's services inject.
+            serviceRegistry.Register<RevitInteractionContracts.Query.IQueryExecutor>(factory => factory.GetInstance<IQueryExecutor>());
+            serviceRegistry.Register<RevitInteractionContracts.Command.ICommandExecutor>(factory => factory.GetInstance<ICommandExecutor>());
             // revit iteractors
             serviceRegistry.Register<RevitInteractionContracts.RevitInteractors.IAssemblyInstanceRevitInteractor,
                 RevitInteractionLibrary.RevitInteractors.AssemblyInstanceRevitInteractor>(new PerScopeLifetime());

@@ -8,7 +8,7 @@ using System.IO;
 
 namespace RevitInteractionLibrary
 {
-    public class ElementCollector
+    public static class ElementCollector
     {
         /// <summary>
         /// Get elements by the collection of element ids.
@@ -44,7 +44,7 @@ namespace RevitInteractionLibrary
         /// level exactly at that height does not count as below. With no level below, the lowest
         /// level is used instead. With no levels at all, First throws InvalidOperationException.
         /// </summary>
-        public static Level GetLevelByElevation(Document document , double elevation)
+        public static Level GetLevelByElevation(this Document document , double elevation)
         {
             var levelFilter = new ElementClassFilter(typeof(Level));
             var levels = new FilteredElementCollector(document).WherePasses(levelFilter).Cast<Level>().ToList();
@@ -255,7 +255,7 @@ namespace RevitInteractionLibrary
         /// </summary>
         /// <param name="element"></param>
         /// <returns></returns>
-        public static string GetElementSpaceNumber(Element element)
+        public static string GetElementSpaceNumber(this Element element)
         {
             // Elements other than family instances, groups and assemblies return an empty string.
             var spaceNumber = string.Empty;
@@ -337,7 +337,7 @@ namespace RevitInteractionLibrary
             return string.Empty;
         }
 
-        public static string GetElementRoomNumber(Element element)
+        public static string GetElementRoomNumber(this Element element)
         {
             Parameter parameter = null;
             FamilyInstance familyInstance;
@@ -467,7 +467,7 @@ namespace RevitInteractionLibrary
             return elementTypes;
         }
 
-        public static double GetElementRotation(Element element)
+        public static double GetElementRotation(this Element element)
         {
             // Only point-located elements get a rotation. Line-based elements, and any element
             // whose resolved member is neither a family instance nor a wall, return 0.
@@ -843,7 +843,7 @@ namespace RevitInteractionLibrary
         /// </summary>
         /// <param name="document"></param>
         /// <returns></returns>
-        public static string GetDocumentPath(Document document)
+        public static string GetDocumentPath(this Document document)
         {
             // For workshared files this returns the central model path rather than the local
             // copy's path.

@@ -338,7 +338,7 @@ namespace RevitInteractionLibrary
 			{
 				ruleValue = "-1";
 			}
-			FilterRule filterRule = FilterRuleProvider.GetFilterRule(ruleValue, parameterValueProvider, typeOfStorage, CompareType.Equal);
+			FilterRule filterRule = FilterRuleProvider.GetFilterRule(ruleValue, parameterValueProvider, typeOfStorage, CompareType.Equals);
 			ElementFilter elementFilter = new ElementParameterFilter(filterRule, true);
 			FilteredElementCollector source = new FilteredElementCollector(document).WherePasses(elementFilter);
 			if (!source.Any<Element>())
@@ -460,7 +460,7 @@ namespace RevitInteractionLibrary
 					{
 						ParameterValueProvider parameterValueProvider = new ParameterValueProvider(new ElementId(internalDefinition.BuiltInParameter));
 						StorageType typeOfStorage = document.get_TypeOfStorage(builtInParameter);
-						FilterRule filterRule = FilterRuleProvider.GetFilterRule(string.Empty, parameterValueProvider, typeOfStorage, CompareType.Equal);
+						FilterRule filterRule = FilterRuleProvider.GetFilterRule(string.Empty, parameterValueProvider, typeOfStorage, CompareType.Equals);
 						ElementFilter elementFilter = new ElementParameterFilter(filterRule, true);
 						FilteredElementCollector source = new FilteredElementCollector(document).WherePasses(elementFilter);
 						if (source.Any<Element>())

@@ -161,7 +161,7 @@ namespace RevitInteractionLibrary
         public static CW_ElectricalSystemLight SetElectricalSystemDataLight(CW_ElectricalSystemLight cwElectricalSystem, ElectricalSystem electricalSystem)
         {
             cwElectricalSystem.CircuitNumber = electricalSystem.CircuitNumber;
-            cwElectricalSystem.CircuitType = electricalSystem.CircuitType;
+            cwElectricalSystem.CircuitType = (RevitInteractionContracts.Enums.CW_CircuitType)electricalSystem.CircuitType;
             cwElectricalSystem.Rating = electricalSystem.Rating;
             cwElectricalSystem.PolesNumber = electricalSystem.PolesNumber;
             cwElectricalSystem.PanelName = electricalSystem.PanelName;
@@ -228,9 +228,7 @@ namespace RevitInteractionLibrary
             // Family instances overwrite it further down with a transform-based angle.
             if (element.Location is LocationPoint lp)
             {
-                var locationPoint = new CW_LocationPoint {Rotation = element.GetElementRotation()};
-
-                cwElement.Location = SetLocationPointData(locationPoint, lp);
+                cwElement.Location = NewLocationPointData(element, lp);
 
                 // An element with no level of its own (-1) is given the level matched by the
                 // elevation of its insertion point. If no level matches, LevelId stays -1.
@@ -266,43 +264,7 @@ namespace RevitInteractionLibrary
             {
                 if (element is FamilyInstance famInst)
                 {
-                    // Only point-located instances get a rotation; curve-located instances are
-                    // left as they are.
-                    if (cwElement.Location is CW_LocationPoint cwLoc)
-                    {
-                        // need to take account of mirroring
-                        double angle;
-                        Transform transform = famInst.GetTransform();
-
-                        // BasisX of the instance transform is the family's local X axis in model
-                        // coordinates.
-                        XYZ familyFacingOrientationVector = transform.BasisX;
-
-                        XYZ globalXAxis = XYZ.BasisX;
-
-                        // Measuring on the -Z normal flips AngleOnPlaneTo into the angle of BasisX
-                        // counterclockwise from global X, seen from above, in the range [0, 2π).
-                        // For example, BasisX = (0,1,0) gives π/2.
-                        XYZ globalZAxis = -XYZ.BasisZ;
-
-                        angle = familyFacingOrientationVector.AngleOnPlaneTo(globalXAxis, globalZAxis);
-
-                        // A mirrored instance has its X axis reversed, so half a turn is taken
-                        // off. For example, π/2 becomes -π/2, which wraps to 3π/2.
-                        if (famInst.Mirrored)
-                        {
-                            angle -= Math.PI; //need to rotate 180
-
-                            // Only one wrap is needed, because the angle before subtracting was
-                            // already in [0, 2π).
-                            if (angle < 0)
-                            {
-                                angle += 2 * Math.PI; //need to be between 0 and 360
-                            }
-                        }
-
-                        cwLoc.Rotation = angle;
-                    }
+                    SetFamilyInstanceRotation(cwElement, famInst);
                 }
             }
             catch
@@ -311,6 +273,52 @@ namespace RevitInteractionLibrary
             }
 
             return cwElement;
+        }
+
+        /// <summary>
+        /// The rotation of a point-located family instance, from its transform and mirroring. Kept
+        /// apart from SetElementData so that only point-located instances need CW_LocationPoint and
+        /// its WPF Point3D loaded (Mono has no WPF and fails a method that names the type).
+        /// </summary>
+        private static void SetFamilyInstanceRotation(CW_Element cwElement, FamilyInstance famInst)
+        {
+            // Only point-located instances get a rotation; curve-located instances are
+            // left as they are.
+            if (cwElement.Location is CW_LocationPoint cwLoc)
+            {
+                // need to take account of mirroring
+                double angle;
+                Transform transform = famInst.GetTransform();
+
+                // BasisX of the instance transform is the family's local X axis in model
+                // coordinates.
+                XYZ familyFacingOrientationVector = transform.BasisX;
+
+                XYZ globalXAxis = XYZ.BasisX;
+
+                // Measuring on the -Z normal flips AngleOnPlaneTo into the angle of BasisX
+                // counterclockwise from global X, seen from above, in the range [0, 2π).
+                // For example, BasisX = (0,1,0) gives π/2.
+                XYZ globalZAxis = -XYZ.BasisZ;
+
+                angle = familyFacingOrientationVector.AngleOnPlaneTo(globalXAxis, globalZAxis);
+
+                // A mirrored instance has its X axis reversed, so half a turn is taken
+                // off. For example, π/2 becomes -π/2, which wraps to 3π/2.
+                if (famInst.Mirrored)
+                {
+                    angle -= Math.PI; //need to rotate 180
+
+                    // Only one wrap is needed, because the angle before subtracting was
+                    // already in [0, 2π).
+                    if (angle < 0)
+                    {
+                        angle += 2 * Math.PI; //need to be between 0 and 360
+                    }
+                }
+
+                cwLoc.Rotation = angle;
+            }
         }
 
         public static CW_ViewSheetLight SetViewSheetLightData(CW_ViewSheetLight cwViewSheet, ViewSheet view)
@@ -418,7 +426,7 @@ namespace RevitInteractionLibrary
             {
                 cwCategory.Id = new CW_ElementId(category.Id.IntegerValue);
                 cwCategory.Name = category.Name;
-                cwCategory.CategoryType = category.CategoryType;
+                cwCategory.CategoryType = (RevitInteractionContracts.Enums.CW_CategoryType)category.CategoryType;
             }
 
             return cwCategory;
@@ -509,9 +517,7 @@ namespace RevitInteractionLibrary
 
             if (element.Location is LocationPoint lp)
             {
-                var locationPoint = new CW_LocationPoint {Rotation = element.GetElementRotation()};
-
-                cwElement.Location = SetLocationPointData(locationPoint, lp);
+                cwElement.Location = NewLocationPointData(element, lp);
 
                 if (element.LevelId.IntegerValue == -1)
                 {
@@ -629,7 +635,7 @@ namespace RevitInteractionLibrary
             cwInternalDefinition.Id = new CW_ElementId(internalDefinition.Id.IntegerValue);
             // This value is provisional; the switch below decides the stored BuiltInParameter.
             cwInternalDefinition.BuiltInParameter = (int) internalDefinition.BuiltInParameter;
-            cwInternalDefinition.UnitType = internalDefinition.UnitType;
+            cwInternalDefinition.UnitType = (RevitInteractionContracts.Enums.CW_UnitType)internalDefinition.UnitType;
 
             // Two import-related built-in parameters are reported under other ids. Every other
             // built-in parameter keeps its own value.
@@ -672,6 +678,17 @@ namespace RevitInteractionLibrary
         }
 
         /// <summary>
+        /// The point location of an element with its rotation from GetElementRotation. It is built
+        /// here, apart from its callers, so that only point-located elements need CW_LocationPoint and
+        /// its WPF Point3D loaded (Mono has no WPF and fails a method that names the type).
+        /// </summary>
+        private static CW_Location NewLocationPointData(Element element, LocationPoint lp)
+        {
+            var locationPoint = new CW_LocationPoint {Rotation = element.GetElementRotation()};
+            return SetLocationPointData(locationPoint, lp);
+        }
+
+        /// <summary>
         /// The point is copied into a WPF Point3D in the API's internal units. If the location has
         /// no point, it stays at (0,0,0).
         /// </summary>
@@ -708,7 +725,7 @@ namespace RevitInteractionLibrary
         {
             if (parameter.Definition != null)
             {
-                cwParameter.StorageType = parameter.StorageType;
+                cwParameter.StorageType = (RevitInteractionContracts.Enums.CW_StorageType)parameter.StorageType;
                 cwParameter.Id = new CW_ElementId(parameter.Id.IntegerValue);
                 cwParameter.Value = GetParameterValueAsString(parameter);
                 cwParameter.HumanReadableValue = GetParameterReadableValueAsString(parameter);

@@ -1,3 +1,4 @@
+using System.Threading.Tasks;
 using LightInject;
 
 namespace RevitInteractionLibrary.Command
@@ -16,10 +17,20 @@ namespace RevitInteractionLibrary.Command
 
         public void Execute<TCommand>(TCommand command)
         {
-            // Throws if no ICommandHandler<TCommand> is registered.
-            var handler = factory.GetInstance<ICommandHandler<TCommand>>();
+            // Throws if no ICommandHandler<TCommand> of the contracts (004's handlers) is registered.
+            var handler = factory.GetInstance<RevitInteractionContracts.Command.ICommandHandler<TCommand>>();
 
             handler.Handle(command);
+        }
+
+        /// <summary>
+        /// Runs the handler at once on the calling thread (the Revit API thread inside a command)
+        /// and hands back the finished task.
+        /// </summary>
+        public Task ExecuteAsync<TCommand>(TCommand command)
+        {
+            Execute(command);
+            return Task.CompletedTask;
         }
     }
 }

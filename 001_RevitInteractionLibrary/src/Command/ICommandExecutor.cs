@@ -1,9 +1,9 @@
 namespace RevitInteractionLibrary.Command
 {
     /// <summary>
-    /// Dispatches a command to its registered handler.
+    /// Dispatches a command to its registered handler; also serves the contracts' async executor.
     /// </summary>
-    public interface ICommandExecutor
+    public interface ICommandExecutor : RevitInteractionContracts.Command.ICommandExecutor
     {
         void Execute<TCommand>(TCommand command);
     }

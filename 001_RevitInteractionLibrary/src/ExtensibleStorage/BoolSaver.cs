@@ -10,7 +10,6 @@ using Autodesk.Revit.DB.ExtensibleStorage;
 using RevitInteractionContracts.Attributes;
 using RevitInteractionContracts.Enums;
 using RevitInteractionContracts.Models;
-using RevitInteractionLibrary.Interfaces;
 
 namespace RevitInteractionLibrary.ExtensibleStorage
 {

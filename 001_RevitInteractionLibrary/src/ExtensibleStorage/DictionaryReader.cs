@@ -8,6 +8,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
     using System.Windows.Media.Media3D;
     using Autodesk.Revit.DB;
     using Autodesk.Revit.DB.ExtensibleStorage;
+    using Point = System.Windows.Point;
     using RevitInteractionContracts.Models;
     /// <summary>
     /// Copies one dictionary-valued property from an extensible storage entity onto an object. The

@@ -7,7 +7,6 @@ using Autodesk.Revit.DB.ExtensibleStorage;
 using RevitInteractionContracts.Attributes;
 using RevitInteractionContracts.Enums;
 using RevitInteractionContracts.Models;
-using RevitInteractionLibrary.Interfaces;
 using Point = System.Windows.Point;
 
 namespace RevitInteractionLibrary.ExtensibleStorage

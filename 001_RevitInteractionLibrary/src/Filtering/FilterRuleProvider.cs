@@ -14,19 +14,19 @@ namespace RevitInteractionLibrary.Filtering
         {
             switch (compareType)
             {
-                case CompareType.Equal:
+                case CompareType.Equals:
                     return new FilterNumericEquals();
 
-                case CompareType.GreaterThan:
+                case CompareType.Greater:
                     return new FilterNumericGreater();
 
-                case CompareType.GreaterThanOrEqual:
+                case CompareType.GreaterOrEqual:
                     return new FilterNumericGreaterOrEqual();
 
-                case CompareType.LessThan:
+                case CompareType.Less:
                     return new FilterNumericLess();
 
-                case CompareType.LessThanOrEqual:
+                case CompareType.LessOrEqual:
                     return new FilterNumericLessOrEqual();
             }
 
@@ -39,7 +39,7 @@ namespace RevitInteractionLibrary.Filtering
         {
             switch (compareType)
             {
-                case CompareType.Equal:
+                case CompareType.Equals:
                     return new FilterStringEquals();
 
                 case CompareType.BeginsWith:
@@ -51,16 +51,16 @@ namespace RevitInteractionLibrary.Filtering
                 case CompareType.EndsWith:
                     return new FilterStringEndsWith();
 
-                case CompareType.GreaterThan:
+                case CompareType.Greater:
                     return new FilterStringGreater();
 
-                case CompareType.GreaterThanOrEqual:
+                case CompareType.GreaterOrEqual:
                     return new FilterStringGreaterOrEqual();
 
-                case CompareType.LessThan:
+                case CompareType.Less:
                     return new FilterStringLess();
 
-                case CompareType.LessThanOrEqual:
+                case CompareType.LessOrEqual:
                     return new FilterStringLessOrEqual();
             }
 

@@ -57,16 +57,16 @@ namespace RevitInteractionLibrary.Filtering
                 // The second argument inverts the rule, which is how AndNot and OrNot are
                 // expressed.
                 var epf = new ElementParameterFilter(filterRule,
-                    (f.Operator == OperatorType.AndNot) ||
-                    (f.Operator == OperatorType.OrNot));
+                    (f.Operator == OperatorType.Nand) ||
+                    (f.Operator == OperatorType.Nor));
 
                 if ((f.Operator == OperatorType.And) ||
-                    (f.Operator == OperatorType.AndNot))
+                    (f.Operator == OperatorType.Nand))
                 {
                     andFilters.Add(epf);
                 }
                 if ((f.Operator == OperatorType.Or) ||
-                     (f.Operator == OperatorType.OrNot))
+                     (f.Operator == OperatorType.Nor))
                 {
                     orFilters.Add(epf);
                 }

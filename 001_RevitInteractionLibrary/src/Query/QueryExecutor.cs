@@ -1,14 +1,15 @@
 using System;
 using System.Collections.Generic;
+using System.Threading.Tasks;
 using Autodesk.Revit.UI;
 using LightInject;
-using RevitInteractionContracts;
+using RevitInteractionContracts.Query;
 
 namespace RevitInteractionLibrary.Query
 {
     /// <summary>
-    /// Routes each query to the handler registered in LightInject for IQueryHandler&lt;query type,
-    /// TResult&gt;.
+    /// Routes each query to the handler registered in LightInject for the contracts'
+    /// IQueryHandler&lt;query type, TResult&gt;, the interface 004's handlers implement.
     /// </summary>
     public class QueryExecutor : IQueryExecutor
     {
@@ -26,7 +27,7 @@ namespace RevitInteractionLibrary.Query
             //получаем тип объекта запроса
             var queryType = query.GetType();
             //создаем обработчик, интерфейсы закладываем в тип
-            var queryHandlerType = typeof(IQueryHandler<,>).MakeGenericType(queryType, typeof(TResult));
+            var queryHandlerType = typeof(RevitInteractionContracts.Query.IQueryHandler<,>).MakeGenericType(queryType, typeof(TResult));
             //создаем его через LightInject
             dynamic handler = null;
             handler = factory.GetInstance(queryHandlerType);
@@ -34,6 +35,15 @@ namespace RevitInteractionLibrary.Query
             // registration or a mismatched handler fails here rather than at compile time.
             TResult returnResult = handler.Handle((dynamic)query);
             return returnResult;
+        }
+
+        /// <summary>
+        /// Runs the handler at once on the calling thread, which inside a Revit command is the one
+        /// allowed to call the Revit API, and hands back the finished task.
+        /// </summary>
+        public Task<TResult> HandleAsync<TResult>(IQuery<TResult> query)
+        {
+            return Task.FromResult(Handle(query));
         }
 
         /// <summary>

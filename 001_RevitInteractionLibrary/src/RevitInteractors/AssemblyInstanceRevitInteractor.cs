@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using System.Collections.Generic;
 using Autodesk.Revit.DB;
 using RevitInteractionContracts.LightModels;
@@ -144,6 +147,43 @@ namespace RevitInteractionLibrary.RevitInteractors
             }
 
             return null;
+        }
+
+        public IEnumerable<CW_AssemblyInstanceLight> GetByTypeLight(string documentTitle, string typeId)
+        {
+            return GetByType(documentTitle, typeId);
+        }
+
+        /// <summary>
+        /// Same selection as GetByType: instances whose type name is the name of the type found by
+        /// element id or unique id; an empty typeId gives an empty list.
+        /// </summary>
+        public IEnumerable<CW_AssemblyInstanceMinimal> GetByTypeMinimal(string documentTitle, string typeId)
+        {
+            var document = GetDocument(documentTitle);
+            var assemblyType = GetElement(document, typeId) as AssemblyType;
+            if (assemblyType == null)
+            {
+                return new List<CW_AssemblyInstanceMinimal>();
+            }
+
+            return new FilteredElementCollector(document).WherePasses(new ElementClassFilter(typeof(AssemblyInstance)))
+                .Cast<AssemblyInstance>()
+                .Where(x => x.AssemblyTypeName == assemblyType.Name)
+                .Select(x => (CW_AssemblyInstanceMinimal)RvtToCwConverter.ConvertElementToCW_ElementMinimal(x))
+                .ToList();
+        }
+
+        /// <summary>
+        /// Places one assembly per request, in order; a request whose placement gives null gets a
+        /// response with no assembly.
+        /// </summary>
+        public IEnumerable<CreateAssemblyInstanceResponse> Post(IEnumerable<CreateAssemblyInstanceRequest> requests)
+        {
+            return requests.Select(r => new CreateAssemblyInstanceResponse
+            {
+                AssemblyInstance = Post(r.TypeId, r.Location, r.Rotation, r.Parameters ?? new List<CW_Parameter>())
+            }).ToList();
         }
     }
 }

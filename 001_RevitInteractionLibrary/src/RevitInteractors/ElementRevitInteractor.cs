@@ -1,3 +1,4 @@
+using RevitInteractionContracts.Response;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -250,6 +251,24 @@ namespace RevitInteractionLibrary.RevitInteractors
                 }
             }
             return null;
+        }
+
+        /// <summary>
+        /// Checkout status and owner of each element found by element id or unique id; ids that find
+        /// no element are left out.
+        /// </summary>
+        public IEnumerable<WorksharingStatusResponse> GetWorksharingStatus(string documentTitle, IEnumerable<string> elementIds)
+        {
+            var document = GetDocument(documentTitle);
+            var statuses = new List<WorksharingStatusResponse>();
+            foreach (var id in elementIds)
+            {
+                var element = GetElement(document, id);
+                if (element == null) continue;
+                var status = WorksharingUtils.GetCheckoutStatus(document, element.Id, out string owner);
+                statuses.Add(new WorksharingStatusResponse { ElementId = id, CheckoutStatus = status.ToString(), Owner = owner });
+            }
+            return statuses;
         }
 
         public CW_Location GetElementLocation(string documentTitle, string id)

@@ -159,6 +159,36 @@ namespace RevitInteractionLibrary.RevitInteractors
 		}
 
 		/// <inheritdoc />
+		/// <summary>
+		/// With no element id the schema and all its entities are erased (Delete(Guid)); otherwise
+		/// only that element's entity of the schema is removed, in a transaction on the active document.
+		/// </summary>
+		public void Delete(Guid schemaGuid, string elementId)
+		{
+			if (string.IsNullOrEmpty(elementId))
+			{
+				Delete(schemaGuid);
+				return;
+			}
+
+			Document document = GetDocument("");
+			Element element = GetElement(document, elementId);
+			Schema schema = Schema.Lookup(schemaGuid);
+			if (element == null || schema == null)
+			{
+				return;
+			}
+
+			using (Transaction tx = new Transaction(document, $"Delete {schema.SchemaName} from element \"{element.Id.IntegerValue}\""))
+			{
+				if (tx.Start() == TransactionStatus.Started)
+				{
+					element.DeleteEntity(schema);
+				}
+				tx.Commit();
+			}
+		}
+
 		public bool SchemaExists(Guid schemaGuid)
 		{
 			// Looks through all loaded schemas and returns false when the list is null or has no

@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using Autodesk.Revit.DB;
 using RevitInteractionContracts.LightModels;
 using RevitInteractionContracts.Models;
@@ -261,6 +264,52 @@ namespace RevitInteractionLibrary.RevitInteractors
 				return RvtToCwConverter.SetFamilyInstanceLightData(new CW_FamilyInstanceLight(), createdInstance);
 			}
 			return null;
+		}
+
+		/// <inheritdoc />
+		public IEnumerable<CW_FamilyInstanceMinimal> GetBySymbolIdMinimal(string documentTitle, IEnumerable<string> symbolIds)
+		{
+			Document document = GetDocument(documentTitle);
+			var familyInstances = new List<CW_FamilyInstanceMinimal>();
+
+			if (symbolIds != null && symbolIds.Count() > 0)
+			{
+				// Ids are read as in GetBySymbolIdLight: all numeric ids of symbols, or all unique ids.
+				var elementFilters = new List<ElementFilter>();
+				if (int.TryParse(symbolIds.First(), out _))
+				{
+					foreach (var symbolId in symbolIds)
+					{
+						elementFilters.Add(new FamilySymbolFilter(new ElementId(int.Parse(symbolId))));
+					}
+				}
+				else
+				{
+					foreach (var symbolId in symbolIds)
+					{
+						elementFilters.Add(new FamilyInstanceFilter(document, document.GetElement(symbolId).Id));
+					}
+				}
+
+				var instances = new FilteredElementCollector(document)
+					.WherePasses(new LogicalAndFilter(new LogicalOrFilter(elementFilters), new ElementClassFilter(typeof(FamilyInstance))))
+					.Cast<FamilyInstance>();
+				foreach (FamilyInstance familyInstance in instances)
+				{
+					familyInstances.Add(RvtToCwConverter.SetFamilyInstanceMinimalData(new CW_FamilyInstanceMinimal(), familyInstance));
+				}
+			}
+
+			return familyInstances;
+		}
+
+		/// <inheritdoc />
+		public IEnumerable<CreateFamilyInstanceResponse> Post(IEnumerable<CreateFamilyInstanceRequest> requests)
+		{
+			return requests.Select(r => new CreateFamilyInstanceResponse
+			{
+				FamilyInstance = Post(r.SymbolId, r.Location, r.Rotation, r.Parameters, r.LevelId)
+			}).ToList();
 		}
 	}
 }

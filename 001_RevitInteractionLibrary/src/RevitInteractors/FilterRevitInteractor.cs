@@ -1,3 +1,4 @@
+using RevitInteractionContracts.Enums;
 using Autodesk.Revit.DB;
 using RevitInteractionContracts.Filtering;
 using RevitInteractionContracts.LightModels;
@@ -69,6 +70,20 @@ namespace RevitInteractionLibrary.RevitInteractors
 		}
 
         /// <inheritdoc />
+		/// <summary>
+		/// FilterType has the single value All, so these take the same path as the three-argument
+		/// forms.
+		/// </summary>
+		public IEnumerable<CW_ElementLight> Get(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames, FilterType filterType)
+		{
+			return Get(documentTitles, filters, categoryNames);
+		}
+
+		public IEnumerable<CW_ElementMinimal> GetMinimal(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames, FilterType filterType)
+		{
+			return GetMinimal(documentTitles, filters, categoryNames);
+		}
+
         public IEnumerable<CW_ElementMinimal> GetMinimal(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames)
         {
 			//get documents

@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -7,7 +10,6 @@ using Autodesk.Revit.DB;
 using RevitInteractionContracts.LightModels;
 using RevitInteractionContracts.RevitInteractors;
 using RevitInteractionContracts.Models;
-using RevitInteractionLibrary.RevitInteractors.Commands;
 
 namespace RevitInteractionLibrary.RevitInteractors
 {
@@ -276,6 +278,37 @@ namespace RevitInteractionLibrary.RevitInteractors
                 }
             }
             return null;
+        }
+
+        /// <summary>
+        /// Every placed instance of one group type, as minimal models; an id that is not a group
+        /// type gives an empty list.
+        /// </summary>
+        public IEnumerable<CW_GroupMinimal> GetByGroupTypeMinimal(string documentTitle, string id)
+        {
+            var document = GetDocument(documentTitle);
+            var groupType = GetElement(document, id) as GroupType;
+            var groups = new List<CW_GroupMinimal>();
+            if (groupType != null)
+            {
+                foreach (Group g in groupType.Groups)
+                {
+                    groups.Add((CW_GroupMinimal)RvtToCwConverter.ConvertElementToCW_ElementMinimal(g));
+                }
+            }
+
+            return groups;
+        }
+
+        /// <summary>
+        /// Places one group per request, in order.
+        /// </summary>
+        public IEnumerable<CreateGroupResponse> Post(IEnumerable<CreateGroupRequest> requests)
+        {
+            return requests.Select(r => new CreateGroupResponse
+            {
+                Group = Post(r.GroupTypeId, r.Location, r.Rotation, r.Parameters, r.LevelId)
+            }).ToList();
         }
 
         private Group GetNewGroup(Document document, GroupType groupType, IEnumerable<string> oldGroupsIds)

@@ -91,6 +91,39 @@ namespace RevitInteractionLibrary.RevitInteractors
 		/// Uses only the first solid of the first geometry instance found on the element with the
 		/// given id; elements without an instance yield nothing.
 		/// </summary>
+		/// <summary>
+		/// A box standing on basePoint (the middle of its base), length along X and width along Y
+		/// once turned by boxRotation radians about the vertical through basePoint.
+		/// </summary>
+		public IEnumerable<CW_ElementMinimal> GetBoxIntersectingElementsMinimal(IEnumerable<string> documentTitles, IEnumerable<string> categoryNames, IEnumerable<Filter> filters, Point3D basePoint, double length, double width, double height, double boxRotation)
+		{
+			XYZ position = new XYZ(basePoint.X, basePoint.Y, basePoint.Z);
+			XYZ alongLength = new XYZ(Math.Cos(boxRotation), Math.Sin(boxRotation), 0) * (length / 2);
+			XYZ alongWidth = new XYZ(-Math.Sin(boxRotation), Math.Cos(boxRotation), 0) * (width / 2);
+			List<XYZ> corners = new List<XYZ>
+			{
+				position - alongLength - alongWidth, position + alongLength - alongWidth,
+				position + alongLength + alongWidth, position - alongLength + alongWidth
+			};
+			CurveLoop rectangle = new CurveLoop();
+			for (int i = 0; i < corners.Count; i++)
+			{
+				rectangle.Append(Line.CreateBound(corners[i], corners[(i + 1) % corners.Count]));
+			}
+			Solid geometry = GeometryCreationUtilities.CreateExtrusionGeometry(new List<CurveLoop> { rectangle }, XYZ.BasisZ, height);
+
+			List<CW_ElementMinimal> retVal = new List<CW_ElementMinimal>();
+			foreach (Element element in RunIntersectionFilter(documentTitles, categoryNames, filters, geometry))
+			{
+				CW_ElementMinimal cwElement = RvtToCwConverter.ConvertElementToCW_ElementMinimal(element);
+				if (cwElement != null)
+				{
+					retVal.Add(cwElement);
+				}
+			}
+			return retVal;
+		}
+
 		public IEnumerable<CW_ElementMinimal> GetElementIntersectionFilter(IEnumerable<string> documentTitles, IEnumerable<string> categoryNames, IEnumerable<Filter> filters, string id)
 		{
 			List<CW_ElementMinimal> retVal = new List<CW_ElementMinimal>();

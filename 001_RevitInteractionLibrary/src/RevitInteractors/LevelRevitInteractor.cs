@@ -111,6 +111,37 @@ namespace RevitInteractionLibrary.RevitInteractors
         }
 
         /// <summary>
+        /// The element's level id; an element with no level of its own (-1) gets the level chosen
+        /// by the elevation of its location point, as the light models do. -1 when there is none.
+        /// </summary>
+        public int GetElementLevelId(string documentTitle, string uniqueId)
+        {
+            var document = GetDocument(documentTitle);
+            var element = GetElement(document, uniqueId);
+            if (element == null)
+            {
+                return -1;
+            }
+
+            if (element.LevelId.IntegerValue == -1 && element.Location is LocationPoint lp)
+            {
+                return document.GetLevelByElevation(lp.Point.Z).Id.IntegerValue;
+            }
+
+            return element.LevelId.IntegerValue;
+        }
+
+        /// <summary>
+        /// The level of an element of the named document, matched to a level of the active document
+        /// by GetMatching; null when the element has no level.
+        /// </summary>
+        public CW_LevelLight GetElementLevelInCurrentDocumentLight(string documentTitle, string uniqueId)
+        {
+            var levelId = GetElementLevelId(documentTitle, uniqueId);
+            return levelId == -1 ? null : GetMatching(documentTitle, levelId.ToString());
+        }
+
+        /// <summary>
         /// Finds the active-document level that matches a level in another document, in order: same
         /// name, same exact elevation, highest level below it, else the lowest level. Returns null
         /// when the id does not resolve to a level.

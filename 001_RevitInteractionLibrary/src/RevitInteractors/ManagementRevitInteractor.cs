@@ -21,5 +21,14 @@ namespace RevitInteractionLibrary.RevitInteractors
             // the local file before and after, compaction and the comment.
             document.SynchronizeWithCentral(transaction, options);
         }
+
+
+        /// <summary>
+        /// The query and command executors run each request at once on the calling thread, so no
+        /// work is ever waiting: there is nothing to clear.
+        /// </summary>
+        public void ClearWorkQueue()
+        {
+        }
     }
 }

@@ -1,3 +1,5 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -15,13 +17,12 @@ namespace RevitInteractionLibrary.RevitInteractors
             var document = GetDocument(documentTitle);
 
             Element? element = null;
-            // Numeric and non-numeric ids both go through GetElement with the raw string, so the
-            // parse only rules out null and empty for non-numeric input.
-            var intAsString = int.TryParse(elementId, out _);
+            // A numeric id is an element id; other non-empty text is a unique id.
+            var intAsString = int.TryParse(elementId, out var intId);
 
             if (intAsString)
             {
-                element = document.GetElement(elementId);
+                element = document.GetElement(new ElementId(intId));
             }
             else if (!string.IsNullOrEmpty(elementId))
             {
@@ -417,7 +418,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                                 // converted form.
                                 if (fromParameter.StorageType == toParameter.StorageType)
                                 {
-                                    toParameter.Set(fromObject);
+                                    toParameter.Set((dynamic)fromObject);
                                 }
 
                                 // Conversion goes through ToString, so a value that does not parse
@@ -587,6 +588,70 @@ namespace RevitInteractionLibrary.RevitInteractors
 
             // An empty list, never null, is returned when no symbol or instance is found.
             return new List<CW_Parameter>();
+        }
+
+        /// <summary>
+        /// The id as text, as the services send it: an integer (built-in or project parameter id)
+        /// goes to the int form. The int form finds internal and built-in definitions only, so other
+        /// text, such as a shared parameter's GUID, gives an empty list.
+        /// </summary>
+        public IEnumerable<CW_Parameter>? GetParameterVariations(string? documentTitle, string id, IEnumerable<string>? categoryNames)
+        {
+            return int.TryParse(id, out int parameterId)
+                ? GetParameterVariations(documentTitle, parameterId, categoryNames)
+                : new List<CW_Parameter>();
+        }
+
+        public void ParameterCopy(IEnumerable<CopyParameterRequest> requests)
+        {
+            foreach (var r in requests)
+            {
+                ParameterCopy(r.FromElementDocumentTitle, r.FromElementUniqueId, r.FromParameterName, r.ToElementUniqueId, r.ToParameterName);
+            }
+        }
+
+        /// <summary>
+        /// Sets each value on the active document's element (element id or unique id). The parameter
+        /// is found as GetParameter finds it: by integer id, by GUID, else by name. The response
+        /// carries the value read back and whether it now equals the requested one.
+        /// </summary>
+        public IEnumerable<SetParameterResponse> SetParameters(IEnumerable<SetParameterRequest> requests)
+        {
+            var document = GetDocument(string.Empty);
+            var responses = new List<SetParameterResponse>();
+            foreach (var request in requests)
+            {
+                var element = GetElement(document, request.ElementId);
+                Parameter? parameter = null;
+                if (element != null)
+                {
+                    foreach (Parameter p in element.Parameters)
+                    {
+                        if ((int.TryParse(request.ParameterId, out var intId) && p.Id.IntegerValue == intId)
+                            || (Guid.TryParse(request.ParameterId, out var guid) && p.GUID == guid))
+                        {
+                            parameter = p;
+                        }
+                    }
+                    parameter ??= element.GetParameters(request.ParameterId).FirstOrDefault();
+                }
+
+                if (parameter != null && !parameter.IsReadOnly)
+                {
+                    SetParameter(parameter.Definition.Name, element!.UniqueId, request.Value);
+                }
+
+                var value = parameter != null ? ParameterCollector.GetParameterValueAsString(parameter) : null;
+                responses.Add(new SetParameterResponse
+                {
+                    ElementId = request.ElementId,
+                    ParameterId = request.ParameterId,
+                    Value = value,
+                    Success = parameter != null && value == request.Value
+                });
+            }
+
+            return responses;
         }
 
         public CW_StorageType GetBuiltInParameterStorageType(CW_BuiltInParameter builtInParameter)

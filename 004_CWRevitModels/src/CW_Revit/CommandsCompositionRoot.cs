@@ -52,6 +52,8 @@ namespace CW_Revit
             serviceRegistry.Register<ICommandHandler<DeleteSchemaCommand>, DeleteSchemaCommandHandler>(new PerContainerLifetime());
             //SyncCommand
             serviceRegistry.Register<ICommandHandler<SyncCommand>, SyncCommandHandler>(new PerContainerLifetime());
+            //ClearWorkQueueCommand
+            serviceRegistry.Register<ICommandHandler<ClearWorkQueueCommand>, ClearWorkQueueCommandHandler>(new PerContainerLifetime());
 
             //ParameterCopyCommand
             serviceRegistry.Register<ICommandHandler<ParameterCopyCommand>, ParameterCopyCommandHandler>(new PerContainerLifetime());

@@ -7,7 +7,8 @@ using System.Linq;
 namespace CW_Revit.Models.Intersection
 {
     /// <summary>
-    /// Same pattern as the other shape handlers; radius and height are sent in that order.
+    /// Same pattern as the other shape handlers; height and radius are sent in the interactor's
+    /// order.
     /// </summary>
     public class VerticalCylinderIntersectionMinimalQueryHandler : IQueryHandler<VerticalCylinderIntersectionMinimalQuery, List<CW_ElementMinimal>>
     {
@@ -21,15 +22,14 @@ namespace CW_Revit.Models.Intersection
 
         public List<CW_ElementMinimal> Handle(VerticalCylinderIntersectionMinimalQuery query)
         {
-            // Radius and Height are both doubles, so swapping them would compile but describe a
-            // different cylinder.
+            // Height and Radius are both doubles: the interactor takes the height first.
             var elements = m_intersectionRevitInteractor.GetVerticalCylinderIntersectingElementsMinimal(
                 query.DocumentTitles,
                 query.CategoryNames,
                 query.Filters,
                 query.BasePoint,
-                query.Radius,
-                query.Height);
+                query.Height,
+                query.Radius);
 
             // Null stays null; otherwise the sequence is copied into a list so the executor gets
             // the declared type.

@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using System.Collections.Generic;
 using System.Windows.Media.Media3D;
 using RevitInteractionContracts.Models;
@@ -18,5 +21,8 @@ namespace RevitInteractionContracts.RevitInteractors
         /// Rotation is a plain double, with no unit fixed by this signature.
         /// </summary>
         CW_AssemblyInstanceLight Post(int typeId, Point3D location, double rotation, IEnumerable<CW_Parameter> parameters);
+        IEnumerable<CW_AssemblyInstanceLight> GetByTypeLight(string documentTitle, string typeId);
+        IEnumerable<CW_AssemblyInstanceMinimal> GetByTypeMinimal(string documentTitle, string typeId);
+        IEnumerable<CreateAssemblyInstanceResponse> Post(IEnumerable<CreateAssemblyInstanceRequest> requests);
     }
 }

@@ -1,3 +1,4 @@
+using RevitInteractionContracts.Response;
 using System.Collections.Generic;
 using RevitInteractionContracts.LightModels;
 using RevitInteractionContracts.Models;
@@ -27,5 +28,6 @@ namespace RevitInteractionContracts.RevitInteractors
         IEnumerable<CW_ElementLight> GetIntersectingElements(string documentTitle, string instersectingUniqueId);
         CW_Location GetElementLocation(string documentTitle, string id);
         CW_ElementLight GetElementType(string documentTitle, string instanceId);
+        IEnumerable<WorksharingStatusResponse> GetWorksharingStatus(string documentTitle, IEnumerable<string> elementIds);
     }
 }

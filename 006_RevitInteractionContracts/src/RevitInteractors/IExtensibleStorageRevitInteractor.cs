@@ -17,6 +17,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// Schemas are named by Guid, not by document title.
         /// </summary>
         void Delete(Guid schemaGuid);
+        void Delete(Guid schemaGuid, string elementId);
         bool SchemaExists(Guid schemaGuid);
     }
 }

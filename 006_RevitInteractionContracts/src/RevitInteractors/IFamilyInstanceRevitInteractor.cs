@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using System.Collections.Generic;
 using System.Windows.Media.Media3D;
 using RevitInteractionContracts.LightModels;
@@ -21,5 +24,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// </summary>
         CW_FamilyInstanceLight Post(string symbolId, Point3D location, double rotation, IEnumerable<CW_Parameter> parameters, int levelId);
         IEnumerable<CW_FamilyInstanceLight> GetLight(string documentTitle, string uniqueId);
+        IEnumerable<CW_FamilyInstanceMinimal> GetBySymbolIdMinimal(string documentTitle, IEnumerable<string> symbolIds);
+        IEnumerable<CreateFamilyInstanceResponse> Post(IEnumerable<CreateFamilyInstanceRequest> requests);
     }
 }

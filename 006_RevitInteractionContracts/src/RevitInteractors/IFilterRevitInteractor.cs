@@ -1,3 +1,4 @@
+using RevitInteractionContracts.Enums;
 using System.Collections.Generic;
 using RevitInteractionContracts.Filtering;
 using RevitInteractionContracts.LightModels;
@@ -18,5 +19,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// Returns the minimal form in place of the light one.
         /// </summary>
         IEnumerable<CW_ElementMinimal> GetMinimal(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames);
+        IEnumerable<CW_ElementLight> Get(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames, FilterType filterType);
+        IEnumerable<CW_ElementMinimal> GetMinimal(IEnumerable<string> documentTitles, IEnumerable<Filter> filters, IEnumerable<string> categoryNames, FilterType filterType);
     }
 }

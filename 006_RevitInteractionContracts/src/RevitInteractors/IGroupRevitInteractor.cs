@@ -1,3 +1,6 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
+using RevitInteractionContracts.MinimalModels;
 using System.Collections.Generic;
 using System.Windows.Media.Media3D;
 using RevitInteractionContracts.LightModels;
@@ -17,5 +20,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// </summary>
         CW_GroupLight Post(string groupTypeId, Point3D location, double rotation, IEnumerable<CW_Parameter> parameters, int levelId);
         IEnumerable<CW_GroupLight> GetByGroupTypeLight(string documentTitle, string id);
+        IEnumerable<CW_GroupMinimal> GetByGroupTypeMinimal(string documentTitle, string id);
+        IEnumerable<CreateGroupResponse> Post(IEnumerable<CreateGroupRequest> requests);
     }
 }

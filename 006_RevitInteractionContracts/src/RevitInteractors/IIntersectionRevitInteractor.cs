@@ -24,5 +24,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// Here the shape is an existing element, named by a string id.
         /// </summary>
         IEnumerable<CW_ElementMinimal> GetElementIntersectionFilter(IEnumerable<string> documentTitles, IEnumerable<string> categoryNames, IEnumerable<Filter> filters, string id);
+
+        IEnumerable<CW_ElementMinimal> GetBoxIntersectingElementsMinimal(IEnumerable<string> documentTitles, IEnumerable<string> categoryNames, IEnumerable<Filter> filters, Point3D basePoint, double length, double width, double height, double boxRotation);
     }
 }

@@ -15,5 +15,7 @@ namespace RevitInteractionContracts.RevitInteractors
         /// </summary>
         CW_LevelLight GetMatching(string documentTitle, string id);
         IEnumerable<CW_LevelLight> GetLight(string documentTitle, string id);
+        int GetElementLevelId(string documentTitle, string uniqueId);
+        CW_LevelLight GetElementLevelInCurrentDocumentLight(string documentTitle, string uniqueId);
     }
 }

@@ -9,5 +9,6 @@ namespace RevitInteractionContracts.RevitInteractors
         /// The three flags are independent, and the comment travels with the sync.
         /// </summary>
         void Sync(bool saveBeforeSync, bool saveAfterSync, bool compact, string comment);
+        void ClearWorkQueue();
     }
 }

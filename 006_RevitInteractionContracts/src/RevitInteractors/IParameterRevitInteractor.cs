@@ -1,3 +1,5 @@
+using RevitInteractionContracts.Response;
+using RevitInteractionContracts.Requests;
 using RevitInteractionContracts.Enums;
 using RevitInteractionContracts.Models;
 using System.Collections.Generic;
@@ -30,5 +32,8 @@ namespace RevitInteractionContracts.RevitInteractors
         IEnumerable<CW_Parameter> GetElementParameters(string documentTitle, string elementId);
         IEnumerable<CW_Parameter> GetSymbolInstanceParameters(string documentTitle, string symbolId);
         CW_StorageType GetBuiltInParameterStorageType(CW_BuiltInParameter builtInParameter);
+        IEnumerable<CW_Parameter> GetParameterVariations(string documentTitle, string id, IEnumerable<string> categoryNames);
+        void ParameterCopy(IEnumerable<CopyParameterRequest> requests);
+        IEnumerable<SetParameterResponse> SetParameters(IEnumerable<SetParameterRequest> requests);
     }
 }

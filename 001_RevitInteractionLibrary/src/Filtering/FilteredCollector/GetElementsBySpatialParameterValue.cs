@@ -83,7 +83,7 @@ namespace RevitInteractionLibrary.Filtering.FilteredCollector
                     // For NotEqual, instances with no room or space are also kept, as are those
                     // whose room or space fails the rule. Because NotEqual falls back to an
                     // equality rule, this acts as the inverse of Equal.
-                    if (compareType == CompareType.NotEqual)
+                    if (compareType == CompareType.DoesNotEqual)
                     {
                         if ((space == null && room == null) || (!find))
                         {
@@ -107,19 +107,19 @@ namespace RevitInteractionLibrary.Filtering.FilteredCollector
         {
             switch (compareType)
             {
-                case CompareType.Equal:
+                case CompareType.Equals:
                     return new FilterNumericEquals();
 
-                case CompareType.GreaterThan:
+                case CompareType.Greater:
                     return new FilterNumericGreater();
 
-                case CompareType.GreaterThanOrEqual:
+                case CompareType.GreaterOrEqual:
                     return new FilterNumericGreaterOrEqual();
 
-                case CompareType.LessThan:
+                case CompareType.Less:
                     return new FilterNumericLess();
 
-                case CompareType.LessThanOrEqual:
+                case CompareType.LessOrEqual:
                     return new FilterNumericLessOrEqual();
             }
 

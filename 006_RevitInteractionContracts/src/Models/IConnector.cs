@@ -1,0 +1,6 @@
+namespace RevitInteractionContracts.Models
+{
+    public interface IConnector
+    {
+    }
+}

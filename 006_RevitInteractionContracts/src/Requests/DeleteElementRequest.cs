@@ -1,0 +1,7 @@
+namespace RevitInteractionContracts.Requests
+{
+    public class DeleteElementRequest
+    {
+        public string ElementId { get; set; }
+    }
+}
