@@ -116,6 +116,7 @@ namespace RevitStack.Tests
 
                 var minimal = await elements.GetMinimal("Project1", plan.UniqueId);
                 Assert.Equal(plan.Id, minimal.Id);
+                Assert.Equal(plan.Id, (await elements.GetMinimal("Project1", plan.Id)).Id);
             }
         }
 

@@ -75,7 +75,8 @@ namespace RevitInteractionLibrary.RevitInteractors
                 }
                 else
                 {
-                    var element = document.GetElement(uniqueId);
+                    // A numeric id (the controllers' int overloads) is an element id; other text is a unique id.
+                    var element = int.TryParse(uniqueId, out var intId) ? document.GetElement(new ElementId(intId)) : document.GetElement(uniqueId);
                     if (element != null) unwrappedElements.Add(element);
                 }
 
