@@ -58,6 +58,12 @@ Module Module1
 
     Public Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     Public Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    ''' <summary>
+    ''' Registers frm as the program's callback window: its handle is kept in GhW.
+    ''' </summary>
+    Public Sub LoadCallback(ByVal frm As System.Windows.Forms.Form)
+        GhW = frm.Handle.ToInt64()
+    End Sub
     Public Sending As Boolean = False
     ''' <summary>
     ''' Fixed at module start-up, so settings always go beside the executable.

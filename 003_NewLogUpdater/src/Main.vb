@@ -24,12 +24,12 @@ Public Class Main
 
         DebugLog("NewLogUpdater-Application Started..", "")
 
-        LookupHwnd = FindWindowContaining("NewLog by CALNELIO")
+        LookupHwnd = FindWindowContaining("NewLog by N0CALL")
         DebugLog("NewLogUpdater-LookupHwnd", LookupHwnd)
         ' Polls without pause until no window title matches; each pass also writes to the log.
         While (LookupHwnd > 0)
             Application.DoEvents()
-            LookupHwnd = FindWindowContaining("NewLog by CALNELIO")
+            LookupHwnd = FindWindowContaining("NewLog by N0CALL")
             DebugLog("NewLogUpdater-LookupHwndLoop", LookupHwnd)
         End While
         sSleep(5000)
@@ -37,7 +37,7 @@ Public Class Main
         Me.WindowState = FormWindowState.Minimized
         myProcess.StartInfo.Arguments = ""
         myProcess.StartInfo.WorkingDirectory = AppPath
-        myProcess.StartInfo.FileName = AppPath & "\NewLogJALNERELUpdate2.msi"
+        myProcess.StartInfo.FileName = AppPath & "\NewLogOSHUpdate2.msi"
         ' A .msi is not an executable, so this relies on the shell-execute default of
         ' ProcessStartInfo.
         myProcess.Start()
@@ -47,12 +47,12 @@ Public Class Main
         DebugLog("NewLogUpdaterReturned", result)
         Me.WindowState = FormWindowState.Normal
 
-        LookupHwnd = FindWindowContaining("NewLog by CALNELIO")
+        LookupHwnd = FindWindowContaining("NewLog by N0CALL")
         DebugLog("NewLogUpdater-LookupHwnd", LookupHwnd)
         ' No time limit: if the logger never reopens, the updater stays open.
         While (LookupHwnd = 0)
             Application.DoEvents()
-            LookupHwnd = FindWindowContaining("NewLog by CALNELIO")
+            LookupHwnd = FindWindowContaining("NewLog by N0CALL")
         End While
         DebugLog("NewLogUpdater-Update msi has completed. Closing Updater", "")
         Me.Close()

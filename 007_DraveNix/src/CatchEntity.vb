@@ -24,8 +24,8 @@
             fGrid = Value
             ' MyApplication must be set before Grid, because this setter calls through it to
             ' refresh the bearing and distance.
-            fBearing = MyApplication.MaidenheadLocator.Azimuth(GlobalStuff.clsGlobal.MySettings.Grid, fGrid)
-            fDistance = MyApplication.MaidenheadLocator.Distance(GlobalStuff.clsGlobal.MySettings.Grid, fGrid)
+            fBearing = MaidenheadLocator.Azimuth(GlobalStuff.clsGlobal.MySettings.Grid, fGrid)
+            fDistance = MaidenheadLocator.Distance(GlobalStuff.clsGlobal.MySettings.Grid, fGrid)
         End Set
         Get
             Return fGrid

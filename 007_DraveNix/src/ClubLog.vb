@@ -639,8 +639,9 @@ Public Class ClubLog
         Dim strHttpResWeb As String
         Dim sErrCode As String = ""
 
-        Dim sURL As String = "https://clublog.org/putlogs.php" ' url of the Clublog Upload server
+        Dim sURL As String = ServiceBaseURL("Clublog", "https://clublog.org") & "/putlogs.php" ' url of the Clublog Upload server
 
+        ErrorTrapped = False
         Try
 
             If Dir(txtUploadADIFtoClublog.Text) = "" Then 'No File found?
@@ -650,7 +651,7 @@ Public Class ClubLog
                     If CBool(GetSettings("SetOnTop", "True")) Then SetonTop(True, Handle) ' get back on top if user wants
                 End If
                 If DebugEnabled = True Then DebugLog("UploadToClubLog - Could not find Upload file Exiting routine.", txtUploadADIFtoClublog.Text)
-                ErrorTrap = True
+                ErrorTrapped = True
                 Uploading = False
                 txtUploadADIFtoClublog.Text = ""
                 ClublogStatus.Text = "Error - Could not find Upload File!"
@@ -679,7 +680,7 @@ Public Class ClubLog
             f.setField("callsign", ClublogUploadCallsign)
             f.setField("api", ClubLogAPIKey)
 
-            f.sendFile("file", txtUploadADIFtoClublog.Text)
+            ResponseStr = f.sendFile("file", txtUploadADIFtoClublog.Text)
             Dim result As String = ResponseStr
             If DebugEnabled = True Then DebugLog("UploadToClubLog - FileUpload Complete Server Response=", result)
             strHttpResWeb = result
@@ -694,7 +695,7 @@ Public Class ClubLog
                 End If
                 If DebugEnabled = True Then DebugLog("UploadToClubLog - The Clublog Server returned an error while sending the Upload.", strHttpResWeb)
 
-                ErrorTrap = True
+                ErrorTrapped = True
                 Uploading = False
                 UploadProgressBar.Visible = False
                 UploadProgressbartext.Visible = False
@@ -743,7 +744,7 @@ Public Class ClubLog
                                 End If
 
                                 If DebugEnabled = True Then DebugLog("Club Log Return Message", strHttpResWeb)
-                                ErrorTrap = False
+                                ErrorTrapped = False
                                 Uploading = False
                                 UploadProgressBar.Visible = False
                                 UploadProgressbartext.Visible = False
@@ -758,7 +759,7 @@ Public Class ClubLog
                                 If CBool(GetSettings("SetOnTop", "True")) Then SetonTop(True, Handle) ' get back on top if user wants
                             End If
                             If DebugEnabled = True Then DebugLog("UploadToClubLog - Club Log Upload Error1", Str(sErrCode) & vbCrLf & strHttpResWeb)
-                            ErrorTrap = True
+                            ErrorTrapped = True
                             Uploading = False
                             UploadProgressBar.Visible = False
                             UploadProgressbartext.Visible = False
@@ -780,7 +781,7 @@ Public Class ClubLog
                             If callin > 0 Then
                                 If CBool(GetSettings("SetOnTop", "True")) Then SetonTop(True, Handle) ' get back on top if user wants
                             End If
-                            ErrorTrap = True
+                            ErrorTrapped = True
                             Uploading = False
                             UploadProgressBar.Visible = False
                             UploadProgressbartext.Visible = False
@@ -793,13 +794,13 @@ Public Class ClubLog
                         Case Else
                             If DebugEnabled = True Then DebugLog("Uploadunsuccessful #3", sErrCode & "    " & strHttpResWeb)
                             SetForegroundWindow(Handle)
-                            ErrorTrap = True
+                            ErrorTrapped = True
                             SetonTop(False, Handle)
                             Dim ErrMsg As Integer = MsgBox("An Error has occured in uploading your file to the Club Log Server." & vbCrLf & vbCrLf & strHttpResWeb & vbCrLf & vbCrLf & "Please wait for a few minutes and try the upload again." & vbCrLf & " If the problem continues try going to the Club Log website" & vbCrLf & "and try uploading it there.." & vbCrLf & "The error information has been saved to the DebugLog.txt file also.")
                             If ErrMsg > 0 Then
                                 If CBool(GetSettings("SetOnTop", "True")) Then SetonTop(True, Handle) ' get back on top if user wants
                             End If
-                            ErrorTrap = True
+                            ErrorTrapped = True
                             Uploading = False
                             UploadProgressBar.Visible = False
                             UploadProgressbartext.Visible = False
@@ -820,6 +821,7 @@ Public Class ClubLog
 
 
         Catch ex As Exception
+            ErrorTrapped = True
             DebugLog("Error- Main.UploadtoClublog", ex.Message & vbCrLf & ex.StackTrace)
 
             Exit Sub
@@ -911,9 +913,9 @@ errX:
         Application.DoEvents()
 
         If Not strclublogfirstdownload Then
-            strClubLogGetURL = "https://clublog.org/getmatches.php" & "?api=" & ClubLogAPIKey & "&email=" & ClublogEmailAddress & "&password=" & WebUtility.UrlEncode(ClublogPassword) & "&callsign=" & ClublogUploadCallsign
+            strClubLogGetURL = ServiceBaseURL("Clublog", "https://clublog.org") & "/getmatches.php" & "?api=" & ClubLogAPIKey & "&email=" & ClublogEmailAddress & "&password=" & WebUtility.UrlEncode(ClublogPassword) & "&callsign=" & ClublogUploadCallsign
         Else
-            strClubLogGetURL = "https://clublog.org/getmatches.php" & "?api=" & ClubLogAPIKey & "&email=" & ClublogEmailAddress & "&password=" & WebUtility.UrlEncode(ClublogPassword) & "&callsign=" & ClublogUploadCallsign & "&startyear=" & Format(DateofLastClublogDownload.Value, "yyyy") & "&startmonth=" & Format(DateofLastClublogDownload.Value, "MM") & "&startday=" & Format(DateofLastClublogDownload.Value, "dd")
+            strClubLogGetURL = ServiceBaseURL("Clublog", "https://clublog.org") & "/getmatches.php" & "?api=" & ClubLogAPIKey & "&email=" & ClublogEmailAddress & "&password=" & WebUtility.UrlEncode(ClublogPassword) & "&callsign=" & ClublogUploadCallsign & "&startyear=" & Format(DateofLastClublogDownload.Value, "yyyy") & "&startmonth=" & Format(DateofLastClublogDownload.Value, "MM") & "&startday=" & Format(DateofLastClublogDownload.Value, "dd")
         End If
         If DebugEnabled = True Then DebugLog("Initial Download Request Sent to Clublog", "URL= " & Replace(Replace(strClubLogGetURL, ClubLogAPIKey, "********"), WebUtility.UrlEncode(ClublogPassword), "********"))
         Try
@@ -1037,6 +1039,8 @@ errX:
         End If
         jsonstr = jsonstr.Remove(0, 3)
         jsonstr = Replace(jsonstr, Chr(34), "")
+        ' The closing brackets of the last record go too, so it is read like the others.
+        jsonstr = Replace(Trim(jsonstr), "]]", "")
 
         records = Split(jsonstr, "],[")
 
@@ -1044,7 +1048,7 @@ errX:
 
         Dim Cancelcall As Boolean = False
         Cancelcall = False
-        For iloop As Integer = 0 To UBound(records) - 1
+        For iloop As Integer = 0 To UBound(records)
             fields = Split(records(iloop), ",")
             sCall = fields(0)
             sCall = Replace(sCall, "\", "")

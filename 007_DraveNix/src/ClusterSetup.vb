@@ -83,7 +83,7 @@ Public Class ClusterSetup
             Form1.rtfRecievedData.BackColor = dlg.Color
             TelnetOSHWindowClr.BackColor = dlg.Color
             Dim clr As Color = dlg.Color
-            SaveSettings2("TelnetOSHWindowColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
+            SaveSettings2("TelnetJALNERELWindowColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
         End If
     End Sub
 
@@ -97,7 +97,7 @@ Public Class ClusterSetup
             Form1.rtfRecievedData.ForeColor = dlg.Color
             Label5.BackColor = dlg.Color
             Dim clr As Color = dlg.Color
-            SaveSettings2("TelnetOSHWindowTextColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
+            SaveSettings2("TelnetJALNERELWindowTextColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
         End If
     End Sub
 
@@ -110,7 +110,7 @@ Public Class ClusterSetup
             SpecialsColorColor = dlg.Color
             Label18.BackColor = dlg.Color
             Dim clr As Color = dlg.Color
-            SaveSettings2("TelnetOSHWindowSpecialsColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
+            SaveSettings2("TelnetJALNERELWindowSpecialsColor", Trim(Trim(Str(clr.R))) & "," & Trim(Str(clr.G)) & "," & Trim(Str(clr.B)), False)
         End If
     End Sub
 
@@ -135,7 +135,7 @@ Public Class ClusterSetup
         ' the cluster tab.
         Form1.TabControl1.SelectedIndex = TabPageCurrentIndex
         Loading = False
-        If TelnetOSHConnected = False Then
+        If TelnetJALNERELConnected = False Then
             Form1.TabControl1.SelectedTab = Form1.TelnetOSHCluster
         End If
         Me.Close()
@@ -193,7 +193,7 @@ errLoadHosts:
         ' Get Telnet OSHassigned to TelnetOSH Spots Color
         Dim RGBcolor As String
 
-        RGBcolor = GetSettings2("TelnetOSHWindowSpecialsColor", "0,0,255")
+        RGBcolor = GetSettings2("TelnetJALNERELWindowSpecialsColor", "0,0,255")
         arrWork = Split(RGBcolor, ",")
         ' CByte needs each part to be 0 to 255; a missing part or any other value raises an error
         ' here.
@@ -218,13 +218,13 @@ errLoadHosts:
         txtuser.Text = user
 
         ' load TelnetOSH Window Forecolor
-        RGBcolor = GetSettings2("TelnetOSHWindowTextColor", "255,255,255")
+        RGBcolor = GetSettings2("TelnetJALNERELWindowTextColor", "255,255,255")
         arrWork = Split(RGBcolor, ",")
         ForeColorColor = Color.FromArgb(CByte(arrWork(0)), CByte(arrWork(1)), CByte(arrWork(2)))
         Label5.BackColor = ForeColorColor
 
         ' load TelnetOSH Window Backcolor
-        RGBcolor = GetSettings2("TelnetOSHWindowColor", "0,0,0")
+        RGBcolor = GetSettings2("TelnetJALNERELWindowColor", "0,0,0")
         arrWork = Split(RGBcolor, ",")
         c = Color.FromArgb(CByte(arrWork(0)), CByte(arrWork(1)), CByte(arrWork(2)))
         TelnetOSHWindowClr.BackColor = c
@@ -244,7 +244,7 @@ errLoadHosts:
 
 
         ' Get Telnet OSHassigned to TelnetOSH Spots Color
-        RGBcolor = GetSettings2("TelnetOSHWindowSpecialsColor", "0,0,255")
+        RGBcolor = GetSettings2("TelnetJALNERELWindowSpecialsColor", "0,0,255")
         arrWork = Split(RGBcolor, ",")
         SpecialsColorColor = Color.FromArgb(CByte(arrWork(0)), CByte(arrWork(1)), CByte(arrWork(2)))
         Label18.BackColor = SpecialsColorColor

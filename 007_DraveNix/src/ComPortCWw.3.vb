@@ -166,7 +166,7 @@ Partial Public Class ComPortCWw
     Private Sub Enable_All_Comboboxes()
         Dim GrpBox3 As Control
         ' These controls live on another form's group box, so that form must exist when this runs.
-        For Each GrpBox3 In ConfigurationsJALNEREL.GroupBox18.Controls
+        For Each GrpBox3 In ConfigurationsOSH.GroupBox18.Controls
             If TypeOf GrpBox3 Is ComboBox Then
                 GrpBox3.Enabled = True
             End If
@@ -175,7 +175,7 @@ Partial Public Class ComPortCWw
 
     Private Sub Disable_All_Comboboxes()
         Dim GrpBox3 As Control
-        For Each GrpBox3 In ConfigurationsJALNEREL.GroupBox18.Controls
+        For Each GrpBox3 In ConfigurationsOSH.GroupBox18.Controls
             If TypeOf GrpBox3 Is ComboBox Then
                 GrpBox3.Enabled = False
             End If
@@ -397,7 +397,7 @@ Partial Public Class ComPortCWw
                     SerialPort1.Write(TXWindow.Text & vbCrLf)
 
                     With RXWindow
-                        SelectionColor = System.Drawing.Color.Black
+                        .SelectionColor = System.Drawing.Color.Black
                         .AppendText(TXWindow.Text & vbCrLf)
                         .ScrollToCaret()
                     End With

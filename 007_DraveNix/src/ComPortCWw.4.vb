@@ -327,8 +327,8 @@ Partial Public Class ComPortCWw
                                 ' nothing while it is False. Only TX_ON and TX_OFF from the
                                 ' decoder change it here.
                                 ModuleCW.Sending = False  'tell all threads not to send (since the control buttons will be disabled)
-                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "TX_OFF message.  wParam is: " & m.WParam & _
-                                    "  lParam is: " & m.LParam & vbCrLf
+                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "TX_OFF message.  wParam is: " & m.WParam.ToString & _
+                                    "  lParam is: " & m.LParam.ToString & vbCrLf
                                 ' Putting SelectionStart at the end keeps the newest log entry at
                                 ' the caret.
                                 Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
@@ -339,99 +339,99 @@ Partial Public Class ComPortCWw
 
                             Case 111    'TX_ON
                                 ModuleCW.Sending = True  'tell all threads to go ahead and send
-                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "TX_ON message.  wParam is: " & m.WParam & _
-                                    "  lParam is: " & m.LParam & vbCrLf
+                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "TX_ON message.  wParam is: " & m.WParam.ToString & _
+                                    "  lParam is: " & m.LParam.ToString & vbCrLf
                                 Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                                 SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
 
                             Case 100    'PAUSE_OFF
-                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "PAUSE_OFF message.  wParam is: " & m.WParam & _
-                                    "  lParam is: " & m.LParam & vbCrLf
+                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "PAUSE_OFF message.  wParam is: " & m.WParam.ToString & _
+                                    "  lParam is: " & m.LParam.ToString & vbCrLf
                                 Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                                 SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
 
                             Case 101    'PAUSE_ON
-                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "PAUSE_ON message.  wParam is: " & m.WParam & _
-                                    "  lParam is: " & m.LParam & vbCrLf
+                                Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "PAUSE_ON message.  wParam is: " & m.WParam.ToString & _
+                                    "  lParam is: " & m.LParam.ToString & vbCrLf
                                 Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                                 SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                         End Select
                     ' LParam values 12 and 4 are both logged as CALL.
                     Case 12, 4   'if lParam = 12 then this is a CALL message
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "CALL message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "CALL message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 128    'NAME
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NAME message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NAME message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 1048576    'NUMBER
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NUMBER message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NUMBER message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 64    'RST
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "RST message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "RST message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 256    'QTH
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "QTH message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "QTH message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 4096    'STATE
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "STATE message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "STATE message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 2048    'GRID
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "GRID message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "GRID message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 8192 'IOTA
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "IOTA message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "IOTA message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 512    'QSLVia
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "QSLVia message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "QSLVia message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 1024    'NOTES
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NOTES message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "NOTES message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 8    'MODE
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "MODE message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "MODE message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 129    'right now cwGet only sends a burst of these when it "updates" to cwTypeForm.  "N" commmand
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "N message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "N message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 0  'if LParam = 0 then the message is in response to a FIELDS CLEAR message from cwGet.
                         'put the info into the txtMessages box.
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "SAVE message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "SAVE message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     Case 164
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "CLEAR FIELDS message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam & " ... " & Clipboard.GetText 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "CLEAR FIELDS message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString & " ... " & Clipboard.GetText 'get some info from cwGet
                         Me.txtMessages.SelectionStart = Len(Me.txtMessages.Text)
                         SendMessage(ModuleCW.cwGhw, ModuleCW.SendMsgToCwget, m.WParam, 1) 'echo the message back to tell cwGet you got it.
                     ' Unrecognised kinds are logged only and get no acknowledgement.
                     Case Else
-                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "Undefined message.  wParam is: " & m.WParam & _
-                            "  lParam is: " & m.LParam 'get some info from cwGet
+                        Me.txtMessages.Text = Me.txtMessages.Text & vbCrLf & "Undefined message.  wParam is: " & m.WParam.ToString & _
+                            "  lParam is: " & m.LParam.ToString 'get some info from cwGet
                 End Select
         End Select
 

@@ -368,7 +368,7 @@ External_Exit:
     End Sub
 
     Private Sub ButtonMacroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ButtonMacroToolStripMenuItem.Click
-        BtnCwOSH.Show()
+        BtnCwJALNEREL.Show()
     End Sub
 
     Private Sub ComPortCWw_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

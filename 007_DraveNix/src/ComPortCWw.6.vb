@@ -36,8 +36,6 @@ Partial Public Class ComPortCWw
 
     Private Delegate Sub ImportExternalADIFStringDelegate(Astr As String)
 
-    Public Delegate Sub myDelegate()
-
 #End Region
 
 #Region "Class Variables"

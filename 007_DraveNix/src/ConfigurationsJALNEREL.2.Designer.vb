@@ -1,4 +1,4 @@
-Partial Class ConfigurationsJALNEREL
+Partial Class ConfigurationsOSH
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -1,6 +1,6 @@
 Imports System
 
-Partial Public Class ConfigurationsJALNEREL
+Partial Public Class ConfigurationsOSH
     Inherits System.Windows.Forms.Form
 
     Public Sub LoadLevelSettings(ByVal e As System.Windows.Forms.PaintEventArgs)
@@ -349,7 +349,7 @@ Partial Public Class ConfigurationsJALNEREL
                 s1 = "WaterfallColor" & Trim(Str(i))
                 ModuleCW.SaveSettings(s1, s)
             Next
-            s1 = "WaterLevelSettings"
+            s1 = "WaterfallWaterLevelSettings"
             s = "A10A60A134A192A220A240"
             ModuleCW.SaveSettings(s1, s)
             ' Reloads the swatches from the keys just written, so the form shows the defaults.
@@ -417,7 +417,7 @@ Partial Public Class ConfigurationsJALNEREL
                 ' Saved on every move while the left button is down, even when no marker was
                 ' grabbed. Str puts a space before non-negative numbers, so the value looks like
                 ' "A 10A 60A 134A 192A 220A 240".
-                Dim s As String = "WaterLevelSettings"
+                Dim s As String = "WaterfallWaterLevelSettings"
                 Dim vals As String = "A" & Str(SigLevel0) & "A" & Str(SigLevel1) & "A" & Str(SigLevel2) & "A" & Str(SigLevel3) &
                     "A" & Str(SigLevel4) & "A" & Str(SigLevel5)
                 ModuleCW.SaveSettings(s, vals)
@@ -536,52 +536,52 @@ Partial Public Class ConfigurationsJALNEREL
                 NewLogSQLite.Panel1.BackColor = ColorDialog.Color
                 NewLogSQLite.mnuImportADIF.BackColor = ColorDialog.Color
                 DigitalContestMode.BackColor = ColorDialog.Color
-                Download_NewLogJALNEREL.BackColor = ColorDialog.Color
+                Download_NewLogOSH.BackColor = ColorDialog.Color
                 EQSL.BackColor = ColorDialog.Color
-                LoggerJALNEREL.BackColor = ColorDialog.Color
-                LoggerJALNEREL.GroupBox1.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label57.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label1.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label2.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label3.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label4.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label5.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label6.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label56.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label8.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label9.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label14.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label16.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label18.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label15.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label17.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label19.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label21.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label22.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label24.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label26.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label28.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label23.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label25.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label27.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label29.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label13.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label48.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label50.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label51.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label54.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label55.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label33.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label35.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label39.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label44.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label53.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label52.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label46.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label42.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label41.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label37.BackColor = ColorDialog.Color
-                LoggerJALNEREL.Label58.BackColor = ColorDialog.Color
+                LoggerOSH.BackColor = ColorDialog.Color
+                LoggerOSH.GroupBox1.BackColor = ColorDialog.Color
+                LoggerOSH.Label57.BackColor = ColorDialog.Color
+                LoggerOSH.Label1.BackColor = ColorDialog.Color
+                LoggerOSH.Label2.BackColor = ColorDialog.Color
+                LoggerOSH.Label3.BackColor = ColorDialog.Color
+                LoggerOSH.Label4.BackColor = ColorDialog.Color
+                LoggerOSH.Label5.BackColor = ColorDialog.Color
+                LoggerOSH.Label6.BackColor = ColorDialog.Color
+                LoggerOSH.Label56.BackColor = ColorDialog.Color
+                LoggerOSH.Label8.BackColor = ColorDialog.Color
+                LoggerOSH.Label9.BackColor = ColorDialog.Color
+                LoggerOSH.Label14.BackColor = ColorDialog.Color
+                LoggerOSH.Label16.BackColor = ColorDialog.Color
+                LoggerOSH.Label18.BackColor = ColorDialog.Color
+                LoggerOSH.Label15.BackColor = ColorDialog.Color
+                LoggerOSH.Label17.BackColor = ColorDialog.Color
+                LoggerOSH.Label19.BackColor = ColorDialog.Color
+                LoggerOSH.Label21.BackColor = ColorDialog.Color
+                LoggerOSH.Label22.BackColor = ColorDialog.Color
+                LoggerOSH.Label24.BackColor = ColorDialog.Color
+                LoggerOSH.Label26.BackColor = ColorDialog.Color
+                LoggerOSH.Label28.BackColor = ColorDialog.Color
+                LoggerOSH.Label23.BackColor = ColorDialog.Color
+                LoggerOSH.Label25.BackColor = ColorDialog.Color
+                LoggerOSH.Label27.BackColor = ColorDialog.Color
+                LoggerOSH.Label29.BackColor = ColorDialog.Color
+                LoggerOSH.Label13.BackColor = ColorDialog.Color
+                LoggerOSH.Label48.BackColor = ColorDialog.Color
+                LoggerOSH.Label50.BackColor = ColorDialog.Color
+                LoggerOSH.Label51.BackColor = ColorDialog.Color
+                LoggerOSH.Label54.BackColor = ColorDialog.Color
+                LoggerOSH.Label55.BackColor = ColorDialog.Color
+                LoggerOSH.Label33.BackColor = ColorDialog.Color
+                LoggerOSH.Label35.BackColor = ColorDialog.Color
+                LoggerOSH.Label39.BackColor = ColorDialog.Color
+                LoggerOSH.Label44.BackColor = ColorDialog.Color
+                LoggerOSH.Label53.BackColor = ColorDialog.Color
+                LoggerOSH.Label52.BackColor = ColorDialog.Color
+                LoggerOSH.Label46.BackColor = ColorDialog.Color
+                LoggerOSH.Label42.BackColor = ColorDialog.Color
+                LoggerOSH.Label41.BackColor = ColorDialog.Color
+                LoggerOSH.Label37.BackColor = ColorDialog.Color
+                LoggerOSH.Label58.BackColor = ColorDialog.Color
                 
                 LotW.BackColor = ColorDialog.Color
                 LOTWImportDif.BackColor = ColorDialog.Color

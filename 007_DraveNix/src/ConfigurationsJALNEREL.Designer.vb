@@ -1,4 +1,4 @@
-Partial Class ConfigurationsJALNEREL
+Partial Class ConfigurationsOSH
     Inherits System.Windows.Forms.Form
 
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
@@ -15,7 +15,7 @@ Partial Class ConfigurationsJALNEREL
         Dim ANTENNALabel As System.Windows.Forms.Label
         Dim CLUBLabel As System.Windows.Forms.Label
         Dim EMAILLabel As System.Windows.Forms.Label
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ConfigurationsJALNEREL))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ConfigurationsOSH))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.txtCWGetPath = New System.Windows.Forms.TextBox()
         Me.btnBrowse = New System.Windows.Forms.Button()

@@ -1,6 +1,6 @@
 Imports System.Runtime.InteropServices
 Imports OmniRig
-Partial Public Class ConfigurationsJALNEREL
+Partial Public Class ConfigurationsOSH
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents txtDelayTX As TextBox
@@ -300,14 +300,14 @@ Partial Public Class ConfigurationsJALNEREL
         ' therefore come after this line.
         Me.CMBInputSound.SelectedIndex = b
 
-        ' A stored 0 selects rbIC1, 2 selects rbIC2 and 1 selects rbIC3. Any other value leaves
-        ' all three as they were.
+        ' A stored 0 selects rbIC1, 1 selects rbIC2 and 2 selects rbIC3, as rbIC1_Click saves them.
+        ' Any other value leaves all three as they were.
         Select Case Val(ModuleCW.GetSettings("WaterfallwSoundCH", 0))
             Case 0
                 rbIC1.Checked = True
-            Case 2
-                rbIC2.Checked = True
             Case 1
+                rbIC2.Checked = True
+            Case 2
                 rbIC3.Checked = True
         End Select
 
@@ -389,7 +389,7 @@ Partial Public Class ConfigurationsJALNEREL
         End Try
     End Sub
 
-    Private Sub rbIC1_Click(sender As Object, e As EventArgs) Handles rbIC2.Click
+    Private Sub rbIC1_Click(sender As Object, e As EventArgs) Handles rbIC1.Click, rbIC2.Click, rbIC3.Click
         Try
             Select Case True
                 Case rbIC1.Checked = True

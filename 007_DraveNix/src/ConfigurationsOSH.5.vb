@@ -167,7 +167,7 @@ Partial Public Class ConfigurationsOSH
         'prompt the user for the name of the band plan file to open
         OpenFileDialog.InitialDirectory = Application.StartupPath
         OpenFileDialog.Filter = ".ini Files (*.ini*)|*.ini"
-        OpenFileDialog.FileName = "BandMode.ini"
+        OpenFileDialog.FileName = "BandModes.ini"
 
         'if the user selected a file, open it and put it into the db.
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
@@ -193,7 +193,7 @@ Partial Public Class ConfigurationsOSH
 
         'Spit the file into records to take care of one record at a time.
 
-        Dim bands() As String = Split(strData, vbCrLf)
+        Dim bands() As String = Split(Replace(strData, vbCrLf, vbLf), vbLf)
         For i As Integer = 0 To UBound(bands)
             ' Lines starting with ":", empty lines and any line containing "BAND" are skipped. A
             ' data line with "BAND" in any field is dropped too.

@@ -81,10 +81,8 @@ Partial Public Class ConfigurationsOSH
 
                     'Write initial header
                     Dim strHead1 As String = " :BandModes.ini file for NewLogOSH"
-                    ' The header ends in a bare CR and is not written until the first row is. It
-                    ' and the first row go out in one WriteLine. If BandModes has no rows, the
-                    ' loop never runs and nothing is written, not even the header.
-                    strTmp = strHead1 & vbCr
+                    ' The header is a line of its own starting with ":", which the import skips.
+                    objWriter.WriteLine(Trim(strHead1))
                     ' A null or empty field is skipped along with its comma, so the later values
                     ' in that row shift left. A reader of this file therefore cannot rely on fixed
                     ' column positions when a field is blank.
@@ -180,6 +178,7 @@ Partial Public Class ConfigurationsOSH
     End Sub
 
     Private Sub ChkEnableJTDXExternalLogging_CheckedChanged(sender As Object, e As EventArgs) Handles ChkEnableJTDXExternalLogging.CheckedChanged
+        EnableJTDXExternaLogging = ChkEnableJTDXExternalLogging.Checked
         If EnableJTDXExternaLogging = True Then
             ' The listener is created only when none exists, so this event firing repeatedly does
             ' not open a second one.
@@ -304,11 +303,11 @@ Partial Public Class ConfigurationsOSH
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Only one WSJTTest window is opened. While WSJTwin holds a reference, a later click shows
+        ' Only one WSJT-X message list (WSJTList) window is opened. While WSJTwin holds a reference, a later click shows
         ' the message instead.
         If WSJTwin Is Nothing Then
 
-            WSJTwin = New WSJTTest
+            WSJTwin = New WSJTList
             WSJTwin.Show()
 
         Else
@@ -578,7 +577,7 @@ Partial Public Class ConfigurationsOSH
 
         ' Reset all data bindings
         Dim ctl As Control
-        For Each ctl In GroupBox1.Controls
+        For Each ctl In GroupBox11.Controls.Cast(Of Control).Concat(GroupBox12.Controls.Cast(Of Control)).Concat(GroupBox13.Controls.Cast(Of Control)).Concat(GroupBox14.Controls.Cast(Of Control))
             If TypeOf ctl Is TextBox Then
                 tb = CType(ctl, TextBox)
                 tb.DataBindings.Clear()

@@ -370,16 +370,16 @@ Partial Public Class ConfigurationsOSH
 
     Private Sub TxtLATITUDINE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtLATITUDINE.TextChanged
 
-        ' This keeps the decimal separator a dot whatever the culture. Assigning Text here raises
-        ' TextChanged again, but the second pass finds no comma, so the text stays the same.
-        TxtLATITUDINE.Text = Replace(TxtLATITUDINE.Text, ",", ".")
+        ' This keeps the decimal separator a dot whatever the culture. Text is assigned only when it
+        ' holds a comma: Mono raises TextChanged even when the same text is assigned again.
+        If InStr(TxtLATITUDINE.Text, ",") > 0 Then TxtLATITUDINE.Text = Replace(TxtLATITUDINE.Text, ",", ".")
 
 
     End Sub
 
     Private Sub TxtLONGITUDINE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtLONGITUDINE.TextChanged
 
-        TxtLONGITUDINE.Text = Replace(TxtLONGITUDINE.Text, ",", ".")
+        If InStr(TxtLONGITUDINE.Text, ",") > 0 Then TxtLONGITUDINE.Text = Replace(TxtLONGITUDINE.Text, ",", ".")
 
 
     End Sub

@@ -31,6 +31,16 @@ Partial Public Class ConfigurationsOSH
         Public wReserved1 As Short
     End Structure
 
+    ' winmm's success code, and the VB6 colour constants (Win32 BGR values) the waterfall swatches
+    ' fall back to.
+    Private Const MMSYSERR_NOERROR As Integer = 0
+    Private Const vbRed As Integer = 255
+    Private Const vbGreen As Integer = 65280
+    Private Const vbYellow As Integer = 65535
+    Private Const vbBlue As Integer = 16711680
+    Private Const vbCyan As Integer = 16776960
+    Private Const vbWhite As Integer = 16777215
+
     Private Sub Set_Port_Default()
 
         Dim sComName As Array

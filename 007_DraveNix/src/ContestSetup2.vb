@@ -26,9 +26,10 @@ Public Class ContestSetup2
         Dim stArray() As String
         Dim ContestTable As New DataTable
         ContestTable = LoadContestInfo()
-        ComboContest.DataSource = ContestTable
         ComboContest.DisplayMember = "Contest"
         ComboContest.ValueMember = "Name"
+        ComboContest.DataSource = ContestTable
+
         ' These boxes follow the current row of ContestTable, so choosing a contest in
         ' ComboContest refreshes all three. The query must return the DisplayName, CabrilloName
         ' and Mode columns, and Contest and Name for the combo.
@@ -96,9 +97,8 @@ Public Class ContestSetup2
     Private Function LoadContestInfo() As DataTable
         Dim dt As New DataTable
         Dim query As String = "SELECT * FROM Contest ORDER BY Name ASC"
-        ' This relative path resolves against the process working directory, not the program
-        ' folder.
-        Dim connectionString As String = "Data Source=NewLog.db;Version=3;"
+        ' The program's own database beside the executable, as the contest log uses.
+        Dim connectionString As String = DbModule.conString
 
         Try
             Using connection As New SQLiteConnection(connectionString)
@@ -119,7 +119,8 @@ Public Class ContestSetup2
         ' screen edge. The defaults match the designer size of 593 by 497.
         Me.Top = Val(GetSettings("ContestCRTTYTop", 195))
         Me.Left = Val(GetSettings("ContestCRTTYLeft", 105))
-        Me.Height = Val(GetSettings("ContesCtRTTYHeight", 497))
+        Me.Height = Val(GetSettings("ContestCRTTYHeight", 497))
+
         Me.Width = Val(GetSettings("ContestCRTTYWidth", 593))
     End Sub
 

@@ -31,7 +31,7 @@ Partial Public Class ContestmodeRTTY
                 CClass = C1
             Case "CQWPXRTTY"
                 CClass = C2
-            Case "JARTSRTY"
+            Case "JARTSWWRTY"
                 CClass = c3
             Case "CQWWCW"
                 CClass = C4
@@ -393,7 +393,9 @@ Partial Public Class ContestmodeRTTY
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs)
+        UpdateDataBiding(Nothing)
     End Sub
+
 
     Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
 

@@ -526,7 +526,10 @@ Partial Public Class ContestmodeRTTY
                     Kill(filename)
                 End If
             End If
+        Else
+            Exit Sub
         End If
+        CreateCabrilloFile(filename)
 
         Dim xx As Short = MsgBox("EXPORT HAS COMPLETED SUCCESSFULLY." & vbCrLf & " YOU WANT TO SEE IT ON NOTEPAD.EXE ?", vbYesNo, "Export Complete!")
 
@@ -549,8 +552,8 @@ Partial Public Class ContestmodeRTTY
             End Try
 
         End If
-        CreateCabrilloFile(filename)
     End Sub
+
 
     Private Sub EnglishManualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnglishManualToolStripMenuItem.Click
         Dim manualdata As Byte() = My.Resources.NEWLOGOSHESP

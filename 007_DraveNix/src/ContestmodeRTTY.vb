@@ -62,7 +62,8 @@ Partial Public Class ContestmodeRTTY
     ''' Field initializers run in declaration order, so dbName, dbPath and conString must stay above
     ''' connection; moved below it, the connection string would be built from empty values.
     ''' </summary>
-    Dim conString As String = "Data Source=" & dbPath & "Version=3;New=False;Compress=True;"
+    Dim conString As String = DbModule.conString
+
     ''' <summary>
     ''' The connection is only created here, not opened, so each use has to open it first.
     ''' </summary>

@@ -7,7 +7,7 @@ Public Class CreateQSL
         QSLPanel.Refresh()
         ' The bitmap matches the 570 by 350 panel, so anything dragged past its edges is cut off.
         Dim page = New Bitmap(QSLPanel.Width, QSLPanel.Height)
-        QSLPanel.DrawToBitmap(page, New Rectangle(0, 0, page.Width, page.Height))
+        QSLPanel.DrawWithChildren(page, New Rectangle(0, 0, page.Width, page.Height))
         ' The relative path resolves against the process working directory, and every save
         ' overwrites the same file.
         page.Save("./QSL_CREATE.bmp")

@@ -80,9 +80,9 @@ Public Class DigitalContestSET
 
         If isettings = 0 Then
             rbIC1.Checked = True
-        ElseIf isettings = 2 Then
-            rbIC2.Checked = True
         ElseIf isettings = 1 Then
+            rbIC2.Checked = True
+        ElseIf isettings = 2 Then
             rbIC3.Checked = True
         End If
 
@@ -167,7 +167,8 @@ Public Class DigitalContestSET
         End Try
     End Sub
 
-    Private Sub rbIC1_Click(sender As Object, e As EventArgs) Handles rbIC2.Click
+    Private Sub rbIC1_Click(sender As Object, e As EventArgs) Handles rbIC1.Click, rbIC2.Click, rbIC3.Click
+
         Try
             ' Select Case True runs the first Case whose condition holds. The three buttons share
             ' one container, so at most one is checked.
@@ -459,7 +460,7 @@ Public Class DigitalContestSET
                 Dim User As String = "WaterfallColor" & Trim(Str(i))
                 SaveSettings(User, par)
             Next
-            SaveSettings("WaterLevelSettings", "A10A60A134A192A220A240")
+            SaveSettings("WaterfallWaterLevelSettings", "A10A60A134A192A220A240")
             ' Reloads the swatches from the new defaults and repaints the markers.
             LoadColors()
             pictlevel.Refresh()
@@ -527,7 +528,7 @@ Public Class DigitalContestSET
             End If
             ' Str adds a leading space, so levels 10 and 60 are stored as "A 10A 60...".
             ' LoadLevelSettings converts " 10" to 10 without trouble.
-            SaveSettings("WaterLevelSettings", "A" & Str(SigLevel0) & "A" & Str(SigLevel1) & "A" & Str(SigLevel2) & "A" & Str(SigLevel3) & "A" & Str(SigLevel4) & "A" & Str(SigLevel5))
+            SaveSettings("WaterfallWaterLevelSettings", "A" & Str(SigLevel0) & "A" & Str(SigLevel1) & "A" & Str(SigLevel2) & "A" & Str(SigLevel3) & "A" & Str(SigLevel4) & "A" & Str(SigLevel5))
             pictlevel.Refresh()
         Catch ex As Exception
             DebugLog("Pictlevel_Click - Error", ex.Message & " - " & ex.StackTrace)

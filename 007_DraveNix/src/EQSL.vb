@@ -136,7 +136,7 @@ Public Class EQSL
         Else
             RequestString = ""
         End If
-        ADIFDownloadRequest = "https://www.eqsl.cc/qslcard/DownloadInBox.cfm?UserName=" & eQslUsername & "&Password=" & WebUtility.UrlEncode(eQslPassword) & Options & RequestString
+        ADIFDownloadRequest = ServiceBaseURL("EQSL", "https://www.eqsl.cc") & "/qslcard/DownloadInBox.cfm?UserName=" & eQslUsername & "&Password=" & WebUtility.UrlEncode(eQslPassword) & Options & RequestString
         ' The password is masked by replacing its URL-encoded form. This must use the same
         ' encoding as the request, or the password would reach the log.
         If DebugEnabled Then DebugLog("Initial Request Sent to Eqsl", "URL=" & Replace(ADIFDownloadRequest, "&Password=" & WebUtility.UrlEncode(eQslPassword), "&Password=*****"))
@@ -176,7 +176,7 @@ Public Class EQSL
             ADIFReportFileName = ExtractEQSLFileName(EQSLResult)
 
             ' The link from the page is relative to /qslcard/.
-            ADIFDownloadRequest = "https://www.eqsl.cc/qslcard/" & ADIFReportFileName
+            ADIFDownloadRequest = ServiceBaseURL("EQSL", "https://www.eqsl.cc") & "/qslcard/" & ADIFReportFileName
             If DebugEnabled Then DebugLog("Requesting ADI from Eqsl", ADIFDownloadRequest)
 
             Try
@@ -764,7 +764,7 @@ Public Class EQSL
 
     Private Sub cmdSeteQSLReportPath_Click(sender As Object, e As EventArgs) Handles cmdSeteQSLReportPath.Click
         EQSLReportpath = BrowseforFolder(EQSLReportpath)
-        SaveSettings("EQSLReportpath", EQSLReportpath)
+        SaveSettings("EQSLReportPath", EQSLReportpath)
         EQSLReportpath = EQSLReportpath
 
         txtPathtoeQSLDownloadReports.Text = EQSLReportpath
@@ -1235,7 +1235,7 @@ Public Class EQSL
 
         Dim results As String
 
-        Dim url As String = "https://www.eqsl.cc/qslcard/ImportADIF.cfm"
+        Dim url As String = ServiceBaseURL("EQSL", "https://www.eqsl.cc") & "/qslcard/ImportADIF.cfm"
         Dim eQSLSuccess As Boolean = False
 
         Dim adifFile As String = ""
@@ -1260,9 +1260,10 @@ Public Class EQSL
 
             http.VerboseLogging = 1
             Dim tvalue As Long
-            http.Hostname = "www.eqsl.cc"
-            http.Ssl = True
-            http.Port = 443
+            Dim upUri As New Uri(url)
+            http.Hostname = upUri.Host
+            http.Ssl = (upUri.Scheme = "https")
+            http.Port = upUri.Port
             ' Allow one minute for each full thousand records, at least one. Example: 2500 records
             ' gives Int(2.5) = 2, so 120000 ms; 999 records gives 0, raised to 1, so 60000 ms.
             tvalue = Microsoft.VisualBasic.Int(NumEQSLRecords / 1000)
@@ -1422,6 +1423,9 @@ Public Class EQSL
         Catch ex As Exception
             DebugLog("Error- UploadEQSLFile", ex.Message & vbCrLf & ex.StackTrace)
             Uploading = False
+            ' A failed upload leaves the QSOs unflagged.
+            ErrorTrapped = True
+            Exit Sub
         End Try
 
         MessageBox.Show("RECORDS INVIATI CORRETTAMENTE! ORA AGGIORNO IL DATABASE .. RECORDS SENT CORRECTLY! NOW I UPDATE THE DATABASE ")

@@ -6,8 +6,13 @@ Partial Class Form1
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents SetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ClearGridToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OshTimerCheck As Timer
-    Friend WithEvents OSHStatus As ToolStripStatusLabel
+    ' The OSH names of the code are the JALNEREL controls InitializeComponent creates.
+    Friend ReadOnly Property OshTimerCheck As Timer
+        Get
+            Return JalnerelTimerCheck
+        End Get
+    End Property
+    Friend WithEvents JALNERELStatus As ToolStripStatusLabel
     Friend WithEvents ClusterSetupToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FilterSetupToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolTips As ToolTip
@@ -26,7 +31,11 @@ Partial Class Form1
     Friend WithEvents txtrcv As TextBox
     Friend WithEvents StayAliveTimer As Timer
     Friend WithEvents GetOshfreq As System.Windows.Forms.Timer
-    Friend WithEvents TelnetOSHCluster As TabPage
+    Friend ReadOnly Property TelnetOSHCluster As TabPage
+        Get
+            Return TelnetJALNERELCluster
+        End Get
+    End Property
     Friend WithEvents cmbWWV As ComboBox
     Friend WithEvents cmdClusterConnect As Button
     Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
@@ -48,14 +57,14 @@ Partial Class Form1
     Friend WithEvents SpotsGrid As DataGridView
     Friend WithEvents TabControl1 As TabControl
     Friend WithEvents OshRadioModeRTTY As ComboBox
-    Friend WithEvents OshRadioModePSK As ComboBox
-    Friend WithEvents OshRadioModeCW As ComboBox
+    Friend WithEvents JalnerelRadioModePSK As ComboBox
+    Friend WithEvents JalnerelRadioModeCW As ComboBox
     Friend WithEvents Label8 As Label
     Friend WithEvents Label9 As Label
     Friend WithEvents Label10 As Label
     Friend WithEvents Label16 As Label
     Friend WithEvents Label15 As Label
     Friend WithEvents Label17 As Label
-    Friend WithEvents OSHAudioFreqRTTY As TextBox
-    Friend WithEvents OSHAudioFreqPSK As TextBox
+    Friend WithEvents JALNERELAudioFreqRTTY As TextBox
+    Friend WithEvents JALNERELAudioFreqPSK As TextBox
 End Class

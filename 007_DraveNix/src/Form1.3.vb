@@ -85,7 +85,12 @@ Partial Friend Class Form1
 
     End Sub
 
-    Private WithEvents TelnetJALNEREL As TCPClient1
+    ' One client serves both names: TelnetOSH holds the receive handler.
+    Private ReadOnly Property TelnetJALNEREL As TCPClient1
+        Get
+            Return TelnetOSH
+        End Get
+    End Property
 
 
     Private Sub ClearGridToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearGridToolStripMenuItem.Click

@@ -26,7 +26,7 @@ Partial Friend Class Form1
         Try
 
             TelnetJALNERELStayAliveCount = 0
-            retValue = GetSettings2("DefaultHost")
+            retValue = GetSettings2("DefaultHost", "")
             If Len(retValue) > 0 Then
                 ' The stored host must have the form "name - address - port". With fewer than
                 ' three parts, the index access throws and the rest of Initialize is skipped.
@@ -75,7 +75,7 @@ Partial Friend Class Form1
             Call LoadButtonMacros()
 
             ' Load listbox checked items
-            retValue = GetSettings2("ListboxCheckedItems")
+            retValue = GetSettings2("ListboxCheckedItems", "")
             arrWork = Split(retValue, ",")
             ' The position in the comma list is the checkbox position in Form3. An empty setting
             ' still yields one empty element, which Val reads as 0, so item 0 is treated as
@@ -157,7 +157,7 @@ Partial Friend Class Form1
             Next Index
 
             'Load Watchlist
-            retValue = GetSettings2("WatchList")
+            retValue = GetSettings2("WatchList", "")
             arrWork = Split(retValue, ",")
             ' The backing list is emptied before reloading so a repeat call does not duplicate it.
             ' Empty entries from ",," or a blank setting are skipped.
@@ -169,7 +169,7 @@ Partial Friend Class Form1
                 End If
             Next Index
 
-            retValue = GetSettings2("WatchComments")
+            retValue = GetSettings2("WatchComments", "")
             arrWork = Split(retValue, ",")
             arylstComments.Clear()
             For Index = 0 To UBound(arrWork)
@@ -188,7 +188,7 @@ Partial Friend Class Form1
             DirectionofSpots = Val(GetSettings2("DirectionofSpots", 1))
 
             ' Get the highlight comments
-            retValue = GetSettings2("HighlightComments")
+            retValue = GetSettings2("HighlightComments", "")
             arrWork = Split(retValue, ",")
             arylstHighlightComments.Clear()
             For Index = 0 To UBound(arrWork)

@@ -1,4 +1,4 @@
-Partial Public Class Form1
+Partial Friend Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub TabControl1_Deselecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl1.Deselecting

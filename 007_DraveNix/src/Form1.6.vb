@@ -1025,11 +1025,11 @@ Partial Friend Class Form1
                             InData = Replace(InData, Chr(7), "")
                             InData = Replace(InData, vbLf, "")
 
-                            If AutoLogin And TelnetOSHConnected And promptLine And (InStr(1, InData, "login:", CompareMethod.Text) > 0 Or InStr(1, InData, "callsign:", CompareMethod.Text) > 0 Or InStr(1, InData, "user:", CompareMethod.Text) > 0 Or InStr(1, InData, "call:", CompareMethod.Text) > 0 Or InStr(1, InData, "name:", CompareMethod.Text) > 0) Then
+                            If AutoLogin And TelnetJALNERELConnected And promptLine And (InStr(1, InData, "login:", CompareMethod.Text) > 0 Or InStr(1, InData, "callsign:", CompareMethod.Text) > 0 Or InStr(1, InData, "user:", CompareMethod.Text) > 0 Or InStr(1, InData, "call:", CompareMethod.Text) > 0 Or InStr(1, InData, "name:", CompareMethod.Text) > 0) Then
                                 If user <> "Not Set" Then TelnetOSH.Send(user)
                             End If
 
-                            If AutoLogin And TelnetOSHConnected And promptLine And InStr(1, InData, "password:", CompareMethod.Text) > 0 Then
+                            If AutoLogin And TelnetJALNERELConnected And promptLine And InStr(1, InData, "password:", CompareMethod.Text) > 0 Then
                                 If Password <> "Not Set" Then TelnetOSH.Send(Password)
                             End If
 

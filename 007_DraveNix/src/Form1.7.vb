@@ -142,6 +142,20 @@ Partial Friend Class Form1
     End Function
 
     Public Delegate Sub TelnetSpotClickedEventHandler(ByVal mode As String, ByVal tempfreq As String, ByVal callsgn As String, ByVal radiomode As String)
+
+    Shared Sub New()
+        AddHandler TelnetSpotClicked, AddressOf SendSpotToLogger
+    End Sub
+
+    ''' <summary>
+    ''' Hands a clicked spot to the main window, which listens on UDP for "mode~freq~call~radiomode".
+    ''' </summary>
+    Private Shared Sub SendSpotToLogger(ByVal mode As String, ByVal tempfreq As String, ByVal callsgn As String, ByVal radiomode As String)
+        Using udp As New System.Net.Sockets.UdpClient()
+            Dim b() As Byte = System.Text.Encoding.ASCII.GetBytes(mode & "~" & tempfreq & "~" & callsgn & "~" & radiomode)
+            udp.Send(b, b.Length, NewLogSQLite.TelnetCommandUDPIpAdress, CInt(Val(NewLogSQLite.TelnetCommandUDPIPPort)))
+        End Using
+    End Sub
     ''' <summary>
     ''' The textbox is used as a hand-off point for received cluster text. Every change is queued in
     ''' arrival order.
@@ -159,7 +173,7 @@ Partial Friend Class Form1
     Private Sub txtSendData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSendData.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             rtfRecievedData.Text = rtfRecievedData.Text & vbBack & txtSendData.Text
-            If TelnetOSHConnected Then TelnetOSH.Send(txtSendData.Text)
+            If TelnetJALNERELConnected Then TelnetOSH.Send(txtSendData.Text)
             txtSendData.Text = ""
         End If
     End Sub
@@ -178,12 +192,12 @@ Partial Friend Class Form1
         StayAliveTimer.Enabled = False
         StayAliveTimer.Enabled = True
 
-        TelnetOSHStayAliveCount = TelnetOSHStayAliveCount + 1
+        TelnetJALNERELStayAliveCount = TelnetJALNERELStayAliveCount + 1
         ' Every 9th tick sends a bare CRLF so the telnet session does not sit idle. The counter
         ' then goes back to 0.
-        If TelnetOSHStayAliveCount >= 9 Then
-            If TelnetOSHConnected Then TelnetOSH.Send(vbCrLf)
-            TelnetOSHStayAliveCount = 0
+        If TelnetJALNERELStayAliveCount >= 9 Then
+            If TelnetJALNERELConnected Then TelnetOSH.Send(vbCrLf)
+            TelnetJALNERELStayAliveCount = 0
             Exit Sub
         End If
 
@@ -224,7 +238,7 @@ Partial Friend Class Form1
         Dim tempcomment As String = InputBox("Enter DX Spot Comment.", "Enter DX Spot Comment.")
         ' Cluster spot command: "dx <freq> <call> <comment>" followed by the setspotsdx suffix.
         ' Nothing is sent while disconnected.
-        If TelnetOSHConnected Then TelnetOSH.Send("dx " & tempfreq & " " & tempcall & " " & tempcomment & setspotsdx)
+        If TelnetJALNERELConnected Then TelnetOSH.Send("dx " & tempfreq & " " & tempcall & " " & tempcomment & setspotsdx)
     End Sub
 
     Private Sub mnuAnnounceFull_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnnounceFull.Click
@@ -234,7 +248,7 @@ Partial Friend Class Form1
         End If
         ' "ann/full" announces to all linked clusters. The plain "ann" below stays on the local
         ' cluster.
-        If TelnetOSHConnected Then TelnetOSH.Send("ann/full " & tempmessage)
+        If TelnetJALNERELConnected Then TelnetOSH.Send("ann/full " & tempmessage)
     End Sub
 
     Private Sub mnuAnnounceLocal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnnounceLocal.Click
@@ -242,7 +256,7 @@ Partial Friend Class Form1
         If tempmessage = "" Then
             Exit Sub
         End If
-        If TelnetOSHConnected Then TelnetOSH.Send("ann " & tempmessage)
+        If TelnetJALNERELConnected Then TelnetOSH.Send("ann " & tempmessage)
     End Sub
 
     Private Sub SpotsGrid_CellMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles SpotsGrid.CellMouseMove
@@ -358,6 +372,26 @@ Partial Friend Class Form1
     Private Sub TimerWWv_Tick(sender As Object, e As EventArgs) Handles TimerWWv.Tick
         ' Copies the combo box text into the status label on every tick.
         ToolStripStatusLabelWWv.Text = cmbWWV.Text
+    End Sub
+
+    ''' <summary>
+    ''' Drains text queued in SpotList while no drain was running.
+    ''' </summary>
+    Private Sub JalnerelTimerCheck_Tick(sender As Object, e As EventArgs) Handles JalnerelTimerCheck.Tick
+        If Not ProcessingSpots AndAlso SpotList.Count > 0 Then TelnetOSHProcessdata()
+    End Sub
+
+    ''' <summary>
+    ''' The cluster closed the link (or a send failed): the window shows it as disconnected.
+    ''' </summary>
+    Private Sub TelnetOSH_Disconnected() Handles TelnetOSH.Disconnected
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(AddressOf TelnetOSH_Disconnected))
+            Exit Sub
+        End If
+        TelnetJALNERELConnected = False
+        cmdClusterConnect.Text = "Connect"
+        status.Text = "Disconnected from " & HostName
     End Sub
 
 

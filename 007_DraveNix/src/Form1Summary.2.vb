@@ -1,7 +1,6 @@
 Partial Public Class Form1Summary
     Inherits System.Windows.Forms.Form
 
-    Public Property CONT As Integer
     ''' <summary>
     ''' Form_Load routine
     ''' </summary>

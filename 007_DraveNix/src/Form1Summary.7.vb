@@ -262,7 +262,7 @@ Partial Public Class Form1Summary
 
                 tempYear2 = strYear
                 f = f + 1
-            Else
+            End If
 
                 Select Case strMode
                     Case "CW"
@@ -284,8 +284,6 @@ Partial Public Class Form1Summary
                     Case Else
                         pOthers = pOthers + 1
                 End Select
-
-            End If
 
 nextLoop:
         Loop
@@ -373,7 +371,7 @@ nextLoop:
 
                 tempYear2 = strYear
                 f = f + 1
-            Else
+            End If
                 ' strCumulativeDXCC holds every code seen so far, one per line. cumulativeDXCC is
                 ' never reset between years, so each row holds the running count of distinct codes
                 ' up to that year, not the count of new codes in that year.
@@ -381,7 +379,6 @@ nextLoop:
                     cumulativeDXCC = cumulativeDXCC + 1
                     strCumulativeDXCC = strCumulativeDXCC + strDXCC + vbCrLf
                 End If
-            End If
 
 nextLoop:
         Loop

@@ -13,7 +13,7 @@ Partial Public Class Form1Summary
     Friend WithEvents QSLRcvdSendRaioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
 
-    Dim DT1 As DataTable
+    Dim DT1 As New DataTable
     Dim FileADIF As String 'Entire Filename containing Path 
     Dim FileName As String 'Only FileName exluding File Path
     Dim FileTitle As String

@@ -186,7 +186,7 @@ Partial Public Class Form1SummaryMAIN
         Else
             Chart6.Series(0).Label = ""
         End If
-        My.Settings.ShowDatalabelCont = ShowDataLabelToolStripMenuItem.Checked
+        My.Settings.ShowDatalabelCont = ShowDataLabelToolStripMenuItem3.Checked
     End Sub
 
     Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click

@@ -103,7 +103,7 @@ Partial Public Class Form1SummaryMAIN
         DS.Tables(0).Rows.Add(DR)                  'レコードをテーブルに追加
         DR = DS.Tables(0).NewRow
         DR(0) = "PSK"
-        DR(1) = m30B
+        DR(1) = mPSK
         DS.Tables(0).Rows.Add(DR)                  'レコードをテーブルに追加
         DR = DS.Tables(0).NewRow
         DR(0) = "RTTY"

@@ -132,13 +132,11 @@ Partial Public Class Form1SummaryMAIN
             End If
 
 
-            ' find <BAND:3> tag and collect Band.
-            posBand = InStr(strLine, "<BAND:3>")
+            ' find <BAND:n> tag and collect Band, in upper case as the counters compare it ("20M").
+            posBand = InStr(strLine, "<BAND:")
             If posBand Then
-                ' Only a three-character band such as "20M" matches "<BAND:3>". Any other band
-                ' length leaves the band empty.
                 lenBand = Val(Mid(strLine, posBand + 6, 1))
-                strBand = Mid(strLine, posBand + 8, lenBand)
+                strBand = UCase(Mid(strLine, posBand + 8, lenBand))
             Else
                 strBand = ""
             End If

@@ -413,6 +413,7 @@ Partial Class Form1SummaryMAIN
         Me.DataGridView3.EnableHeadersVisualStyles = False
         Me.DataGridView3.Location = New System.Drawing.Point(3, 56)
         Me.DataGridView3.Name = "DataGridView3"
+        Me.DataGridView3.AllowUserToAddRows = False
         Me.DataGridView3.RowHeadersVisible = False
         Me.DataGridView3.RowTemplate.Height = 21
         Me.DataGridView3.ScrollBars = System.Windows.Forms.ScrollBars.None
@@ -700,6 +701,7 @@ Partial Class Form1SummaryMAIN
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column2, Me.Column1})
         Me.DataGridView1.Location = New System.Drawing.Point(26, 164)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.RowHeadersVisible = False
         Me.DataGridView1.RowTemplate.Height = 21
         Me.DataGridView1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical

@@ -329,16 +329,6 @@ Partial Public Class Form1SummaryMAIN
     Dim strThisYear As String
     Dim strThisMonth As String
 
-    Dim num80month As Integer
-    Dim num40month As Integer
-    Dim num30month As Integer
-    Dim num20month As Integer
-    Dim num17month As Integer
-    Dim num15month As Integer
-    Dim num12month As Integer
-    Dim num10month As Integer
-    Dim num6month As Integer
-    Dim numOthermonth As Integer
 
     Dim CWmonth As Integer
     Dim FT4month As Integer
@@ -350,46 +340,8 @@ Partial Public Class Form1SummaryMAIN
 
     Dim TotalThisMonth As Integer
 
-    Dim AFmonth As Integer
-    Dim ASmonth As Integer
-    Dim EUmonth As Integer
-    Dim NAmonth As Integer
-    Dim OCmonth As Integer
-    Dim SAmonth As Integer
 
-    Dim numInformationalEntry As Integer
-    Dim numUnknownDXCC As Integer
 
-    Dim num02Day As Integer
-    Dim num03Day As Integer
-    Dim num04Day As Integer
-    Dim num05Day As Integer
-    Dim num06Day As Integer
-    Dim num07Day As Integer
-    Dim num08Day As Integer
-    Dim num09Day As Integer
-    Dim num10Day As Integer
-    Dim num11Day As Integer
-    Dim num12Day As Integer
-    Dim num13Day As Integer
-    Dim num14Day As Integer
-    Dim num15Day As Integer
-    Dim num16Day As Integer
-    Dim num17Day As Integer
-    Dim num18Day As Integer
-    Dim num19Day As Integer
-    Dim num20Day As Integer
-    Dim num21Day As Integer
-    Dim num22Day As Integer
-    Dim num23Day As Integer
-    Dim num24Day As Integer
-    Dim num25Day As Integer
-    Dim num26Day As Integer
-    Dim num27Day As Integer
-    Dim num28Day As Integer
-    Dim num29Day As Integer
-    Dim num30Day As Integer
-    Dim num31Day As Integer
     Dim strDay As String
     Dim strThisDay As String
 

@@ -14,9 +14,9 @@ Public Class HamQTH
     Public Sub HamQTHLogin()
         Try
             Dim SearchURL As String
-            SearchURL = "https://www.hamqth.com/xml.php?u=xxxxx&p=yyyyy"
-            SearchURL = Replace(SearchURL, "xxxxx", Username)
-            SearchURL = Replace(SearchURL, "yyyyy", Password)
+            SearchURL = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
+            SearchURL = Replace(SearchURL, "xxxxx", HamQTHUsername)
+            SearchURL = Replace(SearchURL, "yyyyy", HamQTHPassword)
             ' Clear removes the previous reply's rows but keeps the inferred tables, so Rows(0)
             ' refers to this reply.
             HamQTHData.Clear()
@@ -86,7 +86,7 @@ Public Class HamQTH
     Public Sub DoLookup(ByVal Callsgn As String)
         Dim CallROw As DataRow
         Dim SearchURL As String
-        SearchURL = "https://www.hamqth.com/xml.php?id=yyyyyy&callsign=zzzzz&prg=TestApp"
+        SearchURL = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?id=yyyyyy&callsign=zzzzz&prg=TestApp"
         Try
             SearchURL = Replace(SearchURL, "yyyyyy", SessionKey)
             SearchURL = Replace(SearchURL, "zzzzz", UCase(Callsgn))

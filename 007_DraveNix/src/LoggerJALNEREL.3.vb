@@ -9,7 +9,7 @@ Imports System.Net.Mail
 Imports GMap.NET
 Imports GMap.NET.MapProviders
 Imports Microsoft.VisualBasic.ApplicationServices
-Partial Public Class LoggerJALNEREL
+Partial Public Class LoggerOSH
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -54,7 +54,7 @@ Partial Public Class LoggerJALNEREL
                 ' There is no trailing space after SET. The OPCALL clause supplies the space, and
                 ' every later clause supplies ", ". For example, with only OPCALL and MODE filled
                 ' and the combo and date boxes blank, the result is "UPDATE TBLNewLog SET OPCALL =
-                ' @OPCall, MODE = @Mode, Note = @Note WHERE ID = @ID".
+                ' @OPCALL, MODE = @MODE, Note = @Note WHERE ID = @ID".
                 sql = "UPDATE TBLNewLog SET"
                 ' The command object is shared and reused across saves. Clearing it first keeps
                 ' parameters left over from an earlier UPDATE or INSERT from being bound to this
@@ -66,7 +66,7 @@ Partial Public Class LoggerJALNEREL
                 ' branch always runs. If another field is moved ahead of it, or this test can
                 ' fail, the statement would begin "SET ," and not parse.
                 If (TxtOPCALL.Text <> "") Then
-                    sql = sql & " OPCALL = @OPCall"
+                    sql = sql & " OPCALL = @OPCALL"
                     command.Parameters.AddWithValue("@OPCALL", TxtOPCALL.Text.Trim)
                 End If
 
@@ -75,7 +75,7 @@ Partial Public Class LoggerJALNEREL
                 ' uses the untrimmed text, so a box holding only spaces is still written, as an
                 ' empty string after Trim.
                 If (TxtOPNAME.Text <> "") Then
-                    sql = sql & ", OPNAME = @OPName"
+                    sql = sql & ", OPNAME = @OPNAME"
                     command.Parameters.AddWithValue("@OPNAME", TxtOPNAME.Text.Trim)
                 End If
 
@@ -100,7 +100,7 @@ Partial Public Class LoggerJALNEREL
                 End If
 
                 If (TxtMODE.Text <> "") Then
-                    sql = sql & ", MODE = @Mode"
+                    sql = sql & ", MODE = @MODE"
                     command.Parameters.AddWithValue("@MODE", TxtMODE.Text.Trim)
                 End If
 
@@ -503,14 +503,14 @@ Partial Public Class LoggerJALNEREL
                     sql = "INSERT INTO TBLNewLog(OPCALL, OPNAME, CQZONE, ITUZONE, RSTSENT, RSTRCVD, MODE, SUBMODE, FreqID, BAND, GridSquare, Note, MyGridSquare, MyCalsign, TimeON, QSOdataOFF, TimeOFF, STATE, IOTA, QTH, SRX, MY_NAME, MY_CQ_ZONE, MY_IOTA, MY_STATE, MY_COUNTY, MY_ITU_ZONE, SRX_STRING, QSO_DATE, ADDRESS, DXCC, " & _
                           " ARRL_SECT, TEN_TEN, AGE, TX_PWR, CNTY, COMMENT, CONT, CONTEST_ID, NOTES, OPERATOR, PFX, PROPMODE, QSLMSG, QSL_VIA, RX_PWR, SAT_MODE, " & _
                           "SAT_NAME, VE_PROV, ClubLog_Data, APP_LoTW_MODEGROUP, APP_LoTW_RXQSO, APP_LoTW_QSO_TIMESTAMP, QSLCSend, QSLCSent, QSLCRcvd, QSLCSentDate, " & _
-                          "QSLCRcvdDate, LOTWSend, LOTWSent, LOTWRcvd, LOTWSentDate, LOTWRcvdDate, TxtAPP_LotwMODEGROUP, TxtAPP_LotwRXQSO, TxtAPP_Lotw_QSO_Timestamp, " & _
+                          "QSLCRcvdDate, LOTWSend, LOTWSent, LOTWRcvd, LOTWSentDate, LOTWRcvdDate, " & _
                            "eQSLSend, eQSLSent, eQSLRcvd, eQSLSentDate, eQSLRcvdDate, QRZSend, QRZSent, QRZRcvd, QRZSentDate, QRZRcvdDate, STX_STRING, ClublogSend, ClublogSent, ClublogRcvd, ClublogSentDate, ClublogRcvdDate) " & _
                            "VALUES (@OPCALL, @OPNAME, @CQZONE, @ITUZONE, @RSTSENT, @RSTRCVD, @MODE, @SUBMODE, @FreqID, @BAND, @GridSquare, @Note, @MyGridSquare, @MyCalsign, @TimeON, @QSOdataOFF, @TimeOFF, @STATE, @IOTA," & _
                            "@QTH, @SRX, @MY_NAME, @MY_CQ_ZONE, @MY_IOTA, @MY_STATE, @MY_COUNTY, @MY_ITU_ZONE, @SRX_STRING, @QSO_DATE, @ADDRESS, @DXCC, @" & _
                            "ARRL_SECT, @TEN_TEN, @AGE, @TX_PWR, @CNTY, @COMMENT, @CONT, @CONTEST_ID, @NOTES, @OPERATOR, @PFX, @PROPMODE, @QSLMSG, @QSL_VIA, @RX_PWR, @SAT_MODE, @" & _
                            "SAT_NAME, @VE_PROV, @ClubLog_Data, @APP_LoTW_MODEGROUP, @APP_LoTW_RXQSO, @APP_LoTW_QSO_TIMESTAMP, @QSLCSend, @QSLCSent, @QSLCRcvd, @QSLCSentDate, " & _
-                           "@QSLCRcvdDate, @LOTWSend, @LOTWSent, @LOTWRcvd, @LOTWSentDate, @LOTWRcvdDate, @TxtAPP_LotwMODEGROUP, " & _
-                          "@TxtAPP_LotwRXQSO, @TxtAPP_Lotw_QSO_Timestamp, @eQSLSend, @eQSLSent, @eQSLRcvd, @eQSLSentDate, @eQSLRcvdDate, @QRZSend, @QRZSent, @QRZRcvd, @QRZSentDate, @QRZRcvdDate, @STX_STRING, @ClublogSend, @ClublogSent, @ClublogRcvd, @ClublogSentDate, @ClublogRcvdDate)"
+                           "@QSLCRcvdDate, @LOTWSend, @LOTWSent, @LOTWRcvd, @LOTWSentDate, @LOTWRcvdDate, " & _
+                          "@eQSLSend, @eQSLSent, @eQSLRcvd, @eQSLSentDate, @eQSLRcvdDate, @QRZSend, @QRZSent, @QRZRcvd, @QRZSentDate, @QRZRcvdDate, @STX_STRING, @ClublogSend, @ClublogSent, @ClublogRcvd, @ClublogSentDate, @ClublogRcvdDate)"
                     ' Every @name in the VALUES list needs a bound parameter before
                     ' ExecuteNonQuery runs. In this branch, AddCmdParameters is the only call made
                     ' for that.

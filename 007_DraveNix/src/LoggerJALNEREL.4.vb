@@ -1,32 +1,8 @@
 Imports System.Data.SQLite
-Partial Public Class LoggerJALNEREL
+Partial Public Class LoggerOSH
     Inherits System.Windows.Forms.Form
 
-    Dim connection As SQLiteConnection
-    Public SessionKey As String
-    Dim HamQTHData As DataSet
-    Dim XMLString As String
-    Dim SessionTime As DateTime
-    Dim XMLError As String
 
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
-    Friend WithEvents mnuOpenEditor As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MtabControl1 As DraveNix.MTABControl
-    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
-    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
-    Friend WithEvents DateTimePicker10 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker5 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker6 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker4 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker3 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker9 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker7 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker8 As System.Windows.Forms.DateTimePicker
-    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents AddNewButton As System.Windows.Forms.Button
 
     Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
         ' "yyyyMMdd" gives eight digits with the year first, so text order matches date order.
@@ -320,8 +296,8 @@ NextFunction:
 
     Private Sub btnDelete_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
         Try
-            ' While the add button reads "cancel", deletion is refused.
-            If AddNewButton.Text = "cancel" Then Exit Sub
+            ' While the add button reads "Cancel" (new-record mode), deletion is refused.
+            If AddNewButton.Text = "Cancel" Then Exit Sub
             If TextID.Text.Trim = "" Or String.IsNullOrEmpty(TextID.Text.Trim) Then
                 MsgBox("Please select an item from the list.", MsgBoxStyle.Information, "Delete Data.")
             ElseIf MessageBox.Show("ID: " & TextID.Text.Trim & "-- Do you want to delete the selected record?", "(DELETE .", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
@@ -333,7 +309,7 @@ NextFunction:
                 dbCommand = "DELETE"
                 ' Both the callsign and the ID must match, so a record is not deleted if TxtOPCALL
                 ' was edited after selection.
-                sql = "DELETE FROM TBLNewLog WHERE OPCall = @OpCall AND ID = @ID"
+                sql = "DELETE FROM TBLNewLog WHERE OPCall = @OPCall AND ID = @ID"
                 command.Parameters.Clear()
                 command.CommandText = sql
                 command.Parameters.AddWithValue("@OPCall", TxtOPCALL.Text)

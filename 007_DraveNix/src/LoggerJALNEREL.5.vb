@@ -8,7 +8,7 @@ Imports DraveNix.Module1
 
 #End Region
 
-Partial Public Class LoggerJALNEREL
+Partial Public Class LoggerOSH
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -122,8 +122,8 @@ Partial Public Class LoggerJALNEREL
                     End If
 
                     If Not IsDBNull(reader.Item("OPNAME")) Then
-                        If Not String.IsNullOrEmpty(reader.Item("OPNAME")) Then  ' IL CAMPO MY_NAME -> 
-                            Call AppendField("MY_NAME", reader.Item("OPNAME"))
+                        If Not String.IsNullOrEmpty(reader.Item("OPNAME")) Then  ' IL CAMPO NAME -> 
+                            Call AppendField("NAME", reader.Item("OPNAME"))
 
                         End If
                     End If
@@ -1070,7 +1070,7 @@ ENDEDMODE:
                     'MYGRIDSQUARE IL GRIDSQUARE -> 
                     If Not IsDBNull(reader.Item("MyGridSquare")) Then
                         If Not String.IsNullOrEmpty(reader.Item("MyGridSquare")) Then
-                            Call AppendField("MYGRIDSQUARE", reader.Item("MyGridSquare"))
+                            Call AppendField("MY_GRIDSQUARE", reader.Item("MyGridSquare"))
                         End If
                     End If
 
@@ -1503,7 +1503,7 @@ ENDEDMODE:
                             ' Tags starting with APP_ are application-defined fields in ADIF, so
                             ' other programs may keep or drop them. QRZ upload status and date use
                             ' standard tags, but the received status and date use APP_ tags.
-                            CallSigns = "APP_SYRAVOOSH_QRZ_QSL_RCVD"
+                            CallSigns = "APP_NEWLOGOSH_QRZ_QSL_RCVD"
                             NAME = reader.Item("QRZRcvd")
 
                             Call AppendField(CallSigns, NAME)
@@ -1529,7 +1529,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("QRZRcvdDate")) Then
 
-                            CallSigns = "APP_SYRAVO_QRZ_QSLRDATE"
+                            CallSigns = "APP_NEWLOGOSH_QRZ_QSLRDATE"
                             NAME = reader.Item("QRZRcvdDate")
 
                             Call AppendDateField(CallSigns, NAME)
@@ -1555,7 +1555,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("ClublogSent")) Then
 
-                            CallSigns = "APP_SYRAVO_CLUBLOG_SENT"
+                            CallSigns = "APP_NEWLOGOSH_CLUBLOG_SENT"
                             NAME = reader.Item("ClublogSent")
 
                             Call AppendField(CallSigns, NAME)
@@ -1568,7 +1568,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("ClublogRcvd")) Then
 
-                            NAME = "APP_SYRAVO_CLUBLOG_RCVD"
+                            NAME = "APP_NEWLOGOSH_CLUBLOG_RCVD"
                             CallSigns = reader.Item("ClublogRcvd")
 
                             Call AppendField(NAME, CallSigns)
@@ -1582,7 +1582,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("ClublogSentDate")) Then
 
-                            CallSigns = "APP_SYRAVO_CLUBLOG_SENTDATE"
+                            CallSigns = "APP_NEWLOGOSH_CLUBLOG_SENTDATE"
                             NAME = reader.Item("ClublogSentDate")
 
                             Call AppendDateField(CallSigns, NAME)
@@ -1595,7 +1595,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("ClublogRcvdDate")) Then
 
-                            NAME = "APP_SYRAVO_CLUBLOG_RCVDRDATE"
+                            NAME = "APP_NEWLOGOSH_CLUBLOG_RCVDRDATE"
                             CallSigns = reader.Item("ClublogRcvdDate")
 
                             Call AppendDateField(NAME, CallSigns)
@@ -1609,7 +1609,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("HRDLogSent")) Then
 
-                            CallSigns = "APP_SYRAVO_HRDLOG_SENT"
+                            CallSigns = "APP_NEWLOGOSH_HRDLOG_SENT"
                             NAME = reader.Item("HRDLogSent")
 
                             Call AppendField(CallSigns, NAME)
@@ -1622,7 +1622,7 @@ ENDEDMODE:
 
                         If Not String.IsNullOrEmpty(reader.Item("HRDLogSentDate")) Then
 
-                            NAME = "APP_SYRAVO_HRDLOG_SENTDATE"
+                            NAME = "APP_NEWLOGOSH_HRDLOG_SENTDATE"
                             CallSigns = reader.Item("HRDLogSentDate")
 
                             Call AppendDateField(NAME, CallSigns)

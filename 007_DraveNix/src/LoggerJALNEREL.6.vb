@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Data.SQLite
 
-Partial Class LoggerJALNEREL
+Partial Class LoggerOSH
     Inherits Form
 
     ''' <summary>
@@ -95,7 +95,7 @@ Partial Class LoggerJALNEREL
                                 AppendField("CALL", CStr(reader("OPCALL")))
                             End If
                             If Not IsDBNull(reader("OPNAME")) AndAlso Not String.IsNullOrEmpty(CStr(reader("OPNAME"))) Then
-                                AppendField("MY_NAME", CStr(reader("OPNAME")))
+                                AppendField("NAME", CStr(reader("OPNAME")))
                             End If
                             If Not IsDBNull(reader("CQZONE")) AndAlso Not String.IsNullOrEmpty(CStr(reader("CQZONE"))) Then
                                 AppendField("CQZ", CStr(reader("CQZONE")))

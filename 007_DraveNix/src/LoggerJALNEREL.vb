@@ -1,16 +1,7 @@
 Imports System.Data.SQLite
-Partial Public Class LoggerJALNEREL
+Partial Public Class LoggerOSH
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents Label40 As System.Windows.Forms.Label
-    Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents Label75 As System.Windows.Forms.Label
-    Friend WithEvents Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents Label76 As System.Windows.Forms.Label
-    Friend WithEvents Label79 As System.Windows.Forms.Label
-    Friend WithEvents Label78 As System.Windows.Forms.Label
-    Friend WithEvents Label77 As System.Windows.Forms.Label
-    Friend WithEvents CurrentDXCCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' Binding runs before the colours and window size are applied, and the timer starts only after

@@ -296,4 +296,51 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
             DebugLog("Error ProcessADIFString", ex.Message & vbNewLine & ex.StackTrace)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Stores the record that AddADIFtoLog gathered in QsoData as one TBLNewLog row, unless
+    ''' IsDuplicate finds the same call, mode, date and time on; then empties QsoData for the next
+    ''' record. Row i of QsoData goes to column ADIFColumns(i); the Mark*Send answers set the
+    ''' Send flags.
+    ''' </summary>
+    Public Sub LogADIFQso()
+        Dim ADIFColumns() As String = {"OPCALL", "OPNAME", "CQZONE", "ITUZONE", "RSTSENT", "RSTRCVD", "MODE", "SUBMODE", "FreqID", "BAND",
+            "GridSquare", "Note", "MyGridSquare", "MyCalsign", "TimeON", "QSOdataOFF", "TimeOFF", "STATE", "IOTA", "QTH",
+            "STX", "SRX", "MY_NAME", "MY_CQ_ZONE", "MY_IOTA", "MY_STATE", "MY_COUNTY", "MY_ITU_ZONE", "SRX_STRING", "QSO_DATE",
+            "ADDRESS", "DXCC", "ARRL_SECT", "TEN_TEN", "AGE", "TX_PWR", "CNTY", "COMMENT", "CONT", "CONTEST_ID",
+            "NOTES", "OPERATOR", "PFX", "PROPMODE", "QSLMSG", "QSLCRcvdDate", "QSLCSentDate", "QSLCRcvd", "QSLCSent", "QSL_VIA",
+            "RX_PWR", "SAT_MODE", "SAT_NAME", "VE_PROV", "ClubLog_Data", "LOTWSent", "LOTWRcvd", "LOTWSentDate", "LOTWRcvdDate", "eQSLSent",
+            "eQSLRcvd", "eQSLSentDate", "eQSLRcvdDate", "QRZSent", "QRZSentDate", "QRZRcvdDate", "QRZRcvd", "STX_STRING", "ClublogSent", "ClublogRcvd",
+            "ClublogSentDate", "ClublogRcvdDate", "HRDLogSent", "HRDLogSentDate"}
+        Dim i As Integer
+        Try
+            If IsDuplicate(QsoData(0, 1), QsoData(6, 1), QsoData(29, 1), QsoData(14, 1)) Then
+                DuplicateQsos += 1
+            Else
+                If QsoData(13, 1) = "" Then QsoData(13, 1) = If(QsoData(41, 1) <> "", QsoData(41, 1), Module1.MyCall)
+                If connection.State = ConnectionState.Closed Then connection.Open()
+                sql = "INSERT INTO TBLNewLog(" & String.Join(", ", ADIFColumns) & ", QSLCSend, LOTWSend, eQSLSend, QRZSend, ClublogSend, HRDLogSend) " &
+                      "VALUES (@" & String.Join(", @", ADIFColumns) & ", @QSLCSend, @LOTWSend, @eQSLSend, @QRZSend, @ClublogSend, @HRDLogSend)"
+                command.Parameters.Clear()
+                command.CommandText = sql
+                For i = 0 To ADIFColumns.Length - 1
+                    command.Parameters.AddWithValue("@" & ADIFColumns(i), If(QsoData(i, 1), ""))
+                Next
+                command.Parameters.AddWithValue("@QSLCSend", If(markeQSLCSend, "Y", "N"))
+                command.Parameters.AddWithValue("@LOTWSend", If(MarkLOTWSend, "Y", "N"))
+                command.Parameters.AddWithValue("@eQSLSend", If(MarkeQslSend, "Y", "N"))
+                command.Parameters.AddWithValue("@QRZSend", If(markQRZSend, "Y", "N"))
+                command.Parameters.AddWithValue("@ClublogSend", If(MarkClublogSend, "Y", "N"))
+                command.Parameters.AddWithValue("@HRDLogSend", If(MarkHRDLogSend, "Y", "N"))
+                If command.ExecuteNonQuery() > 0 Then ImportedQsos += 1
+            End If
+        Catch ex As Exception
+            DebugLog("Error LoggerOSH LogADIFQso", ex.Message & " - " & ex.StackTrace)
+        Finally
+            For i = 0 To UBound(QsoData, 1)
+                QsoData(i, 0) = ""
+                QsoData(i, 1) = ""
+            Next
+        End Try
+    End Sub
 End Class

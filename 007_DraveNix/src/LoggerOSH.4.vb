@@ -71,16 +71,14 @@ Partial Public Class LoggerOSH
                     ' Locators are stored upper-case, so "jn45" is kept as "JN45".
                     QsoData(10, 1) = UCase(ADIFData)
                 Case "COMMENT"
-                    QsoData(11, 1) = ADIFData
+                    QsoData(37, 1) = ADIFData
 
                 Case "MY_GRIDSQUARE"
                     QsoData(12, 1) = UCase(ADIFData)
-                ' STATION_CALLSIGN and OPERATOR share row 13, so whichever tag comes later in the
-                ' record is kept.
                 Case "STATION_CALLSIGN"
                     QsoData(13, 1) = ADIFData
                 Case "OPERATOR"
-                    QsoData(13, 1) = ADIFData
+                    QsoData(41, 1) = ADIFData
                 Case "TIME_ON"
                     QsoData(14, 1) = ADIFData
                 Case "QSO_DATE_OFF"
@@ -105,7 +103,7 @@ Partial Public Class LoggerOSH
                     QsoData(24, 1) = ADIFData
                 Case "MY_STATE"
                     QsoData(25, 1) = ADIFData
-                Case "MY_COUNTY"
+                Case "MY_CNTY"
                     QsoData(26, 1) = ADIFData
                 Case "MY_ITU_ZONE"
                     QsoData(27, 1) = ADIFData
@@ -113,7 +111,7 @@ Partial Public Class LoggerOSH
                     QsoData(28, 1) = ADIFData
                 Case "QSO_DATE"
                     QsoData(29, 1) = ADIFData
-                Case "ANDRESS"
+                Case "ADDRESS"
                     QsoData(30, 1) = ADIFData
                 Case "DXCC"
                     QsoData(31, 1) = ADIFData
@@ -135,7 +133,7 @@ Partial Public Class LoggerOSH
                     QsoData(40, 1) = ADIFData
                 Case "PFX"
                     QsoData(42, 1) = ADIFData
-                Case "PROPMODE"
+                Case "PROP_MODE"
                     QsoData(43, 1) = ADIFData
                 Case "QSLMSG"
                     QsoData(44, 1) = ADIFData
@@ -183,9 +181,9 @@ Partial Public Class LoggerOSH
                 Case "QRZCOM_QSO_UPLOAD_DATE"
                     QsoData(64, 1) = ADIFData
 
-                Case "APP_QRZLOG_QSLDATE"
+                Case "APP_QRZLOG_QSLDATE", "APP_NEWLOGOSH_QRZ_QSLRDATE"
                     QsoData(65, 1) = ADIFData
-                Case "APP_QRZLOG_STATUS"
+                Case "APP_QRZLOG_STATUS", "APP_NEWLOGOSH_QRZ_QSL_RCVD"
                     QsoData(66, 1) = ADIFData
                 Case "STX_STRING"
                     QsoData(67, 1) = ADIFData

@@ -561,15 +561,15 @@ Partial Class LoggerOSH
                   Module1.HisLongitude = Longitude
 
 
-                  ' The m_RotatorOSH field is tested rather than My.Forms.RotatorOSH itself,
-                  ' because reading My.Forms.RotatorOSH creates the form when none exists.
-                  If My.Forms.m_RotatorOSH IsNot Nothing Then
-                     My.Forms.RotatorOSH.TextBoxcCALL.Text = TxtOPCALL.Text
-                     My.Forms.RotatorOSH.TextBoxcCALL.Refresh()
+                  ' The m_RotatorJALNEREL field is tested rather than My.Forms.RotatorJALNEREL itself,
+                  ' because reading My.Forms.RotatorJALNEREL creates the form when none exists.
+                  If My.Forms.m_RotatorJALNEREL IsNot Nothing Then
+                     My.Forms.RotatorJALNEREL.TextBoxcCALL.Text = TxtOPCALL.Text
+                     My.Forms.RotatorJALNEREL.TextBoxcCALL.Refresh()
                   End If
-                  If My.Forms.m_RotatorOSH IsNot Nothing Then
-                     My.Forms.RotatorOSH.TxtGradi.Text = Format(Module1.HisHeading, "0")
-                     My.Forms.RotatorOSH.TxtGradi.Refresh()
+                  If My.Forms.m_RotatorJALNEREL IsNot Nothing Then
+                     My.Forms.RotatorJALNEREL.TxtGradi.Text = Format(Module1.HisHeading, "0")
+                     My.Forms.RotatorJALNEREL.TxtGradi.Refresh()
                   End If
 
                Case Else

@@ -286,15 +286,15 @@ Public Class LotW
         Panel1.Text = "Sending information request to LOTW Server"
         Application.DoEvents()
         If altDown = True And LOTWDownloadCallsign <> "All" Then
-            LOTWURL = "https://lotw.arrl.org/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_qsldetail=yes&qso_withown=yes&qso_owncall=" & LOTWDownloadCallsign
+            LOTWURL = ServiceBaseURL("LOTW", "https://lotw.arrl.org") & "/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_qsldetail=yes&qso_withown=yes&qso_owncall=" & LOTWDownloadCallsign
         ElseIf altDown = True And LOTWDownloadCallsign = "All" Then
-            LOTWURL = "https://lotw.arrl.org/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_qsldetail=yes&qso_withown=yes&qso_owncall="
+            LOTWURL = ServiceBaseURL("LOTW", "https://lotw.arrl.org") & "/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_qsldetail=yes&qso_withown=yes&qso_owncall="
         ElseIf LOTWDownloadCallsign = "All" Then
             ' "All" sends qso_owncall with no value; the other branches append the chosen
             ' callsign.
-            LOTWURL = "https://lotw.arrl.org/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_withown=yes&qso_qslsince=" & Format(DateofLastDownload0.Value, "yyyy-MM-dd") & "&qso_qsldetail=yes&qso_qsl=yes&qso_owncall="
+            LOTWURL = ServiceBaseURL("LOTW", "https://lotw.arrl.org") & "/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_withown=yes&qso_qslsince=" & Format(DateofLastDownload0.Value, "yyyy-MM-dd") & "&qso_qsldetail=yes&qso_qsl=yes&qso_owncall="
         Else
-            LOTWURL = "https://lotw.arrl.org/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_withown=yes&qso_qslsince=" & Format(DateofLastDownload0.Value, "yyyy-MM-dd") & "&qso_qsldetail=yes&qso_qsl=yes&qso_owncall=" & LOTWDownloadCallsign
+            LOTWURL = ServiceBaseURL("LOTW", "https://lotw.arrl.org") & "/lotwuser/lotwreport.adi?login=" & LOTWUsername & "&password=" & System.Net.WebUtility.UrlEncode(LOTWPassword) & "&qso_query=1&qso_withown=yes&qso_qslsince=" & Format(DateofLastDownload0.Value, "yyyy-MM-dd") & "&qso_qsldetail=yes&qso_qsl=yes&qso_owncall=" & LOTWDownloadCallsign
         End If
         Try
             Dim StrUrl As String = LOTWURL

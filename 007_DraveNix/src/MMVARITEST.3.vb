@@ -24,11 +24,11 @@ Partial Public Class MMVARITEST
     Friend WithEvents Label3 As System.Windows.Forms.Label
 
 
-    Public WithEvents myrig As DraveNix.clsRigDDE
-    Public WithEvents TimeOutTimer As System.Timers.Timer
+    Public WithEvents myrig As New DraveNix.clsRigDDE
+    Public WithEvents TimeOutTimer As New System.Timers.Timer With {.SynchronizingObject = Me}
 
-    Private WithEvents SelfIdTimer As System.Timers.Timer
-    Private WithEvents PreambleTimer As System.Timers.Timer
+    Private WithEvents SelfIdTimer As New System.Timers.Timer With {.SynchronizingObject = Me}
+    Private WithEvents PreambleTimer As New System.Timers.Timer With {.SynchronizingObject = Me, .AutoReset = False}
 
 #End Region
 
@@ -464,12 +464,6 @@ Partial Public Class MMVARITEST
         EnableCAT(Not clsGlobal.MySettings.CatEnable)
     End Sub
 #End Region
-    Private Sub PreambleTimer_Timeout() Handles PreambleTimer.Elapsed
-        TimerPreamble.Stop()
-        ' When the preamble time ends, the CW identification string set at load is transmitted.
-        pskcoreLib.fnTransmitCWID()
 
-
-    End Sub
 
 End Class

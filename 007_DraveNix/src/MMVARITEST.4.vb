@@ -61,7 +61,10 @@ Partial Public Class MMVARITEST
         InitializeComponent()
         AddHandler Application.ThreadException, AddressOf handler.Application_ThreadException
 
-        If Not IO.Directory.Exists("\ProgramData") Then IO.Directory.CreateDirectory("\ProgramData")
+        ' The folder that holds UserDir (the common application data folder).
+        Dim dataDir As String = IO.Path.GetDirectoryName(UserDir.TrimEnd(IO.Path.DirectorySeparatorChar))
+        If Not IO.Directory.Exists(dataDir) Then IO.Directory.CreateDirectory(dataDir)
+
         ' The old folder is moved only when the new one is absent, so existing data in UserDir is
         ' never overwritten.
         If IO.Directory.Exists(UserDir1) And Not IO.Directory.Exists(UserDir) Then IO.Directory.Move(UserDir1, UserDir)
@@ -128,7 +131,7 @@ Partial Public Class MMVARITEST
         MacroButtons(8) = btnMacro8
         MacroButtons(9) = btnMacro9
 
-        For c = 0 To 8
+        For c As Integer = 0 To 8
             Notches(c) = New clsNotch()
         Next
 
@@ -194,7 +197,7 @@ Partial Public Class MMVARITEST
             Next
 
             NotifyIcon1.Text = "PskJALNEREL - " & tband(MySettings.Band) & " " & tband1(MySettings.Band)
-            DoPskJALNERELStatus()
+            DoPskOSHStatus()
 
             RXBuffer(0) = MultiTred.RxBuf0
             MMLevel(0) = MultiTred.smeter0
@@ -320,7 +323,7 @@ Partial Public Class MMVARITEST
         If Not appenabled Then Exit Sub
         MySettings.MacroIndex = 0
         ' Buttons are relabelled from the selected bank of ten macro names.
-        For c = 0 To 9
+        For c As Integer = 0 To 9
             MacroButtons(c).Text = MySettings.MacroId(c)
         Next
     End Sub
@@ -328,7 +331,7 @@ Partial Public Class MMVARITEST
     Private Sub RadioButton2_Click(sender As Object, e As EventArgs) Handles RadioButton2.Click
         If Not appenabled Then Exit Sub
         MySettings.MacroIndex = 10
-        For c = 0 To 9
+        For c As Integer = 0 To 9
             MacroButtons(c).Text = MySettings.MacroId(c + 10)
         Next
     End Sub
@@ -336,7 +339,7 @@ Partial Public Class MMVARITEST
     Private Sub RadioButton3_Click(sender As Object, e As EventArgs) Handles RadioButton3.Click
         If Not appenabled Then Exit Sub
         MySettings.MacroIndex = 20
-        For c = 0 To 9
+        For c As Integer = 0 To 9
             MacroButtons(c).Text = MySettings.MacroId(c + 20)
         Next
 
@@ -347,9 +350,10 @@ Partial Public Class MMVARITEST
         For Each c As Char In macro
             ' Macro characters must have codes 0-255 to fit in the byte.
             bytedata = AscW(c)
-            ' Posting WM_CHAR routes each character through TextBoxEx2_KeyPress, which passes it
-            ' on to the transmitter.
-            PostMessage(TextBoxEx2.Handle, WM_CHAR, bytedata, 0)
+            ' Each character goes through TextBoxEx2_KeyPress, which passes it on to the
+            ' transmitter (a WM_CHAR posted to the box did the same on Windows).
+            TextBoxEx2_KeyPress(TextBoxEx2, New KeyPressEventArgs(ChrW(bytedata)))
+
             Select Case bytedata
                 Case 3 'Turn on RX
                     TXRX(False, MySettings.TXFreq)

@@ -11,13 +11,9 @@ Partial Public Class MMVARITEST
 
 #Region "prop"
 
-    Public WithEvents myrig As clsRigDDE
-
 #End Region
 
 #Region "autoid"
-
-    Private WithEvents PreambleTimer As System.Timers.Timer
 
 #Region "self id"
     Private Sub SendBeacon()
@@ -135,6 +131,8 @@ Partial Public Class MMVARITEST
         ' payload is a shared field. SelfId also overwrites it, so whatever was last built is what
         ' goes out here.
         pskcoreLib.fnSendTXString(payload + vbLf) ' Send payload 
+        ' When the preamble time ends, the CW identification string set at load is transmitted.
+        If MySettings.EnableCWID Then pskcoreLib.fnTransmitCWID()
         ' Receive is restored on the configured TXFreq, not on a frequency the busy search moved
         ' to.
         TXRX(False, MySettings.TXFreq)
@@ -298,16 +296,7 @@ Partial Public Class MMVARITEST
 
 #End Region
 
-    Private Structure TLabelStatus
-        Dim xcvr As String
-        Dim power As String
-        Dim gain As String
-        Dim Stream As String
-        Dim rate As String
-        Dim distance As String
-        Dim Alt As String
-        Dim ant As String
-    End Structure
+
     Private Function GetLabelStatus(ByVal phg As String, ByVal band As Integer) As TLabelStatus
         Dim r As TLabelStatus
         Dim band_freq, bn As String
@@ -435,7 +424,7 @@ Partial Public Class MMVARITEST
 
                 If MySettings.LivexEnable = False Then
                 End If
-                DoPskJALNERELStatus()
+                DoPskOSHStatus()
                 Me.NotifyIcon1.Text = "PskJALNEREL - " + tband(MySettings.Band) + " " + tband1(MySettings.Band)
 
                 wftimer.Interval = MySettings.WaterFallSpeed
@@ -456,7 +445,7 @@ Partial Public Class MMVARITEST
         If clsGlobal.Enablepropnet = True Then
             Me.Text = "PskJALNEREL - " + clsGlobal.tband(MySettings.Band) + " " + clsGlobal.tband1(MySettings.Band)
             If MySettings.LurkerMode = True Then
-                DoPskJALNERELStatus()
+                DoPskOSHStatus()
 
                 Me.NotifyIcon1.Text = "PskJALNEREL  " + clsGlobal.tband1(MySettings.Band)
             Else
@@ -510,7 +499,7 @@ Partial Public Class MMVARITEST
         End If
 
         MySettings.Save()
-        DoPskJALNERELStatus()
+        DoPskOSHStatus()
     End Sub
 
 #Region "notifyicon"

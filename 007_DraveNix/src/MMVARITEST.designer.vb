@@ -100,7 +100,6 @@ Partial Class MMVARITEST
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.lblfreq2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.TableAdapterManager1 = New DraveNix.IZ4DataClusterDataSetTableAdapters.TableAdapterManager()
         Me.ContextMenuStrip4 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.BandRTX1 = New System.Windows.Forms.GroupBox()
         Me.RadioButton5 = New System.Windows.Forms.RadioButton()
@@ -1064,13 +1063,6 @@ Partial Class MMVARITEST
         Me.Label3.TabIndex = 18
         Me.Label3.Text = "Freq-Rtx2:"
         '
-        'TableAdapterManager1
-        '
-        Me.TableAdapterManager1.BackupDataSetBeforeUpdate = False
-        Me.TableAdapterManager1.BandLimitsTableAdapter = Nothing
-        Me.TableAdapterManager1.Connection = Nothing
-        Me.TableAdapterManager1.SpotsTableAdapter = Nothing
-        Me.TableAdapterManager1.UpdateOrder = DraveNix.IZ4DataClusterDataSetTableAdapters.TableAdapterManager.UpdateOrderOption.InsertUpdateDelete
         '
         'ContextMenuStrip4
         '

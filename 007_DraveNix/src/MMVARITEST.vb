@@ -67,7 +67,6 @@ Partial Public Class MMVARITEST
     Friend WithEvents Label2 As Label
     Friend WithEvents Label1 As Label
     Friend WithEvents Panel3 As Panel
-    Friend WithEvents TableAdapterManager1 As IZ4DataClusterDataSetTableAdapters.TableAdapterManager
     Friend WithEvents ContextMenuStrip4 As ContextMenuStrip
     Friend WithEvents TextBoxEx2 As TextBoxLines.TextBoxEx
     Friend WithEvents BandRTX1 As GroupBox
@@ -77,54 +76,41 @@ Partial Public Class MMVARITEST
     Friend WithEvents btn40m As Button
     Friend WithEvents Btn2m As Button
     Friend WithEvents Btn6m As Button
-    Friend WithEvents Btn12m As Button
-    Friend WithEvents Btn15m As Button
-    Friend WithEvents btn20m As Button
-    Friend WithEvents Btn30m As Button
-    Friend WithEvents Btn80m As Button
-    Friend WithEvents btn160m As Button
-    Friend WithEvents RadioButton4 As RadioButton
-    Friend WithEvents RadioButton5 As RadioButton
-    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents lblfreq2 As Label
-    Friend WithEvents Label3 As Label
 
     Public Loading As Boolean
 
     'MMVARI  Main Application
-    Private CatchQueue As Queue(Of String)
-    Private PartialQueue As Queue(Of String)
+    Private CatchQueue As New Queue(Of String)
+    Private PartialQueue As New Queue(Of String)
 
     ''' <summary>
     ''' System.Timers.Timer raises Elapsed on a thread-pool thread unless SynchronizingObject is
     ''' set, so handlers for these three timers must marshal back to the UI thread before touching
     ''' any control.
     ''' </summary>
-    Friend WithEvents TimeOutTimer As Timers.Timer
-    Friend WithEvents SelfIdTimer As Timers.Timer
 
-    Private handler As ThreadExceptionHandler
+    Private handler As New ThreadExceptionHandler
 
 
     Dim webAddress As String
 
 
-    Private CatchBuffer() As Label
-    Private FreqBuffer() As Label
-    Private RXBuffer() As RichTextBox
-    Private MMLevel() As Panel
+    Private CatchBuffer(8) As Label
+    Private FreqBuffer(8) As Label
+    Private RXBuffer(8) As RichTextBox
+    Private MMLevel(8) As Panel
     Private ChanCtr As Integer
     Private fft() As Integer
-    Private imd() As Integer
-    Private dcd() As Boolean
+    Private imd(8) As Integer
+    Private dcd(10) As Boolean
     Private ShowMeters As Boolean
     Private myRobotFont As Drawing.Font
     Private myRobotFontBold As Drawing.Font
     Private FirstRun As Boolean
     Private PreambleTimeout As Boolean
-    Private FreqArray() As Integer
-    Private SigArray() As Integer
-    Private MacroButtons() As Button
+    Private FreqArray(8) As Integer
+    Private SigArray(8) As Integer
+    Private MacroButtons(9) As Button
     Public appenabled As Boolean
     Private lockTXRX As Boolean
     Private wfDrawing As Boolean
@@ -133,19 +119,9 @@ Partial Public Class MMVARITEST
     Private SendComplete As Boolean
     Private payload As String
 
-    Private fOverload As Boolean
     Private Txt As String
 
 
-    ''' <summary>
-    ''' The members take the implicit values 0, 1 and 2. Inserting or reordering them changes any
-    ''' value stored or compared as a number.
-    ''' </summary>
-    Enum TLabelStatus
-        LED_OFF
-        LOCKED
-        EXPIRING
-    End Enum
     Public LabelStatus As TLabelStatus
 
     Private DLLVersion As String
@@ -158,6 +134,12 @@ Partial Public Class MMVARITEST
     ''' being terminated.
     ''' </summary>
     Public Const WM_CLOSE As Integer = &H10
+    Public Const WM_CHAR As Integer = &H102
+
+    Private Function IsConnectionAvailable() As Boolean
+        Return System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
+    End Function
+
 
 
     ''' <summary>
@@ -207,11 +189,11 @@ Partial Public Class MMVARITEST
     Private WaterfallPaintType As Boolean
 
     Public ActiveRadioNr As Int16
-    Public BandButtonsrtx1() As String
+    Public BandButtonsrtx1(12) As String
     Public BandButtonsrtx2() As String
 
 
-    Public Btn() As Button
+    Public Btn(12) As Button
     Public Btnrtx2() As Button
     Private BtnMacroString() As String
     Private BtnMacroCaption() As String

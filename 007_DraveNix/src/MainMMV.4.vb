@@ -177,7 +177,8 @@ Partial Public Class MainMMV
         Debug.Print(e.wState)
 
     End Sub
-    Private Sub TxWindow_KeyPress(ByVal KeyAscii As Integer) Handles TXWindow.KeyPress
+    Private Sub TxWindow_KeyPress(ByVal KeyAscii As Integer)
+
         If MMVARI.bTX Then
             ' g_dwXmitSelPos marks the end of text already sent. While transmitting, the caret is
             ' pushed to the end if it sits before that point.

@@ -222,6 +222,11 @@ Partial Public Class MainMMV
         Macro2 = Replace(Macro2, "<CR>", vbCrLf)
         Macro2 = Replace(Macro2, "<RX>", "")
         Macro2 = Replace(Macro2, "<DATETIME>", Date.Now.ToString())
+        Macro2 = Replace(Macro2, "<DATE>", Date.Now.ToShortDateString())
+        Macro2 = Replace(Macro2, "<TIME>", Date.Now.ToShortTimeString())
+        ' <RXCLEAR>: back to receive once sent, with the typed text dropped.
+        If InStr(Macro2, "<RXCLEAR>") Then ab2 = 1 : TXWindow.Clear() : Macro2 = Replace(Macro2, "<RXCLEAR>", "")
+
         Macro2 = Replace(Macro2, "<DATETIME_UTC>", NewLogSQLite.LblUTC.Text)
         Macro2 = Replace(Macro2, "<TX>", "")
         If ContestmodeRTTY.IsLoaded Then

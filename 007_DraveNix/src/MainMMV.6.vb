@@ -98,10 +98,12 @@ Module Cabrillo2
 
         SqlString = ""
 
+        If connection.State = ConnectionState.Closed Then connection.Open()
         Using cmd As New SQLiteCommand(connection)
 
             'query string
             cmd.CommandText = "SELECT * FROM TBLcontest"
+
             'create a DataReader and execute the SQLCommand
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
             'loop through all records
@@ -391,9 +393,21 @@ Module Cabrillo2
         c.stationnr = " "
     End Sub
 
+    ''' <summary>
+    ''' From 50 MHz up Cabrillo names the band instead of the frequency: strFreq (kHz) gives "50",
+    ''' "70", "144", "222", "432", "902", "1.2G", "2.3G", "3.4G", "5.7G", "10G", "24G", "47G",
+    ''' "75G", "122G", "134G", "241G", or "LIGHT" above.
+    ''' </summary>
     Private Function CabrilloBandString() As String
-        Dim result As String = Nothing
+        Dim f As Double = Val(strFreq)
+        Dim lows() As Double = {50000, 70000, 144000, 222000, 420000, 902000, 1240000, 2300000, 3300000, 5650000, 10000000, 24000000, 47000000, 75500000, 119980000, 134000000, 241000000, 300000000}
+        Dim names() As String = {"50", "70", "144", "222", "432", "902", "1.2G", "2.3G", "3.4G", "5.7G", "10G", "24G", "47G", "75G", "122G", "134G", "241G", "LIGHT"}
+        Dim result As String = "50"
+        For i As Integer = 0 To lows.Length - 1
+            If f >= lows(i) Then result = names(i)
+        Next
         Return result
     End Function
+
 
 End Module

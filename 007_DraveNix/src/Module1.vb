@@ -64,7 +64,7 @@ Module Module1
 
     'Oshcluster
     Public MaxSpotAge As Double
-    Public WSJTwin As WSJTTest
+    Public WSJTwin As WSJTList
 
     'new WSJTList object
     Public WSJTBandDetails1 As WSJTList

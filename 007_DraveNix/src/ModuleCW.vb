@@ -1,6 +1,9 @@
 Option Explicit On
 Imports System.Runtime.InteropServices
 
+' In its own namespace (imported project-wide) so that Module1's same-named settings helpers
+' win for unqualified calls; ModuleCW.GetSettings etc. still reach these.
+Namespace CW
 Module ModuleCW
 
     'For Subclassing main form, handle WM_COPYDATA messages
@@ -112,3 +115,4 @@ Module ModuleCW
     End Function
 
 End Module
+End Namespace

@@ -435,7 +435,7 @@ Partial Public Class NewLogSQLite
 
     Private Sub GMapControl2_Load(sender As Object, e As EventArgs) Handles GMapControl2.Load
 
-        Me.Top = GetSettings("MapTop", 20)
+        Me.Top = Val(GetSettings("MainJALNEREL_Top", "1"))
 
         ' 0 selects road map and 1 satellite. Any other value leaves the provider unchanged.
         Select Case GetSettings("GoogleMapView", 0)

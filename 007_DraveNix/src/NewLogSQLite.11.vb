@@ -8,7 +8,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class NewLogSQLite
     Inherits System.Windows.Forms.Form
 
-    Private Sub OpenLogOSHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLogOSHToolStripMenuItem.Click
+    Private Sub OpenLogOSHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLogJALNERELToolStripMenuItem.Click
         LoggerOSH.Show()
     End Sub
     Private Sub btnTimeOn_Click(sender As Object, e As EventArgs) Handles btnTimeOn.Click
@@ -225,7 +225,7 @@ Partial Public Class NewLogSQLite
     End Sub
 
     Private Sub RotorControlToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RotorControlToolStripMenuItem.Click
-        RotatorOSH.Show()
+        RotatorJALNEREL.Show()
     End Sub
     Private Function Heading() As Single
         Return BearingTo(MyLatitude, MyLongitude)
@@ -333,7 +333,7 @@ Partial Public Class NewLogSQLite
     Private Sub SaveYourDBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveYourDBToolStripMenuItem.Click
         SaveSQLITE_DB.Show()
     End Sub
-    Private Sub DownloadNewLogOSHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadNewLogOSHToolStripMenuItem.Click
+    Private Sub DownloadNewLogOSHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadNewLogJALNERELToolStripMenuItem.Click
         Download_NewLogOSH.Show()
     End Sub
     Private Sub DigitalContestModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DigitalContestModeToolStripMenuItem.Click

@@ -47,14 +47,14 @@ Partial Public Class NewLogSQLite
 
             ' When the configuration window is visible, each raw message is echoed there with a
             ' "------" separator line.
-            If ConfigurationsJALNEREL IsNot Nothing And ConfigurationsJALNEREL.Visible Then
-                ConfigurationsJALNEREL.TextBox1.Cursor = Cursors.Arrow
-                ConfigurationsJALNEREL.TextBox1.WordWrap = True
-                ConfigurationsJALNEREL.TextBox1.SelectionLength = 1
-                ConfigurationsJALNEREL.TextBox1.HideSelection = False
+            If ConfigurationsOSH IsNot Nothing And ConfigurationsOSH.Visible Then
+                ConfigurationsOSH.TextBox1.Cursor = Cursors.Arrow
+                ConfigurationsOSH.TextBox1.WordWrap = True
+                ConfigurationsOSH.TextBox1.SelectionLength = 1
+                ConfigurationsOSH.TextBox1.HideSelection = False
                 ' Moving the caret to the end before appending keeps the newest message in view.
-                ConfigurationsJALNEREL.TextBox1.SelectionStart = ConfigurationsJALNEREL.TextBox1.Text.Length
-                ConfigurationsJALNEREL.TextBox1.AppendText(aStr & vbCr & "------" & vbCr)
+                ConfigurationsOSH.TextBox1.SelectionStart = ConfigurationsOSH.TextBox1.Text.Length
+                ConfigurationsOSH.TextBox1.AppendText(aStr & vbCr & "------" & vbCr)
             End If
 
 

@@ -343,7 +343,7 @@ loopback:
         N1MMUDPTimer.Enabled = False
     End Sub
     Private Sub mnuColorSetup_Click(sender As Object, e As EventArgs) Handles mnuColorSetup.Click
-        ConfigurationsJALNEREL.Show()
+        ConfigurationsOSH.Show()
     End Sub
     Private Sub QRZToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QRZToolStripMenuItem.Click
         QRZ.Show()
@@ -651,7 +651,7 @@ loopback:
 #Region "Debug"
 
     Private Sub AudioRecorderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AudioRecorderToolStripMenuItem.Click
-        frmAudioRecorder.Show()
+        SoundRecorder.Show()
 
     End Sub
 

@@ -6,8 +6,6 @@ Imports OmniRig
 Partial Public Class NewLogSQLite
     Inherits System.Windows.Forms.Form
 
-    Const PM_RX As Integer = &H200000
-    Const PM_TX As Integer = &H400000
 
     Private Sub CheckforUpdate_Tick(sender As Object, e As EventArgs) Handles CheckforUpdate.Tick
 
@@ -134,7 +132,6 @@ Partial Public Class NewLogSQLite
                                                      callsgn,
                                                      radiomode)
 
-    Private Delegate Sub ImportExternalADIFStringDelegate(Astr As String)
 
     Public Delegate Sub ImportN1MMUDPStringDelegate(Astr As String)
 

@@ -33,7 +33,7 @@ Partial Class NewLogSQLite
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Friend WithEvents LblStatusRig1 As System.Windows.Forms.Label
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents OpenLogOSHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenLogJALNERELToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents RotorControlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblBearing As System.Windows.Forms.ToolStripStatusLabel
@@ -42,7 +42,7 @@ Partial Class NewLogSQLite
     Friend WithEvents Lblstazionertx2 As System.Windows.Forms.Label
     Friend WithEvents Lblstazionertx1 As System.Windows.Forms.Label
     Friend WithEvents SaveYourDBToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DownloadNewLogOSHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DownloadNewLogJALNERELToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DigitalContestModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents N1MMUDPTimer As System.Windows.Forms.Timer
     Friend WithEvents mnuColorSetup As System.Windows.Forms.ToolStripMenuItem

@@ -10,12 +10,6 @@ Partial Public Class NewLogSQLite
 
     Public WithEvents GMapControl2 As GMap.NET.WindowsForms.GMapControl
 
-    Public Overridable ReadOnly Property OmniRigEngine As OmniRig.OmniRigX
-        Get
-            Return _OmniRigEngine
-        End Get
-    End Property
-
     Private Sub ButtonEXIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEXIT.Click
 
         Try

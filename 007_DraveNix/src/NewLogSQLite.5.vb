@@ -121,7 +121,7 @@ Partial Public Class NewLogSQLite
             ' falls back to True.
             AlwaysSendtoLOTW = GetSettings("AlwaysSendtoLOTW", True)
             AlwayssendtoeQsl = GetSettings("AlwaysSendtoeQsl", True)
-            AlwaysSendtoClublog = GetSettings("AlwaysSendtoClublo", True)
+            AlwaysSendtoClublog = GetSettings("AlwaysSendtoClublog", True)
 
             DefaultFTProgram = GetSettings("DefaultFTProgram", "WSJT")
             ' Values other than WSJT and JTDX leave the button text unchanged.
@@ -245,7 +245,7 @@ Partial Public Class NewLogSQLite
         OmniRigEngine = Nothing
     End Sub
 
-    Private Sub OmniRigEngine_StatusChange(ByVal RigNumber As Long)
+    Private Sub OmniRigEngine_StatusChange(ByVal RigNumber As Long) Handles OmniRigEngine.StatusChange
         ' OmniRig events can be raised off the UI thread; Invoke runs ShowRigStatus on the form's
         ' thread and waits for it, which needs the form handle to exist.
         Me.Invoke(New ShowRigStatusDelegate(AddressOf ShowRigStatus), New Object() {RigNumber})
@@ -394,7 +394,7 @@ Partial Public Class NewLogSQLite
 
     End Sub
 
-    Private Sub OmniRigEngine_ParamsChange(ByVal RigNumber As Long, ByVal Params As Long)
+    Private Sub OmniRigEngine_ParamsChange(ByVal RigNumber As Long, ByVal Params As Long) Handles OmniRigEngine.ParamsChange
         Me.Invoke(New ShowRigParamsDelegate(AddressOf ShowRigParams), New Object() {RigNumber, Params})
     End Sub
 

@@ -21,8 +21,6 @@ Partial Public Class NewLogSQLite
     ''' Compared directly with Rig.Tx and Rig.Status. If a value differs from what the engine
     ''' reports, no Case matches and the labels keep their old text.
     ''' </summary>
-    Private Const PM_RX = 2097152
-    Private Const PM_TX = 4194304
     Private Const ST_ONLINE = 4
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Nothing is updated while the rig is offline, so the controls keep their last values.

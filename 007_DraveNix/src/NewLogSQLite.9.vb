@@ -15,8 +15,6 @@ Partial Public Class NewLogSQLite
     Inherits Form
 
     'RIT0 and XIT0 Xiegu X5105 Commands
-    Private Const PM_RITOFFSET As Integer = &H20
-    Private Const PM_RIT0 As Integer = &H40  ' Use with PM_RITOFFSET
 
 
     Private Sub AddLogCmdParameters()
@@ -165,16 +163,15 @@ Partial Public Class NewLogSQLite
     End Sub
 
     Private Sub UpdateLogDataBiding(Optional ByVal cmd As SQLiteCommand = Nothing)
-        If LoggerJALNEREL IsNot Nothing Then
-            LoggerJALNEREL.UpdateDataBiding()
+        If LoggerOSH IsNot Nothing Then
+            LoggerOSH.UpdateDataBiding()
         End If
     End Sub
 
     Private Sub TelnetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TelnetToolStripMenuItem.Click
-        startInfo.WorkingDirectory = Application.StartupPath
-        startInfo.FileName = "TelNet.exe"
-        startInfo.UseShellExecute = False
-        Process.Start(startInfo)
+        ' The cluster window (Form1, "DX Cluster for NewLog") is part of this program; it hands clicked
+        ' spots back over UDP (TelnetCommandUDPIPPort).
+        Form1.Show()
     End Sub
 
     Public Sub ExternalLoggingTCPConnectionSetup()

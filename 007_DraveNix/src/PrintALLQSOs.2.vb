@@ -16,6 +16,24 @@ Partial Public Class PrintALLQSOs
 
     Public LabelsPrinted As Short = 0
 
+    ''' <summary>
+    ''' Fills the nine label arrays with the designer's controls of the same name and number 0 to 23
+    ''' (LblMyCall0, LabelDXCall0, ... Panel23).
+    ''' </summary>
+    Private Sub CreateArrays()
+        For i As Integer = 0 To 23
+            LblMyCall(i) = CType(Controls.Find("LblMyCall" & i, True)(0), Label)
+            LabelDXCall(i) = CType(Controls.Find("LabelDXCall" & i, True)(0), Label)
+            LblDayQso(i) = CType(Controls.Find("LblDayQso" & i, True)(0), Label)
+            LblUTC(i) = CType(Controls.Find("LblUTC" & i, True)(0), Label)
+            LabelFREQ(i) = CType(Controls.Find("LabelFREQ" & i, True)(0), Label)
+            LabelMode(i) = CType(Controls.Find("LabelMode" & i, True)(0), Label)
+            LabelRST(i) = CType(Controls.Find("LabelRST" & i, True)(0), Label)
+            labelMyName(i) = CType(Controls.Find("labelMyName" & i, True)(0), Label)
+            Panel(i) = CType(Controls.Find("Panel" & i, True)(0), Panel)
+        Next
+    End Sub
+
     Public Sub New()
         InitializeComponent()
     End Sub

@@ -51,11 +51,11 @@ Partial Public Class PrintALLQSOs
         ' to the printer.
         If result = DialogResult.Yes Then
 
-            For x = 0 To LabelsPrinted Step 1
+            For x = 0 To LabelsPrinted - 1 Step 1
                 ' This rewrites the visible date in place, turning "2014/11/20" back into
                 ' "20141120" to match the log format.
                 LblDayQso(x).Text = Replace(LblDayQso(x).Text, "/", "")
-                SetQSLFlags(LblDayQso(x).Text, LabelDXCall(x).Text, LabelMode(x).Text)
+                PrintLabelsNew.SetQSLFlags(LblDayQso(x).Text, LabelDXCall(x).Text, LabelMode(x).Text)
 
             Next x
 
@@ -69,7 +69,7 @@ Partial Public Class PrintALLQSOs
         ' The whole label sheet is drawn as one image at the page origin, ignoring margins.
         ' HasMorePages is never set, so this is always a single page.
         Dim buffer As Bitmap = New Bitmap(GroupBoxLabel.Width, GroupBoxLabel.Height)
-        GroupBoxLabel.DrawToBitmap(buffer, New Rectangle(0, 0, buffer.Width, buffer.Height))
+        GroupBoxLabel.DrawWithChildren(buffer, New Rectangle(0, 0, buffer.Width, buffer.Height))
         e.Graphics.DrawImage(buffer, 0, 0)
 
 
@@ -110,7 +110,7 @@ Partial Public Class PrintALLQSOs
             LabelRST(x).Text = tstr
             tstr = PrintLabelQSL.dgvQsostoPrint.Rows(x).Cells(9).Value
             LblMyCall(x).Text = tstr ' My CALL  ----------------
-            tstr = ConfigurationsJALNEREL.TxtMYOPNAME.Text
+            tstr = ConfigurationsOSH.TxtMYOPNAME.Text
             labelMyName(x).Text = tstr
 
 

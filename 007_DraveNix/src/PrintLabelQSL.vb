@@ -79,6 +79,12 @@ Public Class PrintLabelQSL
 
     End Sub
 
+    ' While the window is open the note follows the logger's note; its TextChanged then copies the
+    ' logger's current QSO into the sticker and the card.
+    Private Sub TimerQSL_Tick(sender As Object, e As EventArgs) Handles TimerQSL.Tick
+        TxtPreviwPrint.Text = LoggerOSH.TxtNote.Text
+    End Sub
+
     Private Sub ButtonLabelSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLabelSetup.Click
         PageSetupDialog2.Document = PrintDocument2
         PageSetupDialog2.Document.DefaultPageSettings.Color = False
@@ -93,7 +99,7 @@ Public Class PrintLabelQSL
         ' The sticker is printed as a screen snapshot at its pixel size. It is placed at 0,0
         ' whatever margins were chosen in page setup.
         Dim MyImage As New System.Drawing.Bitmap(GroupBoxLABEL.Width, GroupBoxLABEL.Height)
-        GroupBoxLABEL.DrawToBitmap(MyImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height))
+        GroupBoxLABEL.DrawWithChildren(MyImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height))
         e.Graphics.DrawImage(MyImage, 0, 0)
     End Sub
 
@@ -131,7 +137,7 @@ Public Class PrintLabelQSL
 
         Dim MyImage As New System.Drawing.Bitmap(GroupBoxQSL.Width, GroupBoxQSL.Height)
 
-        GroupBoxQSL.DrawToBitmap(MyImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height))
+        GroupBoxQSL.DrawWithChildren(MyImage, New Rectangle(0, 0, MyImage.Width, MyImage.Height))
 
         e.Graphics.DrawImage(MyImage, 0, 0)
 

@@ -292,7 +292,7 @@ Public Class PrintLabelsNew
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim bm As New Bitmap(BasePanel.Width, BasePanel.Height)
-        BasePanel.DrawToBitmap(bm, New Rectangle(0, 0, bm.Width, bm.Height))
+        BasePanel.DrawWithChildren(bm, New Rectangle(0, 0, bm.Width, bm.Height))
         ' HasMorePages is never set, so exactly one page is printed.
         e.Graphics.DrawImage(bm, 0, 0)
     End Sub

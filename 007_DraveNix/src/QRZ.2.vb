@@ -99,7 +99,7 @@ Partial Public Class QRZ
         Call RestoreWindowPosition()
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' Only the web tab (index 2) shows the four lookup buttons, and every other tab hides
         ' them.
         Select Case TabControl1.SelectedIndex
@@ -134,14 +134,14 @@ Partial Public Class QRZ
         End Select
     End Sub
 
-    Private Sub txtQRZUsername_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtQRZUsername_TextChanged(sender As Object, e As EventArgs) Handles txtQRZUsername.TextChanged
         ' Skips saving while QRZ_Load fills the box.
         If Loading = True Then Exit Sub
         SaveSettings("QRZUsername", txtQRZUsername.Text)
         QRZModule.QRZUsername = txtQRZUsername.Text
     End Sub
 
-    Private Sub txtQRZPassword_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtQRZPassword_TextChanged(sender As Object, e As EventArgs) Handles txtQRZPassword.TextChanged
         If Loading = True Then Exit Sub
         SaveSettings("QRZPassword", txtQRZPassword.Text)
         QRZModule.QRZPassword = txtQRZPassword.Text
@@ -219,7 +219,7 @@ Partial Public Class QRZ
         End Try
     End Sub
 
-    Private Sub BtnAdd_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         Dim Data As New ListViewItem
 
         'Define the data as the contents of each field box.
@@ -242,7 +242,7 @@ Partial Public Class QRZ
         txtLBKey.Text = ""
     End Sub
 
-    Private Sub btnDelete_Click(sender As Object, e As EventArgs)
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         ' Just delete the selected item and incase it is the last entry update the INI File.
         For Each LV As ListViewItem In LogbookInfo.SelectedItems
             LV.Remove()
@@ -252,7 +252,7 @@ Partial Public Class QRZ
         Next
     End Sub
 
-    Private Sub LogbookInfo_DrawColumnHeader(ByVal sender As Object, ByVal e As DrawListViewColumnHeaderEventArgs)
+    Private Sub LogbookInfo_DrawColumnHeader(ByVal sender As Object, ByVal e As DrawListViewColumnHeaderEventArgs) Handles LogbookInfo.DrawColumnHeader
         ' Set the StringFormat of the Column header to the column's HeaderTextAlign property.
         Dim stringFormat As StringFormat = New StringFormat()
 
@@ -274,7 +274,7 @@ Partial Public Class QRZ
         e.Graphics.DrawString(e.Header.Text, font, Brushes.Black, e.Bounds, stringFormat)
     End Sub
 
-    Private Sub LogbookInfo_DrawItem(ByVal sender As Object, ByVal e As DrawListViewItemEventArgs)
+    Private Sub LogbookInfo_DrawItem(ByVal sender As Object, ByVal e As DrawListViewItemEventArgs) Handles LogbookInfo.DrawItem
         ' Use default DrawItem.
         e.DrawDefault = True
     End Sub
@@ -421,7 +421,7 @@ Partial Public Class QRZ
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Open the QRZ Logbook website.
         Try
             Dim WebAddress As String = "https://logbook.qrz.com/logbook"
@@ -435,7 +435,7 @@ Partial Public Class QRZ
     ''' <summary>
     ''' "Not Set" is the placeholder entry and is never saved or looked up.
     ''' </summary>
-    Private Sub cmbActiveLogbook_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbActiveLogbook_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbActiveLogbook.SelectedIndexChanged
         If DebugEnabled Then DebugLog("Selected Index Hit", "")
         If cmbActiveLogbook.Text <> "Not Set" Then
             SaveSettings("QRZLogbookActiveLogbook", cmbActiveLogbook.Text)
@@ -484,7 +484,7 @@ Partial Public Class QRZ
             Try
                 If DebugEnabled Then DebugLog("QRZLogbookStatus PostString", "KEY=" & "********" & "&ACTION=STATUS" & "Content-Type:application/x-www-form-urlencoded")
 
-                Dim request As System.Net.WebRequest = WebRequest.Create("https://logbook.qrz.com/api")
+                Dim request As System.Net.WebRequest = WebRequest.Create(ServiceBaseURL("QRZLogbook", "https://logbook.qrz.com") & "/api")
                 encoding = New System.Text.UTF8Encoding()
 
                 'Make key and action part of the postdata
@@ -593,7 +593,7 @@ Partial Public Class QRZ
         End Try
     End Sub
 
-    Private Sub btnQRZLogStatus_Click(sender As Object, e As EventArgs)
+    Private Sub btnQRZLogStatus_Click(sender As Object, e As EventArgs) Handles btnQRZLogStatus.Click
         Call SetonTop(False, Me.Handle)
         Call QRZLogbookStatus()
         ' The status form is shown whatever the outcome, and after a failure its labels still hold

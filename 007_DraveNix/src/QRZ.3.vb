@@ -8,7 +8,7 @@ Partial Public Class QRZ
     Friend WithEvents txtUploadADIFPathQRZ As TextBox
     Friend WithEvents QRZAdifRecords As Label
 
-    Private Sub cmbProcessandUpload_Click(sender As Object, e As EventArgs)
+    Private Sub cmbProcessandUpload_Click(sender As Object, e As EventArgs) Handles cmbProcessandUpload.Click
 
         BtnViewUploadResults.Visible = False
 
@@ -89,7 +89,7 @@ Partial Public Class QRZ
     ''' Lets the user choose an ADIF file, counts its records and rejects files with more than 1000
     ''' contacts.
     ''' </summary>
-    Private Sub cmbBrowseforUploadADIF_Click(sender As Object, e As EventArgs)
+    Private Sub cmbBrowseforUploadADIF_Click(sender As Object, e As EventArgs) Handles cmbBrowseforUploadADIF.Click
 
         Try
 
@@ -296,7 +296,7 @@ Partial Public Class QRZ
                         Dim Response As HttpWebResponse
                         Dim postreqreader As System.IO.StreamReader
 
-                        request = WebRequest.Create("https://logbook.qrz.com/api")
+                        request = WebRequest.Create(ServiceBaseURL("QRZLogbook", "https://logbook.qrz.com") & "/api")
 
                         Encoded = New System.Text.UTF8Encoding
 
@@ -350,7 +350,7 @@ Partial Public Class QRZ
 
                         Case InStr(ResultsString, "RESULT=OK") > 0
 
-                            ErrorTrap = False
+                            ' A success leaves ErrorTrap as earlier records set it.
                             UploadRecordCount += 1
                             Application.DoEvents()
                             Application.DoEvents()

@@ -6,7 +6,7 @@ Partial Public Class QRZ
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         '=================================================================
         ' Export For QRZ Export ALL MyCall QSOs For MyCall
         '=================================================================
@@ -16,7 +16,7 @@ Partial Public Class QRZ
 
     End Sub
 
-    Private Sub BtnViewUploadResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnViewUploadResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewUploadResults.Click
 
         Try
             ' Opens Results.txt from the startup folder with its associated program. A missing
@@ -59,7 +59,7 @@ Partial Public Class QRZ
         WebBrowser1.Navigate(URL.Text)
     End Sub
 
-    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         ' Once signed in, later page loads are not parsed again, so the sign-in steps stop as soon
         ' as Loggedin is set.
         If Loggedin = True Then Exit Sub
@@ -161,7 +161,7 @@ Partial Public Class QRZ
     ''' One-shot: the timer is disabled after the first tick, and only the first "Sign In" button is
     ''' clicked.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         FoundCallData = False
         FoundLoginPage = False
@@ -180,13 +180,13 @@ Partial Public Class QRZ
 
     End Sub
 
-    Private Sub WebBrowser1_Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs)
+    Private Sub WebBrowser1_Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles WebBrowser1.Navigated
 
         URL.Text = WebBrowser1.Url.ToString
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         getCallsign(TextBox1.Text)
 

@@ -113,6 +113,14 @@ Module QRZModule
     Public QRZXMLBaseBioURL As String = "https://xmldata.qrz.com/xml/current/?s=xxxxx;html=yyyyy"
     Public QRZXMLBaseLoginURL As String = "https://xmldata.qrz.com/xml/current/?username=xxxxx;password=yyyyy"
     Public SetupOpen As Boolean = False
+
+    ''' <summary>
+    ''' Base address of an online service: Settings.ini key &lt;Service&gt;BaseURL, else the service's own
+    ''' address. A run points it at the local stand-in servers (http://127.0.0.1:port).
+    ''' </summary>
+    Public Function ServiceBaseURL(ByVal Service As String, ByVal DefaultURL As String) As String
+        Return GetSettings(Service & "BaseURL", DefaultURL).TrimEnd("/"c)
+    End Function
     Public CacheCall As String = "", xmlSession As String = "", isOnline As Boolean = False, xmlError As String = "", xmlMessage As String = ""
     Public QRZLookupcall As String = ""
     Public EnableQRZLogbook As Boolean = False
@@ -305,7 +313,7 @@ Module QRZModule
         ' Calls shorter than 3 characters are ignored without any request.
         If cs.Length < 3 Then Exit Sub
         QRZLookupcall = cs
-        Dim url As String = QRZXMLBaseCallsignURL
+        Dim url As String = Replace(QRZXMLBaseCallsignURL, "https://xmldata.qrz.com", ServiceBaseURL("QRZXML", "https://xmldata.qrz.com"))
         url = Replace(url, "xxxxx", xmlSession)
         If DebugEnabled Then DebugLog("GetCallsign xmlsession  -> ", xmlSession)
         url = Replace(url, "yyyyy", cs)
@@ -322,7 +330,7 @@ Module QRZModule
         End If
     End Sub
     Public Sub doLogin()
-        Dim url As String = QRZXMLBaseLoginURL
+        Dim url As String = Replace(QRZXMLBaseLoginURL, "https://xmldata.qrz.com", ServiceBaseURL("QRZXML", "https://xmldata.qrz.com"))
         url = Replace(url, "xxxxx", QRZUsername)
         ' The password is URL-encoded so characters such as ';' or '&' cannot split the query
         ' string. The username is inserted as given.
@@ -347,9 +355,8 @@ Module QRZModule
         If Not (QRZ Is Nothing) Then
             QRZ.chkAlwaysSendtoQRZ.Checked = AlwaysSendtoQRZ
         End If
-        ' This setting name ends with a space, and it must match the exact string used when the
-        ' value is saved.
-        AlwaysUseQRZLookup = GetSettings("AlwaysUseQRZLookup ", "False")
+        ' The same setting name QRZ's options save.
+        AlwaysUseQRZLookup = GetSettings("AlwaysUseQRZLookup", "False")
         If Not (QRZ Is Nothing) Then
             QRZ.chkUseQRZLookup.Checked = AlwaysUseQRZLookup
         End If
@@ -363,7 +370,7 @@ Module QRZModule
         getRTCallsign = Nothing
         If cs.Length < 3 Then Return Nothing
         QRZLookupcall = cs
-        Dim url As String = QRZXMLBaseCallsignURL
+        Dim url As String = Replace(QRZXMLBaseCallsignURL, "https://xmldata.qrz.com", ServiceBaseURL("QRZXML", "https://xmldata.qrz.com"))
         url = Replace(url, "xxxxx", xmlSession)
         If DebugEnabled Then DebugLog("GetCallsign xmlsession  -> ", xmlSession)
         url = Replace(url, "yyyyy", cs)

@@ -69,17 +69,17 @@ Public Class Score
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 5))
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 1))
                 Next i
-                Dim scoresummary() As String
+                Dim scorefields() As String
                 ' ScoreSummary must hold at least six "--" fields: 0 total score, 1 points, 2 to 4
                 ' multipliers, 5 QSOs. Fields 1 to 5 are trimmed, but field 0 is shown as is.
-                scoresummary = Split(ScoreSummary, "--")
-                lblTotalScore.Text = scoresummary(0)
+                scorefields = Split(ScoreSummary, "--")
+                lblTotalScore.Text = scorefields(0)
                 ' A blank row separates the bands from the Totals row.
                 lvScore.Items.Insert(lvScore.Items.Count, "")
                 lvScore.Items.Insert(lvScore.Items.Count, "Totals")
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(2)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(5)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(1)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(2)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(5)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(1)))
             Case 2
                 For i As Integer = 0 To UBound(BandMults)
                     lvScore.Items.Insert(lvScore.Items.Count, BandMults(i, 0))
@@ -88,15 +88,15 @@ Public Class Score
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 5))
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 1))
                 Next i
-                Dim scoresummary() As String
-                scoresummary = Split(ScoreSummary, "--")
-                lblTotalScore.Text = scoresummary(0)
+                Dim scorefields() As String
+                scorefields = Split(ScoreSummary, "--")
+                lblTotalScore.Text = scorefields(0)
                 lvScore.Items.Insert(lvScore.Items.Count, "")
                 lvScore.Items.Insert(lvScore.Items.Count, "Totals")
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(2)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(3)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(5)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(1)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(2)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(3)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(5)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(1)))
             Case 3
                 For i As Integer = 0 To UBound(BandMults)
                     lvScore.Items.Insert(lvScore.Items.Count, BandMults(i, 0))
@@ -106,17 +106,17 @@ Public Class Score
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 5))
                     lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(BandMults(i, 1))
                 Next i
-                Dim scoresummary() As String
-                scoresummary = Split(ScoreSummary, "--")
-                lblTotalScore.Text = scoresummary(0)
+                Dim scorefields() As String
+                scorefields = Split(ScoreSummary, "--")
+                lblTotalScore.Text = scorefields(0)
                 lvScore.Items.Insert(lvScore.Items.Count, "")
                 lvScore.Items.Insert(lvScore.Items.Count, "Totals")
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(2)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(3)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(4)))
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(5)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(2)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(3)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(4)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(5)))
 
-                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scoresummary(1)))
+                lvScore.Items(lvScore.Items.Count - 1).SubItems.Add(Trim(scorefields(1)))
         End Select
         ResizeLV()
     End Sub

@@ -345,7 +345,8 @@ Public Class WSJTList
     End Sub
 
     Private Sub WSJTList_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        WSJTBandDetails1 = Nothing
+        If WSJTBandDetails1 Is Me Then WSJTBandDetails1 = Nothing
+
     End Sub
 
     Private Sub ClearList_Click(sender As Object, e As EventArgs) Handles ClearList.Click

@@ -47,18 +47,20 @@ Public Class clsCQWPXRTTY
     End Function
     Public Function Points(ByRef ct As Object) As Integer
         Dim PointsPer As Integer
+        ' FreqID holds Hz (separators allowed); the 14000 limit is in kHz.
+        Dim kHz As Double = Val(Replace(Replace(ct.FreqID & "", ".", ""), ",", "")) / 1000
         ' Below 14000 points double: same country 1 or 2, same continent 2 or 4, other continent 3
         ' or 6.
         If MyCountryPrefix = Ct.CountryPrefix Then
-            If ct.Freqid >= 14000 Then PointsPer = 1
-            If ct.Freqid < 14000 Then PointsPer = 2
-        ElseIf MyContinent <> ct.CountryContinent And ct.Freqid >= 14000 Then
+            If kHz >= 14000 Then PointsPer = 1
+            If kHz < 14000 Then PointsPer = 2
+        ElseIf MyContinent <> ct.CountryContinent And kHz >= 14000 Then
             PointsPer = 3
-        ElseIf MyContinent <> ct.CountryContinent And ct.freqid < 14000 Then
+        ElseIf MyContinent <> ct.CountryContinent And kHz < 14000 Then
             PointsPer = 6
         ElseIf MyContinent = Ct.CountryContinent And MyCountryPrefix <> Ct.countryprefix Then
-            If ct.FreqId >= 14000 Then PointsPer = 2
-            If ct.FreqId < 14000 Then PointsPer = 4
+            If kHz >= 14000 Then PointsPer = 2
+            If kHz < 14000 Then PointsPer = 4
         Else
             PointsPer = 0
         End If

@@ -1,4 +1,6 @@
 Imports DraveNix.GlobalStuff
+Imports DraveNix.GlobalStuff.clsGlobal
+Imports DraveNix.pskcoreLib
 Imports System.Text.RegularExpressions
 Imports System.Drawing.Printing
 Partial Public Class config

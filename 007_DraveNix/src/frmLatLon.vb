@@ -104,6 +104,8 @@ Public Class frmLatLon
         Dim Latitude, Longitude As Single
 
         If dms = 0 And Validatation() = True Then
+            Latitude = CType(edLatDeg.Text, Integer) + CSng(edLatMin.Text) / 60 + CSng(edLatSec.Text) / 3600
+            Longitude = CType(edLonDeg.Text, Integer) + CSng(edLonMin.Text) / 60 + CSng(edLonSec.Text) / 3600
         ElseIf dms = 1 And IsNumeric(edLatDeg.Text) And IsNumeric(edLonDeg.Text) Then
             Latitude = CType(edLatDeg.Text, Single)
             Longitude = CType(edLonDeg.Text, Single)
@@ -119,7 +121,11 @@ Public Class frmLatLon
         ' Southern latitudes and western longitudes are negative.
         If cboLat.SelectedItem = "South" Then Latitude = -Latitude
         If cboLon.SelectedItem = "West" Then Longitude = -Longitude
+        ' Module1's conversion takes longitude positive to the west (as the CTY data holds it).
+        grid = GridfromLatLon(Latitude, -Longitude)
+
         lblGrid.Text = grid
+
         ' OK is enabled only after a Calc whose input passed the checks.
         btnok.Enabled = True
 

@@ -248,6 +248,22 @@ Public Class frmSound
         SaveSettings("MMVARIMyCallsignColor", ColorDialog.Color.ToArgb.ToString)
     End Sub
 
+    Private Sub lblSetTXTextColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSetTXTextColor.Click
+        If ColorDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return
+        lblSetTXTextColor.BackColor = ColorDialog.Color
+        SaveSettings("MMVARITXWindowTextColor", ColorDialog.Color.ToArgb.ToString)
+    End Sub
+
+    ' The waterfall (WColor) and spectrum (SColor) swatches are edited like the MColor ones and all
+    ' colours saved; WColor1 to WColor6 also colour the level markers.
+    Private Sub WColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WColor0.Click, WColor1.Click, WColor2.Click, WColor3.Click, WColor4.Click, WColor5.Click, WColor6.Click, WColor7.Click, SColor0.Click, SColor1.Click, SColor2.Click, SColor3.Click, SColor4.Click, SColor5.Click
+        Dim swatch As Label = CType(sender, Label)
+        ColorDialog.Color = swatch.BackColor
+        If ColorDialog.ShowDialog = Windows.Forms.DialogResult.OK Then swatch.BackColor = ColorDialog.Color
+        SaveColors()
+        pictlevel.Refresh()
+    End Sub
+
     Private Sub btnSetMMVARIFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetMMVARIFont.Click
         If FontDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return
         txtRXFontName.Font = FontDialog.Font
@@ -433,7 +449,7 @@ Public Class frmSound
                 Dim kk As String = "MMVARIWaterfallColor" & Trim(Str(i))
                 SaveSettings(kk, result)
             Next
-            SaveSettings("MMVARIWaterLevelSettings", "A10A60A134A192A220A240")
+            SaveSettings("MMVARIWaterfallWaterLevelSettings", "A10A60A134A192A220A240")
             LoadColors()
             pictlevel.Refresh()
         Catch ex As Exception

@@ -51,9 +51,8 @@ Public Class soundAPI
 
   Private Function GetInputDevices() As String()
     Dim count As Integer = waveInGetNumDevs()
-    ' VB array bounds are upper indices, so list has count + 1 entries. With 2 devices the loop
-    ' queries IDs 0, 1 and 2.
-    Dim list(count) As String
+    ' VB array bounds are upper indices, so list(count - 1) holds the devices 0 to count - 1.
+    Dim list(count - 1) As String
     Dim tmp(5) As String
 
     For i As Integer = 0 To list.Length - 1
@@ -65,7 +64,7 @@ Public Class soundAPI
 
   Private Function GetOutputDevices() As String()
     Dim count As Integer = waveOutGetNumDevs()
-    Dim list(count) As String
+    Dim list(count - 1) As String
     Dim tmp(5) As String
 
     For i As Integer = 0 To list.Length - 1

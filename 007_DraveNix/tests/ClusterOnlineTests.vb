@@ -1,0 +1,414 @@
+Imports System.Data.SQLite
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports DraveNix
+
+' DX cluster window (issue 9) and online services (issue 10). The stand-in servers of stubs/OnlineServices
+' run in this process on free loopback ports with a data folder of their own; the program's windows are
+' created here, pointed at them through their settings (TelnetOSHHosts / DefaultHost, <Service>BaseURL)
+' and driven through their own handlers.
+
+''' <summary>The stand-in servers, started once for all tests of the class.</summary>
+Public Class StandInServers
+    Public ReadOnly DataDir As String = MainWindowFixture.NewWorkDir()
+    Public ReadOnly HttpPort As Integer = FreePort()
+    Public ReadOnly ClusterPort As Integer = FreePort()
+
+    Public Sub New()
+        File.WriteAllText(Path.Combine(DataDir, "accounts.txt"), "dl1xyz secret" & vbLf)
+        File.WriteAllText(Path.Combine(DataDir, "callbook.txt"), "call|fname|name|nickname|addr1|addr2|state|zip|country|grid|lat|lon" & vbLf &
+                          "W1AW|Hiram|Maxim|HPM|225 Main St|Newington|CT|06111|United States|FN31pr|41.7|-72.7" & vbLf)
+        File.WriteAllText(Path.Combine(DataDir, "spots.txt"), "K1TTT|14025.0|W1AW|CW up 1" & vbLf & "DL1ABC|7074.0|G4ABC|FT8 -12dB" & vbLf)
+        File.WriteAllText(Path.Combine(DataDir, "logbooks.txt"), "k123|DL1XYZ|Main" & vbLf)
+        Directory.CreateDirectory(Path.Combine(DataDir, "Download"))
+        File.WriteAllText(Path.Combine(DataDir, "Download", "NewLogOSHUpdate2.msi"), "installer")
+        OnlineServices.Program.DataDir = DataDir
+        OnlineServices.Program.StoreDir = Path.Combine(DataDir, "store")
+        Directory.CreateDirectory(OnlineServices.Program.StoreDir)
+        Call New OnlineServices.WebServices(HttpPort).Start()
+        Call New OnlineServices.ClusterServer(ClusterPort, Path.Combine(DataDir, "spots.txt"), 50).Start()
+    End Sub
+
+    Public ReadOnly Property BaseUrl As String
+        Get
+            Return "http://127.0.0.1:" & HttpPort
+        End Get
+    End Property
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+End Class
+
+<Collection("WinForms")>
+Public Class ClusterOnlineTests
+    Implements IClassFixture(Of StandInServers), IDisposable
+
+    Private ReadOnly S As StandInServers
+    Private ReadOnly Dir As String = MainWindowFixture.NewWorkDir()
+
+    Public Sub New(servers As StandInServers)
+        S = servers
+        MainWindowFixture.UseDatabase(Dir)
+        File.WriteAllText(Module1.iniFileName, "[Settings]" & vbLf & String.Concat({"QRZXML", "QRZLogbook", "HamQTH", "LOTW", "EQSL", "Clublog", "Download"}.Select(Function(k) k & "BaseURL=" & S.BaseUrl & vbLf)))
+        ' The cluster window's own ini sits beside the program.
+        File.WriteAllText(Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini"),
+                          "[Settings]" & vbLf & "DefaultHost=Test - 127.0.0.1 - " & S.ClusterPort & vbLf & "user=dl1xyz" & vbLf & "Password=secret" & vbLf &
+                          "AutoLogin=True" & vbLf & "DirectionofSpots=1" & vbLf & "NumberofSpots=200" & vbLf)
+        arylstComments.Clear() : arylstCallwatch.Clear() : arylstHighlightComments.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+        ' Files the windows write beside the program (here the test host's folder).
+        For Each name In {"JalnerelCluster.ini", "TelnetOSHHosts.txt", "QRZLogbook.adi", "LOTW.adi", "eQSL.adi", "Clublog.adi", "Results.txt", "NewLogJALNERELUpdate2.msi"}
+            For Each folder In {DraveNix.My.MyProject.Application.Info.DirectoryPath, Application.StartupPath}
+                File.Delete(Path.Combine(folder, name))
+            Next
+        Next
+    End Sub
+
+    Private Shared Sub WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 15)
+        Dim until = Date.Now.AddSeconds(seconds)
+        While Not cond() AndAlso Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(cond(), "timed out")
+    End Sub
+
+    ''' <summary>Answers message and input boxes: each gets the next text (input boxes) and is closed with OK.</summary>
+    Private Class Answerer
+        Implements IDisposable
+        Private ReadOnly T As New Timer With {.Interval = 50}
+        Public ReadOnly Seen As New List(Of String)
+        Sub New(ParamArray texts() As String)
+            Dim q As New Queue(Of String)(texts)
+            AddHandler T.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                       Dim box = f.Controls.OfType(Of TextBox).FirstOrDefault()
+                                       If box IsNot Nothing AndAlso q.Count > 0 Then box.Text = q.Dequeue()
+                                       Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       Seen.Add(f.Text & ": " & If(msg IsNot Nothing, CStr(msg.GetValue(f)), ""))
+                                       f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+            T.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            T.Dispose()
+        End Sub
+    End Class
+
+    Private Function ClusterLog() As String
+        Dim f = Path.Combine(S.DataDir, "store", "cluster.log")
+        Return If(File.Exists(f), File.ReadAllText(f), "")
+    End Function
+
+    Private Function OpenCluster() As Form1
+        ' The band plan the main window loads from newlogSpots.db at its start.
+        Using c As New SQLiteConnection(DbModule.MiscconString), a As New SQLiteDataAdapter("SELECT Band, Mode, LowFreq, HighFreq, Report, RadioMode FROM BandModes", c)
+            Dim t As New DataTable
+            a.Fill(t)
+            ReDim BandModes(t.Rows.Count - 1, 5)
+            For i = 0 To t.Rows.Count - 1
+                For j = 0 To 5
+                    BandModes(i, j) = t.Rows(i)(j).ToString()
+                Next
+            Next
+        End Using
+        MapisLoaded = True
+        SManager = New SpotManager
+        Dim f As New Form1
+        f.Show()
+        Return f
+    End Function
+
+    ' ---- issue 9: the cluster window ----
+
+    <Fact>
+    Public Sub ClusterConnectsLogsInFillsTheGridAndDisconnects()
+        Dim f = OpenCluster()
+        f.cmdClusterConnect.PerformClick()
+        WaitFor(Function() f.SpotsGrid.Rows.Count >= 2)
+        Assert.Equal("Disconnect", f.cmdClusterConnect.Text)
+        Assert.Contains("DL1XYZ login", ClusterLog())
+        Assert.Equal({"W1AW", "14025.0", "CW up 1", "K1TTT", "CW"}, {0, 1, 2, 4, 6}.Select(Function(i) CStr(f.SpotsGrid.Rows(0).Cells(i).Value)))
+        Assert.Equal("FT8", f.SpotsGrid.Rows(1).Cells(6).Value)
+        f.cmdClusterConnect.PerformClick()
+        WaitFor(Function() ClusterLog().Contains("DL1XYZ Bye"))
+        Assert.Equal("Connect", f.cmdClusterConnect.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SendTextPostSpotAndAnnounceReachTheCluster()
+        Dim f = OpenCluster()
+        f.cmdClusterConnect.PerformClick()
+        WaitFor(Function() f.SpotsGrid.Rows.Count >= 2)
+        f.txtSendData.Text = "sh/dx 1"
+        f.cmdSendData.PerformClick()
+        Using New Answerer("JA1XYZ", "21025.0", "loud")
+            f.mnuPostDXSpot.PerformClick()
+        End Using
+        ' The server sends the new spot back to everyone: it lands in the grid like any other.
+        WaitFor(Function() f.SpotsGrid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "JA1XYZ"))
+        Using New Answerer("hello all")
+            f.mnuAnnounceFull.PerformClick()
+        End Using
+        WaitFor(Function() ClusterLog().Contains("ann/full hello all"))
+        Assert.Contains("DL1XYZ sh/dx 1", ClusterLog())
+        Assert.Contains("DL1XYZ dx 21025.0 JA1XYZ loud", ClusterLog())
+        f.cmdClusterConnect.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SetupSavesTheChosenHostAndOptions()
+        File.WriteAllText(Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "TelnetOSHHosts.txt"), "Local,127.0.0.1," & S.ClusterPort & vbCrLf)
+        Dim setup As New ClusterSetup
+        setup.Show()
+        setup.cmbClusterSelect.SelectedIndex = 0
+        setup.rbTopOfGrid.Checked = True
+        Assert.Equal("Local - 127.0.0.1 - " & S.ClusterPort, GetSettings2("DefaultHost", ""))
+        Assert.Equal("127.0.0.1", HostAddress)
+        Assert.Equal("0", GetSettings2("DirectionofSpots", ""))
+    End Sub
+
+    <Fact>
+    Public Sub ClickingASpotHandsModeFrequencyAndCallToTheMainWindowOverUdp()
+        Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            DraveNix.My.MyProject.Forms.NewLogSQLite.TelnetCommandUDPIPPort = CStr(CType(listener.Client.LocalEndPoint, IPEndPoint).Port)
+            Dim f = OpenCluster()
+            f.SpotsGrid.Rows.Add("G4ABC", "7074.0", "FT8 -12dB", "G", "DL1ABC", "1200Z", "FT8", "USB", "")
+            f.SpotsGrid.CurrentCell = f.SpotsGrid.Rows(0).Cells(0)
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.SpotsGrid, {New DataGridViewCellEventArgs(0, 0)})
+            listener.Client.ReceiveTimeout = 5000
+            Dim from As New IPEndPoint(IPAddress.Any, 0)
+            Assert.Equal("FT8~7074000~G4ABC~USB", Text.Encoding.ASCII.GetString(listener.Receive(from)))
+        End Using
+    End Sub
+
+    ' ---- issue 9: spot parsing rules ----
+
+    Private Shared Function DxDe(spotter As String, freq As String, dxcall As String, comment As String) As String
+        Return OnlineServices.ClusterServer.DxLine(spotter, freq, dxcall, comment, "1234Z") & vbCrLf
+    End Function
+
+    Private Function Parse(f As Form1, text As String) As List(Of String)
+        f.txtrcv.AppendText(text)
+        WaitFor(Function() f.txtrcv.Text = "", 5)
+        Application.DoEvents()
+        Return f.SpotsGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", {0, 1, 2, 4, 5, 6, 7}.Select(Function(i) CStr(r.Cells(i).Value)))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub DxDeColumnsGiveCallFrequencyCommentSpotterTimeAndModeFromTheBandPlan()
+        Dim f = OpenCluster()
+        Assert.Equal({"W1AW|14025.0|up 2|K1TTT|1234Z|CW|CW", "K9XX|14200.0|cq|W2AA|1234Z|SSB|USB", "G4ABC|14074.0|FT8 loud|W3BB|1234Z|FT8|USB"},
+                     Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "up 2") & DxDe("W2AA", "14200.0", "K9XX", "cq") & DxDe("W3BB", "14074.0", "G4ABC", "FT8 loud")))
+    End Sub
+
+    <Fact>
+    Public Sub ShowDxLinesAreReadByColumnToo()
+        Dim f = OpenCluster()
+        Dim line = "  14025.0  W1AW        14-Dec-2026 1234Z up 2                          <K1TTT>" & vbCrLf
+        Assert.Equal({"W1AW|14025.0|up 2|K1TTT|1234Z|CW|CW"}, Parse(f, line))
+    End Sub
+
+    <Fact>
+    Public Sub ARepeatedSpotReplacesTheEarlierRow()
+        Dim f = OpenCluster()
+        Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "first"))
+        Assert.Equal({"W1AW|14025.0|second|K1TTT|1234Z|CW|CW"}, Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "second")))
+    End Sub
+
+    <Fact>
+    Public Sub CheckedBandsAndBlockedCommentsDropTheSpot()
+        Dim f = OpenCluster()
+        f.M20 = True
+        arylstComments.Add("pirate")
+        Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "cw"))
+        Parse(f, DxDe("X", "7010.0", "K5XX", "a PIRATE"))
+        Assert.Equal({"G4ABC|7074.0|FT8|DL1ABC|1234Z|FT8|USB"}, Parse(f, DxDe("DL1ABC", "7074.0", "G4ABC", "FT8")))
+    End Sub
+
+    <Fact>
+    Public Sub WwvLinesGoToThePropagationList()
+        Dim f = OpenCluster()
+        Parse(f, "WWV de VE7CC <18>:   SFI=150, A=8, K=2, No Storms -> No Storms" & vbCrLf)
+        Assert.Contains("SFI=150", f.cmbWWV.Items(0).ToString())
+        Assert.Contains("K=2", f.cmbWWV.Items(0).ToString())
+    End Sub
+    ' ---- issue 10: online services ----
+
+    Private Shared Sub Sql(text As String)
+        Using c As New SQLiteConnection(DbModule.conString)
+            c.Open()
+            Using cmd As New SQLiteCommand(text, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Rows(text As String) As List(Of String)
+        Dim result As New List(Of String)
+        Using c As New SQLiteConnection(DbModule.conString)
+            c.Open()
+            Using cmd As New SQLiteCommand(text, c), r = cmd.ExecuteReader()
+                While r.Read()
+                    result.Add(String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) r(i).ToString())))
+                End While
+            End Using
+        End Using
+        Return result
+    End Function
+
+    ''' <summary>Two QSOs of DL1XYZ marked to be sent to every service.</summary>
+    Private Shared Sub AddQsos()
+        For Each q In {"W1AW|CW|20M|14.025000|1200", "G4ABC|SSB|40M|7.150000|1300"}
+            Dim v = q.Split("|"c)
+            Sql($"INSERT INTO TBLNewLog(OPCALL, MyCalsign, MODE, BAND, FreqID, QSO_DATE, TimeON, RSTSENT, RSTRCVD, QRZSend, LOTWSend, eQSLSend, ClublogSend) VALUES ('{v(0)}','DL1XYZ','{v(1)}','{v(2)}','{v(3)}','20261201','{v(4)}','599','599','Y','Y','Y','Y')")
+        Next
+    End Sub
+
+    ''' <summary>An ADIF file as the program's exports write them (one record a line).</summary>
+    Private Function AdifFile(ParamArray records() As String) As String
+        Dim f = Path.Combine(Dir, Guid.NewGuid.ToString("N") & ".adi")
+        File.WriteAllText(f, "test export" & vbCrLf & "<EOH>" & vbCrLf & String.Concat(records.Select(Function(r) r & vbCrLf)))
+        Return f
+    End Function
+
+    Private Shared Function Rec(dxcall As String, mode As String, band As String, time As String) As String
+        Return $"<CALL:{dxcall.Length}>{dxcall} <QSO_DATE:8:D>20261201 <TIME_ON:4>{time} <BAND:{band.Length}>{band} <MODE:{mode.Length}>{mode} <OPERATOR:6>DL1XYZ <EOR>"
+    End Function
+
+    <Fact>
+    Public Sub QrzLookupFillsTheQrzWindowAndReturnsTheCallbookRow()
+        File.AppendAllText(Module1.iniFileName, "QRZUsername=dl1xyz" & vbLf & "QRZPassword=secret" & vbLf)
+        QRZModule.Initialize()
+        Assert.Equal("Hiram", QRZModule.getRTCallsign("W1AW")("fname"))
+        QRZModule.getCallsign("W1AW")
+        Assert.Equal("Hiram Maxim", DraveNix.My.MyProject.Forms.QRZ.Lfullname.Text)
+        Assert.Equal("FN31pr", DraveNix.My.MyProject.Forms.QRZ.Lgrid.Text)
+    End Sub
+
+    <Fact>
+    Public Sub HamQthLookupFillsTheNameAndTheMainWindowNote()
+        HamQTHUsername = "dl1xyz" : HamQTHPassword = "secret"
+        Dim h As New HamQTH
+        h.Show()
+        h.TxtSearch.Text = "w1aw"
+        h.BtnSerch.PerformClick()
+        Assert.Contains("Hiram Maxim", h.TextBox1.Text)
+        Assert.Contains("Newington", DraveNix.My.MyProject.Forms.NewLogSQLite.TXTNote.Text)
+    End Sub
+
+    <Fact>
+    Public Sub QrzLogbookUploadSetsTheQrzFlagsAndStatusCountsTheQsos()
+        AddQsos()
+        Dim q = DraveNix.My.MyProject.Forms.QRZ
+        QRZActiveLogbookKey = "k123"
+        NumQRZLogbookRecords = 1
+        q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"))
+        q.cmbProcessandUpload.PerformClick()
+        Assert.Equal({"W1AW|Y|N", "G4ABC|N|Y"}, Rows("SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID"))
+        Using New Answerer()
+            q.btnQRZLogStatus.PerformClick()
+        End Using
+        Assert.Equal("Qso Count: 1", DraveNix.My.MyProject.Forms.QRZStatusForm.QsoCount.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ARejectedQrzRecordKeepsTheFlagsEvenWhenTheLastRecordIsAccepted()
+        AddQsos()
+        Dim q = DraveNix.My.MyProject.Forms.QRZ
+        QRZActiveLogbookKey = "k123"
+        NumQRZLogbookRecords = 1
+        q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"))
+        q.cmbProcessandUpload.PerformClick()
+        Sql("UPDATE TBLNewLog SET QRZSent = 'N'")
+        ' W1AW is now a duplicate on the server, G4ABC is new and comes last.
+        q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"), Rec("G4ABC", "SSB", "40M", "1300"))
+        Using New Answerer()
+            q.cmbProcessandUpload.PerformClick()
+        End Using
+        Assert.Equal({"N", "N"}, Rows("SELECT QRZSent FROM TBLNewLog ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub EqslExportAndUploadSetsTheFlagsAndTheInboxSyncConfirmsThem()
+        AddQsos()
+        eQslUsername = "dl1xyz" : eQslPassword = "secret" : MyCall = "DL1XYZ"
+        File.AppendAllText(Module1.iniFileName, "EQSLReportPath=" & Dir & vbLf)
+        Dim e As New EQSL
+        e.Show()
+        Using New Answerer()
+            e.btnExportandUploadtoEqsl.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, eQSLSent FROM TBLNewLog ORDER BY ID"))
+        Using New Answerer()
+            e.btnDownloadfromeQsl.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, eQSLRcvd FROM TBLNewLog ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub ClublogExportAndUploadSetsTheFlagsAndTheMatchesConfirmThem()
+        AddQsos()
+        File.AppendAllText(Module1.iniFileName, "ClublogEmailAddress=dl1xyz" & vbLf & "ClublogPassword=secret" & vbLf & "ClublogUploadCallsign=DL1XYZ" & vbLf & "ClublogCallsigns=DL1XYZ" & vbLf & "ClublogReportPath=" & Dir & vbLf)
+        Dim c As New ClubLog
+        c.Show()
+        c.cmbClublogCallsigns.Text = "DL1XYZ"
+        Using New Answerer()
+            c.btnExportandUploadtoClublog.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, ClublogSent FROM TBLNewLog ORDER BY ID"))
+        Using New Answerer()
+            c.btnDownloadfromClublog.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, ClublogRcvd FROM TBLNewLog ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
+        AddQsos()
+        ' tqsl (the stand-in beside the tests) finds the station location in its station_data.
+        Dim config = Path.Combine(Dir, "config")
+        Directory.CreateDirectory(Path.Combine(config, "TrustedQSL"))
+        File.WriteAllText(Path.Combine(config, "TrustedQSL", "station_data"), "<StationDataFile><StationData name=""Home""><CALL>DL1XYZ</CALL></StationData></StationDataFile>")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+        Environment.SetEnvironmentVariable("TQSL_UPLOAD_URL", S.BaseUrl & "/lotw/upload")
+        LOTWUsername = "dl1xyz" : LOTWPassword = "secret"
+        File.AppendAllText(Module1.iniFileName, "TQSLPath=" & Path.Combine(MainWindowFixture.ProgramDir, "tqsl.exe") & vbLf & "LOTWReportPath=" & Dir & vbLf &
+                           "LOTWDownloadCallsign=DL1XYZ" & vbLf & "LOTWMultipleCallsListCalls=DL1XYZ" & vbLf & "LOTWAutoImport=True" & vbLf & "LastLOTWQSODownload=01/01/2020" & vbLf)
+        Dim l As New LotW
+        Using New Answerer()
+            l.Show()
+            l.cmdCreateExportFile0.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID"))
+        Using New Answerer()
+            l.cmbDownloadfromService0.PerformClick()
+        End Using
+        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateWindowDownloadsTheInstallerUnderTheUpdatersName()
+        Dim d As New Download_NewLogOSH
+        d.Show()
+        Using a As New Answerer()
+            ' "Install now?" is answered with OK, which is not Yes: the program is not ended here.
+            d.BtnDownloadUpdate.Enabled = True
+            d.BtnDownloadUpdate.PerformClick()
+            WaitFor(Function() a.Seen.Any(Function(t) t.Contains("Download completed")))
+        End Using
+        Assert.Equal("installer", File.ReadAllText(Path.Combine(Application.StartupPath, "NewLogJALNERELUpdate2.msi")))
+    End Sub
+End Class

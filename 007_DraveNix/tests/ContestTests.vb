@@ -1,0 +1,374 @@
+Imports System.Data.SQLite
+Imports System.Windows.Forms
+
+' Contest mode (issue 11): setup, contest log window, rules classes, score, exports, digital
+' contest windows. Each test works on a fresh newlog.db built from src/Data/contest.sql and its own
+' Settings.ini.
+<Collection("WinForms")>
+Public Class ContestTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Fixture1112.NewWorkDir()
+
+    Public Sub New()
+        Fixture1112.UseDatabase(dir)
+        DraveNix.Module1.MyCountryPrefix = "I"
+        DraveNix.Module1.MyContinent = "EU"
+        DraveNix.Module1.MyCQZone = "15"
+        DraveNix.Module1.SentExchange = "#"
+        DraveNix.Module1.ContestMode = ""
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fixture1112.CloseForms()
+    End Sub
+
+    ''' <summary>A contact as the contest window's lookup would fill it.</summary>
+    Private Shared Function Contact(callsign As String, prefix As String, continent As String, zone As String, Optional state As String = "", Optional mode As String = "RTTY", Optional freq As String = "14080000") As DraveNix.ContestContact
+        Dim ct As New DraveNix.ContestContact With {.OPCALL = callsign}
+        ct.CountryPrefix = prefix
+        ct.CountryContinent = continent
+        ct.CQZONE = zone
+        ct.State_Prov = state
+        ct.MODE = mode
+        ct.FreqID = freq
+        Return ct
+    End Function
+
+    Private Shared Sub Insert(callsign As String, band As String, mode As String, points As Integer, zone As String, prefix As String, Optional state As String = "", Optional wpx As String = "", Optional qsoDate As String = "20261128")
+        Using cmd As New SQLiteCommand("INSERT INTO TBLcontest (OPCALL, BAND, MODE, Points, CQZONE, CountryPrefix, State_Prov, WPXPrefix, QsoDate, TimeON) VALUES (@c, @b, @m, @p, @z, @x, @s, @w, @d, '120000')", DraveNix.DbModule.connection)
+            If DraveNix.DbModule.connection.State = ConnectionState.Closed Then DraveNix.DbModule.connection.Open()
+            cmd.Parameters.AddWithValue("@c", callsign) : cmd.Parameters.AddWithValue("@b", band)
+            cmd.Parameters.AddWithValue("@m", mode) : cmd.Parameters.AddWithValue("@p", points)
+            cmd.Parameters.AddWithValue("@z", zone) : cmd.Parameters.AddWithValue("@x", prefix)
+            cmd.Parameters.AddWithValue("@s", state) : cmd.Parameters.AddWithValue("@w", wpx)
+            cmd.Parameters.AddWithValue("@d", qsoDate)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>The contest log window on the CQ WW RTTY rules, with the timers the main window feeds stopped.</summary>
+    Private Shared Function OpenContestWindow(contest As String) As DraveNix.ContestmodeRTTY
+        DraveNix.Module1.ContestName = contest
+        Dim f = DraveNix.My.Forms.ContestmodeRTTY
+        f.Show()
+        f.TimerContQSO.Stop()
+        f.Timer4.Stop()
+        Return f
+    End Function
+
+    ''' <summary>Types a call and the serials as the operator (and the 5 s sync timer) would, then saves.</summary>
+    Private Shared Sub EnterContact(f As DraveNix.ContestmodeRTTY, callsign As String, prefix As String, continent As String, zone As String)
+        f.TXTFreqID.Text = "14080000"
+        f.TXTBAND.Text = "20M"
+        f.TXTMODE.Text = "RTTY"
+        f.textID.Text = CStr(Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest") + 1)
+        f.TXTnSent.Text = f.textID.Text
+        f.txtOPCALL.Text = callsign
+        f.ct.CountryPrefix = prefix
+        f.ct.CountryContinent = continent
+        f.TXTCQZONE.Text = zone
+        f.TXTRSTSENT.Text = "599" : f.TXTRSTRCVD.Text = "599"
+
+        f.btnSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Setup_ListsContestsAndSavesStationAndCategory()
+        Dim f As New DraveNix.ContestSetup2
+        f.Show()
+        Dim combo = Fixture1112.Ctl(Of ComboBox)(f, "ComboContest")
+        Dim names = CType(combo.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))).ToList
+        Assert.Contains("JARTSWWRTY", names)
+        combo.SelectedValue = "CQWPXRTTY"
+        Assert.Equal("RTTY", Fixture1112.Ctl(Of TextBox)(f, "txtContestMode").Text)
+        f.TextBoxcallsignContest.Text = "IZ4XYZ"
+        Fixture1112.Ctl(Of ComboBox)(f, "cmbContestBand").Text = "ALL"
+        Assert.Equal("IZ4XYZ", DraveNix.Module1.GetSettings("ContestMyStationCallsign", ""))
+        Assert.StartsWith("CQWPXRTTY--ALL--", DraveNix.Module1.GetSettings("ContestConfig", ""))
+
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ContactEntered_IsSavedWithPoints_DupeMarked_ScoreUpdated()
+        Dim f = OpenContestWindow("CQWWRTTY")
+        Assert.IsType(Of DraveNix.clsCQWWRTTY)(f.CClass)
+        f.CClass.Mode = "RTTY"
+        EnterContact(f, "DL1ABC", "DL", "EU", "14")
+        EnterContact(f, "W1AW", "K", "NA", "5")
+        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(2, Fixture1112.Count("SELECT Points FROM TBLcontest WHERE OPCALL='DL1ABC'"))
+        Assert.Equal(3, Fixture1112.Count("SELECT Points FROM TBLcontest WHERE OPCALL='W1AW'"))
+        ' 5 points x (2 zones + 2 countries)
+        Assert.Equal(20, f.CClass.TotalScore)
+        Assert.Equal("20", DraveNix.Module1.GetSettings("ContestTotalScore", ""))
+        f.TXTFreqID.Text = "14080000" : f.TXTMODE.Text = "RTTY"
+        f.txtOPCALL.Text = "DL1ABC"
+        Assert.True(f.DupeStatus)
+        f.txtOPCALL.Text = "DL1ABD"
+        Assert.False(f.DupeStatus)
+    End Sub
+
+    <Fact>
+    Public Sub StartNewContest_ClearsTheContestLogAndOpensIt()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Dim f As New DraveNix.ContestSetup2
+        f.Show()
+        Fixture1112.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
+        Fixture1112.Answer("No")
+        Fixture1112.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
+        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.True(DraveNix.My.Forms.ContestmodeRTTY.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AdifExportThenImport_RestoresTheContacts()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Insert("W1AW", "20M", "RTTY", 3, "5", "K", "CT")
+        Dim f = OpenContestWindow("CQWWRTTY")
+        Dim file = IO.Path.Combine(dir, "contest.adi")
+        Fixture1112.Answer("Save", file)
+        f.ExportALLQSOsToolStripMenuItem.PerformClick()
+        Dim adif = IO.File.ReadAllText(file)
+        Assert.Contains("<CALL:6>DL1ABC", adif)
+        Assert.Contains("<EOH>", adif)
+        Fixture1112.Answer("Yes")
+        f.DeleteALLRecordToolStripMenuItem.PerformClick()
+        f.ProcessADIFString(adif)
+        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        f.ProcessADIFString(adif)
+        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAll_EmptiesTheContestLog()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Dim f = OpenContestWindow("CQWWRTTY")
+        Fixture1112.Answer("Yes")
+        f.DeleteALLRecordToolStripMenuItem.PerformClick()
+        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+    End Sub
+
+    <Fact>
+    Public Sub Cabrillo_HasHeaderAndOneFixedColumnLinePerQso()
+        DraveNix.Module1.SaveSettings("ContestConfig", "CQWWRTTY--ALL--RTTY--NON-ASSISTED--SINGLE-OP--24-HOURS--CLASSIC--HIGH--FIXED--ONE--#")
+        DraveNix.Module1.SaveSettings("CabrilloName", "CQ-WW-RTTY")
+        DraveNix.Module1.SaveSettings("ContestTotalScore", "20")
+        DraveNix.Module1.MyCall = "IZ4XYZ"
+        Using cmd As New SQLiteCommand("INSERT INTO TBLcontest (OPCALL, RSTSENT, RSTRCVD, N_Sent, MODE, BAND, FreqID, TimeOFF, QsoDate, SentExchange, RcvdExchange) VALUES ('DL1ABC','599','599','001','RTTY','20M','14.080.000','1203','20261128','15 DX','14 DX')", DraveNix.DbModule.connection)
+            DraveNix.DbModule.connection.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim file = IO.Path.Combine(dir, "log.log")
+        Fixture1112.Answer("OK")
+        DraveNix.Cabrillo2.CreateCabrilloFile(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.Equal("START-OF-LOG: 3.0", lines(0))
+        Assert.Contains("CONTEST: CQ-WW-RTTY", lines)
+        Assert.Contains("CLAIMED-SCORE: 20", lines)
+        Assert.Equal("QSO: 14080 RY 20261128   1203 IZ4XYZ        599 15 DX  DL1ABC        599 14 DX    ", lines(lines.Length - 2))
+        Assert.Equal("END-OF-LOG", lines(lines.Length - 1))
+    End Sub
+
+    <Fact>
+    Public Sub CabrilloBand_NamedFrom50MHzUp()
+        DraveNix.Cabrillo2.strFreq = "144300"
+        DraveNix.Cabrillo2.strMode = "CW"
+        Assert.StartsWith("QSO:   144 CW", DraveNix.Cabrillo2.CabrilloString1())
+        DraveNix.Cabrillo2.strFreq = "1296200"
+        Assert.StartsWith("QSO:  1.2G", DraveNix.Cabrillo2.CabrilloString1())
+    End Sub
+
+    <Fact>
+    Public Sub ScoreWindow_ShowsBandsMultipliersAndTotal()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Insert("W1AW", "40M", "RTTY", 3, "5", "K", "CT")
+        DraveNix.Module1.ContestName = "CQWWRTTY"
+        Dim rules As New DraveNix.clsCQWWRTTY
+        rules.CalculatePoints_Multipliers()
+        Dim s = DraveNix.My.Forms.Score
+        s.Show()
+        ' 5 points x (2 zones + 2 countries + 1 state), one row per band plus the totals
+        Assert.Equal("25", s.lblTotalScore.Text.Trim)
+        Assert.True(s.lvScore.Items.Count >= 3)
+    End Sub
+
+    ' ---- rules of each contest, on contacts entered here ----
+
+    <Fact>
+    Public Sub CQWWRTTY_PointsByCountryAndContinent_ExchangeWithStateOrDX()
+        Dim r As New DraveNix.clsCQWWRTTY
+        Assert.Equal(1, r.Points(Contact("I2ABC", "I", "EU", "15")))
+        Assert.Equal(2, r.Points(Contact("DL1ABC", "DL", "EU", "14")))
+        Assert.Equal(3, r.Points(Contact("W1AW", "K", "NA", "5")))
+        Assert.Equal("05 CT", r.RcvdExch(Contact("W1AW", "K", "NA", "5", "CT")))
+        Assert.Equal("14 DX", r.RcvdExch(Contact("DL1ABC", "DL", "EU", "14")))
+        Assert.Equal("14", r.RcvdExch(Contact("DL1ABC", "DL", "EU", "14", mode:="CW")))
+        Assert.Equal("15 DX", r.SentExch(Nothing))
+    End Sub
+
+    <Fact>
+    Public Sub CQWWCW_NoPointsInOwnCountry_NorthAmericaCountsTwo()
+        Dim r As New DraveNix.clsCQWWCW
+        Assert.Equal(0, r.Points(Contact("I2ABC", "I", "EU", "15", mode:="CW")))
+        Assert.Equal(1, r.Points(Contact("DL1ABC", "DL", "EU", "14", mode:="CW")))
+        Assert.Equal(3, r.Points(Contact("W1AW", "K", "NA", "5", mode:="CW")))
+        DraveNix.Module1.MyCountryPrefix = "K" : DraveNix.Module1.MyContinent = "NA"
+        Assert.Equal(2, r.Points(Contact("VE3AB", "VE", "NA", "4", mode:="CW")))
+    End Sub
+
+    <Fact>
+    Public Sub CQWPX_PointsDoubleBelow20m_PrefixCountsOnFirstBandOnly()
+        Dim r As New DraveNix.clsCQWPXRTTY
+        Assert.Equal(6, r.Points(Contact("W1AW", "K", "NA", "5", freq:="7080000")))
+        Assert.Equal(3, r.Points(Contact("W1AW", "K", "NA", "5", freq:="14080000")))
+        Assert.Equal(4, r.Points(Contact("DL1ABC", "DL", "EU", "14", freq:="3580000")))
+        Assert.Equal(1, r.Points(Contact("I2ABC", "I", "EU", "15", freq:="21080000")))
+        Insert("W1AW", "40M", "RTTY", 6, "5", "K", wpx:="W1", qsoDate:="20261128")
+        Insert("W1XX", "20M", "RTTY", 3, "5", "K", wpx:="W1", qsoDate:="20261129")
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL", wpx:="DL1", qsoDate:="20261129")
+        r.CalculatePoints_Multipliers()
+        ' W1 counts on 40M only, DL1 on 20M: 11 points x 2 prefixes
+        Assert.Equal("22--11--2--0--0--3", DraveNix.Module1.ScoreSummary)
+    End Sub
+
+    <Fact>
+    Public Sub JARTS_ChosenByItsContestName_ScoresZonesCountriesStates()
+        Dim f = OpenContestWindow("JARTSWWRTY")
+        Assert.IsType(Of DraveNix.clsJARTSRTTY)(f.CClass)
+        Insert("JA1ABC", "20M", "RTTY", 3, "25", "JA")
+        Insert("W1AW", "20M", "RTTY", 3, "5", "K", "CT")
+        f.CClass.CalculatePoints_Multipliers()
+        ' 6 points x (2 zones + 2 countries + 1 state)
+        Assert.Equal(30, f.CClass.TotalScore)
+    End Sub
+
+    <Fact>
+    Public Sub Dupe_SameCallBandAndMode_OtherBandOrModeIsNew()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Dim r As New DraveNix.clsCQWWRTTY
+        Assert.True(DraveNix.DbModule.IsContestDuplicate(r.DupeString(Contact("DL1ABC", "DL", "EU", "14"))))
+        Assert.False(DraveNix.DbModule.IsContestDuplicate(r.DupeString(Contact("DL1ABC", "DL", "EU", "14", freq:="7080000"))))
+        Assert.False(DraveNix.DbModule.IsContestDuplicate(r.DupeString(Contact("DL1ABC", "DL", "EU", "14", mode:="CW"))))
+        Assert.False(DraveNix.DbModule.IsContestDuplicate(r.DupeString(Contact("O'NEIL", "DL", "EU", "14"))))
+    End Sub
+
+    <Fact>
+    Public Sub DXRules_ScoreStaysZero()
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+        Dim r As New DraveNix.clsDX1
+        r.CalculatePoints_Multipliers()
+        Assert.Equal(0, r.TotalScore)
+        Assert.Equal("14", r.RcvdExch(Contact("DL1ABC", "DL", "EU", "14")))
+    End Sub
+
+End Class
+
+''' <summary>Shared set-up of the issue 11/12 tests: a work folder, the database and ini there, and an answerer for message boxes.</summary>
+Friend Module Fixture1112
+
+    Private WithEvents answerTimer As Timer
+    Private answerText As String = "OK"
+    Private answerFile As String = ""
+
+    ''' <summary>A control the form keeps private (WithEvents fields are properties).</summary>
+    Function Ctl(Of T)(o As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim p = o.GetType.GetProperty(name, flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(o.GetType.GetField(name, flags).GetValue(o), T)
+    End Function
+
+    ''' <summary>Calls a private handler of a form as its event would.</summary>
+    Sub Invoke(o As Object, name As String, ParamArray args() As Object)
+        o.GetType.GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(o, args)
+    End Sub
+
+    Sub SetMember(o As Object, name As String, value As Object)
+        o.GetType.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(o, value)
+    End Sub
+
+    Function NewWorkDir() As String
+
+
+        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "dnx1112-" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>newlog.db from src/Data/contest.sql and Settings.ini, both in dir.</summary>
+    Sub UseDatabase(dir As String)
+        Dim sqlFile = SourceFile("Data", "contest.sql")
+        Dim db = IO.Path.Combine(dir, "newlog.db")
+        DraveNix.DbModule.connection.Close()
+        DraveNix.DbModule.conString = "Data Source=" & db & ";Version=3;"
+        DraveNix.DbModule.connection = New SQLiteConnection(DraveNix.DbModule.conString)
+        DraveNix.DbModule.command.Connection = DraveNix.DbModule.connection
+
+        DraveNix.DbModule.connection.Open()
+        Using cmd As New SQLiteCommand(IO.File.ReadAllText(sqlFile), DraveNix.DbModule.connection)
+            cmd.ExecuteNonQuery()
+        End Using
+        DraveNix.DbModule.connection.Close()
+        DraveNix.Module1.iniFileName = IO.Path.Combine(dir, "Settings.ini")
+    End Sub
+
+    ''' <summary>A file of 007_DraveNix/src, found from where this test file was compiled.</summary>
+    Function SourceFile(ParamArray parts() As String) As String
+        Return IO.Path.Combine({IO.Path.GetDirectoryName(ThisFile()), "..", "src"}.Concat(parts).ToArray)
+    End Function
+
+    Private Function ThisFile(<Runtime.CompilerServices.CallerFilePath> Optional path As String = "") As String
+        Return path
+    End Function
+
+
+    Function Count(sql As String) As Integer
+        Using c As New SQLiteConnection(DraveNix.DbModule.conString)
+            c.Open()
+            Using cmd As New SQLiteCommand(sql, c)
+                Dim v = cmd.ExecuteScalar()
+                Return If(v Is Nothing OrElse IsDBNull(v), 0, CInt(v))
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>From now on, every message box or dialog that opens is answered with the button of this caption.</summary>
+    Sub Answer(caption As String, Optional fileName As String = "")
+        answerText = caption
+        answerFile = fileName
+        If answerTimer Is Nothing Then answerTimer = New Timer With {.Interval = 200}
+        answerTimer.Start()
+    End Sub
+
+    Private Sub answerTimer_Tick(sender As Object, e As EventArgs) Handles answerTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not (f.GetType.Name.Contains("MessageBox") OrElse f.GetType.Name.Contains("Dialog")) Then Continue For
+            If answerFile <> "" Then
+                For Each t In AllControls(f).Where(Function(x) TypeOf x Is ComboBox OrElse TypeOf x Is TextBox)
+                    If t.Enabled AndAlso t.Visible Then t.Text = answerFile
+                Next
+            End If
+            Dim buttons = AllControls(f).OfType(Of Button).ToList
+
+            Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answerText)
+            If b Is Nothing Then b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK")
+            If b IsNot Nothing Then b.PerformClick()
+        Next
+    End Sub
+
+    Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    Sub CloseForms()
+        If answerTimer IsNot Nothing Then answerTimer.Stop()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            Try
+                f.Dispose()
+            Catch
+            End Try
+        Next
+    End Sub
+End Module

@@ -1,0 +1,213 @@
+Imports System.Windows.Forms
+
+' MMVARI terminal, PSK beacon window and its setup, macro editors, WSJT list (issue 12), on the
+' modem stand-ins (stubs/MMVARI, stubs/pskcore).
+<Collection("WinForms")>
+Public Class MmvariPskTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Fixture1112.NewWorkDir()
+
+    Public Sub New()
+        Fixture1112.UseDatabase(dir)
+        DraveNix.Module1.ContestMode = ""
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fixture1112.CloseForms()
+    End Sub
+
+    Private Shared Function OpenTerminal() As DraveNix.MainMMV
+        Dim f = DraveNix.My.Forms.MainMMV
+        f.Show()
+        f.Initialize()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Terminal_ListsModes_SetsModeSpeedAndCarrierOnTheModem()
+        Dim f = OpenTerminal()
+        Assert.Equal(11, f.CBMode.Items.Count)
+        f.CBMode.SelectedItem = "rtty-U"
+        Assert.Equal("rtty-U", f.MMVARI.get_strMode(0))
+        Assert.Equal(170.0, f.MMVARI.dblTxShift)
+        f.CBRX.Text = "1200"
+        Fixture1112.Invoke(f, "CBRX_SelectedIndexChanged", Nothing, EventArgs.Empty)
+        Assert.Equal(1200S, f.MMVARI.wRxCarrier(0))
+    End Sub
+
+    <Fact>
+    Public Sub Receive_ShowsTextAndColoursCalls()
+        DraveNix.Module1.MyCall = "IZ4XYZ"
+        Dim f = OpenTerminal()
+        f.MMVARI.FeedRx("CQ DL1ABC IZ4XYZ " & vbLf)
+        Assert.Contains("CQ DL1ABC IZ4XYZ", f.RXWindow.Text)
+        f.RXWindow.Select(f.RXWindow.Text.IndexOf("DL1ABC"), 6)
+        Assert.Equal(f.CallsignHighlightColor.ToArgb, f.RXWindow.SelectionColor.ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub Transmit_TypedTextGoesOnAirAndBackToReceive()
+        Dim f = OpenTerminal()
+        f.TXWindow.Text = "HELLO"
+        f.BtnTX.PerformClick()
+        Assert.True(f.MMVARI.bTX)
+        f.MMVARI.Pump()
+        Assert.Equal("HELLO", f.MMVARI.SentText)
+        f.BtnTX.PerformClick()
+        f.MMVARI.Pump()
+        Assert.False(f.MMVARI.bTX)
+        Assert.Equal("TX", f.BtnTX.Caption)
+    End Sub
+
+    <Fact>
+    Public Sub Macro_ExpandsTagsKeysAndReturns_AutoCQRearms()
+        DraveNix.Module1.SaveSettings("MMVARIMyCall", "IZ4XYZ")
+        DraveNix.Module1.SaveSettings("MMVARIMacroText1", "<TX>CQ TEST DE <MYCALL> <DATE><RX>")
+        DraveNix.Module1.SaveSettings("MMVARIMacroButtonText1", "CQ")
+        DraveNix.Module1.SaveSettings("AutoCQEnabled", "True")
+        Dim f = OpenTerminal()
+        Assert.Equal("CQ", f.BtnMacro1.Text)
+        Fixture1112.Invoke(f, "btnMacro1_MouseUp", f.BtnMacro1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.True(f.MMVARI.bTX)
+        f.MMVARI.Pump() : f.MMVARI.Pump()
+        Assert.Equal("CQ TEST DE IZ4XYZ " & Date.Now.ToShortDateString, f.MMVARI.SentText)
+        Assert.False(f.MMVARI.bTX)
+        Assert.True(f.AutoCQTimer.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ClickedWord_GoesToTheContestLog()
+        DraveNix.Module1.ContestName = "CQWWRTTY"
+        Dim c = DraveNix.My.Forms.ContestmodeRTTY
+        c.Show() : c.TimerContQSO.Stop() : c.Timer4.Stop()
+        Dim f = OpenTerminal()
+        Fixture1112.SetMember(f, "Txt", "dl1abc")
+        Fixture1112.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal("DL1ABC", c.txtOPCALL.Text)
+        Fixture1112.SetMember(f, "Txt", "14")
+        Fixture1112.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal("14", c.TXTCQZONE.Text)
+    End Sub
+
+    ' ---- PSK beacon window (MMVARITEST) ----
+
+    ''' <summary>The "Band1" profile in a fresh user folder.</summary>
+    Private Function WriteProfile(callsign As String, grid As String, phg As String) As DraveNix.tsetting
+        DraveNix.GlobalStuff.clsGlobal.UserDir = dir & IO.Path.DirectorySeparatorChar
+        Dim s As New DraveNix.tsetting("Band1")
+        s.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
+        s.Callsign = callsign : s.Grid = grid : s.PHG = phg
+        s.Band = 7 : s.TXFreq = 1500 : s.CwID = "IZ4XYZ" : s.Preamble = "TEST"
+        s.MacroText(0) = "<TX>CQ CQ DE <MYCALL> <MYGRID><RX>" : s.MacroId(0) = "CQ"
+        s.Save()
+        Return s
+    End Function
+
+    Private Shared Sub Pump(Optional times As Integer = 20)
+        For i = 1 To times
+            DraveNix.pskcoreLib.Pump()
+            Application.DoEvents()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PskWindow_OpensWithProfile_CatchesCheckedBeaconOnItsChannel()
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        Assert.Contains("Band1", f.Text)
+        Assert.Equal("CQ", f.btnMacro0.Text)
+        Dim payload = "K1ABC>20m:[fn42]PHG2360/"
+        Dim line = payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4")
+        DraveNix.pskcoreLib.FeedRx(3, line & vbCr)
+        Pump()
+        Assert.Equal(line, DraveNix.My.Forms.MultiTred.catch3.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MissingCallOrGrid_AsksForSetup_CancelAborts()
+        WriteProfile("", "", "")
+        Fixture1112.Answer("Cancel")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        Assert.True(f.isAbort)
+    End Sub
+
+    <Fact>
+    Public Sub Beacon_SendsPreambleThenCallBandGridPhgWithCrc()
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        DraveNix.pskcoreLib.SentText = ""
+        Fixture1112.Invoke(f, "SendBeacon")
+        Fixture1112.Invoke(f, "PreambleTimer_Timeout")
+        Pump()
+        Dim payload = "IZ4XYZ>20m:[jn54pm]PHG5130/"
+        Assert.Contains("TEST", DraveNix.pskcoreLib.SentText)
+        Assert.Contains(payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4"), DraveNix.pskcoreLib.SentText)
+        Assert.False(DraveNix.pskcoreLib.IsTransmitting)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub QsoMacro_SendsExpandedTextAndReturnsToReceive()
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        f.btnQSO.PerformClick()
+        DraveNix.pskcoreLib.SentText = ""
+        Fixture1112.Invoke(f, "CompileMacro", 0)
+        Pump()
+        Assert.Equal("CQ CQ DE IZ4XYZ JN54PM", DraveNix.pskcoreLib.SentText.Trim(ChrW(3), " "c))
+        Assert.False(DraveNix.pskcoreLib.IsTransmitting)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BeaconCrc_AcceptsOnlyAnIntactLine()
+        Dim payload = "K1ABC>20m:[fn42]PHG2360/"
+        Dim line = "xx " & payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4")
+        Assert.True(DraveNix.GlobalStuff.clsGlobal.CRCCheck(line))
+        Assert.False(DraveNix.GlobalStuff.clsGlobal.CRCCheck(line.Replace("fn42", "fn43")))
+        Assert.True(DraveNix.GlobalStuff.clsGlobal.CheckPartial(line.Replace("fn42", "fn43")))
+    End Sub
+
+    <Fact>
+    Public Sub Profile_SavedValuesComeBackOnRead()
+        Dim s = WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        Dim r As New DraveNix.tsetting("Band1")
+        r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
+        Assert.Equal("IZ4XYZ", r.Callsign)
+        Assert.Equal("JN54PM", r.Grid)
+        Assert.Equal(7, r.Band)
+        Assert.Equal("<TX>CQ CQ DE <MYCALL> <MYGRID><RX>", r.MacroText(0))
+    End Sub
+
+    <Fact>
+    Public Sub LatLon_DegreesMinutesSecondsGiveTheGrid()
+        Dim f As New DraveNix.frmLatLon
+        f.Show()
+        f.edLatDeg.Text = "44" : f.edLatMin.Text = "30" : f.edLatSec.Text = "0"
+        f.edLonDeg.Text = "11" : f.edLonMin.Text = "18" : f.edLonSec.Text = "0"
+        f.cboLat.SelectedIndex = 0 : f.cboLon.SelectedIndex = 0
+        f.Button1.PerformClick()
+        Assert.Equal("JN54PM", f.grid)
+    End Sub
+
+    <Fact>
+    Public Sub MacroEditor_SavesCaptionAndTextOfTheButton()
+
+        DraveNix.Module1.MMVARIMacroIndex = 3
+        DraveNix.Module1.MMVARIButtonText = "QRZ"
+        DraveNix.Module1.MMVARIMacroText = "QRZ?"
+        Dim m As New DraveNix.MacroMMV
+        m.Show()
+        m.TextBoxMacroText.Text = "QRZ? DE <MYCALL>" & vbCrLf
+        m.Button2.PerformClick()
+        Assert.Equal("QRZ? DE <MYCALL>", DraveNix.Module1.GetSettings("MMVARIMacroText3", ""))
+        Assert.Equal("QRZ", DraveNix.Module1.GetSettings("MMVARIMacroButtonText3", ""))
+    End Sub
+
+End Class
