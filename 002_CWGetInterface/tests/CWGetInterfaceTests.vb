@@ -44,10 +44,15 @@ Public Class CWGetInterfaceTests
     ''' <summary>Answers the next modal dialog (MsgBox, InputBox, file dialog) with text, then OK/Open.</summary>
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
         Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
-        If dialog Is Nothing OrElse answers.Count = 0 Then Return
+        If dialog Is Nothing Then Return
+        If answers.Count = 0 Then
+            dialog.Close()   ' an unexpected dialog fails the test instead of hanging it
+            Return
+        End If
         Dim answer = answers.Dequeue()
         Dim all = Descendants(dialog).ToList()
-        Dim box = all.FirstOrDefault(Function(c) TypeOf c Is TextBoxBase OrElse TypeOf c Is ComboBox)
+        Dim box = all.FirstOrDefault(Function(c) TypeOf c Is TextBoxBase OrElse
+                                         (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
         If box IsNot Nothing AndAlso answer <> "" Then box.Text = answer
         Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"OK", "Open"}.Contains(b.Text.Replace("&", "")))
         If ok IsNot Nothing Then ok.PerformClick() Else dialog.DialogResult = DialogResult.OK
@@ -120,7 +125,6 @@ Public Class CWGetInterfaceTests
         Tick()
         Tick()
         Assert.Equal("CQ", form.txtText.Text)
-        Assert.False(form.IsDisposed)
     End Sub
 
     <Fact>

@@ -1172,7 +1172,7 @@ errX:
                 strSQL = "UPDATE TBLNewLog" & " Set"
                 command.Parameters.Clear()
                 If sCall <> "" And sCall = scallx Then
-                    strSQL += " OPCALL = @OPCall"
+                    strSQL += " OPCALL = @OPCALL"
                     command.Parameters.AddWithValue("@OPCALL", Trim(scallx))
 
                 End If

@@ -31,7 +31,7 @@ Public Class DXCCLookup
                     If Not IsDBNull(readerCountryList.Item("MODE")) Then
                         sMode = readerCountryList.Item("MODE")
                     End If
-                    CountryGrid.Rows.Add(sMode, sMode)
+                    CountryGrid.Rows.Add(sMode) ' one value: the grid has only the Mode column yet (Mono refuses extra values)
                     ' DXCCRows is indexed from 0 in grid row order. DXCCColumns starts at 1
                     ' because grid column 0 is Mode, so DXCCColumns(i) names grid column i.
                     DXCCRows(iModeCount) = sMode

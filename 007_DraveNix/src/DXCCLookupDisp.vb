@@ -37,7 +37,6 @@ Public Class DXCCLookupDisp
         bindingSrc = New BindingSource
         bindingSrc.DataSource = ds.Tables("TBLNewLog")
 
-        LookupDisplay.DataSource = bindingSrc
 
         Dim columnB As New DataGridViewColumn()
         ' Each DataPropertyName must equal a column name in TBLNewLog, or that grid column stays
@@ -54,7 +53,7 @@ Public Class DXCCLookupDisp
         LookupDisplay.Columns("Time On").Width = 80
 
         LookupDisplay.Columns.Add("Callsign", "Callsign")
-        LookupDisplay.Columns("Callsign").DataPropertyName = "OPCall"
+        LookupDisplay.Columns("Callsign").DataPropertyName = "OPCALL"
 
         LookupDisplay.Columns("Callsign").Width = 80
 
@@ -75,6 +74,8 @@ Public Class DXCCLookupDisp
         LookupDisplay.Columns("Frequency").DataPropertyName = "FreqID"
 
         LookupDisplay.Columns("Frequency").Width = 80
+        ' Bound after the columns exist: Mono fills only the columns present when the source is set.
+        LookupDisplay.DataSource = bindingSrc
 
         RestoreWindowPosition()
     End Sub

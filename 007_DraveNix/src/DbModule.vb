@@ -130,8 +130,6 @@ Module DbModule
             ' transaction on the same connection, so the caches see the new rows before the
             ' commit.
             Dim tran As SQLiteTransaction = connection.BeginTransaction
-            ' The shared module-level command is disposed when this block ends.
-            Using command
 
                 Do While Not EOF(FileNumber)  'Keep going until we reach the end of the line.
                     File = LineInput(FileNumber)
@@ -160,7 +158,6 @@ Module DbModule
                     End If
                 Loop
                 InitializeCachedData()
-            End Using
             tran.Commit()
 
             MsgBox("Reload of " & FileName & " complete. ", vbOKOnly)
@@ -586,7 +583,6 @@ Module DbModule
 
                 End While
             End Using
-            command.Dispose()
             rdr = Nothing
 
             ' InStr here ignores case, but Replace does not; the names are uppercase from the
@@ -613,11 +609,9 @@ Module DbModule
                     End If
                 End While
             End Using
-            command.Dispose()
             rdr = Nothing
         Catch ex As Exception
             ' Any error leaves Country partly updated with whatever was assigned before the error.
-            command.Dispose()
             Exit Sub
         End Try
 

@@ -346,6 +346,7 @@ Public Class DigitalContestMode
     Private Sub DigitalContestMode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Timer1.Start()
+        LoadButtonMacros()
         ToolStripStatusLabel2.Text = NewLogSQLite.LblINFOPROGRAM.Text
         RestoreWindowPosition()
         ' se setup's
@@ -596,9 +597,12 @@ Public Class DigitalContestMode
 
     End Sub
     Public Sub LoadButtonMacros()
-
-
+        ' The CW window's macros (ComPortCWw keys), sent through CwType by SendButton.
+        For i As Integer = 1 To 12
+            BtnMacroString(i) = Module1.GetSettings("CWBtnMacroString" & i, "Not Set")
+        Next
     End Sub
+
     ''' <summary>
     ''' The clipboard is cleared before the empty-macro check, so it is cleared even when nothing is
     ''' sent. The macro text gets a trailing "}" and is framed by the transmit-on and transmit-off

@@ -23,9 +23,10 @@ Public Class DigitalExpress
     End Sub
 
     Private Sub BtnStart_Click(sender As Object, e As EventArgs) Handles BtnStart.Click
-
-
+        ' Starts the program at the stored path, as opening the window does.
+        DigitalExpress_Load(sender, e)
     End Sub
+
 
     Private Sub DigitalExpress_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

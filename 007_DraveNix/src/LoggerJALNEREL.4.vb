@@ -66,7 +66,7 @@ Partial Public Class LoggerOSH
             Dim StrLogin As String
             'Call HamQTH as client send Username & Password
 
-            StrLogin = "https://www.hamqth.com/xml.php?u=xxxxx&p=yyyyy"
+            StrLogin = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
             ' The username and password are inserted into the query string without encoding, so
             ' they must not contain characters such as & or #.
             StrLogin = Replace(StrLogin, "xxxxx", HamQTHUsername)
@@ -109,7 +109,7 @@ Partial Public Class LoggerOSH
     End Function
     Sub DoLookup(ByVal Callsgn As String)
         Dim StrLogin As String
-        StrLogin = "https://www.hamqth.com/xml.php?id=yyyyyy&callsign=zzzzz&prg=NewLog-CALNELIO"
+        StrLogin = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?id=yyyyyy&callsign=zzzzz&prg=NewLog-CALNELIO"
         Try
             StrLogin = Replace(StrLogin, "yyyyyy", SessionKey)
             ' The callsign is always sent in upper case.

@@ -204,6 +204,11 @@ Partial Class LoggerOSH
                 QRZSentDate.DataBindings.Add("Text", bindingSrc, "QRZSentDate")
                 QRZRcvdDate.DataBindings.Add("Text", bindingSrc, "QRZRcvdDate")
                 txtSTXString.DataBindings.Add("Text", bindingSrc, "STX_STRING")
+                ClubLogRcvdDate.DataBindings.Add("Text", bindingSrc, "ClubLogRcvdDate")
+                ClubLogSentDate.DataBindings.Add("Text", bindingSrc, "ClubLogSentDate")
+                cmbClubLogSend.DataBindings.Add("Text", bindingSrc, "ClublogSend")
+                cmbClubLogsent.DataBindings.Add("Text", bindingSrc, "ClublogSent")
+                cmbClubLogRcvd.DataBindings.Add("Text", bindingSrc, "ClublogRcvd")
 
                 DataGridView2.Enabled = True
                 DataGridView2.DataSource = bindingSrc

@@ -1224,8 +1224,8 @@ L0:
             ' Removes the end-of-file marker when it stands on its own line.
             file2 = Replace(file2, "||" & "<APP_LoTW_EOF>" & "||", "")
             ' Split with CompareMethod.Binary is case-sensitive, so only a lowercase "<eor>"
-            ' separates records.
-            myarray = Split(file2, "<eor>", CompareMethod.Binary)
+            ' separates records (-1: no limit on their number).
+            myarray = Split(file2, "<eor>", -1, CompareMethod.Binary)
             For RC = 0 To UBound(myarray)
                 MyCall = ""
                 MyBand = ""
@@ -1567,7 +1567,7 @@ L0:
                             ' ", so the statement is valid only when MyCall is non-empty. The row
                             ' is chosen by the ID from the lookup, not by the report's fields.
                             If Not MyCall = "" Then
-                                file3 = file3 & " OPCALL = @OPCall"
+                                file3 = file3 & " OPCALL = @OPCALL"
                                 UpdateCommand.Parameters.AddWithValue("@OPCALL", Trim(MyCall))
                             End If
                             If MyPropmode <> "" Then

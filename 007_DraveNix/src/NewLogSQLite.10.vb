@@ -23,7 +23,7 @@ Partial Public Class NewLogSQLite
         Dim WSXML As String
         ' The placeholders are replaced below: yyyyyy with the session key, zzzzz with the
         ' uppercased callsign.
-        WSXML = "https://www.hamqth.com/xml.php?id=yyyyyy&callsign=zzzzz&prg=NewLog-CALNELIO"
+        WSXML = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?id=yyyyyy&callsign=zzzzz&prg=NewLog-CALNELIO"
 
         Try
             'Load Persons Info

@@ -185,7 +185,6 @@ Partial Public Class NewLogSQLite
                     Country.GMTCorrection = gmterror
                 End While
             End Using
-            command.Dispose()
             CSRead = Nothing
             If InStr(1, Country.Name, "island", vbTextCompare) Then
                 ' InStr ignores case here, but Replace uses binary compare, so only upper-case
@@ -213,11 +212,9 @@ Partial Public Class NewLogSQLite
                 End While
             End Using
             CountryInfo.Text = Country.CountryDescription()
-            command.Dispose()
             CSRead = Nothing
             Exit Sub
         Catch ex3 As Exception
-            command.Dispose()
         End Try
     End Sub
 

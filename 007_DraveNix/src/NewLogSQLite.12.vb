@@ -717,7 +717,7 @@ DoneParsingXML:
                 ' delete's three are added.
                 command.Parameters.Clear()
                 command.CommandText = sql
-                command.Parameters.AddWithValue("@OPCall", callsign)
+                command.Parameters.AddWithValue("@OpCall", callsign)
                 command.Parameters.AddWithValue("@TimeON", qsoTime)
                 command.Parameters.AddWithValue("@QSO_DATE", dateRec)
                 Dim i = command.ExecuteNonQuery()
@@ -762,7 +762,7 @@ DoneParsingXML:
 
                 command.Parameters.Clear()
                 command.CommandText = sql
-                command.Parameters.AddWithValue("@OPCall", callsign)
+                command.Parameters.AddWithValue("@OpCall", callsign)
                 command.Parameters.AddWithValue("@TimeON", qsoTime)
                 command.Parameters.AddWithValue("@QSO_DATE", dateRec)
                 ' If no row matches the old key, nothing is removed and the new record is still

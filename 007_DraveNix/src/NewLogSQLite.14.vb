@@ -14,7 +14,7 @@ Partial Public Class NewLogSQLite
         Dim urlct As String = ""
         Dim UpdateVER As String = ""
         CheckforUpdate.Enabled = False
-        urlct = "https://www.updates.example/Download/" & "NewLogOSHVer.txt"
+        urlct = ServiceBaseURL("Update", "https://www.updates.example") & "/Download/" & "NewLogOSHVer.txt"
         Astr = Application.ProductVersion.ToString()
         CurrentVersion = Astr
         SaveSettings("CurrentVersion", CurrentVersion)

@@ -190,7 +190,7 @@ Partial Public Class NewLogSQLite
                 indseq = indseq + 1
             Loop
 
-            Misccommand.Dispose()
+            rdr.Close()
         Catch ex As Exception
             ' On failure BandModes keeps whatever rows were filled before the error.
             DebugLog("FrequencySetup-LoadBandLimits Error", ex.Message & vbCrLf & ex.StackTrace)

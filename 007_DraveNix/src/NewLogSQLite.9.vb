@@ -331,7 +331,7 @@ Partial Public Class NewLogSQLite
     Private Sub mnuDownloadwlfile_Click(sender As Object, e As EventArgs) Handles mnuDownloadwlfile.Click
         Try
             Dim webClient As New System.Net.WebClient
-            Dim Builder As New UriBuilder("http://www.country-files.com/cty/wl_cty.dat")
+            Dim Builder As New UriBuilder(ServiceBaseURL("CountryFile", "http://www.country-files.com") & "/cty/wl_cty.dat")
 
             'convert the UriBuilder to an Uri to use in downloading the file 
             Dim uri As Uri = Builder.Uri
@@ -357,7 +357,7 @@ Partial Public Class NewLogSQLite
 
     Public Sub HamQTHLogin()
         Try
-            Dim myXmlLink As String = "https://www.hamqth.com/xml.php?u=xxxxx&p=yyyyy"
+            Dim myXmlLink As String = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
             myXmlLink = Replace(myXmlLink, "xxxxx", HamQTHUsername)
             myXmlLink = Replace(myXmlLink, "yyyyy", HamQTHPassword)
             ' Clears rows left from the previous reply, so the table checks below see only this

@@ -19,7 +19,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall21.AutoSize = True
         Me.LblMyCall21.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall21.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall21.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall21.Name = "LblMyCall21"
         Me.LblMyCall21.Size = New System.Drawing.Size(39, 9)
@@ -88,7 +88,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST21.AccessibleDescription = "0"
         Me.LabelRST21.AutoSize = True
         Me.LabelRST21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST21.ForeColor = System.Drawing.Color.Black
         Me.LabelRST21.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST21.Name = "LabelRST21"
         Me.LabelRST21.Size = New System.Drawing.Size(11, 13)
@@ -99,7 +99,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode21.AutoSize = True
         Me.LabelMode21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode21.ForeColor = System.Drawing.Color.Black
         Me.LabelMode21.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode21.Name = "LabelMode21"
         Me.LabelMode21.Size = New System.Drawing.Size(11, 13)
@@ -110,7 +110,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ21.AutoSize = True
         Me.LabelFREQ21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ21.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ21.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ21.Name = "LabelFREQ21"
         Me.LabelFREQ21.Size = New System.Drawing.Size(11, 13)
@@ -121,7 +121,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC21.AutoSize = True
         Me.LblUTC21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC21.ForeColor = System.Drawing.Color.Black
         Me.LblUTC21.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC21.Name = "LblUTC21"
         Me.LblUTC21.Size = New System.Drawing.Size(11, 13)
@@ -132,7 +132,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label358.AutoSize = True
         Me.Label358.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label358.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label358.ForeColor = System.Drawing.Color.Black
         Me.Label358.Location = New System.Drawing.Point(3, 20)
         Me.Label358.Name = "Label358"
         Me.Label358.Size = New System.Drawing.Size(63, 13)
@@ -143,7 +143,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso21.AutoSize = True
         Me.LblDayQso21.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso21.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso21.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso21.Name = "LblDayQso21"
         Me.LblDayQso21.Size = New System.Drawing.Size(12, 16)
@@ -154,7 +154,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall21.AutoSize = True
         Me.LabelDXCall21.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall21.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall21.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall21.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall21.Name = "LabelDXCall21"
         Me.LabelDXCall21.Size = New System.Drawing.Size(69, 16)
@@ -235,7 +235,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall22.AutoSize = True
         Me.LblMyCall22.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall22.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall22.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall22.Name = "LblMyCall22"
         Me.LblMyCall22.Size = New System.Drawing.Size(39, 9)
@@ -304,7 +304,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST22.AccessibleDescription = "0"
         Me.LabelRST22.AutoSize = True
         Me.LabelRST22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST22.ForeColor = System.Drawing.Color.Black
         Me.LabelRST22.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST22.Name = "LabelRST22"
         Me.LabelRST22.Size = New System.Drawing.Size(11, 13)
@@ -315,7 +315,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode22.AutoSize = True
         Me.LabelMode22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode22.ForeColor = System.Drawing.Color.Black
         Me.LabelMode22.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode22.Name = "LabelMode22"
         Me.LabelMode22.Size = New System.Drawing.Size(11, 13)
@@ -326,7 +326,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ22.AutoSize = True
         Me.LabelFREQ22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ22.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ22.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ22.Name = "LabelFREQ22"
         Me.LabelFREQ22.Size = New System.Drawing.Size(11, 13)
@@ -337,7 +337,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC22.AutoSize = True
         Me.LblUTC22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC22.ForeColor = System.Drawing.Color.Black
         Me.LblUTC22.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC22.Name = "LblUTC22"
         Me.LblUTC22.Size = New System.Drawing.Size(11, 13)
@@ -348,7 +348,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label374.AutoSize = True
         Me.Label374.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label374.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label374.ForeColor = System.Drawing.Color.Black
         Me.Label374.Location = New System.Drawing.Point(3, 20)
         Me.Label374.Name = "Label374"
         Me.Label374.Size = New System.Drawing.Size(63, 13)
@@ -359,7 +359,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso22.AutoSize = True
         Me.LblDayQso22.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso22.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso22.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso22.Name = "LblDayQso22"
         Me.LblDayQso22.Size = New System.Drawing.Size(12, 16)
@@ -370,7 +370,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall22.AutoSize = True
         Me.LabelDXCall22.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall22.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall22.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall22.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall22.Name = "LabelDXCall22"
         Me.LabelDXCall22.Size = New System.Drawing.Size(69, 16)
@@ -451,7 +451,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall20.AutoSize = True
         Me.LblMyCall20.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall20.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall20.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall20.Name = "LblMyCall20"
         Me.LblMyCall20.Size = New System.Drawing.Size(39, 9)
@@ -520,7 +520,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST20.AccessibleDescription = "0"
         Me.LabelRST20.AutoSize = True
         Me.LabelRST20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST20.ForeColor = System.Drawing.Color.Black
         Me.LabelRST20.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST20.Name = "LabelRST20"
         Me.LabelRST20.Size = New System.Drawing.Size(11, 13)
@@ -531,7 +531,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode20.AutoSize = True
         Me.LabelMode20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode20.ForeColor = System.Drawing.Color.Black
         Me.LabelMode20.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode20.Name = "LabelMode20"
         Me.LabelMode20.Size = New System.Drawing.Size(11, 13)
@@ -542,7 +542,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ20.AutoSize = True
         Me.LabelFREQ20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ20.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ20.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ20.Name = "LabelFREQ20"
         Me.LabelFREQ20.Size = New System.Drawing.Size(11, 13)
@@ -553,7 +553,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC20.AutoSize = True
         Me.LblUTC20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC20.ForeColor = System.Drawing.Color.Black
         Me.LblUTC20.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC20.Name = "LblUTC20"
         Me.LblUTC20.Size = New System.Drawing.Size(11, 13)
@@ -564,7 +564,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label294.AutoSize = True
         Me.Label294.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label294.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label294.ForeColor = System.Drawing.Color.Black
         Me.Label294.Location = New System.Drawing.Point(3, 20)
         Me.Label294.Name = "Label294"
         Me.Label294.Size = New System.Drawing.Size(63, 13)
@@ -575,7 +575,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso20.AutoSize = True
         Me.LblDayQso20.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso20.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso20.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso20.Name = "LblDayQso20"
         Me.LblDayQso20.Size = New System.Drawing.Size(12, 16)
@@ -586,7 +586,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall20.AutoSize = True
         Me.LabelDXCall20.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall20.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall20.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall20.Name = "LabelDXCall20"
         Me.LabelDXCall20.Size = New System.Drawing.Size(69, 16)
@@ -667,7 +667,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall18.AutoSize = True
         Me.LblMyCall18.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall18.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall18.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall18.Name = "LblMyCall18"
         Me.LblMyCall18.Size = New System.Drawing.Size(39, 9)
@@ -736,7 +736,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST18.AccessibleDescription = "0"
         Me.LabelRST18.AutoSize = True
         Me.LabelRST18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST18.ForeColor = System.Drawing.Color.Black
         Me.LabelRST18.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST18.Name = "LabelRST18"
         Me.LabelRST18.Size = New System.Drawing.Size(11, 13)
@@ -747,7 +747,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode18.AutoSize = True
         Me.LabelMode18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode18.ForeColor = System.Drawing.Color.Black
         Me.LabelMode18.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode18.Name = "LabelMode18"
         Me.LabelMode18.Size = New System.Drawing.Size(11, 13)
@@ -758,7 +758,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ18.AutoSize = True
         Me.LabelFREQ18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ18.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ18.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ18.Name = "LabelFREQ18"
         Me.LabelFREQ18.Size = New System.Drawing.Size(11, 13)
@@ -769,7 +769,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC18.AutoSize = True
         Me.LblUTC18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC18.ForeColor = System.Drawing.Color.Black
         Me.LblUTC18.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC18.Name = "LblUTC18"
         Me.LblUTC18.Size = New System.Drawing.Size(11, 13)
@@ -780,7 +780,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label310.AutoSize = True
         Me.Label310.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label310.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label310.ForeColor = System.Drawing.Color.Black
         Me.Label310.Location = New System.Drawing.Point(3, 20)
         Me.Label310.Name = "Label310"
         Me.Label310.Size = New System.Drawing.Size(63, 13)
@@ -791,7 +791,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso18.AutoSize = True
         Me.LblDayQso18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso18.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso18.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso18.Name = "LblDayQso18"
         Me.LblDayQso18.Size = New System.Drawing.Size(12, 16)
@@ -802,7 +802,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall18.AutoSize = True
         Me.LabelDXCall18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall18.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall18.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall18.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall18.Name = "LabelDXCall18"
         Me.LabelDXCall18.Size = New System.Drawing.Size(69, 16)
@@ -883,7 +883,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall19.AutoSize = True
         Me.LblMyCall19.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall19.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall19.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall19.Name = "LblMyCall19"
         Me.LblMyCall19.Size = New System.Drawing.Size(39, 9)
@@ -952,7 +952,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST19.AccessibleDescription = "0"
         Me.LabelRST19.AutoSize = True
         Me.LabelRST19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST19.ForeColor = System.Drawing.Color.Black
         Me.LabelRST19.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST19.Name = "LabelRST19"
         Me.LabelRST19.Size = New System.Drawing.Size(11, 13)
@@ -963,7 +963,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode19.AutoSize = True
         Me.LabelMode19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode19.ForeColor = System.Drawing.Color.Black
         Me.LabelMode19.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode19.Name = "LabelMode19"
         Me.LabelMode19.Size = New System.Drawing.Size(11, 13)
@@ -974,7 +974,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ19.AutoSize = True
         Me.LabelFREQ19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ19.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ19.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ19.Name = "LabelFREQ19"
         Me.LabelFREQ19.Size = New System.Drawing.Size(11, 13)
@@ -985,7 +985,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC19.AutoSize = True
         Me.LblUTC19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC19.ForeColor = System.Drawing.Color.Black
         Me.LblUTC19.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC19.Name = "LblUTC19"
         Me.LblUTC19.Size = New System.Drawing.Size(11, 13)
@@ -996,7 +996,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label326.AutoSize = True
         Me.Label326.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label326.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label326.ForeColor = System.Drawing.Color.Black
         Me.Label326.Location = New System.Drawing.Point(3, 20)
         Me.Label326.Name = "Label326"
         Me.Label326.Size = New System.Drawing.Size(63, 13)
@@ -1007,7 +1007,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso19.AutoSize = True
         Me.LblDayQso19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso19.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso19.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso19.Name = "LblDayQso19"
         Me.LblDayQso19.Size = New System.Drawing.Size(12, 16)
@@ -1018,7 +1018,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall19.AutoSize = True
         Me.LabelDXCall19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall19.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall19.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall19.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall19.Name = "LabelDXCall19"
         Me.LabelDXCall19.Size = New System.Drawing.Size(69, 16)
@@ -1099,7 +1099,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall17.AutoSize = True
         Me.LblMyCall17.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall17.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall17.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall17.Name = "LblMyCall17"
         Me.LblMyCall17.Size = New System.Drawing.Size(39, 9)
@@ -1168,7 +1168,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST17.AccessibleDescription = "0"
         Me.LabelRST17.AutoSize = True
         Me.LabelRST17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST17.ForeColor = System.Drawing.Color.Black
         Me.LabelRST17.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST17.Name = "LabelRST17"
         Me.LabelRST17.Size = New System.Drawing.Size(11, 13)
@@ -1179,7 +1179,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode17.AutoSize = True
         Me.LabelMode17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode17.ForeColor = System.Drawing.Color.Black
         Me.LabelMode17.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode17.Name = "LabelMode17"
         Me.LabelMode17.Size = New System.Drawing.Size(11, 13)
@@ -1190,7 +1190,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ17.AutoSize = True
         Me.LabelFREQ17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ17.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ17.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ17.Name = "LabelFREQ17"
         Me.LabelFREQ17.Size = New System.Drawing.Size(11, 13)
@@ -1201,7 +1201,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC17.AutoSize = True
         Me.LblUTC17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC17.ForeColor = System.Drawing.Color.Black
         Me.LblUTC17.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC17.Name = "LblUTC17"
         Me.LblUTC17.Size = New System.Drawing.Size(11, 13)
@@ -1212,7 +1212,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label150.AutoSize = True
         Me.Label150.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label150.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label150.ForeColor = System.Drawing.Color.Black
         Me.Label150.Location = New System.Drawing.Point(3, 20)
         Me.Label150.Name = "Label150"
         Me.Label150.Size = New System.Drawing.Size(63, 13)
@@ -1223,7 +1223,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso17.AutoSize = True
         Me.LblDayQso17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso17.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso17.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso17.Name = "LblDayQso17"
         Me.LblDayQso17.Size = New System.Drawing.Size(12, 16)
@@ -1234,7 +1234,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall17.AutoSize = True
         Me.LabelDXCall17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall17.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall17.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall17.Name = "LabelDXCall17"
         Me.LabelDXCall17.Size = New System.Drawing.Size(69, 16)
@@ -1315,7 +1315,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall15.AutoSize = True
         Me.LblMyCall15.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall15.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall15.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall15.Name = "LblMyCall15"
         Me.LblMyCall15.Size = New System.Drawing.Size(39, 9)
@@ -1384,7 +1384,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST15.AccessibleDescription = "0"
         Me.LabelRST15.AutoSize = True
         Me.LabelRST15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST15.ForeColor = System.Drawing.Color.Black
     End Sub
 
 End Class

@@ -16,7 +16,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode15.AutoSize = True
         Me.LabelMode15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode15.ForeColor = System.Drawing.Color.Black
         Me.LabelMode15.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode15.Name = "LabelMode15"
         Me.LabelMode15.Size = New System.Drawing.Size(11, 13)
@@ -27,7 +27,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ15.AutoSize = True
         Me.LabelFREQ15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ15.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ15.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ15.Name = "LabelFREQ15"
         Me.LabelFREQ15.Size = New System.Drawing.Size(11, 13)
@@ -38,7 +38,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC15.AutoSize = True
         Me.LblUTC15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC15.ForeColor = System.Drawing.Color.Black
         Me.LblUTC15.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC15.Name = "LblUTC15"
         Me.LblUTC15.Size = New System.Drawing.Size(11, 13)
@@ -49,7 +49,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label166.AutoSize = True
         Me.Label166.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label166.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label166.ForeColor = System.Drawing.Color.Black
         Me.Label166.Location = New System.Drawing.Point(3, 20)
         Me.Label166.Name = "Label166"
         Me.Label166.Size = New System.Drawing.Size(63, 13)
@@ -60,7 +60,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso15.AutoSize = True
         Me.LblDayQso15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso15.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso15.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso15.Name = "LblDayQso15"
         Me.LblDayQso15.Size = New System.Drawing.Size(12, 16)
@@ -71,7 +71,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall15.AutoSize = True
         Me.LabelDXCall15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall15.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall15.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall15.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall15.Name = "LabelDXCall15"
         Me.LabelDXCall15.Size = New System.Drawing.Size(69, 16)
@@ -152,7 +152,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall16.AutoSize = True
         Me.LblMyCall16.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall16.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall16.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall16.Name = "LblMyCall16"
         Me.LblMyCall16.Size = New System.Drawing.Size(39, 9)
@@ -221,7 +221,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST16.AccessibleDescription = "0"
         Me.LabelRST16.AutoSize = True
         Me.LabelRST16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST16.ForeColor = System.Drawing.Color.Black
         Me.LabelRST16.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST16.Name = "LabelRST16"
         Me.LabelRST16.Size = New System.Drawing.Size(11, 13)
@@ -232,7 +232,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode16.AutoSize = True
         Me.LabelMode16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode16.ForeColor = System.Drawing.Color.Black
         Me.LabelMode16.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode16.Name = "LabelMode16"
         Me.LabelMode16.Size = New System.Drawing.Size(11, 13)
@@ -243,7 +243,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ16.AutoSize = True
         Me.LabelFREQ16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ16.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ16.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ16.Name = "LabelFREQ16"
         Me.LabelFREQ16.Size = New System.Drawing.Size(11, 13)
@@ -254,7 +254,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC16.AutoSize = True
         Me.LblUTC16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC16.ForeColor = System.Drawing.Color.Black
         Me.LblUTC16.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC16.Name = "LblUTC16"
         Me.LblUTC16.Size = New System.Drawing.Size(11, 13)
@@ -265,7 +265,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label182.AutoSize = True
         Me.Label182.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label182.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label182.ForeColor = System.Drawing.Color.Black
         Me.Label182.Location = New System.Drawing.Point(3, 20)
         Me.Label182.Name = "Label182"
         Me.Label182.Size = New System.Drawing.Size(63, 13)
@@ -276,7 +276,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso16.AutoSize = True
         Me.LblDayQso16.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso16.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso16.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso16.Name = "LblDayQso16"
         Me.LblDayQso16.Size = New System.Drawing.Size(12, 16)
@@ -287,7 +287,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall16.AutoSize = True
         Me.LabelDXCall16.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall16.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall16.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall16.Name = "LabelDXCall16"
         Me.LabelDXCall16.Size = New System.Drawing.Size(69, 16)
@@ -368,7 +368,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall14.AutoSize = True
         Me.LblMyCall14.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall14.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall14.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall14.Name = "LblMyCall14"
         Me.LblMyCall14.Size = New System.Drawing.Size(39, 9)
@@ -437,7 +437,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST14.AccessibleDescription = "0"
         Me.LabelRST14.AutoSize = True
         Me.LabelRST14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST14.ForeColor = System.Drawing.Color.Black
         Me.LabelRST14.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST14.Name = "LabelRST14"
         Me.LabelRST14.Size = New System.Drawing.Size(11, 13)
@@ -448,7 +448,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode14.AutoSize = True
         Me.LabelMode14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode14.ForeColor = System.Drawing.Color.Black
         Me.LabelMode14.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode14.Name = "LabelMode14"
         Me.LabelMode14.Size = New System.Drawing.Size(11, 13)
@@ -459,7 +459,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ14.AutoSize = True
         Me.LabelFREQ14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ14.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ14.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ14.Name = "LabelFREQ14"
         Me.LabelFREQ14.Size = New System.Drawing.Size(11, 13)
@@ -470,7 +470,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC14.AutoSize = True
         Me.LblUTC14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC14.ForeColor = System.Drawing.Color.Black
         Me.LblUTC14.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC14.Name = "LblUTC14"
         Me.LblUTC14.Size = New System.Drawing.Size(11, 13)
@@ -481,7 +481,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label198.AutoSize = True
         Me.Label198.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label198.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label198.ForeColor = System.Drawing.Color.Black
         Me.Label198.Location = New System.Drawing.Point(3, 20)
         Me.Label198.Name = "Label198"
         Me.Label198.Size = New System.Drawing.Size(63, 13)
@@ -492,7 +492,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso14.AutoSize = True
         Me.LblDayQso14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso14.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso14.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso14.Name = "LblDayQso14"
         Me.LblDayQso14.Size = New System.Drawing.Size(12, 16)
@@ -503,7 +503,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall14.AutoSize = True
         Me.LabelDXCall14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall14.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall14.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall14.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall14.Name = "LabelDXCall14"
         Me.LabelDXCall14.Size = New System.Drawing.Size(69, 16)
@@ -584,7 +584,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall12.AutoSize = True
         Me.LblMyCall12.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall12.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall12.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall12.Name = "LblMyCall12"
         Me.LblMyCall12.Size = New System.Drawing.Size(39, 9)
@@ -653,7 +653,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST12.AccessibleDescription = "0"
         Me.LabelRST12.AutoSize = True
         Me.LabelRST12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST12.ForeColor = System.Drawing.Color.Black
         Me.LabelRST12.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST12.Name = "LabelRST12"
         Me.LabelRST12.Size = New System.Drawing.Size(11, 13)
@@ -664,7 +664,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode12.AutoSize = True
         Me.LabelMode12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode12.ForeColor = System.Drawing.Color.Black
         Me.LabelMode12.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode12.Name = "LabelMode12"
         Me.LabelMode12.Size = New System.Drawing.Size(11, 13)
@@ -675,7 +675,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ12.AutoSize = True
         Me.LabelFREQ12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ12.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ12.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ12.Name = "LabelFREQ12"
         Me.LabelFREQ12.Size = New System.Drawing.Size(11, 13)
@@ -686,7 +686,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC12.AutoSize = True
         Me.LblUTC12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC12.ForeColor = System.Drawing.Color.Black
         Me.LblUTC12.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC12.Name = "LblUTC12"
         Me.LblUTC12.Size = New System.Drawing.Size(11, 13)
@@ -697,7 +697,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label214.AutoSize = True
         Me.Label214.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label214.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label214.ForeColor = System.Drawing.Color.Black
         Me.Label214.Location = New System.Drawing.Point(3, 20)
         Me.Label214.Name = "Label214"
         Me.Label214.Size = New System.Drawing.Size(63, 13)
@@ -708,7 +708,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso12.AutoSize = True
         Me.LblDayQso12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso12.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso12.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso12.Name = "LblDayQso12"
         Me.LblDayQso12.Size = New System.Drawing.Size(12, 16)
@@ -719,7 +719,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall12.AutoSize = True
         Me.LabelDXCall12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall12.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall12.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall12.Name = "LabelDXCall12"
         Me.LabelDXCall12.Size = New System.Drawing.Size(69, 16)
@@ -800,7 +800,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall13.AutoSize = True
         Me.LblMyCall13.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall13.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall13.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall13.Name = "LblMyCall13"
         Me.LblMyCall13.Size = New System.Drawing.Size(39, 9)
@@ -869,7 +869,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST13.AccessibleDescription = "0"
         Me.LabelRST13.AutoSize = True
         Me.LabelRST13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST13.ForeColor = System.Drawing.Color.Black
         Me.LabelRST13.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST13.Name = "LabelRST13"
         Me.LabelRST13.Size = New System.Drawing.Size(11, 13)
@@ -880,7 +880,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode13.AutoSize = True
         Me.LabelMode13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode13.ForeColor = System.Drawing.Color.Black
         Me.LabelMode13.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode13.Name = "LabelMode13"
         Me.LabelMode13.Size = New System.Drawing.Size(11, 13)
@@ -891,7 +891,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ13.AutoSize = True
         Me.LabelFREQ13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ13.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ13.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ13.Name = "LabelFREQ13"
         Me.LabelFREQ13.Size = New System.Drawing.Size(11, 13)
@@ -902,7 +902,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC13.AutoSize = True
         Me.LblUTC13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC13.ForeColor = System.Drawing.Color.Black
         Me.LblUTC13.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC13.Name = "LblUTC13"
         Me.LblUTC13.Size = New System.Drawing.Size(11, 13)
@@ -913,7 +913,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label230.AutoSize = True
         Me.Label230.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label230.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label230.ForeColor = System.Drawing.Color.Black
         Me.Label230.Location = New System.Drawing.Point(3, 20)
         Me.Label230.Name = "Label230"
         Me.Label230.Size = New System.Drawing.Size(63, 13)
@@ -924,7 +924,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso13.AutoSize = True
         Me.LblDayQso13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso13.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso13.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso13.Name = "LblDayQso13"
         Me.LblDayQso13.Size = New System.Drawing.Size(12, 16)
@@ -935,7 +935,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall13.AutoSize = True
         Me.LabelDXCall13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall13.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall13.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall13.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall13.Name = "LabelDXCall13"
         Me.LabelDXCall13.Size = New System.Drawing.Size(69, 16)
@@ -1016,7 +1016,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall11.AutoSize = True
         Me.LblMyCall11.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall11.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall11.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall11.Name = "LblMyCall11"
         Me.LblMyCall11.Size = New System.Drawing.Size(39, 9)
@@ -1085,7 +1085,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST11.AccessibleDescription = "0"
         Me.LabelRST11.AutoSize = True
         Me.LabelRST11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST11.ForeColor = System.Drawing.Color.Black
         Me.LabelRST11.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST11.Name = "LabelRST11"
         Me.LabelRST11.Size = New System.Drawing.Size(11, 13)
@@ -1096,7 +1096,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode11.AutoSize = True
         Me.LabelMode11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode11.ForeColor = System.Drawing.Color.Black
         Me.LabelMode11.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode11.Name = "LabelMode11"
         Me.LabelMode11.Size = New System.Drawing.Size(11, 13)
@@ -1107,7 +1107,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ11.AutoSize = True
         Me.LabelFREQ11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ11.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ11.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ11.Name = "LabelFREQ11"
         Me.LabelFREQ11.Size = New System.Drawing.Size(11, 13)
@@ -1118,7 +1118,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC11.AutoSize = True
         Me.LblUTC11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC11.ForeColor = System.Drawing.Color.Black
         Me.LblUTC11.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC11.Name = "LblUTC11"
         Me.LblUTC11.Size = New System.Drawing.Size(11, 13)
@@ -1129,7 +1129,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label246.AutoSize = True
         Me.Label246.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label246.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label246.ForeColor = System.Drawing.Color.Black
         Me.Label246.Location = New System.Drawing.Point(3, 20)
         Me.Label246.Name = "Label246"
         Me.Label246.Size = New System.Drawing.Size(63, 13)
@@ -1140,7 +1140,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso11.AutoSize = True
         Me.LblDayQso11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso11.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso11.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso11.Name = "LblDayQso11"
         Me.LblDayQso11.Size = New System.Drawing.Size(12, 16)
@@ -1151,7 +1151,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall11.AutoSize = True
         Me.LabelDXCall11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall11.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall11.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall11.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall11.Name = "LabelDXCall11"
         Me.LabelDXCall11.Size = New System.Drawing.Size(69, 16)
@@ -1232,7 +1232,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall9.AutoSize = True
         Me.LblMyCall9.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall9.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall9.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall9.Name = "LblMyCall9"
         Me.LblMyCall9.Size = New System.Drawing.Size(39, 9)
@@ -1301,7 +1301,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST9.AccessibleDescription = "0"
         Me.LabelRST9.AutoSize = True
         Me.LabelRST9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST9.ForeColor = System.Drawing.Color.Black
         Me.LabelRST9.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST9.Name = "LabelRST9"
         Me.LabelRST9.Size = New System.Drawing.Size(11, 13)
@@ -1312,7 +1312,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode9.AutoSize = True
         Me.LabelMode9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode9.ForeColor = System.Drawing.Color.Black
         Me.LabelMode9.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode9.Name = "LabelMode9"
         Me.LabelMode9.Size = New System.Drawing.Size(11, 13)
@@ -1323,7 +1323,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ9.AutoSize = True
         Me.LabelFREQ9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ9.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ9.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ9.Name = "LabelFREQ9"
         Me.LabelFREQ9.Size = New System.Drawing.Size(11, 13)
@@ -1334,7 +1334,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC9.AutoSize = True
         Me.LblUTC9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC9.ForeColor = System.Drawing.Color.Black
         Me.LblUTC9.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC9.Name = "LblUTC9"
         Me.LblUTC9.Size = New System.Drawing.Size(11, 13)
@@ -1345,7 +1345,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label262.AutoSize = True
         Me.Label262.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label262.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label262.ForeColor = System.Drawing.Color.Black
         Me.Label262.Location = New System.Drawing.Point(3, 20)
         Me.Label262.Name = "Label262"
         Me.Label262.Size = New System.Drawing.Size(63, 13)
@@ -1356,7 +1356,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso9.AutoSize = True
         Me.LblDayQso9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso9.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso9.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso9.Name = "LblDayQso9"
         Me.LblDayQso9.Size = New System.Drawing.Size(12, 16)
@@ -1367,7 +1367,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall9.AutoSize = True
         Me.LabelDXCall9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall9.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall9.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall9.Name = "LabelDXCall9"
         Me.LabelDXCall9.Size = New System.Drawing.Size(69, 16)

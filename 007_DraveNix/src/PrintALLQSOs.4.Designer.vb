@@ -81,7 +81,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall10.AutoSize = True
         Me.LblMyCall10.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall10.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall10.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall10.Name = "LblMyCall10"
         Me.LblMyCall10.Size = New System.Drawing.Size(39, 9)
@@ -150,7 +150,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST10.AccessibleDescription = "0"
         Me.LabelRST10.AutoSize = True
         Me.LabelRST10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST10.ForeColor = System.Drawing.Color.Black
         Me.LabelRST10.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST10.Name = "LabelRST10"
         Me.LabelRST10.Size = New System.Drawing.Size(11, 13)
@@ -161,7 +161,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode10.AutoSize = True
         Me.LabelMode10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode10.ForeColor = System.Drawing.Color.Black
         Me.LabelMode10.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode10.Name = "LabelMode10"
         Me.LabelMode10.Size = New System.Drawing.Size(11, 13)
@@ -172,7 +172,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ10.AutoSize = True
         Me.LabelFREQ10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ10.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ10.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ10.Name = "LabelFREQ10"
         Me.LabelFREQ10.Size = New System.Drawing.Size(11, 13)
@@ -183,7 +183,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC10.AutoSize = True
         Me.LblUTC10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC10.ForeColor = System.Drawing.Color.Black
         Me.LblUTC10.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC10.Name = "LblUTC10"
         Me.LblUTC10.Size = New System.Drawing.Size(11, 13)
@@ -194,7 +194,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label278.AutoSize = True
         Me.Label278.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label278.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label278.ForeColor = System.Drawing.Color.Black
         Me.Label278.Location = New System.Drawing.Point(3, 20)
         Me.Label278.Name = "Label278"
         Me.Label278.Size = New System.Drawing.Size(63, 13)
@@ -205,7 +205,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso10.AutoSize = True
         Me.LblDayQso10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso10.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso10.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso10.Name = "LblDayQso10"
         Me.LblDayQso10.Size = New System.Drawing.Size(12, 16)
@@ -216,7 +216,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall10.AutoSize = True
         Me.LabelDXCall10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall10.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall10.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall10.Name = "LabelDXCall10"
         Me.LabelDXCall10.Size = New System.Drawing.Size(69, 16)
@@ -297,7 +297,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall8.AutoSize = True
         Me.LblMyCall8.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall8.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall8.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall8.Name = "LblMyCall8"
         Me.LblMyCall8.Size = New System.Drawing.Size(39, 9)
@@ -366,7 +366,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST8.AccessibleDescription = "0"
         Me.LabelRST8.AutoSize = True
         Me.LabelRST8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST8.ForeColor = System.Drawing.Color.Black
         Me.LabelRST8.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST8.Name = "LabelRST8"
         Me.LabelRST8.Size = New System.Drawing.Size(11, 13)
@@ -377,7 +377,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode8.AutoSize = True
         Me.LabelMode8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode8.ForeColor = System.Drawing.Color.Black
         Me.LabelMode8.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode8.Name = "LabelMode8"
         Me.LabelMode8.Size = New System.Drawing.Size(11, 13)
@@ -388,7 +388,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ8.AutoSize = True
         Me.LabelFREQ8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ8.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ8.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ8.Name = "LabelFREQ8"
         Me.LabelFREQ8.Size = New System.Drawing.Size(11, 13)
@@ -399,7 +399,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC8.AutoSize = True
         Me.LblUTC8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC8.ForeColor = System.Drawing.Color.Black
         Me.LblUTC8.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC8.Name = "LblUTC8"
         Me.LblUTC8.Size = New System.Drawing.Size(11, 13)
@@ -410,7 +410,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label102.AutoSize = True
         Me.Label102.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label102.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label102.ForeColor = System.Drawing.Color.Black
         Me.Label102.Location = New System.Drawing.Point(3, 20)
         Me.Label102.Name = "Label102"
         Me.Label102.Size = New System.Drawing.Size(63, 13)
@@ -421,7 +421,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso8.AutoSize = True
         Me.LblDayQso8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso8.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso8.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso8.Name = "LblDayQso8"
         Me.LblDayQso8.Size = New System.Drawing.Size(12, 16)
@@ -432,7 +432,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall8.AutoSize = True
         Me.LabelDXCall8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall8.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall8.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall8.Name = "LabelDXCall8"
         Me.LabelDXCall8.Size = New System.Drawing.Size(69, 16)
@@ -513,7 +513,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall6.AutoSize = True
         Me.LblMyCall6.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall6.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall6.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall6.Name = "LblMyCall6"
         Me.LblMyCall6.Size = New System.Drawing.Size(39, 9)
@@ -582,7 +582,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST6.AccessibleDescription = "0"
         Me.LabelRST6.AutoSize = True
         Me.LabelRST6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST6.ForeColor = System.Drawing.Color.Black
         Me.LabelRST6.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST6.Name = "LabelRST6"
         Me.LabelRST6.Size = New System.Drawing.Size(11, 13)
@@ -593,7 +593,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode6.AutoSize = True
         Me.LabelMode6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode6.ForeColor = System.Drawing.Color.Black
         Me.LabelMode6.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode6.Name = "LabelMode6"
         Me.LabelMode6.Size = New System.Drawing.Size(11, 13)
@@ -604,7 +604,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ6.AutoSize = True
         Me.LabelFREQ6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ6.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ6.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ6.Name = "LabelFREQ6"
         Me.LabelFREQ6.Size = New System.Drawing.Size(11, 13)
@@ -615,7 +615,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC6.AutoSize = True
         Me.LblUTC6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC6.ForeColor = System.Drawing.Color.Black
         Me.LblUTC6.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC6.Name = "LblUTC6"
         Me.LblUTC6.Size = New System.Drawing.Size(11, 13)
@@ -626,7 +626,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label118.AutoSize = True
         Me.Label118.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label118.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label118.ForeColor = System.Drawing.Color.Black
         Me.Label118.Location = New System.Drawing.Point(3, 20)
         Me.Label118.Name = "Label118"
         Me.Label118.Size = New System.Drawing.Size(63, 13)
@@ -637,7 +637,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso6.AutoSize = True
         Me.LblDayQso6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso6.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso6.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso6.Name = "LblDayQso6"
         Me.LblDayQso6.Size = New System.Drawing.Size(12, 16)
@@ -648,7 +648,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall6.AutoSize = True
         Me.LabelDXCall6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall6.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall6.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall6.Name = "LabelDXCall6"
         Me.LabelDXCall6.Size = New System.Drawing.Size(69, 16)
@@ -729,7 +729,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall7.AutoSize = True
         Me.LblMyCall7.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall7.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall7.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall7.Name = "LblMyCall7"
         Me.LblMyCall7.Size = New System.Drawing.Size(39, 9)
@@ -798,7 +798,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST7.AccessibleDescription = "0"
         Me.LabelRST7.AutoSize = True
         Me.LabelRST7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST7.ForeColor = System.Drawing.Color.Black
         Me.LabelRST7.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST7.Name = "LabelRST7"
         Me.LabelRST7.Size = New System.Drawing.Size(11, 13)
@@ -809,7 +809,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode7.AutoSize = True
         Me.LabelMode7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode7.ForeColor = System.Drawing.Color.Black
         Me.LabelMode7.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode7.Name = "LabelMode7"
         Me.LabelMode7.Size = New System.Drawing.Size(11, 13)
@@ -820,7 +820,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ7.AutoSize = True
         Me.LabelFREQ7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ7.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ7.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ7.Name = "LabelFREQ7"
         Me.LabelFREQ7.Size = New System.Drawing.Size(11, 13)
@@ -831,7 +831,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC7.AutoSize = True
         Me.LblUTC7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC7.ForeColor = System.Drawing.Color.Black
         Me.LblUTC7.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC7.Name = "LblUTC7"
         Me.LblUTC7.Size = New System.Drawing.Size(11, 13)
@@ -842,7 +842,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label134.AutoSize = True
         Me.Label134.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label134.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label134.ForeColor = System.Drawing.Color.Black
         Me.Label134.Location = New System.Drawing.Point(3, 20)
         Me.Label134.Name = "Label134"
         Me.Label134.Size = New System.Drawing.Size(63, 13)
@@ -853,7 +853,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso7.AutoSize = True
         Me.LblDayQso7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso7.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso7.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso7.Name = "LblDayQso7"
         Me.LblDayQso7.Size = New System.Drawing.Size(12, 16)
@@ -864,7 +864,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall7.AutoSize = True
         Me.LabelDXCall7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall7.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall7.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall7.Name = "LabelDXCall7"
         Me.LabelDXCall7.Size = New System.Drawing.Size(69, 16)
@@ -945,7 +945,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall5.AutoSize = True
         Me.LblMyCall5.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall5.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall5.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall5.Name = "LblMyCall5"
         Me.LblMyCall5.Size = New System.Drawing.Size(39, 9)
@@ -1014,7 +1014,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST5.AccessibleDescription = "0"
         Me.LabelRST5.AutoSize = True
         Me.LabelRST5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST5.ForeColor = System.Drawing.Color.Black
         Me.LabelRST5.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST5.Name = "LabelRST5"
         Me.LabelRST5.Size = New System.Drawing.Size(11, 13)
@@ -1025,7 +1025,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode5.AutoSize = True
         Me.LabelMode5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode5.ForeColor = System.Drawing.Color.Black
         Me.LabelMode5.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode5.Name = "LabelMode5"
         Me.LabelMode5.Size = New System.Drawing.Size(11, 13)
@@ -1036,7 +1036,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ5.AutoSize = True
         Me.LabelFREQ5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ5.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ5.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ5.Name = "LabelFREQ5"
         Me.LabelFREQ5.Size = New System.Drawing.Size(11, 13)
@@ -1047,7 +1047,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC5.AutoSize = True
         Me.LblUTC5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC5.ForeColor = System.Drawing.Color.Black
         Me.LblUTC5.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC5.Name = "LblUTC5"
         Me.LblUTC5.Size = New System.Drawing.Size(11, 13)
@@ -1058,7 +1058,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label54.AutoSize = True
         Me.Label54.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label54.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label54.ForeColor = System.Drawing.Color.Black
         Me.Label54.Location = New System.Drawing.Point(3, 20)
         Me.Label54.Name = "Label54"
         Me.Label54.Size = New System.Drawing.Size(63, 13)
@@ -1069,7 +1069,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso5.AutoSize = True
         Me.LblDayQso5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso5.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso5.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso5.Name = "LblDayQso5"
         Me.LblDayQso5.Size = New System.Drawing.Size(12, 16)
@@ -1080,7 +1080,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall5.AutoSize = True
         Me.LabelDXCall5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall5.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall5.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall5.Name = "LabelDXCall5"
         Me.LabelDXCall5.Size = New System.Drawing.Size(69, 16)
@@ -1161,7 +1161,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall3.AutoSize = True
         Me.LblMyCall3.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall3.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall3.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall3.Name = "LblMyCall3"
         Me.LblMyCall3.Size = New System.Drawing.Size(39, 9)
@@ -1230,7 +1230,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST3.AccessibleDescription = "0"
         Me.LabelRST3.AutoSize = True
         Me.LabelRST3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST3.ForeColor = System.Drawing.Color.Black
         Me.LabelRST3.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST3.Name = "LabelRST3"
         Me.LabelRST3.Size = New System.Drawing.Size(11, 13)
@@ -1241,7 +1241,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode3.AutoSize = True
         Me.LabelMode3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode3.ForeColor = System.Drawing.Color.Black
         Me.LabelMode3.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode3.Name = "LabelMode3"
         Me.LabelMode3.Size = New System.Drawing.Size(11, 13)
@@ -1252,7 +1252,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ3.AutoSize = True
         Me.LabelFREQ3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ3.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ3.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ3.Name = "LabelFREQ3"
         Me.LabelFREQ3.Size = New System.Drawing.Size(11, 13)
@@ -1263,7 +1263,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC3.AutoSize = True
         Me.LblUTC3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC3.ForeColor = System.Drawing.Color.Black
         Me.LblUTC3.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC3.Name = "LblUTC3"
         Me.LblUTC3.Size = New System.Drawing.Size(11, 13)
@@ -1274,7 +1274,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label70.AutoSize = True
         Me.Label70.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label70.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label70.ForeColor = System.Drawing.Color.Black
         Me.Label70.Location = New System.Drawing.Point(3, 20)
         Me.Label70.Name = "Label70"
         Me.Label70.Size = New System.Drawing.Size(63, 13)
@@ -1285,7 +1285,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso3.AutoSize = True
         Me.LblDayQso3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso3.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso3.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso3.Name = "LblDayQso3"
         Me.LblDayQso3.Size = New System.Drawing.Size(12, 16)
@@ -1296,7 +1296,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall3.AutoSize = True
         Me.LabelDXCall3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall3.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall3.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall3.Name = "LabelDXCall3"
         Me.LabelDXCall3.Size = New System.Drawing.Size(69, 16)
@@ -1377,7 +1377,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall4.AutoSize = True
         Me.LblMyCall4.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall4.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall4.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall4.Name = "LblMyCall4"
         Me.LblMyCall4.Size = New System.Drawing.Size(39, 9)

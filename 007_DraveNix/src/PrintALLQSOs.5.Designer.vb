@@ -74,7 +74,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST4.AccessibleDescription = "0"
         Me.LabelRST4.AutoSize = True
         Me.LabelRST4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST4.ForeColor = System.Drawing.Color.Black
         Me.LabelRST4.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST4.Name = "LabelRST4"
         Me.LabelRST4.Size = New System.Drawing.Size(11, 13)
@@ -85,7 +85,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode4.AutoSize = True
         Me.LabelMode4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode4.ForeColor = System.Drawing.Color.Black
         Me.LabelMode4.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode4.Name = "LabelMode4"
         Me.LabelMode4.Size = New System.Drawing.Size(11, 13)
@@ -96,7 +96,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ4.AutoSize = True
         Me.LabelFREQ4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ4.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ4.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ4.Name = "LabelFREQ4"
         Me.LabelFREQ4.Size = New System.Drawing.Size(11, 13)
@@ -107,7 +107,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC4.AutoSize = True
         Me.LblUTC4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC4.ForeColor = System.Drawing.Color.Black
         Me.LblUTC4.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC4.Name = "LblUTC4"
         Me.LblUTC4.Size = New System.Drawing.Size(11, 13)
@@ -118,7 +118,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label86.AutoSize = True
         Me.Label86.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label86.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label86.ForeColor = System.Drawing.Color.Black
         Me.Label86.Location = New System.Drawing.Point(3, 20)
         Me.Label86.Name = "Label86"
         Me.Label86.Size = New System.Drawing.Size(63, 13)
@@ -129,7 +129,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso4.AutoSize = True
         Me.LblDayQso4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso4.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso4.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso4.Name = "LblDayQso4"
         Me.LblDayQso4.Size = New System.Drawing.Size(12, 16)
@@ -140,7 +140,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall4.AutoSize = True
         Me.LabelDXCall4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall4.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall4.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall4.Name = "LabelDXCall4"
         Me.LabelDXCall4.Size = New System.Drawing.Size(69, 16)
@@ -221,7 +221,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall2.AutoSize = True
         Me.LblMyCall2.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall2.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall2.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall2.Name = "LblMyCall2"
         Me.LblMyCall2.Size = New System.Drawing.Size(39, 9)
@@ -290,7 +290,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST2.AccessibleDescription = "0"
         Me.LabelRST2.AutoSize = True
         Me.LabelRST2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST2.ForeColor = System.Drawing.Color.Black
         Me.LabelRST2.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST2.Name = "LabelRST2"
         Me.LabelRST2.Size = New System.Drawing.Size(11, 13)
@@ -301,7 +301,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode2.AutoSize = True
         Me.LabelMode2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode2.ForeColor = System.Drawing.Color.Black
         Me.LabelMode2.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode2.Name = "LabelMode2"
         Me.LabelMode2.Size = New System.Drawing.Size(11, 13)
@@ -312,7 +312,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ2.AutoSize = True
         Me.LabelFREQ2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ2.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ2.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ2.Name = "LabelFREQ2"
         Me.LabelFREQ2.Size = New System.Drawing.Size(11, 13)
@@ -323,7 +323,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC2.AutoSize = True
         Me.LblUTC2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC2.ForeColor = System.Drawing.Color.Black
         Me.LblUTC2.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC2.Name = "LblUTC2"
         Me.LblUTC2.Size = New System.Drawing.Size(11, 13)
@@ -334,7 +334,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label38.AutoSize = True
         Me.Label38.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label38.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label38.ForeColor = System.Drawing.Color.Black
         Me.Label38.Location = New System.Drawing.Point(3, 20)
         Me.Label38.Name = "Label38"
         Me.Label38.Size = New System.Drawing.Size(63, 13)
@@ -345,7 +345,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso2.AutoSize = True
         Me.LblDayQso2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso2.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso2.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso2.Name = "LblDayQso2"
         Me.LblDayQso2.Size = New System.Drawing.Size(12, 16)
@@ -356,7 +356,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall2.AutoSize = True
         Me.LabelDXCall2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall2.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall2.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall2.Name = "LabelDXCall2"
         Me.LabelDXCall2.Size = New System.Drawing.Size(69, 16)

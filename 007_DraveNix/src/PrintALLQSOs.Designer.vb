@@ -545,7 +545,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall0.AutoSize = True
         Me.LblMyCall0.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall0.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall0.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall0.Name = "LblMyCall0"
         Me.LblMyCall0.Size = New System.Drawing.Size(39, 9)
@@ -614,7 +614,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST0.AccessibleDescription = "0"
         Me.LabelRST0.AutoSize = True
         Me.LabelRST0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST0.ForeColor = System.Drawing.Color.Black
         Me.LabelRST0.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST0.Name = "LabelRST0"
         Me.LabelRST0.Size = New System.Drawing.Size(11, 13)
@@ -625,7 +625,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode0.AutoSize = True
         Me.LabelMode0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode0.ForeColor = System.Drawing.Color.Black
         Me.LabelMode0.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode0.Name = "LabelMode0"
         Me.LabelMode0.Size = New System.Drawing.Size(11, 13)
@@ -636,7 +636,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ0.AutoSize = True
         Me.LabelFREQ0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ0.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ0.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ0.Name = "LabelFREQ0"
         Me.LabelFREQ0.Size = New System.Drawing.Size(11, 13)
@@ -647,7 +647,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC0.AutoSize = True
         Me.LblUTC0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC0.ForeColor = System.Drawing.Color.Black
         Me.LblUTC0.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC0.Name = "LblUTC0"
         Me.LblUTC0.Size = New System.Drawing.Size(11, 13)
@@ -658,7 +658,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label16.AutoSize = True
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label16.ForeColor = System.Drawing.Color.Black
         Me.Label16.Location = New System.Drawing.Point(3, 20)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(63, 13)
@@ -669,7 +669,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso0.AutoSize = True
         Me.LblDayQso0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso0.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso0.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso0.Name = "LblDayQso0"
         Me.LblDayQso0.Size = New System.Drawing.Size(12, 16)
@@ -680,7 +680,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall0.AutoSize = True
         Me.LabelDXCall0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall0.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall0.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall0.Name = "LabelDXCall0"
         Me.LabelDXCall0.Size = New System.Drawing.Size(69, 16)
@@ -735,7 +735,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall1.AutoSize = True
         Me.LblMyCall1.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall1.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall1.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall1.Name = "LblMyCall1"
         Me.LblMyCall1.Size = New System.Drawing.Size(39, 9)
@@ -804,7 +804,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST1.AccessibleDescription = "0"
         Me.LabelRST1.AutoSize = True
         Me.LabelRST1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST1.ForeColor = System.Drawing.Color.Black
         Me.LabelRST1.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST1.Name = "LabelRST1"
         Me.LabelRST1.Size = New System.Drawing.Size(11, 13)
@@ -815,7 +815,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode1.AutoSize = True
         Me.LabelMode1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode1.ForeColor = System.Drawing.Color.Black
         Me.LabelMode1.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode1.Name = "LabelMode1"
         Me.LabelMode1.Size = New System.Drawing.Size(11, 13)
@@ -826,7 +826,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ1.AutoSize = True
         Me.LabelFREQ1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ1.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ1.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ1.Name = "LabelFREQ1"
         Me.LabelFREQ1.Size = New System.Drawing.Size(11, 13)
@@ -837,7 +837,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC1.AutoSize = True
         Me.LblUTC1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC1.ForeColor = System.Drawing.Color.Black
         Me.LblUTC1.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC1.Name = "LblUTC1"
         Me.LblUTC1.Size = New System.Drawing.Size(11, 13)
@@ -848,7 +848,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label24.AutoSize = True
         Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label24.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label24.ForeColor = System.Drawing.Color.Black
         Me.Label24.Location = New System.Drawing.Point(3, 20)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(63, 13)
@@ -859,7 +859,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso1.AutoSize = True
         Me.LblDayQso1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso1.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso1.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso1.Name = "LblDayQso1"
         Me.LblDayQso1.Size = New System.Drawing.Size(12, 16)
@@ -870,7 +870,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall1.AutoSize = True
         Me.LabelDXCall1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall1.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall1.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall1.Name = "LabelDXCall1"
         Me.LabelDXCall1.Size = New System.Drawing.Size(69, 16)
@@ -1037,7 +1037,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblMyCall23.AutoSize = True
         Me.LblMyCall23.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall23.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall23.Location = New System.Drawing.Point(102, 3)
         Me.LblMyCall23.Name = "LblMyCall23"
         Me.LblMyCall23.Size = New System.Drawing.Size(39, 9)
@@ -1106,7 +1106,7 @@ Partial Class PrintALLQSOs
         Me.LabelRST23.AccessibleDescription = "0"
         Me.LabelRST23.AutoSize = True
         Me.LabelRST23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST23.ForeColor = System.Drawing.Color.Black
         Me.LabelRST23.Location = New System.Drawing.Point(192, 69)
         Me.LabelRST23.Name = "LabelRST23"
         Me.LabelRST23.Size = New System.Drawing.Size(11, 13)
@@ -1117,7 +1117,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelMode23.AutoSize = True
         Me.LabelMode23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode23.ForeColor = System.Drawing.Color.Black
         Me.LabelMode23.Location = New System.Drawing.Point(130, 69)
         Me.LabelMode23.Name = "LabelMode23"
         Me.LabelMode23.Size = New System.Drawing.Size(11, 13)
@@ -1128,7 +1128,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelFREQ23.AutoSize = True
         Me.LabelFREQ23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ23.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ23.Location = New System.Drawing.Point(39, 69)
         Me.LabelFREQ23.Name = "LabelFREQ23"
         Me.LabelFREQ23.Size = New System.Drawing.Size(11, 13)
@@ -1139,7 +1139,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblUTC23.AutoSize = True
         Me.LblUTC23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC23.ForeColor = System.Drawing.Color.Black
         Me.LblUTC23.Location = New System.Drawing.Point(157, 40)
         Me.LblUTC23.Name = "LblUTC23"
         Me.LblUTC23.Size = New System.Drawing.Size(11, 13)
@@ -1150,7 +1150,7 @@ Partial Class PrintALLQSOs
         '
         Me.Label342.AutoSize = True
         Me.Label342.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label342.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label342.ForeColor = System.Drawing.Color.Black
         Me.Label342.Location = New System.Drawing.Point(3, 20)
         Me.Label342.Name = "Label342"
         Me.Label342.Size = New System.Drawing.Size(63, 13)
@@ -1161,7 +1161,7 @@ Partial Class PrintALLQSOs
         '
         Me.LblDayQso23.AutoSize = True
         Me.LblDayQso23.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso23.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso23.Location = New System.Drawing.Point(39, 39)
         Me.LblDayQso23.Name = "LblDayQso23"
         Me.LblDayQso23.Size = New System.Drawing.Size(12, 16)
@@ -1172,7 +1172,7 @@ Partial Class PrintALLQSOs
         '
         Me.LabelDXCall23.AutoSize = True
         Me.LabelDXCall23.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDXCall23.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelDXCall23.ForeColor = System.Drawing.Color.Black
         Me.LabelDXCall23.Location = New System.Drawing.Point(72, 18)
         Me.LabelDXCall23.Name = "LabelDXCall23"
         Me.LabelDXCall23.Size = New System.Drawing.Size(69, 16)

@@ -245,7 +245,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblDayQso4.AutoSize = True
         Me.LblDayQso4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso4.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso4.Location = New System.Drawing.Point(3, 60)
         Me.LblDayQso4.Name = "LblDayQso4"
         Me.LblDayQso4.Size = New System.Drawing.Size(12, 15)
@@ -256,7 +256,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelRST3.AutoSize = True
         Me.LabelRST3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST3.ForeColor = System.Drawing.Color.Black
         Me.LabelRST3.Location = New System.Drawing.Point(318, 45)
         Me.LabelRST3.Name = "LabelRST3"
         Me.LabelRST3.Size = New System.Drawing.Size(12, 15)
@@ -267,7 +267,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelRST2.AutoSize = True
         Me.LabelRST2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST2.ForeColor = System.Drawing.Color.Black
         Me.LabelRST2.Location = New System.Drawing.Point(318, 30)
         Me.LabelRST2.Name = "LabelRST2"
         Me.LabelRST2.Size = New System.Drawing.Size(12, 15)
@@ -278,7 +278,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelRST1.AutoSize = True
         Me.LabelRST1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST1.ForeColor = System.Drawing.Color.Black
         Me.LabelRST1.Location = New System.Drawing.Point(318, 15)
         Me.LabelRST1.Name = "LabelRST1"
         Me.LabelRST1.Size = New System.Drawing.Size(12, 15)
@@ -289,7 +289,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelMode1.AutoSize = True
         Me.LabelMode1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode1.ForeColor = System.Drawing.Color.Black
         Me.LabelMode1.Location = New System.Drawing.Point(252, 15)
         Me.LabelMode1.Name = "LabelMode1"
         Me.LabelMode1.Size = New System.Drawing.Size(12, 15)
@@ -300,7 +300,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelFREQ1.AutoSize = True
         Me.LabelFREQ1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ1.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ1.Location = New System.Drawing.Point(171, 15)
         Me.LabelFREQ1.Name = "LabelFREQ1"
         Me.LabelFREQ1.Size = New System.Drawing.Size(12, 15)
@@ -311,7 +311,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblUTC1.AutoSize = True
         Me.LblUTC1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC1.ForeColor = System.Drawing.Color.Black
         Me.LblUTC1.Location = New System.Drawing.Point(103, 15)
         Me.LblUTC1.Name = "LblUTC1"
         Me.LblUTC1.Size = New System.Drawing.Size(12, 15)
@@ -322,7 +322,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblDayQso1.AutoSize = True
         Me.LblDayQso1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso1.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso1.Location = New System.Drawing.Point(3, 15)
         Me.LblDayQso1.Name = "LblDayQso1"
         Me.LblDayQso1.Size = New System.Drawing.Size(12, 15)
@@ -333,7 +333,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblUTC0.AutoSize = True
         Me.LblUTC0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC0.ForeColor = System.Drawing.Color.Black
         Me.LblUTC0.Location = New System.Drawing.Point(103, 0)
         Me.LblUTC0.Name = "LblUTC0"
         Me.LblUTC0.Size = New System.Drawing.Size(12, 15)
@@ -344,7 +344,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblDayQso0.AutoSize = True
         Me.LblDayQso0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso0.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso0.Location = New System.Drawing.Point(3, 0)
         Me.LblDayQso0.Name = "LblDayQso0"
         Me.LblDayQso0.Size = New System.Drawing.Size(12, 15)
@@ -355,7 +355,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelFREQ0.AutoSize = True
         Me.LabelFREQ0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ0.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ0.Location = New System.Drawing.Point(171, 0)
         Me.LabelFREQ0.Name = "LabelFREQ0"
         Me.LabelFREQ0.Size = New System.Drawing.Size(12, 15)
@@ -366,7 +366,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelMode0.AutoSize = True
         Me.LabelMode0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode0.ForeColor = System.Drawing.Color.Black
         Me.LabelMode0.Location = New System.Drawing.Point(252, 0)
         Me.LabelMode0.Name = "LabelMode0"
         Me.LabelMode0.Size = New System.Drawing.Size(12, 15)
@@ -378,7 +378,7 @@ Partial Class PrintLabelQSL
         Me.LabelRST0.AccessibleDescription = "0"
         Me.LabelRST0.AutoSize = True
         Me.LabelRST0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST0.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST0.ForeColor = System.Drawing.Color.Black
         Me.LabelRST0.Location = New System.Drawing.Point(318, 0)
         Me.LabelRST0.Name = "LabelRST0"
         Me.LabelRST0.Size = New System.Drawing.Size(12, 15)
@@ -389,7 +389,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblDayQso2.AutoSize = True
         Me.LblDayQso2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso2.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso2.Location = New System.Drawing.Point(3, 30)
         Me.LblDayQso2.Name = "LblDayQso2"
         Me.LblDayQso2.Size = New System.Drawing.Size(12, 15)
@@ -400,7 +400,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblDayQso3.AutoSize = True
         Me.LblDayQso3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDayQso3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblDayQso3.ForeColor = System.Drawing.Color.Black
         Me.LblDayQso3.Location = New System.Drawing.Point(3, 45)
         Me.LblDayQso3.Name = "LblDayQso3"
         Me.LblDayQso3.Size = New System.Drawing.Size(12, 15)
@@ -411,7 +411,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblUTC2.AutoSize = True
         Me.LblUTC2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC2.ForeColor = System.Drawing.Color.Black
         Me.LblUTC2.Location = New System.Drawing.Point(103, 30)
         Me.LblUTC2.Name = "LblUTC2"
         Me.LblUTC2.Size = New System.Drawing.Size(12, 15)
@@ -422,7 +422,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblUTC3.AutoSize = True
         Me.LblUTC3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC3.ForeColor = System.Drawing.Color.Black
         Me.LblUTC3.Location = New System.Drawing.Point(103, 45)
         Me.LblUTC3.Name = "LblUTC3"
         Me.LblUTC3.Size = New System.Drawing.Size(12, 15)
@@ -433,7 +433,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelFREQ2.AutoSize = True
         Me.LabelFREQ2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ2.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ2.Location = New System.Drawing.Point(171, 30)
         Me.LabelFREQ2.Name = "LabelFREQ2"
         Me.LabelFREQ2.Size = New System.Drawing.Size(12, 15)
@@ -444,7 +444,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelFREQ3.AutoSize = True
         Me.LabelFREQ3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ3.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ3.Location = New System.Drawing.Point(171, 45)
         Me.LabelFREQ3.Name = "LabelFREQ3"
         Me.LabelFREQ3.Size = New System.Drawing.Size(12, 15)
@@ -455,7 +455,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelMode2.AutoSize = True
         Me.LabelMode2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode2.ForeColor = System.Drawing.Color.Black
         Me.LabelMode2.Location = New System.Drawing.Point(252, 30)
         Me.LabelMode2.Name = "LabelMode2"
         Me.LabelMode2.Size = New System.Drawing.Size(12, 15)
@@ -466,7 +466,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelMode3.AutoSize = True
         Me.LabelMode3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode3.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode3.ForeColor = System.Drawing.Color.Black
         Me.LabelMode3.Location = New System.Drawing.Point(252, 45)
         Me.LabelMode3.Name = "LabelMode3"
         Me.LabelMode3.Size = New System.Drawing.Size(12, 15)
@@ -477,7 +477,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblUTC4.AutoSize = True
         Me.LblUTC4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblUTC4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblUTC4.ForeColor = System.Drawing.Color.Black
         Me.LblUTC4.Location = New System.Drawing.Point(103, 60)
         Me.LblUTC4.Name = "LblUTC4"
         Me.LblUTC4.Size = New System.Drawing.Size(12, 15)
@@ -488,7 +488,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelFREQ4.AutoSize = True
         Me.LabelFREQ4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelFREQ4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelFREQ4.ForeColor = System.Drawing.Color.Black
         Me.LabelFREQ4.Location = New System.Drawing.Point(171, 60)
         Me.LabelFREQ4.Name = "LabelFREQ4"
         Me.LabelFREQ4.Size = New System.Drawing.Size(12, 15)
@@ -499,7 +499,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelMode4.AutoSize = True
         Me.LabelMode4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelMode4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelMode4.ForeColor = System.Drawing.Color.Black
         Me.LabelMode4.Location = New System.Drawing.Point(252, 60)
         Me.LabelMode4.Name = "LabelMode4"
         Me.LabelMode4.Size = New System.Drawing.Size(12, 15)
@@ -510,7 +510,7 @@ Partial Class PrintLabelQSL
         '
         Me.LabelRST4.AutoSize = True
         Me.LabelRST4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelRST4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LabelRST4.ForeColor = System.Drawing.Color.Black
         Me.LabelRST4.Location = New System.Drawing.Point(318, 60)
         Me.LabelRST4.Name = "LabelRST4"
         Me.LabelRST4.Size = New System.Drawing.Size(12, 15)
@@ -531,7 +531,7 @@ Partial Class PrintLabelQSL
         '
         Me.Lblconfirms.AutoSize = True
         Me.Lblconfirms.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Lblconfirms.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Lblconfirms.ForeColor = System.Drawing.Color.Black
         Me.Lblconfirms.Location = New System.Drawing.Point(89, 43)
         Me.Lblconfirms.Name = "Lblconfirms"
         Me.Lblconfirms.Size = New System.Drawing.Size(225, 16)
@@ -542,7 +542,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblMyCall.AutoSize = True
         Me.LblMyCall.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblMyCall.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblMyCall.ForeColor = System.Drawing.Color.Black
         Me.LblMyCall.Location = New System.Drawing.Point(9, 43)
         Me.LblMyCall.Name = "LblMyCall"
         Me.LblMyCall.Size = New System.Drawing.Size(59, 16)
@@ -553,7 +553,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblTITLE.AutoSize = True
         Me.LblTITLE.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblTITLE.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblTITLE.ForeColor = System.Drawing.Color.Black
         Me.LblTITLE.Location = New System.Drawing.Point(6, 16)
         Me.LblTITLE.Name = "LblTITLE"
         Me.LblTITLE.Size = New System.Drawing.Size(77, 16)
@@ -564,7 +564,7 @@ Partial Class PrintLabelQSL
         '
         Me.LblCALL.AutoSize = True
         Me.LblCALL.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblCALL.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.LblCALL.ForeColor = System.Drawing.Color.Black
         Me.LblCALL.Location = New System.Drawing.Point(89, 16)
         Me.LblCALL.Name = "LblCALL"
         Me.LblCALL.Size = New System.Drawing.Size(69, 16)
@@ -701,7 +701,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label16.AutoSize = True
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label16.ForeColor = System.Drawing.Color.Black
         Me.Label16.Location = New System.Drawing.Point(9, 230)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(77, 16)
@@ -712,7 +712,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label17.AutoSize = True
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label17.ForeColor = System.Drawing.Color.Black
         Me.Label17.Location = New System.Drawing.Point(92, 230)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(69, 16)
@@ -723,7 +723,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label10.ForeColor = System.Drawing.Color.Black
         Me.Label10.Location = New System.Drawing.Point(390, 254)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(12, 16)
@@ -734,7 +734,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label9.AutoSize = True
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label9.ForeColor = System.Drawing.Color.Black
         Me.Label9.Location = New System.Drawing.Point(300, 254)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(12, 16)
@@ -745,7 +745,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label8.ForeColor = System.Drawing.Color.Black
         Me.Label8.Location = New System.Drawing.Point(197, 254)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(12, 16)
@@ -756,7 +756,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label7.ForeColor = System.Drawing.Color.Black
         Me.Label7.Location = New System.Drawing.Point(107, 254)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(12, 16)
@@ -767,7 +767,7 @@ Partial Class PrintLabelQSL
         '
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label6.ForeColor = System.Drawing.Color.Black
         Me.Label6.Location = New System.Drawing.Point(6, 254)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(12, 16)
@@ -868,6 +868,7 @@ Partial Class PrintLabelQSL
         Me.dgvQsostoPrint.RowHeadersVisible = False
         Me.dgvQsostoPrint.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
         Me.dgvQsostoPrint.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvQsostoPrint.AllowUserToAddRows = False
         Me.dgvQsostoPrint.Size = New System.Drawing.Size(588, 380)
         Me.dgvQsostoPrint.TabIndex = 17
         '

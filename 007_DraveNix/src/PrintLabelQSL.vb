@@ -233,10 +233,6 @@ Public Class PrintLabelQSL
         ' The designer sets Fill. Switching to None lets the fixed widths below take effect.
         dgvQsostoPrint.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
 
-        ' One empty row is kept even when nothing is found.
-        ' PrintLabel70x37x24ToolStripMenuItem_Click_1 reads Rows(0) and needs that row to exist.
-        dgvQsostoPrint.RowCount = 1
-
         dgvcolumncollect = dgvQsostoPrint.Columns
         With dgvcolumncollect
             .Add("colid", "ID")
@@ -250,6 +246,10 @@ Public Class PrintLabelQSL
             .Add("coladdr", "Address")
             .Add("colmycall", "My Call")
         End With
+        ' One empty row is kept even when nothing is found.
+        ' PrintLabel70x37x24ToolStripMenuItem_Click_1 reads Rows(0) and needs that row to exist.
+        ' It is made after the columns, so it has a cell in each of them.
+        dgvQsostoPrint.RowCount = 1
         ' The cell indexes 1 to 9 used in StartFindRecords and both selection handlers follow the
         ' Add order above. Reordering the columns shifts them all.
         dgvQsostoPrint.Columns(0).Visible = False

@@ -507,6 +507,8 @@ Partial Public Class QRZ
                 StatusResult = Statuspagetext.ToString
                 'Verbindung schliessen
                 request = Nothing
+                ' Closing the reply frees its connection for the next request.
+                response.Close()
                 response = Nothing
                 Statuspagetext = Nothing
             Catch ex As Exception

@@ -326,6 +326,8 @@ Partial Public Class QRZ
                         ResultsString = returnvalue.ToString
 
                         request = Nothing
+                        ' Closing the reply frees its connection for the next record.
+                        Response.Close()
                         Response = Nothing
                         returnvalue = Nothing
 

@@ -98,7 +98,8 @@ Public Class WSJTCode
                     Dim grid As String = ""
                     If words.Length > 2 AndAlso words(words.Length - 1) Like "[A-R][A-R]##" AndAlso words(words.Length - 1) <> "RR73" Then grid = words(words.Length - 1)
                     Dim stime = TimeSpan.FromMilliseconds(ms).ToString("hhmmss")
-                    Dim dataString = String.Join("~", ms, snr, dt.ToString(Globalization.CultureInfo.InvariantCulture), df, mode, msg, lowConfidence)
+                    ' Tab-separated: FT8's mode code is "~".
+                    Dim dataString = String.Join(vbTab, ms, snr, dt.ToString(Globalization.CultureInfo.InvariantCulture), df, mode, msg, lowConfidence)
                     Return New String() {stime, If(isCQ, "0", "1"), callsgn, CStr(df), msg, dataString, grid, If(StatusMode = "", mode, StatusMode), CStr(snr)}
             End Select
         End Using
@@ -110,7 +111,8 @@ Public Class WSJTCode
     ''' in WSJT-X.
     ''' </summary>
     Public Sub SendMessage4toWSJT(dataString As String)
-        Dim f = dataString.Split("~"c)
+        Dim f = dataString.Split(ControlChars.Tab)
+
         If f.Length < 7 Then Exit Sub
         Dim w = NewMessage(4)
         WriteUInt32(w, CUInt(f(0)))

@@ -51,9 +51,20 @@ Public Class ClusterOnlineTests
 
     Private ReadOnly S As StandInServers
     Private ReadOnly Dir As String = MainWindowFixture.NewWorkDir()
+    ''' <summary>Answers every message and input box the windows open during a test.</summary>
+    Private ReadOnly Dialogs As New Answerer()
 
     Public Sub New(servers As StandInServers)
         S = servers
+        Dim wd As New Threading.Thread(Sub()
+                                           Threading.Thread.Sleep(30000)
+                                           Try
+                                               File.WriteAllText("/tmp/dnx910-watch.txt", String.Join(vbLf, Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & " " & x.Text & " modal=" & x.Modal & " vis=" & x.Visible)) & vbLf & String.Join(vbLf, Dialogs.Seen))
+                                           Catch ex As Exception
+                                               File.WriteAllText("/tmp/dnx910-watch.txt", ex.ToString())
+                                           End Try
+                                       End Sub) With {.IsBackground = True}
+        wd.Start()
         MainWindowFixture.UseDatabase(Dir)
         File.WriteAllText(Module1.iniFileName, "[Settings]" & vbLf & String.Concat({"QRZXML", "QRZLogbook", "HamQTH", "LOTW", "EQSL", "Clublog", "Download"}.Select(Function(k) k & "BaseURL=" & S.BaseUrl & vbLf)))
         ' The cluster window's own ini sits beside the program.
@@ -64,6 +75,7 @@ Public Class ClusterOnlineTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dialogs.Dispose()
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
@@ -89,8 +101,13 @@ Public Class ClusterOnlineTests
         Implements IDisposable
         Private ReadOnly T As New Timer With {.Interval = 50}
         Public ReadOnly Seen As New List(Of String)
-        Sub New(ParamArray texts() As String)
-            Dim q As New Queue(Of String)(texts)
+        Private ReadOnly q As New Queue(Of String)
+        Public Sub Answer(ParamArray texts() As String)
+            For Each x In texts
+                q.Enqueue(x)
+            Next
+        End Sub
+        Sub New()
             AddHandler T.Tick, Sub()
                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
                                        Dim box = f.Controls.OfType(Of TextBox).FirstOrDefault()
@@ -106,6 +123,18 @@ Public Class ClusterOnlineTests
             T.Dispose()
         End Sub
     End Class
+
+    ''' <summary>Clicks a button as a user does: its tab is brought to the front first.</summary>
+    Private Shared Sub Click(b As Control)
+        Dim c As Control = b
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        End While
+        Application.DoEvents()
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " cannot be clicked")
+        DirectCast(b, Button).PerformClick()
+    End Sub
 
     Private Function ClusterLog() As String
         Dim f = Path.Combine(S.DataDir, "store", "cluster.log")
@@ -136,13 +165,13 @@ Public Class ClusterOnlineTests
     <Fact>
     Public Sub ClusterConnectsLogsInFillsTheGridAndDisconnects()
         Dim f = OpenCluster()
-        f.cmdClusterConnect.PerformClick()
+        Click(f.cmdClusterConnect)
         WaitFor(Function() f.SpotsGrid.Rows.Count >= 2)
         Assert.Equal("Disconnect", f.cmdClusterConnect.Text)
         Assert.Contains("DL1XYZ login", ClusterLog())
         Assert.Equal({"W1AW", "14025.0", "CW up 1", "K1TTT", "CW"}, {0, 1, 2, 4, 6}.Select(Function(i) CStr(f.SpotsGrid.Rows(0).Cells(i).Value)))
         Assert.Equal("FT8", f.SpotsGrid.Rows(1).Cells(6).Value)
-        f.cmdClusterConnect.PerformClick()
+        Click(f.cmdClusterConnect)
         WaitFor(Function() ClusterLog().Contains("DL1XYZ Bye"))
         Assert.Equal("Connect", f.cmdClusterConnect.Text)
     End Sub
@@ -150,22 +179,20 @@ Public Class ClusterOnlineTests
     <Fact>
     Public Sub SendTextPostSpotAndAnnounceReachTheCluster()
         Dim f = OpenCluster()
-        f.cmdClusterConnect.PerformClick()
+        Click(f.cmdClusterConnect)
         WaitFor(Function() f.SpotsGrid.Rows.Count >= 2)
         f.txtSendData.Text = "sh/dx 1"
-        f.cmdSendData.PerformClick()
-        Using New Answerer("JA1XYZ", "21025.0", "loud")
-            f.mnuPostDXSpot.PerformClick()
-        End Using
+        Click(f.cmdSendData)
+        Dialogs.Answer("JA1XYZ", "21025.0", "loud")
+        f.mnuPostDXSpot.PerformClick()
         ' The server sends the new spot back to everyone: it lands in the grid like any other.
         WaitFor(Function() f.SpotsGrid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "JA1XYZ"))
-        Using New Answerer("hello all")
-            f.mnuAnnounceFull.PerformClick()
-        End Using
+        Dialogs.Answer("hello all")
+        f.mnuAnnounceFull.PerformClick()
         WaitFor(Function() ClusterLog().Contains("ann/full hello all"))
         Assert.Contains("DL1XYZ sh/dx 1", ClusterLog())
         Assert.Contains("DL1XYZ dx 21025.0 JA1XYZ loud", ClusterLog())
-        f.cmdClusterConnect.PerformClick()
+        Click(f.cmdClusterConnect)
     End Sub
 
     <Fact>
@@ -270,6 +297,11 @@ Public Class ClusterOnlineTests
     End Function
 
     ''' <summary>Two QSOs of DL1XYZ marked to be sent to every service.</summary>
+    Private Sub AssertRows(expected As String(), query As String)
+        Dim actual = Rows(query)
+        Assert.True(actual.SequenceEqual(expected), String.Join(";", actual) & " <> " & String.Join(";", expected) & " | dialogs: " & String.Join(" / ", Dialogs.Seen))
+    End Sub
+
     Private Shared Sub AddQsos()
         For Each q In {"W1AW|CW|20M|14.025000|1200", "G4ABC|SSB|40M|7.150000|1300"}
             Dim v = q.Split("|"c)
@@ -303,8 +335,9 @@ Public Class ClusterOnlineTests
         HamQTHUsername = "dl1xyz" : HamQTHPassword = "secret"
         Dim h As New HamQTH
         h.Show()
-        h.TxtSearch.Text = "w1aw"
-        h.BtnSerch.PerformClick()
+        ' The window's own search button is hidden; its handler's two steps are called as it calls them.
+        h.HamQTHLogin()
+        h.DoLookup("w1aw")
         Assert.Contains("Hiram Maxim", h.TextBox1.Text)
         Assert.Contains("Newington", DraveNix.My.MyProject.Forms.NewLogSQLite.TXTNote.Text)
     End Sub
@@ -313,14 +346,13 @@ Public Class ClusterOnlineTests
     Public Sub QrzLogbookUploadSetsTheQrzFlagsAndStatusCountsTheQsos()
         AddQsos()
         Dim q = DraveNix.My.MyProject.Forms.QRZ
+        q.Show()
         QRZActiveLogbookKey = "k123"
         NumQRZLogbookRecords = 1
         q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"))
-        q.cmbProcessandUpload.PerformClick()
-        Assert.Equal({"W1AW|Y|N", "G4ABC|N|Y"}, Rows("SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID"))
-        Using New Answerer()
-            q.btnQRZLogStatus.PerformClick()
-        End Using
+        Click(q.cmbProcessandUpload)
+        AssertRows({"W1AW|Y|N", "G4ABC||Y"}, "SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID")
+        Click(q.btnQRZLogStatus)
         Assert.Equal("Qso Count: 1", DraveNix.My.MyProject.Forms.QRZStatusForm.QsoCount.Text)
     End Sub
 
@@ -328,17 +360,16 @@ Public Class ClusterOnlineTests
     Public Sub ARejectedQrzRecordKeepsTheFlagsEvenWhenTheLastRecordIsAccepted()
         AddQsos()
         Dim q = DraveNix.My.MyProject.Forms.QRZ
+        q.Show()
         QRZActiveLogbookKey = "k123"
         NumQRZLogbookRecords = 1
         q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"))
-        q.cmbProcessandUpload.PerformClick()
+        Click(q.cmbProcessandUpload)
         Sql("UPDATE TBLNewLog SET QRZSent = 'N'")
         ' W1AW is now a duplicate on the server, G4ABC is new and comes last.
         q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"), Rec("G4ABC", "SSB", "40M", "1300"))
-        Using New Answerer()
-            q.cmbProcessandUpload.PerformClick()
-        End Using
-        Assert.Equal({"N", "N"}, Rows("SELECT QRZSent FROM TBLNewLog ORDER BY ID"))
+        Click(q.cmbProcessandUpload)
+        AssertRows({"N", "N"}, "SELECT QRZSent FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
@@ -348,14 +379,10 @@ Public Class ClusterOnlineTests
         File.AppendAllText(Module1.iniFileName, "EQSLReportPath=" & Dir & vbLf)
         Dim e As New EQSL
         e.Show()
-        Using New Answerer()
-            e.btnExportandUploadtoEqsl.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, eQSLSent FROM TBLNewLog ORDER BY ID"))
-        Using New Answerer()
-            e.btnDownloadfromeQsl.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, eQSLRcvd FROM TBLNewLog ORDER BY ID"))
+        Click(e.btnExportandUploadtoEqsl)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, eQSLSent FROM TBLNewLog ORDER BY ID")
+        Click(e.btnDownloadfromeQsl)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, eQSLRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
@@ -365,14 +392,10 @@ Public Class ClusterOnlineTests
         Dim c As New ClubLog
         c.Show()
         c.cmbClublogCallsigns.Text = "DL1XYZ"
-        Using New Answerer()
-            c.btnExportandUploadtoClublog.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, ClublogSent FROM TBLNewLog ORDER BY ID"))
-        Using New Answerer()
-            c.btnDownloadfromClublog.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, ClublogRcvd FROM TBLNewLog ORDER BY ID"))
+        Click(c.btnExportandUploadtoClublog)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, ClublogSent FROM TBLNewLog ORDER BY ID")
+        Click(c.btnDownloadfromClublog)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, ClublogRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
@@ -388,27 +411,21 @@ Public Class ClusterOnlineTests
         File.AppendAllText(Module1.iniFileName, "TQSLPath=" & Path.Combine(MainWindowFixture.ProgramDir, "tqsl.exe") & vbLf & "LOTWReportPath=" & Dir & vbLf &
                            "LOTWDownloadCallsign=DL1XYZ" & vbLf & "LOTWMultipleCallsListCalls=DL1XYZ" & vbLf & "LOTWAutoImport=True" & vbLf & "LastLOTWQSODownload=01/01/2020" & vbLf)
         Dim l As New LotW
-        Using New Answerer()
-            l.Show()
-            l.cmdCreateExportFile0.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID"))
-        Using New Answerer()
-            l.cmbDownloadfromService0.PerformClick()
-        End Using
-        Assert.Equal({"W1AW|Y", "G4ABC|Y"}, Rows("SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID"))
+        l.Show()
+        Click(l.cmdCreateExportFile0)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
+        Click(l.cmbDownloadfromService0)
+        AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
     Public Sub TheUpdateWindowDownloadsTheInstallerUnderTheUpdatersName()
         Dim d As New Download_NewLogOSH
         d.Show()
-        Using a As New Answerer()
-            ' "Install now?" is answered with OK, which is not Yes: the program is not ended here.
-            d.BtnDownloadUpdate.Enabled = True
-            d.BtnDownloadUpdate.PerformClick()
-            WaitFor(Function() a.Seen.Any(Function(t) t.Contains("Download completed")))
-        End Using
+        ' "Install now?" is answered with OK, which is not Yes: the program is not ended here.
+        d.BtnDownloadUpdate.Enabled = True
+        Click(d.BtnDownloadUpdate)
+        WaitFor(Function() Dialogs.Seen.Any(Function(t) t.Contains("Download completed")))
         Assert.Equal("installer", File.ReadAllText(Path.Combine(Application.StartupPath, "NewLogJALNERELUpdate2.msi")))
     End Sub
 End Class

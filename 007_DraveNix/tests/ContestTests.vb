@@ -194,7 +194,51 @@ Public Class ContestTests
         Assert.True(s.lvScore.Items.Count >= 3)
     End Sub
 
+    <Fact>
+    Public Sub DigitalContestMode_BandButtonStoresFrequencyAndTunesTheActiveRig()
+        Dim engine As New OmniRig.OmniRigX
+        DraveNix.Module1.Rig1 = engine.Rig1
+        Dim f = DraveNix.My.Forms.DigitalContestMode
+        f.Show()
+        f.RadioButton1.Checked = True
+        Fixture1112.Answer("OK", "14080000")
+        Fixture1112.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        Assert.Equal("14080000", DraveNix.Module1.GetSettings("BandButtonrtx1" & CStr(f.btn20m.Tag), ""))
+        Fixture1112.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal(14080000, DraveNix.Module1.Rig1.FreqA)
+    End Sub
+
+    <Fact>
+    Public Sub DigitalContestSettings_ChannelIsStoredAndShownAgain()
+        Dim s As New DraveNix.DigitalContestSET
+        s.Show()
+        Fixture1112.Ctl(Of RadioButton)(s, "rbIC3").Checked = True
+        Fixture1112.Ctl(Of RadioButton)(s, "rbIC3").PerformClick()
+        Assert.Equal("2", DraveNix.Module1.GetSettings("WaterfallwSoundCH", ""))
+        s.Close()
+        Dim again As New DraveNix.DigitalContestSET
+        again.Show()
+        Assert.True(Fixture1112.Ctl(Of RadioButton)(again, "rbIC3").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub DigitalExpress_StartsTheProgramAtItsPath()
+        Dim marker = IO.Path.Combine(dir, "started")
+        Dim script = IO.Path.Combine(dir, "digex.sh")
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "touch '" & marker & "'" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        DraveNix.Module1.SaveSettings("DigitalExpressPath", script)
+        Dim f As New DraveNix.DigitalExpress
+        f.Show()
+        For i = 1 To 50
+            If IO.File.Exists(marker) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.True(IO.File.Exists(marker))
+    End Sub
+
     ' ---- rules of each contest, on contacts entered here ----
+
 
     <Fact>
     Public Sub CQWWRTTY_PointsByCountryAndContinent_ExchangeWithStateOrDX()
@@ -297,9 +341,9 @@ Friend Module Fixture1112
         Return d
     End Function
 
-    ''' <summary>newlog.db from src/Data/contest.sql and Settings.ini, both in dir.</summary>
+    ''' <summary>newlog.db from the program's schema (src/Database/newlog.sql, src/Data/contest.sql) and Settings.ini, both in dir.</summary>
     Sub UseDatabase(dir As String)
-        Dim sqlFile = SourceFile("Data", "contest.sql")
+        Dim sql = IO.File.ReadAllText(SourceFile("Database", "newlog.sql")) & vbLf & IO.File.ReadAllText(SourceFile("Data", "contest.sql"))
         Dim db = IO.Path.Combine(dir, "newlog.db")
         DraveNix.DbModule.connection.Close()
         DraveNix.DbModule.conString = "Data Source=" & db & ";Version=3;"
@@ -307,11 +351,14 @@ Friend Module Fixture1112
         DraveNix.DbModule.command.Connection = DraveNix.DbModule.connection
 
         DraveNix.DbModule.connection.Open()
-        Using cmd As New SQLiteCommand(IO.File.ReadAllText(sqlFile), DraveNix.DbModule.connection)
+        Using cmd As New SQLiteCommand(sql, DraveNix.DbModule.connection)
+
             cmd.ExecuteNonQuery()
         End Using
         DraveNix.DbModule.connection.Close()
         DraveNix.Module1.iniFileName = IO.Path.Combine(dir, "Settings.ini")
+        DraveNix.CW.ModuleCW.inifilename = DraveNix.Module1.iniFileName
+
     End Sub
 
     ''' <summary>A file of 007_DraveNix/src, found from where this test file was compiled.</summary>
@@ -344,7 +391,8 @@ Friend Module Fixture1112
 
     Private Sub answerTimer_Tick(sender As Object, e As EventArgs) Handles answerTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not (f.GetType.Name.Contains("MessageBox") OrElse f.GetType.Name.Contains("Dialog")) Then Continue For
+            If Not (f.Modal OrElse f.GetType.Name.Contains("MessageBox") OrElse f.GetType.Name.Contains("Dialog")) Then Continue For
+
             If answerFile <> "" Then
                 For Each t In AllControls(f).Where(Function(x) TypeOf x Is ComboBox OrElse TypeOf x Is TextBox)
                     If t.Enabled AndAlso t.Visible Then t.Text = answerFile

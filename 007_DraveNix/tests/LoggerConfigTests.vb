@@ -14,6 +14,13 @@ Public Class LoggerConfigTests
 
     Public Sub New()
         IO.Directory.CreateDirectory(Dir)
+        ' The program's own databases: the build's first-run log template and the spots/band plan db.
+        Dim programDir = IO.Path.GetDirectoryName(GetType(LoggerOSH).Assembly.Location)
+        IO.File.Copy(IO.Path.Combine(programDir, "newlogFirstRun.db"), IO.Path.Combine(Dir, "newlog.db"))
+        IO.File.Copy(IO.Path.Combine(programDir, "newlogSpots.db"), IO.Path.Combine(Dir, "newlogSpots.db"))
+        ' Default instances made by an earlier test still hold that test's connection.
+        DraveNix.My.MyProject.Forms.NewLogSQLite = Nothing
+        DraveNix.My.MyProject.Forms.LoggerOSH = Nothing
         DbModule.conString = "Data Source=" & IO.Path.Combine(Dir, "newlog.db") & ";Version=3;"
         DbModule.MiscconString = "Data Source=" & IO.Path.Combine(Dir, "newlogSpots.db") & ";Version=3;"
         DbModule.connection = New SQLiteConnection(DbModule.conString)
@@ -22,8 +29,6 @@ Public Class LoggerConfigTests
         DbModule.Misccommand = New SQLiteCommand("", DbModule.Miscconnection)
         Module1.iniFileName = IO.Path.Combine(Dir, "Settings.ini")
         CW.ModuleCW.inifilename = Module1.iniFileName
-        Sql(DbModule.conString, IO.File.ReadAllText("/tmp/dnx8-schema.sql"))
-        Sql(DbModule.MiscconString, IO.File.ReadAllText("/tmp/dnx8-schema.sql"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -46,38 +51,37 @@ Public Class LoggerConfigTests
     End Sub
 
     ''' <summary>
-    ''' Answers the modal windows a handler opens (message boxes, file dialogs): each is closed with
-    ''' the next result in the queue, and its caption and text are kept in Seen.
+    ''' Answers the modal windows a handler opens, in order: a DialogResult closes a message box or
+    ''' colour dialog with that result; a String is typed as the file name of a file dialog, which is
+    ''' then accepted with its own Save/Open button. OnDialog runs first (e.g. to pick a colour).
     ''' </summary>
     Private Class Answerer
         Implements IDisposable
         Private ReadOnly T As New Timer With {.Interval = 30}
-        Private ReadOnly Results As Queue(Of DialogResult)
-        Public ReadOnly Seen As New List(Of String)
-        ''' <summary>Runs on each dialog before it is answered (e.g. to pick a colour).</summary>
+        Private ReadOnly Answers As Queue(Of Object)
         Public OnDialog As Action
-        Sub New(ParamArray r() As DialogResult)
-            Results = New Queue(Of DialogResult)(r)
+        Sub New(ParamArray a() As Object)
+            Answers = New Queue(Of Object)(a)
             AddHandler T.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                       If f.Modal AndAlso f.Visible Then
-                                           Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           Seen.Add(f.Text & ": " & If(msg IsNot Nothing, CStr(msg.GetValue(f)), ""))
-                                           OnDialog?.Invoke()
-                                           Dim res = If(Results.Count > 0, Results.Dequeue(), DialogResult.OK)
-                                           Dim ok = If(res = DialogResult.OK, FindButton(f, "Save", "Open"), Nothing)
-                                           If ok IsNot Nothing Then ok.PerformClick() Else f.DialogResult = res
+                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                       OnDialog?.Invoke()
+                                       Dim ans = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                                       If TypeOf ans Is String Then
+                                           Find(Of ComboBox)(f, Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(ans)
+                                           Dim ok = Find(Of Button)(f, Function(b) {"Save", "Open"}.Contains(b.Text.Replace("&", "")))
+                                           f.BeginInvoke(New Action(AddressOf ok.PerformClick))
+                                       Else
+                                           f.DialogResult = CType(ans, DialogResult)
                                        End If
                                    Next
                                End Sub
             T.Start()
         End Sub
-        ' A file dialog is accepted with its own Save/Open button, which takes the preset FileName.
-        Private Shared Function FindButton(c As Control, ParamArray names() As String) As Button
-            For Each x As Control In c.Controls
-                If TypeOf x Is Button AndAlso names.Contains(x.Text.Replace("&", "")) Then Return DirectCast(x, Button)
-                Dim b = FindButton(x, names)
-                If b IsNot Nothing Then Return b
+        Private Shared Function Find(Of C As Control)(parent As Control, pick As Func(Of C, Boolean)) As C
+            For Each x As Control In parent.Controls
+                If TypeOf x Is C AndAlso pick(DirectCast(x, C)) Then Return DirectCast(x, C)
+                Dim found = Find(x, pick)
+                If found IsNot Nothing Then Return found
             Next
             Return Nothing
         End Function
@@ -99,8 +103,10 @@ Public Class LoggerConfigTests
         Assert.Equal(2, Rows(f))
         Assert.Equal("DL1AA", f.DataGridView2.Rows(0).Cells("OPCALL").Value)   ' ordered by QSO_DATE
 
+        Sql(DbModule.conString, "UPDATE TBLNewLog SET ClublogSent='Y' WHERE OPCALL='DL1AA'")
         f.txtKeyword.Text = "hans"
         Assert.Equal(1, Rows(f))
+        Assert.Equal("Y", f.cmbClubLogsent.Text)            ' the found QSO's fields are bound too
         f.txtKeyword.Text = ""
         Assert.Equal(2, Rows(f))
 
@@ -144,8 +150,7 @@ Public Class LoggerConfigTests
         Dim path = IO.Path.Combine(Dir, "export.adi")
         Dim f As New LoggerOSH
         f.Show()
-        f.SaveFileDialog1.FileName = path
-        Using a As New Answerer(DialogResult.OK, DialogResult.No)
+        Using New Answerer(path, DialogResult.No)
             f.mnuExportAllQsos.PerformClick()
         End Using
         Dim adif = IO.File.ReadAllText(path)
@@ -154,8 +159,7 @@ Public Class LoggerConfigTests
         Assert.Contains("<MY_CNTY:7>Bologna", adif)
 
         Sql(DbModule.conString, "DELETE FROM TBLNewLog")
-        f.OpenFileDialog1.FileName = path
-        Using New Answerer(DialogResult.OK, DialogResult.Yes, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.OK)
+        Using New Answerer(path, DialogResult.Yes, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.OK)
             f.mnuImportADIFFile.PerformClick()
         End Using
         Assert.Equal(before, Sql(DbModule.conString, $"SELECT {cols.Replace(",", " || '|' ||")} FROM TBLNewLog"))
@@ -163,7 +167,7 @@ Public Class LoggerConfigTests
         Assert.Equal("N", Sql(DbModule.conString, "SELECT eQSLSend FROM TBLNewLog"))
 
         ' The same file again: every QSO is a duplicate (call, mode, date, time on) and is skipped.
-        Using New Answerer(DialogResult.OK, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.OK)
+        Using New Answerer(path, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.OK)
             f.mnuImportADIFFile.PerformClick()
         End Using
         Assert.Equal(1L, Sql(DbModule.conString, "SELECT COUNT(*) FROM TBLNewLog"))
@@ -216,29 +220,28 @@ Public Class LoggerConfigTests
 
     <Fact>
     Public Sub Config_BandPlanRowsAreStoredExportedAndReloaded()
+        Sql(DbModule.MiscconString, "DELETE FROM BandModes")
         Dim c As New ConfigurationsOSH
         c.Show()
         DirectCast(c.TabPage3.Parent, TabControl).SelectedTab = c.TabPage3     ' Frequency Setup
         c.btnAddNew.PerformClick()
-        c.txtBand.Text = "20M" : c.txtMode.Text = "CW" : c.txtLowFreq.Text = "14.000" : c.txtHighFreq.Text = "14.070"
+        c.txtBand.Text = "30" : c.txtMode.Text = "CW" : c.txtLowFreq.Text = "10100" : c.txtHighFreq.Text = "10130"
         c.txtReport.Text = "599" : c.txtRadioMode.Text = "CW"
         Using New Answerer(DialogResult.OK)
             c.btnSave.PerformClick()
         End Using
-        Assert.Equal(1L, Sql(DbModule.MiscconString, "SELECT COUNT(*) FROM BandModes WHERE Band='20M' AND HighFreq='14.070'"))
-        Assert.Equal("20M", Module1.BandModes(0, 0))
+        Assert.Equal(1L, Sql(DbModule.MiscconString, "SELECT COUNT(*) FROM BandModes WHERE Band=30 AND HighFreq=10130"))
+        Assert.Equal(30L, Module1.BandModes(0, 0))                 ' the frequency lookup table
 
         Dim path = IO.Path.Combine(Dir, "BandModes.ini")
-        c.SaveFileDialog.FileName = path
-        Using New Answerer(DialogResult.OK, DialogResult.OK)
+        Using New Answerer(path, DialogResult.OK)
             c.mnuExportBandList.PerformClick()
         End Using
         Sql(DbModule.MiscconString, "UPDATE BandModes SET Report='000'")
-        c.OpenFileDialog.FileName = path
-        Using New Answerer(DialogResult.OK, DialogResult.OK)
+        Using New Answerer(path, DialogResult.OK)
             c.mnuLoadFreqFromFile.PerformClick()
         End Using
-        Assert.Equal("20M|CW|14.000|14.070|599|CW", Sql(DbModule.MiscconString, "SELECT group_concat(Band||'|'||Mode||'|'||LowFreq||'|'||HighFreq||'|'||Report||'|'||RadioMode) FROM BandModes"))
+        Assert.Equal("30|CW|10100|10130|599|CW", Sql(DbModule.MiscconString, "SELECT group_concat(Band||'|'||Mode||'|'||LowFreq||'|'||HighFreq||'|'||Report||'|'||RadioMode) FROM BandModes"))
     End Sub
 
     <Fact>
@@ -251,7 +254,6 @@ Public Class LoggerConfigTests
         c.Show()
         c.txtIPAddress.Text = "127.0.0.1"
         c.txtPort.Text = "12070"
-        c.chkEnable.Checked = True
         ClickOn(c.chkEnable)
         Assert.Equal("12070", GetSettings("N1MMUDPPIpPort", ""))
         Assert.True(CBool(GetSettings("N1MMUDPPEnabled", "False")))
@@ -285,6 +287,67 @@ Public Class LoggerConfigTests
         raise("OnMouseMove", 100)
         raise("OnMouseUp", 100)
         Assert.Equal("A 10A 100A 134A 192A 220A 240", GetSettings("WaterfallWaterLevelSettings", ""))
+    End Sub
+
+    <Fact>
+    Public Sub Map_PlotsClusterSpotsAndAClickHandsTheCallToTheMainWindow()
+        Sql(DbModule.MiscconString, "DELETE FROM Spots; INSERT INTO Spots(Callsign, TimeStamp, Freq, Mode, Band, Comment, Latitude, Longitude, Type, RadioMode) " &
+            $"VALUES ('K1ABC', '{Module1.uTS(Module1.GMTNow())}', 14025.5, 'CW', '20', 'CQ', 42.0, 71.0, 'S', 'CW')")
+        Dim map = DraveNix.My.MyProject.Forms.MapLogJALNEREL        ' as the main window's Map menu opens it
+        map.Show()
+        Dim spots = Function() map.PictureBox1.Controls.OfType(Of Label).ToList()
+        Dim until = Now.AddSeconds(20)
+        Do While spots().Count = 0 AndAlso Now < until               ' the plot timer reads the Spots table
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim marker = Assert.Single(spots())
+        Assert.InRange(marker.Left, CInt(map.PictureBox1.Width * 109 / 360) - 3, CInt(map.PictureBox1.Width * 109 / 360) + 3)   ' 71 W
+        Assert.InRange(marker.Top, CInt(map.PictureBox1.Height * 48 / 180) - 3, CInt(map.PictureBox1.Height * 48 / 180) + 3)   ' 42 N
+        Dim engine As New OmniRig.OmniRigX                          ' the rig the main window starts
+        Module1.Rig1 = engine.Rig1
+        Module1.ActiveRadioNr = 1
+        ClickOn(marker)
+        Assert.Equal("K1ABC", DraveNix.My.MyProject.Forms.NewLogSQLite.txtOPCALL.Text.Trim)
+        Assert.Equal(14025500, engine.Rig1.Freq)
+        Assert.Equal(OmniRig.RigParamX.PM_CW_L, engine.Rig1.Mode)
+    End Sub
+
+    <Fact>
+    Public Sub Dxcc_ShowsWorkedStatusAndTheQsosBehindACell()
+        AddQso("K1ABC", "John", "CW", "20M", "20240105")
+        AddQso("W1AW", "Hiram", "CW", "20M", "20240106")
+        AddQso("K2XX", "Joe", "SSB", "40M", "20240107")
+        AddQso("DL1AA", "Hans", "CW", "20M", "20240108", "230")
+        Dim look = DraveNix.My.MyProject.Forms.DXCCLookup
+        look.Show()
+        DraveNix.My.MyProject.Forms.NewLogSQLite.LookupWorkedDXCCStatus("291", "United States")
+        Dim cw = look.CountryGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "CW")
+        Assert.Equal("X", cw.Cells("20M").Value)
+        Assert.NotEqual("X", cw.Cells("40M").Value)
+
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(look.CountryGrid, {New DataGridViewCellEventArgs(look.CountryGrid.Columns("20M").Index, cw.Index)})
+        Dim disp = DraveNix.My.MyProject.Forms.DXCCLookupDisp
+        Assert.Equal("United States", disp.Text)
+        Dim calls = disp.LookupDisplay.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("Callsign").Value)).ToList()
+        Assert.Equal({"K1ABC", "W1AW"}, calls.OrderBy(Function(x) x))
+    End Sub
+
+    <Fact>
+    Public Sub Logger_CallLookupFillsNameAndGridFromHamQth()
+        Dim servers As New StandInServers                          ' HamQTH stand-in on loopback
+        SaveSettings("HamQTHBaseURL", servers.BaseUrl)
+        Module1.HamQTHUsername = "dl1xyz" : Module1.HamQTHPassword = "secret"   ' as LoadSettings reads them
+        Module1.AlwaysUseQRZLookup = False
+        Dim f As New LoggerOSH
+        f.Show()
+        f.mnuOpenEditor.PerformClick()
+        f.AddNewButton.PerformClick()
+        f.TxtOPCALL.Text = "W1AW"
+        f.BtnCallLookup.PerformClick()
+        Assert.Equal("HPM", f.TxtOPNAME.Text)
+        Assert.Equal("FN31pr", f.TxtGRIDSQUARE.Text)
+        Assert.StartsWith("W1AW", f.TxtNote.Text)
     End Sub
 
 End Class

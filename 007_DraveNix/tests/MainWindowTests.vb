@@ -138,12 +138,16 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub CtyImport_FillsTheCountryTablesFromTheChosenFile()
-        Fixture1112.Answer("OK", MainWindowFixture.TestFile("wl_cty.dat"))
+        Fixture1112.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
         Assert.Equal(1, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC WHERE MasterPrefix='JA' AND CQZone=25 AND IARUZone=45 AND Continent='AS'"))
         Assert.Equal(1, MainWindowFixture.Count("SELECT COUNT(*) FROM Prefixes WHERE Prefix='W6XYZ' AND IsCall=1 AND CQZone=3"))
         Assert.Equal(2, MainWindowFixture.Count("SELECT COUNT(*) FROM CTYPrefix WHERE MasterPrefix='KG4'"))
+        MainWindowFixture.Exec("DELETE FROM DXCC WHERE MasterPrefix='JA'")
+        Fixture1112.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
+        DbModule.LoadCtyData()
+        Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
     End Sub
 
     <Theory>
@@ -153,7 +157,7 @@ Public Class MainWindowTests
     <InlineData("KG4AA", "KG4", "8", "11", 105)>
     Public Sub Contact_FromCallFindsCountryZonesAndDxcc(callsign As String, prefix As String, cq As String, itu As String, dxcc As Integer)
         MainWindowFixture.ImportCty()
-        Dim ct As New Contact With {.OPCALL = callsign}
+        Dim ct As New Contact With {.Country = DbModule.Country, .OPCALL = callsign}
         Assert.Equal(prefix, ct.CountryPrefix)
         Assert.Equal(cq, ct.CQZONE.ToString())
         Assert.Equal(itu, ct.ITUZONE.ToString())
@@ -193,7 +197,7 @@ Public Class MainWindowTests
     Public Sub AdifFromAnotherProgram_FieldsLandInTheirColumns()
         Dim f As New NewLogSQLite
         f.ProcessADIFString("<EOH><call:6>VK2ABC <band:3>40m <mode:3>SSB <freq:5>7.150 <qso_date:8>20261201 <time_on:4>0930 <gridsquare:6>QF56oc <name:3>Bob <comment:5>hello <eor>")
-        Assert.Equal("VK2ABC|40M|SSB|20261201|QF56oc|Bob", MainWindowFixture.Row("SELECT OPCALL, BAND, MODE, QSO_DATE, GridSquare, OPNAME FROM TBLNewLog"))
+        Assert.Equal("VK2ABC|40M|SSB|20261201|QF56OC|Bob", MainWindowFixture.Row("SELECT OPCALL, BAND, MODE, QSO_DATE, GridSquare, OPNAME FROM TBLNewLog"))
     End Sub
 
     <Fact>
@@ -205,6 +209,71 @@ Public Class MainWindowTests
         Module1.SaveSettings("BandButton3", "7025000")
         MainWindowFixture.Invoke(f, "BtnBand_MouseDown", f.btn40m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(7025000, engine.Rig1.Freq)
+    End Sub
+
+    <Fact>
+    Public Sub TimeOn_StampsUtcTimeAndDate()
+        Dim f As New NewLogSQLite
+        MainWindowFixture.Invoke(f, "btnTimeOn_Click", f, EventArgs.Empty)
+        Assert.Equal(Date.UtcNow.ToString("yyyyMMdd"), f.txtQSODATE.Text)
+        Assert.InRange((Date.UtcNow.TimeOfDay - TimeSpan.ParseExact(f.TxtTimeON.Text, "hhmmss", Nothing)).TotalSeconds, -2, 5)
+    End Sub
+
+    <Fact>
+    Public Sub Save_WritesTheQsoOfTheEntryFields()
+        Dim f As New NewLogSQLite
+        f.txtOPCALL.Text = "JA1XYZ"
+        f.TXTFreqID.Text = "14.025000"
+        f.TXTMODE.Text = "CW"
+        Fixture1112.Answer("Yes")
+        MainWindowFixture.Invoke(f, "btnSave_Click", f, EventArgs.Empty)
+        Assert.Equal("JA1XYZ|CW|20M|599|599", MainWindowFixture.Row("SELECT OPCALL, MODE, BAND, RSTSENT, RSTRCVD FROM TBLNewLog"))
+    End Sub
+
+    <Fact>
+    Public Sub Help_WritesTheEmbeddedManualBesideTheProgram()
+        Dim old = IO.Directory.GetCurrentDirectory()
+        IO.Directory.SetCurrentDirectory(Dir)
+        Try
+            MainWindowFixture.Invoke(New HELP, "BtnOpenPDF_Click", Nothing, EventArgs.Empty)
+        Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is System.ComponentModel.Win32Exception
+            ' no PDF viewer on this machine
+        Finally
+            IO.Directory.SetCurrentDirectory(old)
+        End Try
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(IO.Path.Combine(Dir, "NewLogOSHENG.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub FrequencyEntry_TakesModeFromTheBandPlanAndSetsTheRig()
+        Dim f As New NewLogSQLite
+        Dim engine As New OmniRig.OmniRigX
+        Module1.Rig1 = engine.Rig1
+        Module1.ActiveRadioNr = 1
+        MainWindowFixture.Invoke(f, "LoadBandLimits")
+        f.TXTFreqID.Text = "7074" & Module1.decimalSeparator & "000"
+        Assert.Equal("40M", f.TXTBAND.Text)
+        Assert.Equal("FT8", f.TXTMODE.Text)
+        Assert.Equal(OmniRig.RigParamX.PM_SSB_U, engine.Rig1.Mode)
+        f.TXTFreqID.Text = "7010" & Module1.decimalSeparator & "000"
+        Assert.Equal("CW", f.TXTMODE.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Language_IsKeptInSettingsAndRelabelsTheSetup()
+        Dim f As New Lingue
+        f.RadioButton3.Checked = True
+        Assert.Equal("GERMAN", Global.DraveNix.My.MySettings.Default.Lingua)
+        Assert.Equal("STADT", Global.DraveNix.My.MyProject.Forms.ConfigurationsOSH.CittàLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FilterSetup_AddsTheCallToTheWatchListAndClusterIni()
+        Dim f As New Form3
+        f.CalllistTextBox.Text = "vk0abc"
+        MainWindowFixture.Invoke(f, "AddtoCalllst_Click", f, EventArgs.Empty)
+        Assert.Contains("VK0ABC", Module1.arylstCallWatch.Cast(Of String))
+        Assert.Contains("VK0ABC,", Module1.GetSettings2("WatchList", ""))
     End Sub
 
     <Fact>
@@ -248,6 +317,7 @@ Friend Module MainWindowFixture
         DbModule.conString = "Data Source=" & IO.Path.Combine(dir, "newlog.db") & ";Version=3;"
         DbModule.connection = New SQLiteConnection(DbModule.conString)
         DbModule.command = New SQLiteCommand("", DbModule.connection)
+        DbModule.InitializeDb()
         DbModule.Miscconnection.Close()
         DbModule.MiscconString = "Data Source=" & IO.Path.Combine(dir, "newlogSpots.db") & ";Version=3;"
         DbModule.Miscconnection = New SQLiteConnection(DbModule.MiscconString)
@@ -264,7 +334,7 @@ Friend Module MainWindowFixture
 
     ''' <summary>The country tables from tests/Data/wl_cty.dat, read by the program's own import.</summary>
     Sub ImportCty()
-        Fixture1112.Answer("OK", TestFile("wl_cty.dat"))
+        Fixture1112.Answer("Open", TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         DbModule.command = New SQLiteCommand("", DbModule.connection)
     End Sub

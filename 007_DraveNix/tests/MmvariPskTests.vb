@@ -92,10 +92,16 @@ Public Class MmvariPskTests
 
     ' ---- PSK beacon window (MMVARITEST) ----
 
-    ''' <summary>The "Band1" profile in a fresh user folder.</summary>
+    ''' <summary>The profile the window opens: its first command-line argument (the test host has some), else "Band1".</summary>
+    Private Shared Function ProfileName() As String
+        Dim args = DraveNix.My.Application.CommandLineArgs
+        Return If(args.Count > 0, args(0), "Band1")
+    End Function
+
+    ''' <summary>That profile in a fresh user folder.</summary>
     Private Function WriteProfile(callsign As String, grid As String, phg As String) As DraveNix.tsetting
         DraveNix.GlobalStuff.clsGlobal.UserDir = dir & IO.Path.DirectorySeparatorChar
-        Dim s As New DraveNix.tsetting("Band1")
+        Dim s As New DraveNix.tsetting(ProfileName())
         s.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
         s.Callsign = callsign : s.Grid = grid : s.PHG = phg
         s.Band = 7 : s.TXFreq = 1500 : s.CwID = "IZ4XYZ" : s.Preamble = "TEST"
@@ -116,7 +122,7 @@ Public Class MmvariPskTests
         WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
         Dim f As New DraveNix.MMVARITEST
         f.Show()
-        Assert.Contains("Band1", f.Text)
+        Assert.Contains(ProfileName(), f.Text)
         Assert.Equal("CQ", f.btnMacro0.Text)
         Dim payload = "K1ABC>20m:[fn42]PHG2360/"
         Dim line = payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4")
@@ -166,7 +172,29 @@ Public Class MmvariPskTests
     End Sub
 
     <Fact>
+    Public Sub Setup_OkValidatesAndSavesTheProfileWithItsPhg()
+        ' The setup is opened by the PSK window, which exists (not yet loaded) and holds the profile.
+        Dim host = DraveNix.My.Forms.MMVARITEST
+        DraveNix.GlobalStuff.clsGlobal.MySettings = WriteProfile("", "", "")
+        Dim c As New DraveNix.config
+
+        c.Show()
+        c.edcall.Text = "IZ4XYZ" : c.edcwid.Text = "IZ4XYZ" : c.txtgrid1.Text = "JN54PM"
+        c.txtAltitude1.Text = "100" : c.txtAntHeight1.Text = "30" : c.txtGain1.Text = "3" : c.txtrfout1.Text = "50"
+        c.cboAntDir1.SelectedIndex = 0 : c.cboBand1.SelectedIndex = 7 : c.udTXRate1.Value = 4
+        Fixture1112.Answer("OK")
+        c.btnOK.PerformClick()
+        Dim r As New DraveNix.tsetting(ProfileName())
+        r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
+        Assert.Equal("IZ4XYZ", r.Callsign)
+        Assert.Equal("JN54PM", r.Grid)
+        Assert.Equal(7, r.Band)
+        Assert.StartsWith("PHG", r.PHG)
+    End Sub
+
+    <Fact>
     Public Sub BeaconCrc_AcceptsOnlyAnIntactLine()
+
         Dim payload = "K1ABC>20m:[fn42]PHG2360/"
         Dim line = "xx " & payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4")
         Assert.True(DraveNix.GlobalStuff.clsGlobal.CRCCheck(line))
@@ -177,7 +205,8 @@ Public Class MmvariPskTests
     <Fact>
     Public Sub Profile_SavedValuesComeBackOnRead()
         Dim s = WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
-        Dim r As New DraveNix.tsetting("Band1")
+        Dim r As New DraveNix.tsetting(ProfileName())
+
         r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
         Assert.Equal("IZ4XYZ", r.Callsign)
         Assert.Equal("JN54PM", r.Grid)
@@ -196,8 +225,65 @@ Public Class MmvariPskTests
         Assert.Equal("JN54PM", f.grid)
     End Sub
 
+    ' ---- WSJT-X decode list ----
+
+    Private Shared Sub Put(w As IO.BinaryWriter, v As UInteger)
+        w.Write(New Byte() {CByte(v >> 24), CByte((v >> 16) And &HFF), CByte((v >> 8) And &HFF), CByte(v And &HFF)})
+    End Sub
+
+    Private Shared Sub PutText(w As IO.BinaryWriter, s As String)
+        Dim b = Text.Encoding.UTF8.GetBytes(s)
+        Put(w, CUInt(b.Length)) : w.Write(b)
+    End Sub
+
+    ''' <summary>A WSJT-X Decode (type 2) as WSJT-X sends it.</summary>
+    Private Shared Function Decode(message As String) As Byte()
+        Using w As New IO.BinaryWriter(New IO.MemoryStream)
+            Put(w, &HADBCCBDAUI) : Put(w, 2) : Put(w, 2) : PutText(w, "WSJT-X")
+            w.Write(CByte(1)) : Put(w, 45015000) : Put(w, CUInt(-10 And &HFFFFFFFFL))
+            w.Write(New Byte(7) {}) : Put(w, 1234) : PutText(w, "~") : PutText(w, message)
+            w.Write(CByte(0)) : w.Write(CByte(0))
+            Return CType(w.BaseStream, IO.MemoryStream).ToArray
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub WsjtList_ShowsDecodes_ClickRepliesToWsjtx()
+        Dim wsjtx As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 0))
+        Dim port = 22370 + New Random().Next(500)
+        DraveNix.Module1.SaveSettings("WSJTJTDXUDPPort", CStr(port))
+        DraveNix.My.Forms.WSJTCode.Show()
+        Dim list As New DraveNix.WSJTList
+        DraveNix.Module1.WSJTBandDetails1 = list
+        list.Show()
+        Dim dgram = Decode("CQ DL1ABC JO62")
+        wsjtx.Send(dgram, dgram.Length, New Net.IPEndPoint(Net.IPAddress.Loopback, port))
+        For i = 1 To 50
+            Application.DoEvents()
+            If list.ListView1.Items.Count > 0 Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Assert.Equal("DL1ABC", list.ListView1.Items(0).SubItems(1).Text)
+        list.ListView1.Items(0).Focused = True
+        Fixture1112.Invoke(list, "ListView1_Click", list.ListView1, EventArgs.Empty)
+        Assert.Equal("DL1ABC", DraveNix.My.Forms.NewLogSQLite.txtOPCALL.Text)
+        wsjtx.Client.ReceiveTimeout = 3000
+        Dim from As New Net.IPEndPoint(Net.IPAddress.Any, 0)
+        Dim types As New List(Of Integer)
+        Dim texts As New List(Of String)
+        For i = 1 To 2
+            Dim reply = wsjtx.Receive(from)
+            types.Add(reply(11))
+            texts.Add(Text.Encoding.UTF8.GetString(reply))
+        Next
+        Assert.Contains(4, types)
+        Assert.Contains(texts, Function(t) t.Contains("CQ DL1ABC JO62"))
+        wsjtx.Close()
+    End Sub
+
     <Fact>
     Public Sub MacroEditor_SavesCaptionAndTextOfTheButton()
+
 
         DraveNix.Module1.MMVARIMacroIndex = 3
         DraveNix.Module1.MMVARIButtonText = "QRZ"

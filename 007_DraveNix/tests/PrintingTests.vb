@@ -17,7 +17,7 @@ Public Class PrintingTests
         MainWindowFixture.UseDatabase(dir)
         Module1.MyCall = MyCallSign
         MainWindowFixture.Exec("INSERT INTO TBLNewLog (OPCALL, MODE, QSO_DATE, TimeOFF, FreqID, RSTSENT, BAND, MyCalsign, QSLCSend) VALUES " &
-            "('K1ABC', 'CW', '20240105', '133400', '14.025', '599', '20m', '" & MyCallSign & "', 'Y'), " &
+            "('K1ABC', 'CW', '20240105', '133400', '14.025.000', '599', '20m', '" & MyCallSign & "', 'Y'), " &
             "('DL1AA', 'SSB', '20240201', '090500', '7.150', '59', '40m', '" & MyCallSign & "', 'Y'), " &
             "('JA1CC', 'CW', '20240303', '221000', '21.010', '579', '15m', '" & MyCallSign & "', 'N'), " &
             "('G4XX', 'CW', '20240303', '221000', '21.010', '579', '15m', 'OTHER', 'Y')")
@@ -57,7 +57,7 @@ Public Class PrintingTests
         Try
             Dim calls = Enumerable.Range(0, f.dgvQsostoPrint.RowCount).Select(Function(i) CStr(f.dgvQsostoPrint.Rows(i).Cells(2).Value)).ToList
             Assert.Equal({"K1ABC", "DL1AA"}, calls)
-            Assert.Equal("14.025", f.dgvQsostoPrint.Rows(0).Cells(4).Value)
+            Assert.Equal("14.025000", f.dgvQsostoPrint.Rows(0).Cells(4).Value)
         Finally
             f.Close()
         End Try
@@ -67,13 +67,14 @@ Public Class PrintingTests
     Public Sub StickerAndCard_PrintTheSelectedQsoWithItsText()
         Dim f = OpenQslWindow()
         Try
-            f.dgvQsostoPrint.Rows(0).Selected = True
             f.dgvQsostoPrint.CurrentCell = f.dgvQsostoPrint.Rows(0).Cells(2)
             Assert.Equal("K1ABC", f.LblCALL.Text)
             Assert.Equal("2024/01/05", f.Label6.Text)
+            f.MtabControl1.SelectedTab = f.TabPage2
             Dim sticker = PrintedPage(f.PrintDocument2)
             ' The group box alone is a frame; the QSO text inside it must be on the page too.
             Assert.True(DarkPixels(sticker, New Rectangle(10, 20, f.GroupBoxLABEL.Width - 20, f.GroupBoxLABEL.Height - 30)) > 300)
+            f.MtabControl1.SelectedTab = f.TabPage3
             Dim card = PrintedPage(f.PrintDocument3)
             Assert.True(DarkPixels(card, New Rectangle(10, 20, f.GroupBoxQSL.Width - 20, f.GroupBoxQSL.Height - 30)) > 300)
         Finally

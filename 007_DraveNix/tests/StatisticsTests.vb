@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Windows.Forms
 
 ' Statistics windows (issue 14): the year summary (Form1Summary) and the all-time summary
@@ -137,6 +138,14 @@ Public Class StatisticsTests
             Assert.Equal(2, CInt(g.Rows(3).Cells(12).Value))   ' WAS NY CA
             Assert.Equal(2, CInt(g.Rows(5).Cells(12).Value))   ' grid fields FN JO
             Assert.Equal(3.0, YOf(f.Chart1, "QSOs", "20m"))
+            ' Data-label and colour options.
+            Dim labelled = f.ShowDataLabelToolStripMenuItem.Checked
+            f.ShowDataLabelToolStripMenuItem.PerformClick()
+            Assert.Equal(If(labelled, "", "#VALY"), f.Chart1.Series(0).Label)
+            Assert.Equal(Not labelled, DraveNix.My.Settings.ShowDatalabelQSO)
+            If f.GrayBackcolorToolStripMenuItem.Checked Then f.GrayBackcolorToolStripMenuItem.PerformClick()
+            f.GrayBackcolorToolStripMenuItem.PerformClick()
+            Assert.Equal(Color.DimGray, DraveNix.My.Forms.Form7.Chart1.BackColor)
             f.ComboBox2.SelectedItem = "CW"
             Assert.Equal(2, CInt(g.Rows(0).Cells(12).Value))
             Assert.Equal(1, CInt(g.Rows(0).Cells(1).Value))
@@ -155,6 +164,13 @@ Public Class StatisticsTests
             Assert.Equal(4.0, YOf(DraveNix.My.Forms.Form7.Chart1, "WAZ", ThisYear))
             f.ToolStripMenuItem1.PerformClick()
             Assert.Equal(6.0, DraveNix.My.Forms.Form10CUMULATIVEQSO.Chart1.Series.Sum(Function(s) s.Points.Last.YValues(0)))
+            ' This month activity for January of this year: modes of the month.
+            Dim month = DraveNix.My.Forms.Form17ThisMonthactivity
+            month.ComboBox1.Text = ThisYear
+            month.ComboBox2.Text = "01"
+            f.XX()
+            Assert.Equal(1.0, YOf(month.Chart1, "QSO", "CW"))
+            Assert.Equal(1.0, YOf(month.Chart1, "QSO", "SSB"))
             f.ToolStripMenuItem7.PerformClick()
             ' DXCC all time, Mix: worked 4 (223 291 230 339), confirmed 3 (QSL received).
             Assert.Equal(4, CInt(DraveNix.My.Forms.Form13AWARDSummary.DataGridView1.Rows(0).Cells(1).Value))

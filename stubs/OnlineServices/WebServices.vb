@@ -297,7 +297,7 @@ Public Class WebServices
             If r("GRIDSQUARE") <> "" Then sb.Append(AdifRecord.Field("GRIDSQUARE", r("GRIDSQUARE")) & vbLf)
             sb.Append("<eor>" & vbLf & vbLf)
         Next
-        Return sb.ToString()
+        Return sb.Append("<APP_LoTW_EOF>" & vbLf & vbLf).ToString()
     End Function
 
     Private Shared Function ModeGroup(mode As String) As String

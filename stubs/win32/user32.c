@@ -15,6 +15,7 @@
  *   0xFFFF  HWND_BROADCAST: every form on the display (client window of each titled top-level window).
  *   other   that X window.
  * SendMessage does not wait for the receiver. Its string lParam ("1") is passed on as its number.
+ * A peer file holds "<window handle> <process start time>"; files of processes that are gone are removed.
  * libX11 is loaded when first needed; without a display messages are dropped. */
 #include <stdio.h>
 #include <stdlib.h>
@@ -31,7 +32,6 @@
 #include <sys/stat.h>
 
 #define HWND_BROADCAST 0xFFFF
-#define WM_CLOSE 0x10
 
 /* the few Xlib types used (Xlib's stable ABI) */
 typedef unsigned long XID;
@@ -132,23 +132,30 @@ static void stub_dir(char *out, size_t n, const char *sub)
     else snprintf(out, n, "%s", base);
 }
 
-static int pid_alive(int pid)
+/* the process's start time (field 22 of /proc/<pid>/stat), 0 when it is gone or a zombie;
+ * with the pid it tells a peer from a later process that got the same pid */
+static unsigned long long proc_start(int pid)
 {
-    char p[64], buf[512], *e;
+    char p[64], buf[1024], *e;
+    unsigned long long t = 0;
     FILE *f;
-    int alive = 0;
+    int i;
     if (pid <= 0 || kill(pid, 0) != 0) return 0;
     snprintf(p, sizeof p, "/proc/%d/stat", pid);
-    if (!(f = fopen(p, "r"))) return 1;
-    if (fgets(buf, sizeof buf, f) && (e = strrchr(buf, ')')) && e[1] && e[2] != 'Z') alive = 1;
+    if (!(f = fopen(p, "r"))) return 0;
+    if (fgets(buf, sizeof buf, f) && (e = strrchr(buf, ')')) && e[1] && e[2] != 'Z') {
+        e += 2; /* at the state field (3) */
+        for (i = 3; i < 22 && e; i++) e = strchr(e + 1, ' ');
+        if (e) t = strtoull(e + 1, NULL, 10);
+    }
     fclose(f);
-    return alive;
+    return t;
 }
 
 /* calls fn for each live peer's window; drops the files of peers that are gone; returns live peers */
 static int each_peer(int (*fn)(XID, unsigned, long, long), unsigned msg, long wp, long lp, int *sent)
 {
-    char dir[4096], path[4400], buf[64];
+    char dir[4096], path[4400], buf[128];
     DIR *dd;
     struct dirent *de;
     int live = 0;
@@ -156,20 +163,17 @@ static int each_peer(int (*fn)(XID, unsigned, long, long), unsigned msg, long wp
     if (!(dd = opendir(dir))) return 0;
     while ((de = readdir(dd))) {
         int pid = atoi(de->d_name);
+        unsigned long long hwnd = 0, started = 0;
         FILE *f;
         if (pid <= 0) continue;
         snprintf(path, sizeof path, "%s/%s", dir, de->d_name);
-        if (!pid_alive(pid)) { unlink(path); continue; }
-        live++;
-        if (fn && (f = fopen(path, "r"))) {
-            if (fgets(buf, sizeof buf, f)) {
-                int ok = fn((XID)strtoull(buf, NULL, 10), msg, wp, lp);
-                if (sent) *sent += ok;
-                /* a peer without a window still closes */
-                if (!ok && msg == WM_CLOSE) kill(pid, SIGTERM);
-            }
+        if ((f = fopen(path, "r"))) {
+            if (fgets(buf, sizeof buf, f)) sscanf(buf, "%llu %llu", &hwnd, &started);
             fclose(f);
         }
+        if (!started || proc_start(pid) != started) { unlink(path); continue; }
+        live++;
+        if (fn && sent) *sent += fn((XID)hwnd, msg, wp, lp);
     }
     closedir(dd);
     return live;
@@ -200,7 +204,7 @@ int Win32StubJoin(intptr_t hwnd)
     stub_dir(dir, sizeof dir, "peers");
     snprintf(path, sizeof path, "%s/%d", dir, (int)getpid());
     if (!(f = fopen(path, "w"))) return 0;
-    fprintf(f, "%lld\n", (long long)hwnd);
+    fprintf(f, "%lld %llu\n", (long long)hwnd, proc_start((int)getpid()));
     fclose(f);
     return 1;
 }

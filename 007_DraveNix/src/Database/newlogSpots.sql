@@ -5,7 +5,7 @@
 CREATE TABLE Spots (
   Callsign TEXT, TimeStamp TEXT, Freq REAL, AudioFreq REAL, Mode TEXT, Band TEXT, QSXFreq REAL,
   Comment TEXT, Spotter TEXT, GridSquare TEXT, CountryName TEXT, Continent TEXT, CountryPrefix TEXT,
-  Latitude REAL, Longitude REAL, IsDupe INTEGER, Type INTEGER, RadioMode TEXT, DataStr TEXT,
+  Latitude REAL, Longitude REAL, IsDupe INTEGER, Type TEXT, RadioMode TEXT, DataStr TEXT,
   PRIMARY KEY (Callsign, Band)
 );
 
