@@ -159,6 +159,8 @@ Public Class EQSL
             Dim reader As StreamReader = New StreamReader(result)
             Dim RequestInfo As String = ""
             response = reader.ReadToEnd()
+            ' Closing the reply frees its connection for the next request.
+            reader.Close()
             EQSLResult = response
         Catch ex As WebException
             ' On a failed request the sub exits before the last-download date is advanced.
@@ -184,6 +186,7 @@ Public Class EQSL
                 Dim result2 As Stream = webClient2.OpenRead(ADIFDownloadRequest)
                 Dim reader2 As StreamReader = New StreamReader(result2)
                 response = reader2.ReadToEnd()
+                reader2.Close()
                 EQSLResult = response
             Catch ex As WebException
                 Dim errorText As String = If(ex.Response IsNot Nothing, ex.Response.ToString, ex.Message)

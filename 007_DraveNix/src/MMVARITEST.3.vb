@@ -353,6 +353,8 @@ Partial Public Class MMVARITEST
             clsGlobal.SetPTT()
             DoPskOSHStatus()
             SelfIdTimer.AutoReset = True
+            ' One self ID per beacon interval (TXinterval per hour).
+            SelfIdTimer.Interval = 3600000 / clsGlobal.MySettings.TXinterval
             SelfIdTimer.Start()
 
             If clsGlobal.MySettings.RadioAutoStart Then EnableCAT(True)
@@ -399,8 +401,7 @@ Partial Public Class MMVARITEST
 
 #Region "Rig Control"
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-
-
+        Me.Close()
     End Sub
 
     Private Sub Radio_OnModes(ByVal modes() As String) Handles myrig.OnModeList

@@ -450,8 +450,9 @@ Partial Public Class MMVARITEST
     End Sub
 
     Private Sub ClearLogFileToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ClearLogFileToolStripMenuItem.Click
-
-
+        ' Empties the robot log that the ADIF export reads.
+        Dim LogFile As String = clsGlobal.MyDocuments & "\" & clsGlobal.MySettings.Callsign & "_Robot_Log.txt"
+        If IO.File.Exists(LogFile) Then IO.File.WriteAllText(LogFile, "")
     End Sub
     Private Sub PerformExitFunctions()
         ' Cleared first so the timer handlers stop doing work during shutdown.

@@ -18,6 +18,21 @@ Partial Public Class MMVARITEST
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    'Form overrides dispose to clean up the component list (its timers stop with the window).
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+            If disposing Then
+                SelfIdTimer.Dispose() : TimeOutTimer.Dispose() : PreambleTimer.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents QPSK63LSBToolStripMenuItem As ToolStripMenuItem
     ''' <summary>
     ''' Windows Forms timers tick on the UI thread, so their handlers can touch controls directly. A

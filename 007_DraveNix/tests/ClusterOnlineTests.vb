@@ -9,11 +9,14 @@ Imports DraveNix
 ' created here, pointed at them through their settings (TelnetOSHHosts / DefaultHost, <Service>BaseURL)
 ' and driven through their own handlers.
 
-''' <summary>The stand-in servers, started once for all tests of the class.</summary>
+''' <summary>The stand-in servers (stubs/OnlineServices), started once for the class as their own process.</summary>
 Public Class StandInServers
+    Implements IDisposable
+
     Public ReadOnly DataDir As String = MainWindowFixture.NewWorkDir()
     Public ReadOnly HttpPort As Integer = FreePort()
     Public ReadOnly ClusterPort As Integer = FreePort()
+    Private ReadOnly Proc As Process
 
     Public Sub New()
         File.WriteAllText(Path.Combine(DataDir, "accounts.txt"), "dl1xyz secret" & vbLf)
@@ -23,11 +26,31 @@ Public Class StandInServers
         File.WriteAllText(Path.Combine(DataDir, "logbooks.txt"), "k123|DL1XYZ|Main" & vbLf)
         Directory.CreateDirectory(Path.Combine(DataDir, "Download"))
         File.WriteAllText(Path.Combine(DataDir, "Download", "NewLogOSHUpdate2.msi"), "installer")
-        OnlineServices.Program.DataDir = DataDir
-        OnlineServices.Program.StoreDir = Path.Combine(DataDir, "store")
-        Directory.CreateDirectory(OnlineServices.Program.StoreDir)
-        Call New OnlineServices.WebServices(HttpPort).Start()
-        Call New OnlineServices.ClusterServer(ClusterPort, Path.Combine(DataDir, "spots.txt"), 50).Start()
+        Dim psi As New ProcessStartInfo("mono", $"OnlineServices.exe --data ""{DataDir}"" --http {HttpPort} --cluster {ClusterPort} --spot-interval 50") With {
+            .WorkingDirectory = MainWindowFixture.ProgramDir, .UseShellExecute = False, .RedirectStandardOutput = True}
+        Proc = Process.Start(psi)
+        Proc.BeginOutputReadLine()
+        Dim until = Date.Now.AddSeconds(30)
+        Do
+            Try
+                Using c As New TcpClient("127.0.0.1", HttpPort)
+                End Using
+                Exit Do
+            Catch ex As SocketException
+                If Date.Now > until Then Throw
+                Threading.Thread.Sleep(200)
+            End Try
+        Loop
+    End Sub
+
+    Public ReadOnly Property StoreDir As String
+        Get
+            Return Path.Combine(DataDir, "store")
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Proc.HasExited Then Proc.Kill()
     End Sub
 
     Public ReadOnly Property BaseUrl As String
@@ -56,15 +79,10 @@ Public Class ClusterOnlineTests
 
     Public Sub New(servers As StandInServers)
         S = servers
-        Dim wd As New Threading.Thread(Sub()
-                                           Threading.Thread.Sleep(30000)
-                                           Try
-                                               File.WriteAllText("/tmp/dnx910-watch.txt", String.Join(vbLf, Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & " " & x.Text & " modal=" & x.Modal & " vis=" & x.Visible)) & vbLf & String.Join(vbLf, Dialogs.Seen))
-                                           Catch ex As Exception
-                                               File.WriteAllText("/tmp/dnx910-watch.txt", ex.ToString())
-                                           End Try
-                                       End Sub) With {.IsBackground = True}
-        wd.Start()
+        ' Each test starts with servers that were sent nothing.
+        For Each f In Directory.GetFiles(S.StoreDir)
+            File.Delete(f)
+        Next
         MainWindowFixture.UseDatabase(Dir)
         File.WriteAllText(Module1.iniFileName, "[Settings]" & vbLf & String.Concat({"QRZXML", "QRZLogbook", "HamQTH", "LOTW", "EQSL", "Clublog", "Download"}.Select(Function(k) k & "BaseURL=" & S.BaseUrl & vbLf)))
         ' The cluster window's own ini sits beside the program.
@@ -79,6 +97,9 @@ Public Class ClusterOnlineTests
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        ' What the windows leave unclosed holds a connection until it is collected (Mono allows two per server).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         ' Files the windows write beside the program (here the test host's folder).
         For Each name In {"JalnerelCluster.ini", "TelnetOSHHosts.txt", "QRZLogbook.adi", "LOTW.adi", "eQSL.adi", "Clublog.adi", "Results.txt", "NewLogJALNERELUpdate2.msi"}
             For Each folder In {DraveNix.My.MyProject.Application.Info.DirectoryPath, Application.StartupPath}
@@ -261,7 +282,7 @@ Public Class ClusterOnlineTests
         f.M20 = True
         arylstComments.Add("pirate")
         Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "cw"))
-        Parse(f, DxDe("X", "7010.0", "K5XX", "a PIRATE"))
+        Parse(f, DxDe("N0XYZ", "7010.0", "K5XX", "a PIRATE"))
         Assert.Equal({"G4ABC|7074.0|FT8|DL1ABC|1234Z|FT8|USB"}, Parse(f, DxDe("DL1ABC", "7074.0", "G4ABC", "FT8")))
     End Sub
 

@@ -12,7 +12,9 @@ Public Class ContestTests
 
     Public Sub New()
         Fixture1112.UseDatabase(dir)
+        Fixture1112.Answer("OK")
         DraveNix.Module1.MyCountryPrefix = "I"
+
         DraveNix.Module1.MyContinent = "EU"
         DraveNix.Module1.MyCQZone = "15"
         DraveNix.Module1.SentExchange = "#"
@@ -342,13 +344,32 @@ Friend Module Fixture1112
     End Function
 
     ''' <summary>newlog.db from the program's schema (src/Database/newlog.sql, src/Data/contest.sql) and Settings.ini, both in dir.</summary>
+    ''' <summary>Default instances the code reaches without showing them keep the database they were made with.</summary>
+    Sub ResetDefaultForms()
+        With DraveNix.My.Forms
+            .ContestmodeRTTY = Nothing : .MainMMV = Nothing : .Score = Nothing : .DigitalContestMode = Nothing
+            .MMVARITEST = Nothing : .MultiTred = Nothing : .config = Nothing : .WSJTCode = Nothing
+        End With
+    End Sub
+
+    Private savedConString, savedIni As String
+    Private savedConnection As SQLiteConnection
+    Private savedCommand As SQLiteCommand
+
     Sub UseDatabase(dir As String)
+        ResetDefaultForms()
+
+        savedConString = DraveNix.DbModule.conString
+        savedConnection = DraveNix.DbModule.connection
+        savedCommand = DraveNix.DbModule.command
+
+        savedIni = DraveNix.Module1.iniFileName
         Dim sql = IO.File.ReadAllText(SourceFile("Database", "newlog.sql")) & vbLf & IO.File.ReadAllText(SourceFile("Data", "contest.sql"))
         Dim db = IO.Path.Combine(dir, "newlog.db")
         DraveNix.DbModule.connection.Close()
         DraveNix.DbModule.conString = "Data Source=" & db & ";Version=3;"
         DraveNix.DbModule.connection = New SQLiteConnection(DraveNix.DbModule.conString)
-        DraveNix.DbModule.command.Connection = DraveNix.DbModule.connection
+        DraveNix.DbModule.command = New SQLiteCommand("", DraveNix.DbModule.connection)
 
         DraveNix.DbModule.connection.Open()
         Using cmd As New SQLiteCommand(sql, DraveNix.DbModule.connection)
@@ -412,6 +433,16 @@ Friend Module Fixture1112
 
     Sub CloseForms()
         If answerTimer IsNot Nothing Then answerTimer.Stop()
+        ' The program's own database and settings file again, for the tests that follow.
+        If savedConnection IsNot Nothing Then
+            DraveNix.DbModule.connection.Close()
+            DraveNix.DbModule.conString = savedConString
+            DraveNix.DbModule.connection = savedConnection
+            DraveNix.DbModule.command = savedCommand
+            DraveNix.Module1.iniFileName = savedIni
+            DraveNix.CW.ModuleCW.inifilename = savedIni
+        End If
+        ResetDefaultForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Try
                 f.Dispose()

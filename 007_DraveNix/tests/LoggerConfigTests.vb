@@ -350,4 +350,50 @@ Public Class LoggerConfigTests
         Assert.StartsWith("W1AW", f.TxtNote.Text)
     End Sub
 
+    <Fact>
+    Public Sub Logger_QrzLookupAlsoHandsTheStationToTheRotorWindow()
+        Dim servers As New StandInServers                          ' QRZ XML stand-in on loopback
+        For Each kv In {({"QRZXMLBaseURL", servers.BaseUrl}), ({"QRZUsername", "dl1xyz"}), ({"QRZPassword", "secret"}), ({"AlwaysUseQRZLookup", "True"})}
+            SaveSettings(kv(0), kv(1))
+        Next
+        Module1.AlwaysUseQRZLookup = True
+        Dim rotor = DraveNix.My.MyProject.Forms.RotatorJALNEREL     ' main window menu Rotor Control
+        rotor.Show()
+        Dim f As New LoggerOSH
+        f.Show()
+        f.mnuOpenEditor.PerformClick()
+        f.AddNewButton.PerformClick()
+        f.TxtOPCALL.Text = "W1AW"
+        f.BtnCallLookup.PerformClick()
+        Assert.Equal("FN31pr", f.TxtGRIDSQUARE.Text)
+        Assert.InRange(Module1.HisLatitude, 41.5, 42.0)                 ' W1AW, FN31pr
+        Assert.Equal("W1AW", rotor.TextBoxcCALL.Text)
+        Assert.Equal(Format(Module1.HisHeading, "0"), rotor.TxtGradi.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Config_DisplayInformationShowsTheFilesAndTheActiveStation()
+        SaveSettings("ActiveID", "IU4ABC-1")
+        Dim c As New ConfigurationsOSH
+        c.Show()
+        c.mnuDisplayInformation.PerformClick()
+        Dim info = DraveNix.My.MyProject.Forms.DisplayInformation
+        Assert.True(info.Visible)
+        Assert.Contains("IU4ABC-1", info.TxtInformation.Text)
+        Assert.Contains(Module1.iniFileName, info.TxtInformation.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Config_RadioModeBaseIsSavedAndComesBack()
+        Dim c As New ConfigurationsOSH
+        c.Show()
+        ClickOn(c.chkRadio1LSBMode)
+        Assert.Equal("LSB", Module1.Radio1ModeBase)
+        Assert.False(c.chkRadio1USBMode.Checked)
+        c.Close()
+        Dim again As New ConfigurationsOSH
+        again.Show()
+        Assert.True(again.chkRadio1LSBMode.Checked)
+    End Sub
+
 End Class

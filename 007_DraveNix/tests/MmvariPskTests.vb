@@ -10,7 +10,9 @@ Public Class MmvariPskTests
 
     Public Sub New()
         Fixture1112.UseDatabase(dir)
+        Fixture1112.Answer("OK")
         DraveNix.Module1.ContestMode = ""
+
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -104,7 +106,7 @@ Public Class MmvariPskTests
         Dim s As New DraveNix.tsetting(ProfileName())
         s.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
         s.Callsign = callsign : s.Grid = grid : s.PHG = phg
-        s.Band = 7 : s.TXFreq = 1500 : s.CwID = "IZ4XYZ" : s.Preamble = "TEST"
+        s.Band = 7 : s.TXFreq = 1500 : s.TXinterval = 6 : s.CwID = "IZ4XYZ" : s.Preamble = "TEST"
         s.MacroText(0) = "<TX>CQ CQ DE <MYCALL> <MYGRID><RX>" : s.MacroId(0) = "CQ"
         s.Save()
         Return s
@@ -119,7 +121,7 @@ Public Class MmvariPskTests
 
     <Fact>
     Public Sub PskWindow_OpensWithProfile_CatchesCheckedBeaconOnItsChannel()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         Assert.Contains(ProfileName(), f.Text)
@@ -129,7 +131,7 @@ Public Class MmvariPskTests
         DraveNix.pskcoreLib.FeedRx(3, line & vbCr)
         Pump()
         Assert.Equal(line, DraveNix.My.Forms.MultiTred.catch3.Text)
-        f.Close()
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -139,27 +141,28 @@ Public Class MmvariPskTests
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         Assert.True(f.isAbort)
+        f.Dispose()
     End Sub
 
     <Fact>
     Public Sub Beacon_SendsPreambleThenCallBandGridPhgWithCrc()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         DraveNix.pskcoreLib.SentText = ""
         Fixture1112.Invoke(f, "SendBeacon")
         Fixture1112.Invoke(f, "PreambleTimer_Timeout")
         Pump()
-        Dim payload = "IZ4XYZ>20m:[jn54pm]PHG5130/"
+        Dim payload = "IZ4XYZ>20m:[jn54pm]PHG513260/"
         Assert.Contains("TEST", DraveNix.pskcoreLib.SentText)
         Assert.Contains(payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4"), DraveNix.pskcoreLib.SentText)
         Assert.False(DraveNix.pskcoreLib.IsTransmitting)
-        f.Close()
+        f.Dispose()
     End Sub
 
     <Fact>
     Public Sub QsoMacro_SendsExpandedTextAndReturnsToReceive()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         f.btnQSO.PerformClick()
@@ -168,7 +171,7 @@ Public Class MmvariPskTests
         Pump()
         Assert.Equal("CQ CQ DE IZ4XYZ JN54PM", DraveNix.pskcoreLib.SentText.Trim(ChrW(3), " "c))
         Assert.False(DraveNix.pskcoreLib.IsTransmitting)
-        f.Close()
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -204,7 +207,7 @@ Public Class MmvariPskTests
 
     <Fact>
     Public Sub Profile_SavedValuesComeBackOnRead()
-        Dim s = WriteProfile("IZ4XYZ", "JN54PM", "PHG5130")
+        Dim s = WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
         Dim r As New DraveNix.tsetting(ProfileName())
 
         r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)

@@ -174,7 +174,8 @@ Namespace AxMMVARILib
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             e.Graphics.Clear(If(_state, SystemColors.ControlDark, SystemColors.Control))
             ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle, If(_state, Border3DStyle.Sunken, Border3DStyle.Raised))
-            TextRenderer.DrawText(e.Graphics, If(_caption <> "", _caption, Name), Font, ClientRectangle, _textColor)
+            ' Without a caption (the OCX kept it in its saved state) the control's name without "Btn" stands in.
+            TextRenderer.DrawText(e.Graphics, If(_caption <> "", _caption, Name.Replace("Btn", "").Replace("btn", "")), Font, ClientRectangle, _textColor)
             MyBase.OnPaint(e)
         End Sub
     End Class

@@ -51,7 +51,11 @@ Public Module Program
         Return File.ReadAllLines(f).Any(Function(l) l.Trim().Split(" "c)(0).Equals(user, StringComparison.OrdinalIgnoreCase))
     End Function
 
+    ''' <summary>False where nothing reads the console (servers started inside a test run).</summary>
+    Public LogToConsole As Boolean = True
+
     Public Sub Log(text As String)
+        If Not LogToConsole Then Exit Sub
         SyncLock StoreDir
             Console.WriteLine(Date.UtcNow.ToString("HH:mm:ss") & " " & text)
         End SyncLock
