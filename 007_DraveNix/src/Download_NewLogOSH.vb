@@ -141,10 +141,9 @@ Public Class Download_NewLogOSH
 
     End Sub
 
-    ' Saved under the name the updater (NewLogUpdater.exe) runs.
     Private Sub BtnDownloadUpdate_Click(sender As Object, e As EventArgs) Handles BtnDownloadUpdate.Click
-        If System.IO.File.Exists(Application.StartupPath & "\NewLogJALNERELUpdate2.msi") Then   ' file exists
-            System.IO.File.Delete(Application.StartupPath & "\NewLogJALNERELUpdate2.msi") 'delete file
+        If System.IO.File.Exists(Application.StartupPath & "\NewLogOSHUpdate2.msi") Then   ' file exists
+            System.IO.File.Delete(Application.StartupPath & "\NewLogOSHUpdate2.msi") 'delete file
 
         End If
         Dim DownloadFile As WebClient = New WebClient()
@@ -152,7 +151,7 @@ Public Class Download_NewLogOSH
 
         AddHandler DownloadFile.DownloadFileCompleted, AddressOf OnDownloadComplete
 
-        DownloadFile.DownloadFileAsync(New Uri(ServiceBaseURL("Download", "https://downloads.example") & "/Download/NewLogOSHUpdate2.msi"), Application.StartupPath & "\NewLogJALNERELUpdate2.msi")
+        DownloadFile.DownloadFileAsync(New Uri(ServiceBaseURL("Download", "https://downloads.example") & "/Download/NewLogOSHUpdate2.msi"), Application.StartupPath & "\NewLogOSHUpdate2.msi")
 
     End Sub
 

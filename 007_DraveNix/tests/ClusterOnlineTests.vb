@@ -79,6 +79,9 @@ Public Class ClusterOnlineTests
 
     Public Sub New(servers As StandInServers)
         S = servers
+        ' The windows read some replies without closing them; each holds one of Mono's two connections
+        ' per server until collected, so the tests allow more.
+        ServicePointManager.FindServicePoint(New Uri(S.BaseUrl)).ConnectionLimit = 64
         ' Each test starts with servers that were sent nothing.
         For Each f In Directory.GetFiles(S.StoreDir)
             File.Delete(f)
@@ -97,11 +100,11 @@ Public Class ClusterOnlineTests
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
-        ' What the windows leave unclosed holds a connection until it is collected (Mono allows two per server).
+        ' What the windows leave unclosed holds a connection until it is collected.
         GC.Collect()
         GC.WaitForPendingFinalizers()
         ' Files the windows write beside the program (here the test host's folder).
-        For Each name In {"JalnerelCluster.ini", "TelnetOSHHosts.txt", "QRZLogbook.adi", "LOTW.adi", "eQSL.adi", "Clublog.adi", "Results.txt", "NewLogJALNERELUpdate2.msi"}
+        For Each name In {"JalnerelCluster.ini", "TelnetOSHHosts.txt", "QRZLogbook.adi", "LOTW.adi", "eQSL.adi", "Clublog.adi", "Results.txt", "NewLogOSHUpdate2.msi"}
             For Each folder In {DraveNix.My.MyProject.Application.Info.DirectoryPath, Application.StartupPath}
                 File.Delete(Path.Combine(folder, name))
             Next
@@ -447,6 +450,6 @@ Public Class ClusterOnlineTests
         d.BtnDownloadUpdate.Enabled = True
         Click(d.BtnDownloadUpdate)
         WaitFor(Function() Dialogs.Seen.Any(Function(t) t.Contains("Download completed")))
-        Assert.Equal("installer", File.ReadAllText(Path.Combine(Application.StartupPath, "NewLogJALNERELUpdate2.msi")))
+        Assert.Equal("installer", File.ReadAllText(Path.Combine(Application.StartupPath, "NewLogOSHUpdate2.msi")))
     End Sub
 End Class
