@@ -478,8 +478,9 @@ Partial Friend Class Form1
     Private Sub SetText(ByVal [text] As String)
 
         ' InvokeRequired required compares the thread ID of the calling thread to the thread ID of the creating thread. 
-        ' If these threads are different, it returns true.  
-        If Me.txtrcv.InvokeRequired Then
+        ' If these threads are different, it returns true. The form is asked, not the hidden txtrcv:
+        ' a control without a handle answers False on any thread.
+        If Me.InvokeRequired Then
             ' Same marshalling as SetControlText; the worker thread waits until the text has been
             ' appended.
             Dim d As New SetTextCallback(AddressOf SetText)

@@ -9,14 +9,11 @@ Imports DraveNix
 ' created here, pointed at them through their settings (TelnetOSHHosts / DefaultHost, <Service>BaseURL)
 ' and driven through their own handlers.
 
-''' <summary>The stand-in servers (stubs/OnlineServices), started once for the class as their own process.</summary>
+''' <summary>The stand-in servers (stubs/OnlineServices), started once for the class in this process.</summary>
 Public Class StandInServers
-    Implements IDisposable
-
     Public ReadOnly DataDir As String = MainWindowFixture.NewWorkDir()
     Public ReadOnly HttpPort As Integer = FreePort()
     Public ReadOnly ClusterPort As Integer = FreePort()
-    Private ReadOnly Proc As Process
 
     Public Sub New()
         File.WriteAllText(Path.Combine(DataDir, "accounts.txt"), "dl1xyz secret" & vbLf)
@@ -26,21 +23,11 @@ Public Class StandInServers
         File.WriteAllText(Path.Combine(DataDir, "logbooks.txt"), "k123|DL1XYZ|Main" & vbLf)
         Directory.CreateDirectory(Path.Combine(DataDir, "Download"))
         File.WriteAllText(Path.Combine(DataDir, "Download", "NewLogOSHUpdate2.msi"), "installer")
-        Dim psi As New ProcessStartInfo("mono", $"OnlineServices.exe --data ""{DataDir}"" --http {HttpPort} --cluster {ClusterPort} --spot-interval 50") With {
-            .WorkingDirectory = MainWindowFixture.ProgramDir, .UseShellExecute = False, .RedirectStandardOutput = True}
-        Proc = Process.Start(psi)
-        Proc.BeginOutputReadLine()
-        Dim until = Date.Now.AddSeconds(30)
-        Do
-            Try
-                Using c As New TcpClient("127.0.0.1", HttpPort)
-                End Using
-                Exit Do
-            Catch ex As SocketException
-                If Date.Now > until Then Throw
-                Threading.Thread.Sleep(200)
-            End Try
-        Loop
+        OnlineServices.Program.DataDir = DataDir
+        OnlineServices.Program.StoreDir = StoreDir
+        Directory.CreateDirectory(StoreDir)
+        Call New OnlineServices.ClusterServer(ClusterPort, Path.Combine(DataDir, "spots.txt"), 50).Start()
+        Call New OnlineServices.WebServices(HttpPort).Start()
     End Sub
 
     Public ReadOnly Property StoreDir As String
@@ -48,10 +35,6 @@ Public Class StandInServers
             Return Path.Combine(DataDir, "store")
         End Get
     End Property
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Proc.HasExited Then Proc.Kill()
-    End Sub
 
     Public ReadOnly Property BaseUrl As String
         Get
@@ -79,9 +62,6 @@ Public Class ClusterOnlineTests
 
     Public Sub New(servers As StandInServers)
         S = servers
-        ' The windows read some replies without closing them; each holds one of Mono's two connections
-        ' per server until collected, so the tests allow more.
-        ServicePointManager.FindServicePoint(New Uri(S.BaseUrl)).ConnectionLimit = 64
         ' Each test starts with servers that were sent nothing.
         For Each f In Directory.GetFiles(S.StoreDir)
             File.Delete(f)
@@ -100,9 +80,6 @@ Public Class ClusterOnlineTests
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
-        ' What the windows leave unclosed holds a connection until it is collected.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
         ' Files the windows write beside the program (here the test host's folder).
         For Each name In {"JalnerelCluster.ini", "TelnetOSHHosts.txt", "QRZLogbook.adi", "LOTW.adi", "eQSL.adi", "Clublog.adi", "Results.txt", "NewLogOSHUpdate2.msi"}
             For Each folder In {DraveNix.My.MyProject.Application.Info.DirectoryPath, Application.StartupPath}
