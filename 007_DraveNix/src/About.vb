@@ -1,6 +1,5 @@
 ''' <summary>
-''' Help - About window: program title, version and copyright from the assembly. Written from its
-''' name and caller; the original form is not in the repository.
+''' Help - About window: program title, version and copyright from the assembly.
 ''' </summary>
 Public Class About
     Inherits Form

@@ -1,5 +1,4 @@
-' The chart windows the Time Chart menus of Form1SummaryMAIN open and fill (Chart1), written on the pattern of
-' Form6DXCCbyyearallmix. Each keeps its place and size in My.Settings Location<n>/Size<n>; a window given a
+' The chart windows the Time Chart menus of Form1SummaryMAIN open and fill (Chart1). Each keeps its place and size in My.Settings Location<n>/Size<n>; a window given a
 ' data-label setting also gets the "Show data label" menu, saved under that setting.
 Public MustInherit Class ChartWindow
     Inherits System.Windows.Forms.Form

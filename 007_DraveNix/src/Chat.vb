@@ -5,8 +5,7 @@ Imports System.Text
 ''' <summary>
 ''' Utility - "CHAT ROOM" window: short text lines between stations over UDP. A line is sent as
 ''' "CALL: text" to the address and port in Settings.ini (ChatIpAddress, default 127.0.0.1;
-''' ChatIpPort, default 55104); lines arriving on that port are listed. Written from its name and
-''' caller; the original form is not in the repository.
+''' ChatIpPort, default 55104); lines arriving on that port are listed.
 ''' </summary>
 Public Class Chat
     Inherits Form

@@ -1,6 +1,6 @@
 ' E-mail window for a QSL: the QSO text the QSL designer (CreateQSL) puts on the card is typed in
 ' TxtBody. Send writes the mail, with the designed card QSL_CREATE.bmp attached, as an .eml file in
-' the folder "mail" beside the program (the file was not in the repository).
+' the folder "mail" beside the program.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Emailmain
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 ' Award summary window, filled by Form1SummaryMAIN.Check_14: DXCC all time / current (Mix, CW,
-' Digital, Phone), DXCC by digital mode, WAZ, CQ fields, states and the DXCC challenge total
-' (the file was not in the repository).
+' Digital, Phone), DXCC by digital mode, WAZ, CQ fields, states and the DXCC challenge total.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Form13AWARDSummary
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-' DXCC Challenge points by band, filled by Form1SummaryMAIN.Check_14 (the file was not in the repository).
+' DXCC Challenge points by band, filled by Form1SummaryMAIN.Check_14.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Form16
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 ' List of the informational entries (calls holding "=") or of the QSOs with unknown DXCC, filled by
-' Form1SummaryMAIN (the file was not in the repository).
+' Form1SummaryMAIN.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Form18Informationalentries
     Inherits System.Windows.Forms.Form

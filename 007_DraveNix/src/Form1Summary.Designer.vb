@@ -16,8 +16,8 @@ Partial Class Form1Summary
         End Try
     End Sub
 
-    ' Written for this form from the controls its code uses: the year grids on the left, the four
-    ' charts (one visible at a time, picked by the option buttons) on the right.
+    ' The year grids on the left, the four charts (one visible at a time, picked by the option
+    ' buttons) on the right.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()

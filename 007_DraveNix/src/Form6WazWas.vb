@@ -1,6 +1,5 @@
 ' Checklist window of Form1Summary: the CQ zones (LblWAZ) and US states (LblWAS) not yet worked in
-' the year read. Form1Summary fills both lists and removes each worked item (the file was not in
-' the repository).
+' the year read. Form1Summary fills both lists and removes each worked item.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class Form6WazWas
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 ' LocaleInfo: the number separators of the running culture, read by the cluster window (Form1) to turn a
-' spot frequency such as "14025.0" into digits. Written from its callers; the original is not in the repository.
+' spot frequency such as "14025.0" into digits.
 Imports System.Globalization
 
 Public NotInheritable Class LocaleInfo

@@ -1,5 +1,5 @@
 ' MTABControl: the tab control the designers of QRZ, LotW, EQSL, ClubLog, CreateQSL, PrintLabelQSL and the
-' Logger windows place (written here from their callers; the original control is not in the repository).
+' Logger windows place.
 ' A TabControl that keeps the colour and style settings the designers give it.
 Public Class MTABControl
     Inherits TabControl

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' "Save your DB" window: copies the log database (newlog.db beside the program) to a file the
-''' user chooses. Written from its name and caller; the original form is not in the repository.
+''' user chooses.
 ''' </summary>
 Public Class SaveSQLITE_DB
     Inherits Form

@@ -5,8 +5,7 @@ Imports System.Text
 Imports System.Threading
 
 ''' <summary>
-''' Link to WSJT-X / JTDX (Digital Ways - Open WSJT). Written from its callers; the original form is
-''' not in the repository. It listens for the programs' UDP messages (Settings.ini WSJTJTDXUDPIP /
+''' Link to WSJT-X / JTDX (Digital Ways - Open WSJT). It listens for the programs' UDP messages (Settings.ini WSJTJTDXUDPIP /
 ''' WSJTJTDXUDPPort, default 127.0.0.1:2237; WSJT-X "NetworkMessage" format, big-endian): a Status
 ''' message sets the mode, a Decode message goes into the WSJTList window. A click in the list or on
 ''' the map sends a Reply back, and each listed call is coloured in WSJT-X with HighlightCallsign.

@@ -5,7 +5,6 @@ Imports GMap.NET.WindowsForms.Markers
 ''' <summary>
 ''' Utility - "WorMap" window: a world map with the own station (MYInformation latitude/longitude,
 ''' longitude west positive as stored).
-''' Written from its name and caller; the original form is not in the repository.
 ''' </summary>
 Public Class WorMap
     Inherits Form

@@ -2,8 +2,7 @@ Imports System.Drawing.Drawing2D
 
 ''' <summary>
 ''' The colours clsMenuRenderer paints menus and toolbars with (a light blue Office-like scheme)
-''' and its rounded-rectangle helper. Written from clsMenuRenderer's calls; the original is not in
-''' the repository.
+''' and its rounded-rectangle helper.
 ''' </summary>
 Public Class clsColors
     Public Shared clrHorBG_GrayBlue As Color = Color.FromArgb(227, 239, 255)

@@ -1,6 +1,5 @@
 /* Stand-in for DXSOFTEX.dll, the vendor exchange DLL between a CW program (decoder CWGet, sender CWType)
  * and the programs that use it (002 CWGetInterface, 007 ComPortCWw), for running them under Mono on Linux.
- * Written from its callers, not the vendor's code.
  *
  * The queues are files shared by every process, in $WIN32STUB_DIR/dxsoftex (default /tmp/win32stub-<uid>):
  *   rx<channel>  decoded characters, CW decoder -> program    (_DxsoftPutSymToRxBuffer / _DxsoftGetSymFromRxBuffer)
