@@ -9,17 +9,13 @@ Imports System.Drawing.Drawing2D
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum SeriesChartType
-        Point = 0
-        Line = 3
         Bar = 7
         StackedBar = 8
         Column = 10
         StackedColumn = 11
-        Pie = 17
     End Enum
 
     Public Enum ChartColorPalette
-        None
         Bright
         Grayscale
         Excel
@@ -37,34 +33,20 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Enum ChartElementType
         [Nothing]
         DataPoint
-        Axis
-        PlottingArea
-        LegendArea
-        Title
     End Enum
 
     <Flags>
     Public Enum LabelAutoFitStyles
-        None = 0
         IncreaseFont = 1
         DecreaseFont = 2
-        StaggeredLabels = 4
-        LabelsAngleStep30 = 8
-        LabelsAngleStep45 = 16
-        LabelsAngleStep90 = 32
-        WordWrap = 64
     End Enum
 
     Public Enum LabelOutsidePlotAreaStyle
-        [Partial] = 0
         Yes = 1
-        No = 2
     End Enum
 
     Public Enum LegendItemOrder
-        Auto
         ReversedSeriesOrder
-        SameAsSeriesOrder
     End Enum
 
     ''' <summary>A list whose items can also be found by their Name.</summary>
@@ -141,7 +123,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class SmartLabelStyle
         Public Property Enabled As Boolean = True
-        Public Property AllowOutsidePlotArea As LabelOutsidePlotAreaStyle = LabelOutsidePlotAreaStyle.Partial
+        Public Property AllowOutsidePlotArea As LabelOutsidePlotAreaStyle
     End Class
 
     Public Class Series
@@ -369,21 +351,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Public Function PaletteColor(index As Integer) As Color
-            Dim colors As Color()
-            Select Case Palette
-                Case ChartColorPalette.Grayscale : colors = {Color.FromArgb(200, 200, 200), Color.FromArgb(128, 128, 128), Color.FromArgb(80, 80, 80), Color.FromArgb(170, 170, 170), Color.FromArgb(40, 40, 40)}
-                Case ChartColorPalette.Excel : colors = {Color.FromArgb(153, 153, 255), Color.FromArgb(153, 51, 102), Color.FromArgb(255, 255, 204), Color.FromArgb(204, 255, 255), Color.FromArgb(102, 0, 102), Color.FromArgb(255, 128, 128)}
-                Case ChartColorPalette.Light : colors = {Color.Lavender, Color.LavenderBlush, Color.PeachPuff, Color.LemonChiffon, Color.MistyRose, Color.Honeydew}
-                Case ChartColorPalette.Pastel : colors = {Color.SkyBlue, Color.LimeGreen, Color.MediumOrchid, Color.LightCoral, Color.SteelBlue, Color.YellowGreen}
-                Case ChartColorPalette.EarthTones : colors = {Color.Sienna, Color.Olive, Color.DarkKhaki, Color.Goldenrod, Color.Tan, Color.SaddleBrown}
-                Case ChartColorPalette.SemiTransparent : colors = {Color.FromArgb(150, 255, 0, 0), Color.FromArgb(150, 0, 255, 0), Color.FromArgb(150, 0, 0, 255), Color.FromArgb(150, 255, 255, 0), Color.FromArgb(150, 0, 255, 255), Color.FromArgb(150, 255, 0, 255)}
-                Case ChartColorPalette.Berry : colors = {Color.BlueViolet, Color.MediumOrchid, Color.RoyalBlue, Color.MediumVioletRed, Color.Blue, Color.Purple}
-                Case ChartColorPalette.Chocolate : colors = {Color.Sienna, Color.Chocolate, Color.DarkRed, Color.Peru, Color.Brown, Color.SandyBrown}
-                Case ChartColorPalette.Fire : colors = {Color.Gold, Color.Red, Color.DeepPink, Color.Crimson, Color.DarkOrange, Color.Magenta}
-                Case ChartColorPalette.SeaGreen : colors = {Color.SeaGreen, Color.MediumAquamarine, Color.SteelBlue, Color.DarkCyan, Color.CadetBlue, Color.MediumSeaGreen}
-                Case ChartColorPalette.Bright : colors = {Color.Green, Color.Blue, Color.Purple, Color.Lime, Color.Fuchsia, Color.Teal, Color.Yellow, Color.Gray, Color.Aqua, Color.Navy, Color.Maroon, Color.Red, Color.Olive, Color.Silver}
-                Case Else : colors = {Color.FromArgb(65, 140, 240), Color.FromArgb(252, 180, 65), Color.FromArgb(224, 64, 10), Color.FromArgb(5, 100, 146), Color.FromArgb(191, 191, 191), Color.FromArgb(26, 59, 105), Color.FromArgb(255, 227, 130), Color.FromArgb(18, 156, 221), Color.FromArgb(202, 107, 75), Color.FromArgb(0, 92, 219), Color.FromArgb(243, 210, 136), Color.FromArgb(80, 99, 129)}
-            End Select
+            Dim colors As Color() = {Color.FromArgb(65, 140, 240), Color.FromArgb(252, 180, 65), Color.FromArgb(224, 64, 10), Color.FromArgb(5, 100, 146), Color.FromArgb(191, 191, 191), Color.FromArgb(26, 59, 105), Color.FromArgb(255, 227, 130), Color.FromArgb(18, 156, 221), Color.FromArgb(202, 107, 75), Color.FromArgb(0, 92, 219), Color.FromArgb(243, 210, 136), Color.FromArgb(80, 99, 129)}
             Return colors(index Mod colors.Length)
         End Function
 
