@@ -332,10 +332,8 @@ namespace Autodesk.Revit.DB
         public FilteredElementCollector WhereElementIsNotElementType() { m_filters.Add(e => !e.IsElementType); return this; }
 
         public Element FirstElement() => this.FirstOrDefault();
-        public ElementId FirstElementId() => FirstElement()?.Id;
         public IList<Element> ToElements() => this.ToList();
         public ICollection<ElementId> ToElementIds() => this.Select(e => e.Id).ToList();
-        public int GetElementCount() => this.Count();
 
         public IEnumerator<Element> GetEnumerator() =>
             m_document.AllElements.Where(e => m_filters.All(f => f(e))).GetEnumerator();

@@ -32,8 +32,6 @@ namespace Autodesk.Revit.DB
 
         public XYZ Add(XYZ source) => this + source;
         public XYZ Subtract(XYZ source) => this - source;
-        public XYZ Multiply(double value) => value * this;
-        public XYZ Negate() => -this;
         public double DotProduct(XYZ source) => X * source.X + Y * source.Y + Z * source.Z;
         public XYZ CrossProduct(XYZ s) => new XYZ(Y * s.Z - Z * s.Y, Z * s.X - X * s.Z, X * s.Y - Y * s.X);
         public double GetLength() => Math.Sqrt(DotProduct(this));
@@ -51,8 +49,6 @@ namespace Autodesk.Revit.DB
             var angle = Math.Atan2(n.DotProduct(a.CrossProduct(b)), a.DotProduct(b));
             return angle < 0 ? angle + 2 * Math.PI : angle;
         }
-
-        public double AngleTo(XYZ source) => Math.Acos(Math.Max(-1, Math.Min(1, Normalize().DotProduct(source.Normalize()))));
 
         internal static XYZ RotateAboutVertical(XYZ point, XYZ axisPoint, double angle)
         {
@@ -82,7 +78,6 @@ namespace Autodesk.Revit.DB
         public XYZ BasisY { get; }
         public XYZ BasisZ { get; }
 
-        public static Transform Identity => new Transform(XYZ.Zero, XYZ.BasisX, XYZ.BasisY, XYZ.BasisZ);
         public static Transform CreateTranslation(XYZ vector) => new Transform(vector, XYZ.BasisX, XYZ.BasisY, XYZ.BasisZ);
 
         /// <summary>A placement turned about Z; a mirrored one has its X axis reversed.</summary>
@@ -100,7 +95,6 @@ namespace Autodesk.Revit.DB
     public class Options
     {
         public ViewDetailLevel DetailLevel { get; set; } = ViewDetailLevel.Medium;
-        public bool ComputeReferences { get; set; }
     }
 
     public abstract class GeometryObject { }
@@ -275,7 +269,6 @@ namespace Autodesk.Revit.DB
         private readonly Solid m_solid;
         internal GeometryInstance(Solid solid) { m_solid = solid; }
         public GeometryElement SymbolGeometry => new GeometryElement(new List<GeometryObject> { m_solid });
-        public GeometryElement GetInstanceGeometry() => SymbolGeometry;
     }
 
     public static class GeometryCreationUtilities

@@ -177,7 +177,6 @@ namespace Autodesk.Revit.DB
         public bool MoveNext() => ++m_index < m_items.Count;
         public void Reset() => m_index = -1;
         public object Current => m_index >= 0 && m_index < m_items.Count ? (object)m_items[m_index] : null;
-        internal T CurrentItem => m_items[m_index];
     }
 
     public class CategorySetIterator : StandInIterator<Category> { internal CategorySetIterator(IEnumerable<Category> c) : base(c) { } }
@@ -432,7 +431,6 @@ namespace Autodesk.Revit.DB
     public static class ModelPathUtils
     {
         public static string ConvertModelPathToUserVisiblePath(ModelPath path) => path?.Path ?? string.Empty;
-        public static ModelPath ConvertUserVisiblePathToModelPath(string path) => new ModelPath(path);
     }
 
     public class TransactWithCentralOptions { }
@@ -511,7 +509,6 @@ namespace Autodesk.Revit.DB
         public BindingMap ParameterBindings { get; }
         public ProjectInfo ProjectInformation { get; }
         public Creation.Document Create { get; }
-        public bool IsModifiable => OpenTransaction != null;
         internal Transaction OpenTransaction { get; set; }
         /// <summary>Stand-in: names of the committed transactions, oldest first.</summary>
         public List<string> CommittedTransactions { get; } = new List<string>();
