@@ -21,7 +21,6 @@ Namespace AxMMVARILib
         Private _bNET As Boolean
         Private _wTxCarrier As Short = 1500
         Private ReadOnly modeOf As New Dictionary(Of Integer, String)
-        Private ReadOnly speedOf As New Dictionary(Of Integer, Double)
 
         Public Event OnDrawFFT(sender As Object, e As _DMMVARIEvents_OnDrawFFTEvent)
         Public Event OnDrawWave(sender As Object, e As _DMMVARIEvents_OnDrawWaveEvent)
@@ -142,14 +141,7 @@ Namespace AxMMVARILib
             RaiseEvent OnMode(Me, New _DMMVARIEvents_OnModeEvent(channel, CShort(index)))
         End Sub
 
-        Public Function get_dblSpeed(channel As Short) As Double
-            Dim s As Double
-            If Not speedOf.TryGetValue(channel, s) Then s = 31.25
-            Return s
-        End Function
-
         Public Sub set_dblSpeed(channel As Short, speed As Double)
-            speedOf(channel) = speed
             RaiseEvent OnSpeed(Me, New _DMMVARIEvents_OnSpeedEvent(channel, speed))
         End Sub
 

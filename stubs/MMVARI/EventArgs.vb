@@ -131,14 +131,3 @@ Namespace AxMMVARILib
     End Class
 
 End Namespace
-
-Namespace MMVARILib
-    ''' <summary>The type library of MMVARI.ocx is only imported by the program; its TX states.</summary>
-    Public Enum TxStates
-        RX = 0
-        TX = 1
-        ReqRX = 2
-        Wait = 3
-        Tone = 4
-    End Enum
-End Namespace

@@ -1,7 +1,7 @@
 ' Stand-in for the OmniRig COM server (ProgID "OmniRig.OmniRigX"), which drives real radios over
 ' a serial port on Windows and is not available here. It holds two rigs in memory: each keeps the
-' frequency, mode and TX state the program sets, reads them back, and raises ParamsChange /
-' StatusChange on the engine as the real server does when a value changes. No radio is driven.
+' frequency, mode and TX state the program sets, reads them back, and raises ParamsChange
+' on the engine as the real server does when a value changes. No radio is driven.
 Imports System.Runtime.InteropServices
 
 Public Enum RigParamX
@@ -82,10 +82,6 @@ Public Class OmniRigX
 
     Friend Sub OnParamsChange(ByVal rigNumber As Integer, ByVal params As Integer)
         RaiseEvent ParamsChange(rigNumber, params)
-    End Sub
-
-    Friend Sub OnStatusChange(ByVal rigNumber As Integer)
-        RaiseEvent StatusChange(rigNumber)
     End Sub
 End Class
 

@@ -12,7 +12,6 @@ Public NotInheritable Class pskcoreLib
     Public Const MSG_DATA As Integer = &H7E8
     Public Const MSG_CHAR As Integer = &H7E9
     Public Const MSG_STATUS As Integer = &H7EA
-    Public Const MSG_IMD As Integer = &H7EB
 
     Private Shared hwnd As IntPtr
     Private Shared ReadOnly rxFreq(8) As Integer

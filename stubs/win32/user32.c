@@ -239,7 +239,6 @@ static unsigned int register_message(const char *name)
     return id;
 }
 unsigned int RegisterWindowMessageA(const char *name) { return register_message(name); }
-unsigned int RegisterWindowMessageW(const char *name) { return register_message(name); }
 unsigned int RegisterWindowMessage(const char *name) { return register_message(name); }
 
 static int post_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam)
@@ -247,7 +246,6 @@ static int post_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr
     return deliver(hwnd, msg, (long)wParam, (long)lParam) > 0;
 }
 int PostMessageA(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return post_message(hwnd, msg, wParam, lParam); }
-int PostMessageW(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return post_message(hwnd, msg, wParam, lParam); }
 int PostMessage(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return post_message(hwnd, msg, wParam, lParam); }
 
 static intptr_t send_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam)
@@ -256,7 +254,6 @@ static intptr_t send_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, c
     return 0;
 }
 intptr_t SendMessageA(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam) { return send_message(hwnd, msg, wParam, lParam); }
-intptr_t SendMessageW(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam) { return send_message(hwnd, msg, wParam, lParam); }
 intptr_t SendMessage(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam) { return send_message(hwnd, msg, wParam, lParam); }
 
 intptr_t IsWindow(intptr_t hwnd)

@@ -69,9 +69,7 @@ int waveOutGetDevCaps(int id, WAVEOUTCAPS_STUB *caps, int size)
     return 0;
 }
 int waveInGetDevCapsA(int id, WAVEINCAPS_STUB *c, int s) { return waveInGetDevCaps(id, c, s); }
-int waveInGetDevCapsW(int id, WAVEINCAPS_STUB *c, int s) { return waveInGetDevCaps(id, c, s); }
 int waveOutGetDevCapsA(int id, WAVEOUTCAPS_STUB *c, int s) { return waveOutGetDevCaps(id, c, s); }
-int waveOutGetDevCapsW(int id, WAVEOUTCAPS_STUB *c, int s) { return waveOutGetDevCaps(id, c, s); }
 
 /* ---- MCI waveaudio ---- */
 #define MCIERR_INVALID_DEVICE_NAME 263
@@ -152,7 +150,6 @@ int mciSendString(const char *command, char *ret, int retSize, void *callback)
     return MCIERR_UNRECOGNIZED_COMMAND;
 }
 int mciSendStringA(const char *c, char *r, int n, void *cb) { return mciSendString(c, r, n, cb); }
-int mciSendStringW(const char *c, char *r, int n, void *cb) { return mciSendString(c, r, n, cb); }
 
 /* ---- PlaySound ---- */
 int PlaySound(const char *file, int module, int flags)
@@ -175,4 +172,3 @@ int PlaySound(const char *file, int module, int flags)
     return 1;
 }
 int PlaySoundA(const char *f, int m, int fl) { return PlaySound(f, m, fl); }
-int PlaySoundW(const char *f, int m, int fl) { return PlaySound(f, m, fl); }
