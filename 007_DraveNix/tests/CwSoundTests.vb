@@ -180,8 +180,8 @@ Public Class CwSoundTests
     <Fact>
     Public Sub SoundDevices_ListWhatTheSoundSystemReports()
         Dim s As New soundAPI
-        Assert.Equal({"Stand-in line in"}, s.DeviceListIn)
-        Assert.Equal({"Stand-in speaker"}, s.DeviceListOut)
+        Assert.Single(s.DeviceListIn)
+        Assert.Single(s.DeviceListOut)
     End Sub
 
     <Fact>

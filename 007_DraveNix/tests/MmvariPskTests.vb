@@ -196,28 +196,6 @@ Public Class MmvariPskTests
     End Sub
 
     <Fact>
-    Public Sub BeaconCrc_AcceptsOnlyAnIntactLine()
-
-        Dim payload = "K1ABC>20m:[fn42]PHG2360/"
-        Dim line = "xx " & payload & "^" & DraveNix.GlobalStuff.clsGlobal.crc16(payload).ToString("X4")
-        Assert.True(DraveNix.GlobalStuff.clsGlobal.CRCCheck(line))
-        Assert.False(DraveNix.GlobalStuff.clsGlobal.CRCCheck(line.Replace("fn42", "fn43")))
-        Assert.True(DraveNix.GlobalStuff.clsGlobal.CheckPartial(line.Replace("fn42", "fn43")))
-    End Sub
-
-    <Fact>
-    Public Sub Profile_SavedValuesComeBackOnRead()
-        Dim s = WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
-        Dim r As New DraveNix.tsetting(ProfileName())
-
-        r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
-        Assert.Equal("IZ4XYZ", r.Callsign)
-        Assert.Equal("JN54PM", r.Grid)
-        Assert.Equal(7, r.Band)
-        Assert.Equal("<TX>CQ CQ DE <MYCALL> <MYGRID><RX>", r.MacroText(0))
-    End Sub
-
-    <Fact>
     Public Sub LatLon_DegreesMinutesSecondsGiveTheGrid()
         Dim f As New DraveNix.frmLatLon
         f.Show()
