@@ -7,12 +7,22 @@ Partial Public Class LoggerOSH
 
     'Wird vom Windows Form-Designer benötigt.
 
+    ''' <summary>
+    ''' Decides whether the record identifier is bound. It is compared to "UPDATE" without regard to
+    ''' letter case.
+    ''' </summary>
     Dim dbCommand As String = ""
     Dim connection As New SQLiteConnection(DbModule.conString)
     ''' <summary>
     ''' Shares the connection above, which is not opened here.
+    ''' This one command object is reused for every save, which is why its parameters are cleared
+    ''' before each rebinding.
     ''' </summary>
     Dim command As New SQLiteCommand("", connection)
+    ''' <summary>
+    ''' Holds the statement that becomes the command text. Its placeholders must match the parameter
+    ''' names added below.
+    ''' </summary>
     Dim sql As String = ""
     Dim startInfo = New ProcessStartInfo()
     ''' <summary>
