@@ -163,6 +163,7 @@ namespace RevitExample
                 Run("CW-DEF-5 definitions within Furniture", () => definitions.GetDefinitionsWithinCategories("", new[] { "Furniture" }));
                 Run("CW-PAR-6 parameters of desk 1", () => parameters.GetElementParameters("", m.Desk1.UniqueId));
                 Run("CW-PAR-2 Asset Tag of desk 1", () => parameters.Get("", m.Desk1.UniqueId, "Asset Tag"));
+                Run("CW-PAR-2 number of room 101 by built-in parameter", () => parameters.Get("", m.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER));
                 Run("CW-PAR-3 a Load parameter", () => parameters.Get("", "Load"));
                 Run("CW-PAR-4 Asset Tag values", () => parameters.GetParameterVariations("", assetTagId));
                 Run("CW-PAR-1 set desk 2 Asset Tag", () => parameters.Set(new SetParameterRequest { ElementId = m.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-010" }));

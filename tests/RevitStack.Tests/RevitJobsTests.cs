@@ -111,6 +111,15 @@ namespace RevitStack.Tests
         }
 
         [Fact]
+        public async Task Parameter_ByBuiltInEnumIsReadFromTheElement()
+        {
+            using (var h = new RevitHost())
+            {
+                Assert.Equal("101", (await h.Get<IParameterController>().Get("", h.M.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER)).Value);
+            }
+        }
+
+        [Fact]
         public async Task ParameterVariations_AreTheDistinctValuesInTheCategories()
         {
             using (var h = new RevitHost())

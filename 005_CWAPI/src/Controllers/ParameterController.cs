@@ -156,10 +156,9 @@ namespace CW_API.Controllers
             string documentTitle, string ownerId,
             CW_BuiltInParameter builtInParameter)
         {
-            // Unlike GetParameterVariations, this sends the enum member name and not its numeric
-            // value.
+            // Sends the numeric enum value, the built-in parameter's id, as GetParameterVariations does.
             var result = await m_parameterService.GetParameterAsync(
-                documentTitle, ownerId, builtInParameter.ToString());
+                documentTitle, ownerId, ((int)builtInParameter).ToString());
 
             return result;
         }
@@ -219,7 +218,7 @@ namespace CW_API.Controllers
             string documentTitle, CW_BuiltInParameter parameterId)
         {
             // Casting to int sends the numeric enum value, so the service gets the same id form as
-            // the int overload. Get sends the member name instead.
+            // the int overload.
             var result = await m_parameterService.GetParameterVariationsAsync(
                 documentTitle, ((int)parameterId).ToString(), null);
 
