@@ -166,6 +166,7 @@ namespace RevitExample
                 Run("CW-PAR-2 number of room 101 by built-in parameter", () => parameters.Get("", m.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER));
                 Run("CW-PAR-3 a Load parameter", () => parameters.Get("", "Load"));
                 Run("CW-PAR-4 Asset Tag values", () => parameters.GetParameterVariations("", assetTagId));
+                Run("CW-PAR-4 values of the shared Load parameter by GUID", () => parameters.GetParameterVariations("", OfficeModel.LoadGuid));
                 Run("CW-PAR-1 set desk 2 Asset Tag", () => parameters.Set(new SetParameterRequest { ElementId = m.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-010" }));
                 Run("CW-PAR-5 copy Comments desk 1 -> desk 2", async () =>
                 {

@@ -135,6 +135,15 @@ namespace Autodesk.Revit.DB
         public ProjectInfo(string name) { Name = name; }
     }
 
+    /// <summary>A shared parameter's element, added when the parameter is bound; its id is the parameters' id.</summary>
+    public class SharedParameterElement : Element
+    {
+        internal SharedParameterElement(ExternalDefinition definition) { Name = definition.Name; GuidValue = definition.GUID; }
+        public Guid GuidValue { get; }
+        public static SharedParameterElement Lookup(Document document, Guid guid) =>
+            document.AllElements.OfType<SharedParameterElement>().FirstOrDefault(e => e.GuidValue == guid);
+    }
+
     public class Level : Element
     {
         public Level(string name, double elevation) { Name = name; Elevation = elevation; }

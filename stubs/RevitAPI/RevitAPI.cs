@@ -286,7 +286,7 @@ namespace Autodesk.Revit.DB
         public bool Insert(Definition definition, Binding binding)
         {
             if (m_items.Any(x => x.Key == definition)) return false;
-            var id = m_document.NextId();
+            var id = definition is ExternalDefinition shared ? m_document.Add(new SharedParameterElement(shared)).Id : m_document.NextId();
             if (definition is InternalDefinition internalDefinition) internalDefinition.m_id = id;
             if (definition is ExternalDefinition externalDefinition) externalDefinition.m_id = id;
             m_items.Add(new KeyValuePair<Definition, Binding>(definition, binding));

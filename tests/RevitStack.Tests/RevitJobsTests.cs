@@ -132,6 +132,17 @@ namespace RevitStack.Tests
         }
 
         [Fact]
+        public async Task SharedParameterVariations_ByGuidAreOnTheElementsThatCarryIt()
+        {
+            using (var h = new RevitHost())
+            {
+                var parameters = h.Get<IParameterController>();
+                Assert.Equal(h.M.Lamp1.UniqueId, (await parameters.GetParameterVariations("", OfficeModel.LoadGuid)).Single().OwnerId);
+                Assert.Empty(await parameters.GetParameterVariations("", Guid.NewGuid()));
+            }
+        }
+
+        [Fact]
         public async Task SetAndCopyParameters_ChangeTheDocument()
         {
             using (var h = new RevitHost())

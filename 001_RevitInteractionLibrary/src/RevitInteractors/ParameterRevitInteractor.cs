@@ -146,7 +146,9 @@ namespace RevitInteractionLibrary.RevitInteractors
             }
             else
             {
-                var revitDefinition = ParameterCollector.GetDefinitionById(document, parameterId.ToString());
+                // A shared parameter's definition may be known by its GUID only.
+                var revitDefinition = ParameterCollector.GetDefinitionById(document, parameterId.ToString())
+                    ?? ParameterCollector.GetDefinitionById(document, (document.GetElement(new ElementId(parameterId)) as SharedParameterElement)?.GuidValue.ToString());
                 // An unknown definition yields an empty list, but a definition that no element
                 // carries yields null; callers see the two cases differently.
                 if (revitDefinition == null)
@@ -592,11 +594,13 @@ namespace RevitInteractionLibrary.RevitInteractors
 
         /// <summary>
         /// The id as text, as the services send it: an integer (built-in or project parameter id)
-        /// goes to the int form. The int form finds internal and built-in definitions only, so other
-        /// text, such as a shared parameter's GUID, gives an empty list.
+        /// goes to the int form, and so does a GUID, as the id of its shared parameter's element.
+        /// Other text, or a GUID that no shared parameter of the document has, gives an empty list.
         /// </summary>
         public IEnumerable<CW_Parameter>? GetParameterVariations(string? documentTitle, string id, IEnumerable<string>? categoryNames)
         {
+            if (Guid.TryParse(id, out var guid))
+                id = SharedParameterElement.Lookup(GetDocument(documentTitle), guid)?.Id.IntegerValue.ToString() ?? id;
             return int.TryParse(id, out int parameterId)
                 ? GetParameterVariations(documentTitle, parameterId, categoryNames)
                 : new List<CW_Parameter>();
