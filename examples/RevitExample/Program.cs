@@ -1,7 +1,8 @@
 // The host's part, which Revit and an add-in command do for the library in real use: build a
 // document (here with the Revit API stand-in of stubs/RevitAPI), hand its ExternalCommandData to
-// ExternalCommandHolder, compose the LightInject container from the composition roots, open a scope,
-// resolve the controllers and call them. Every result printed is computed from the document below.
+// ExternalCommandHolder, create the work queue on the API thread, compose the LightInject container
+// from the composition roots, open a scope, resolve the controllers and call them (and run the queue
+// for a request made on another thread). Every result printed is computed from the document below.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -125,7 +126,9 @@ namespace RevitExample
         {
             var m = OfficeModel.Build();
             var uiDocument = new UIDocument(m.Document);
-            ExternalCommandHolder.ExternalCommand = new ExternalCommandData(new UIApplication(uiDocument));
+            var uiApplication = new UIApplication(uiDocument);
+            ExternalCommandHolder.ExternalCommand = new ExternalCommandData(uiApplication);
+            using (new RevitInteractionLibrary.WorkQueue())
             using (var container = Compose())
             using (container.BeginScope())
             {
@@ -199,7 +202,16 @@ namespace RevitExample
                 Run("CW-ELM-9 checkout status", () => elements.GetWorksharingStatus("", new[] { m.Desk1.UniqueId, m.Chair1.UniqueId }));
                 Run("CW-ELM-3 delete the meeting room", async () => { await elements.Delete(m.Meeting.UniqueId); return await spatial.GetMinimal(""); });
                 Run("CW-MGT-2 synchronize with central", async () => { await management.Sync(true, true, false, "example"); return m.Document.Synchronizations.Last().Comment; });
-                Run("CW-MGT-1 clear the work queue", async () => { await management.ClearWorkQueue(); return "done"; });
+                Run("CW-MGT-1 requests from another thread wait in the work queue, or are cleared", () =>
+                {
+                    var cleared = FromAnotherThread(() => parameters.Set(new SetParameterRequest { ElementId = m.Desk1.UniqueId, ParameterId = "Asset Tag", Value = "A-100" }));
+                    management.ClearWorkQueue().Wait();
+                    var read = FromAnotherThread(() => parameters.Get("", m.Desk1.UniqueId, "Asset Tag"));
+                    var waiting = read.Status;
+                    ExternalEvent.RunRaised(uiApplication); // Revit's part: it runs the raised queue on its API thread
+                    Task.WhenAny(cleared).Wait();
+                    return Task.FromResult($"set {cleared.Status}; read {waiting} until the queue ran, then {read.Result.Value}");
+                });
                 Run("CW-EXS-5 Filter schema exists", () => storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")));
                 // These carry Point3D (WPF PresentationCore) in their results or signatures.
                 Run("CW-FIN-1 family instances (light)", () => instances.GetLight(""));
@@ -209,6 +221,16 @@ namespace RevitExample
                 Run("CW-INT-* intersection controller", () => Task.FromResult((object)container.GetInstance<IIntersectionController>()));
             }
             return 0;
+        }
+
+        /// <summary>Makes the call as a modeless window or a task does: on another thread.</summary>
+        public static T FromAnotherThread<T>(Func<T> call)
+        {
+            var result = default(T);
+            var thread = new System.Threading.Thread(() => result = call());
+            thread.Start();
+            thread.Join();
+            return result;
         }
 
         private static void Run<T>(string job, Func<Task<T>> call)

@@ -764,6 +764,46 @@ namespace Autodesk.Revit.UI
         public UIDocument ActiveUIDocument { get; set; }
     }
 
+    public interface IExternalEventHandler
+    {
+        void Execute(UIApplication app);
+        string GetName();
+    }
+
+    public enum ExternalEventRequest { Accepted, Pending }
+
+    /// <summary>
+    /// An event that Revit, once it is raised, runs on its API thread when idle. Stand-in: the host
+    /// does Revit's part with RunRaised on its API thread.
+    /// </summary>
+    public class ExternalEvent
+    {
+        private static readonly List<ExternalEvent> s_raised = new List<ExternalEvent>();
+        private readonly IExternalEventHandler m_handler;
+
+        private ExternalEvent(IExternalEventHandler handler) { m_handler = handler; }
+
+        public static ExternalEvent Create(IExternalEventHandler handler) => new ExternalEvent(handler);
+
+        public ExternalEventRequest Raise()
+        {
+            lock (s_raised)
+            {
+                if (s_raised.Contains(this)) return ExternalEventRequest.Pending;
+                s_raised.Add(this);
+                return ExternalEventRequest.Accepted;
+            }
+        }
+
+        /// <summary>Stand-in: what Revit does when idle, runs the handler of each raised event once.</summary>
+        public static void RunRaised(UIApplication application)
+        {
+            List<ExternalEvent> raised;
+            lock (s_raised) { raised = s_raised.ToList(); s_raised.Clear(); }
+            foreach (var externalEvent in raised) externalEvent.m_handler.Execute(application);
+        }
+    }
+
     public class UIDocument
     {
         private View m_activeView;

@@ -268,9 +268,27 @@ namespace RevitStack.Tests
                 var sync = h.M.Document.Synchronizations.Single();
                 Assert.Equal("end of day", sync.Comment);
                 Assert.True(sync.SaveLocalBefore && sync.Compact && !sync.SaveLocalAfter);
-                await management.ClearWorkQueue();
                 h.M.Document.IsWorkshared = false;
                 await Assert.ThrowsAnyAsync<InvalidOperationException>(() => management.Sync(false, false, false, ""));
+            }
+        }
+
+        [Fact]
+        public void WorkQueue_HoldsRequestsFromAnotherThreadUntilRevitRunsItOrItIsCleared()
+        {
+            using (var h = new RevitHost())
+            using (new RevitInteractionLibrary.WorkQueue())
+            {
+                var parameters = h.Get<IParameterController>();
+                var cleared = Program.FromAnotherThread(() => parameters.CopyParameters(new CopyParameterRequest { FromElementDocumentTitle = "", FromElementUniqueId = h.M.Desk1.UniqueId, FromParameterName = "Asset Tag", ToElementUniqueId = h.M.Desk2.UniqueId, ToParameterName = "Asset Tag" }));
+                h.Get<IManagementController>().ClearWorkQueue().Wait();
+                Assert.True(Task.WhenAny(cleared).Wait(5000) && cleared.IsCanceled);
+                var set = Program.FromAnotherThread(() => parameters.Set(new SetParameterRequest { ElementId = h.M.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-020" }));
+                Assert.False(set.IsCompleted);
+                Assert.Equal("A-003", h.M.Desk2.get_Parameter(h.M.AssetTag).AsString());
+                ExternalEvent.RunRaised(new UIApplication(h.UI));
+                Assert.True(set.Wait(5000));
+                Assert.Equal("A-020", h.M.Desk2.get_Parameter(h.M.AssetTag).AsString());
             }
         }
 

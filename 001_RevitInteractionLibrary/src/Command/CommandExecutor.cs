@@ -24,13 +24,12 @@ namespace RevitInteractionLibrary.Command
         }
 
         /// <summary>
-        /// Runs the handler at once on the calling thread (the Revit API thread inside a command)
-        /// and hands back the finished task.
+        /// Runs the handler through the work queue: at once on Revit's API thread, else once Revit
+        /// runs the queue.
         /// </summary>
         public Task ExecuteAsync<TCommand>(TCommand command)
         {
-            Execute(command);
-            return Task.CompletedTask;
+            return WorkQueue.Run(() => { Execute(command); return true; });
         }
     }
 }

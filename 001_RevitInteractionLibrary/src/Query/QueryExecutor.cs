@@ -38,12 +38,12 @@ namespace RevitInteractionLibrary.Query
         }
 
         /// <summary>
-        /// Runs the handler at once on the calling thread, which inside a Revit command is the one
-        /// allowed to call the Revit API, and hands back the finished task.
+        /// Runs the handler through the work queue: at once on Revit's API thread, else once Revit
+        /// runs the queue.
         /// </summary>
         public Task<TResult> HandleAsync<TResult>(IQuery<TResult> query)
         {
-            return Task.FromResult(Handle(query));
+            return WorkQueue.Run(() => Handle(query));
         }
 
         /// <summary>

@@ -24,11 +24,11 @@ namespace RevitInteractionLibrary.RevitInteractors
 
 
         /// <summary>
-        /// The query and command executors run each request at once on the calling thread, so no
-        /// work is ever waiting: there is nothing to clear.
+        /// Drops the requests waiting in the executors' work queue; their tasks end cancelled.
         /// </summary>
         public void ClearWorkQueue()
         {
+            WorkQueue.Clear();
         }
     }
 }
