@@ -135,6 +135,15 @@ namespace Autodesk.Revit.DB
         public ProjectInfo(string name) { Name = name; }
     }
 
+    /// <summary>A shared parameter's element, added when the parameter is bound; its id is the parameters' id.</summary>
+    public class SharedParameterElement : Element
+    {
+        internal SharedParameterElement(ExternalDefinition definition) { Name = definition.Name; GuidValue = definition.GUID; }
+        public Guid GuidValue { get; }
+        public static SharedParameterElement Lookup(Document document, Guid guid) =>
+            document.AllElements.OfType<SharedParameterElement>().FirstOrDefault(e => e.GuidValue == guid);
+    }
+
     public class Level : Element
     {
         public Level(string name, double elevation) { Name = name; Elevation = elevation; }
@@ -753,6 +762,46 @@ namespace Autodesk.Revit.UI
     {
         public UIApplication(UIDocument activeUIDocument) { ActiveUIDocument = activeUIDocument; }
         public UIDocument ActiveUIDocument { get; set; }
+    }
+
+    public interface IExternalEventHandler
+    {
+        void Execute(UIApplication app);
+        string GetName();
+    }
+
+    public enum ExternalEventRequest { Accepted, Pending }
+
+    /// <summary>
+    /// An event that Revit, once it is raised, runs on its API thread when idle. Stand-in: the host
+    /// does Revit's part with RunRaised on its API thread.
+    /// </summary>
+    public class ExternalEvent
+    {
+        private static readonly List<ExternalEvent> s_raised = new List<ExternalEvent>();
+        private readonly IExternalEventHandler m_handler;
+
+        private ExternalEvent(IExternalEventHandler handler) { m_handler = handler; }
+
+        public static ExternalEvent Create(IExternalEventHandler handler) => new ExternalEvent(handler);
+
+        public ExternalEventRequest Raise()
+        {
+            lock (s_raised)
+            {
+                if (s_raised.Contains(this)) return ExternalEventRequest.Pending;
+                s_raised.Add(this);
+                return ExternalEventRequest.Accepted;
+            }
+        }
+
+        /// <summary>Stand-in: what Revit does when idle, runs the handler of each raised event once.</summary>
+        public static void RunRaised(UIApplication application)
+        {
+            List<ExternalEvent> raised;
+            lock (s_raised) { raised = s_raised.ToList(); s_raised.Clear(); }
+            foreach (var externalEvent in raised) externalEvent.m_handler.Execute(application);
+        }
     }
 
     public class UIDocument

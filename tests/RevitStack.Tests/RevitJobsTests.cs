@@ -111,6 +111,15 @@ namespace RevitStack.Tests
         }
 
         [Fact]
+        public async Task Parameter_ByBuiltInEnumIsReadFromTheElement()
+        {
+            using (var h = new RevitHost())
+            {
+                Assert.Equal("101", (await h.Get<IParameterController>().Get("", h.M.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER)).Value);
+            }
+        }
+
+        [Fact]
         public async Task ParameterVariations_AreTheDistinctValuesInTheCategories()
         {
             using (var h = new RevitHost())
@@ -119,6 +128,17 @@ namespace RevitStack.Tests
                 var parameters = h.Get<IParameterController>();
                 Assert.Equal(new[] { "A-001", "A-002" }, (await parameters.GetParameterVariations("", h.M.AssetTag.Id.IntegerValue, new[] { "Furniture" })).Select(p => p.Value));
                 Assert.Equal(new[] { "L-001" }, (await parameters.GetParameterVariations("", h.M.AssetTag.Id.IntegerValue, new[] { "Lighting Fixtures" })).Select(p => p.Value));
+            }
+        }
+
+        [Fact]
+        public async Task SharedParameterVariations_ByGuidAreOnTheElementsThatCarryIt()
+        {
+            using (var h = new RevitHost())
+            {
+                var parameters = h.Get<IParameterController>();
+                Assert.Equal(h.M.Lamp1.UniqueId, (await parameters.GetParameterVariations("", OfficeModel.LoadGuid)).Single().OwnerId);
+                Assert.Empty(await parameters.GetParameterVariations("", Guid.NewGuid()));
             }
         }
 
@@ -248,9 +268,27 @@ namespace RevitStack.Tests
                 var sync = h.M.Document.Synchronizations.Single();
                 Assert.Equal("end of day", sync.Comment);
                 Assert.True(sync.SaveLocalBefore && sync.Compact && !sync.SaveLocalAfter);
-                await management.ClearWorkQueue();
                 h.M.Document.IsWorkshared = false;
                 await Assert.ThrowsAnyAsync<InvalidOperationException>(() => management.Sync(false, false, false, ""));
+            }
+        }
+
+        [Fact]
+        public void WorkQueue_HoldsRequestsFromAnotherThreadUntilRevitRunsItOrItIsCleared()
+        {
+            using (var h = new RevitHost())
+            using (new RevitInteractionLibrary.WorkQueue())
+            {
+                var parameters = h.Get<IParameterController>();
+                var cleared = Program.FromAnotherThread(() => parameters.CopyParameters(new CopyParameterRequest { FromElementDocumentTitle = "", FromElementUniqueId = h.M.Desk1.UniqueId, FromParameterName = "Asset Tag", ToElementUniqueId = h.M.Desk2.UniqueId, ToParameterName = "Asset Tag" }));
+                h.Get<IManagementController>().ClearWorkQueue().Wait();
+                Assert.True(Task.WhenAny(cleared).Wait(5000) && cleared.IsCanceled);
+                var set = Program.FromAnotherThread(() => parameters.Set(new SetParameterRequest { ElementId = h.M.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-020" }));
+                Assert.False(set.IsCompleted);
+                Assert.Equal("A-003", h.M.Desk2.get_Parameter(h.M.AssetTag).AsString());
+                ExternalEvent.RunRaised(new UIApplication(h.UI));
+                Assert.True(set.Wait(5000));
+                Assert.Equal("A-020", h.M.Desk2.get_Parameter(h.M.AssetTag).AsString());
             }
         }
 
