@@ -258,6 +258,18 @@ Public Class ContestSetup2
 
         SaveSettings("ContestMyANDRESS_CITY", TextBoxAndressCITY.Text)
     End Sub
+    Private Sub TextBoxAndressStateProvince_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxAndressStateProvince.TextChanged
+
+        SaveSettings("ContestMyANDRESS_State_Province", TextBoxAndressStateProvince.Text)
+    End Sub
+    Private Sub TextBoxAndress_Postal_Code_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxAndress_Postal_Code.TextChanged
+
+        SaveSettings("ContestMyAndress_Postal_code", TextBoxAndress_Postal_Code.Text)
+    End Sub
+    Private Sub TextBoxAndressCountryContest_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxAndressCountryContest.TextChanged
+
+        SaveSettings("ContestMyAndress_Country", TextBoxAndressCountryContest.Text)
+    End Sub
     Private Sub txtContestOperators_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtContestOperators.TextChanged
 
         SaveSettings("ContestOperators", txtContestOperators.Text)
@@ -350,7 +362,7 @@ Public Class ContestSetup2
                     End If
                 End If
 
-            Case QsoCount = 0
+            Case False
                 ' The shared connection is opened here if it is closed, before the delete runs on
                 ' it.
                 If DbModule.connection.State = ConnectionState.Closed Then connection.Open()
@@ -407,6 +419,9 @@ Public Class ContestSetup2
         SaveSettings("SentExchange", txtSentExchange.Text)
         SaveSettings("ContestMyANDRESS", TextBoxAndress.Text)
         SaveSettings("ContestMyANDRESS_CITY", TextBoxAndressCITY.Text)
+        SaveSettings("ContestMyANDRESS_State_Province", TextBoxAndressStateProvince.Text)
+        SaveSettings("ContestMyAndress_Postal_code", TextBoxAndress_Postal_Code.Text)
+        SaveSettings("ContestMyAndress_Country", TextBoxAndressCountryContest.Text)
         SaveSettings("ContestOperators", txtContestOperators.Text)
         SaveSettings("CabrilloName", txtCabrilloNamE.Text)
 

@@ -14,6 +14,9 @@ Partial Public Class ContestmodeRTTY
     Private Sub AddCmdParameters()
         command.Parameters.Clear()
 
+        ' Emptied first: the same text would keep a statement that failed last time, and every
+        ' later save would fail with it.
+        command.CommandText = ""
         command.CommandText = sql
         Dim qsoDate As String
         qsoDate = txtQsoDate.Text.Trim
@@ -295,7 +298,7 @@ Partial Public Class ContestmodeRTTY
             command.Parameters.Clear()
 
             command.CommandText = sql
-            command.Parameters.AddWithValue("@OPCall", theCall)
+            command.Parameters.AddWithValue("@OpCall", theCall)
             command.Parameters.AddWithValue("@ID", LogIndex)
 
             Dim i As Integer = command.ExecuteNonQuery()

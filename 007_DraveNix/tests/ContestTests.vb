@@ -125,6 +125,29 @@ Public Class ContestTests
     End Sub
 
     <Fact>
+    Public Sub StartNewContest_OnAnEmptyLogOpensTheContestWindow()
+        Dim f As New DraveNix.ContestSetup2
+        f.Show()
+        Fixture1112.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
+        Fixture1112.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
+        Assert.True(DraveNix.My.Forms.ContestmodeRTTY.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Delete_RemovesOnlyTheSelectedRecord()
+        Dim f = OpenContestWindow("CQWWRTTY")
+        EnterContact(f, "DL1ABC", "DL", "EU", "14")
+        EnterContact(f, "W1AW", "K", "NA", "5")
+        EnterContact(f, "JA1ABC", "JA", "AS", "25")
+        f.textID.Text = "4"
+        f.DataGridContest.CurrentCell = f.DataGridContest.Rows(1).Cells(0)
+        Fixture1112.Answer("Yes")
+        f.DeleteToolStripMenuItem.PerformClick()
+        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest WHERE OPCALL='W1AW'"))
+    End Sub
+
+    <Fact>
     Public Sub AdifExportThenImport_RestoresTheContacts()
         Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
         Insert("W1AW", "20M", "RTTY", 3, "5", "K", "CT")
