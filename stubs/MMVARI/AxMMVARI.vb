@@ -1,7 +1,9 @@
 ' Stand-in for the MMVARI ActiveX modem control (AxMMVARILib.AxMMVARI of MMVARI.ocx, a sound-card modem).
 ' A device, so a plain stand-in: it holds the settings the program sets, returns its mode list,
-' turns text it is told to send into OnTxState/OnPTT events (the sent text collects in SentText, "the air"),
-' and turns text fed to it with FeedRx (what a sound card would have decoded) into OnRxChar events.
+' turns text it is told to send into OnTxState/OnPTT events (the sent text collects in SentText, "the air",
+' and is appended to MMVARI.sent.txt beside the program), and turns text fed to it with FeedRx (what a sound
+' card would have decoded) into OnRxChar events. Once active it reports its carriers, raises OnDrawFFT and
+' receives on channel 0 the text of MMVARI.rx.txt beside the program (the file is read, then deleted).
 Namespace AxMMVARILib
 
     Public Class AxMMVARI
@@ -17,6 +19,9 @@ Namespace AxMMVARILib
         Private Shared ReadOnly Modes As String() = {"GMSK", "FSK", "FSK-W", "BPSK", "bpsk", "rtty-L", "rtty-U", "mfsk-L", "mfsk-U", "qpsk-L", "qpsk-U"}
         Private ReadOnly txBuffer As New System.Text.StringBuilder
         Private WithEvents txTimer As New Timer With {.Interval = 50}
+        Private WithEvents rxTimer As New Timer With {.Interval = 200}
+        Private Shared ReadOnly RxFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MMVARI.rx.txt")
+        Private Shared ReadOnly SentFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MMVARI.sent.txt")
         Private _bTX As Boolean
         Private _bNET As Boolean
         Private _wTxCarrier As Short = 1500
@@ -40,7 +45,18 @@ Namespace AxMMVARILib
 
         Public Property OcxState As AxHost.State
         Public Property strVersion As String = "stand-in 1.0"
+        ''' <summary>True starts the modem: it reports its carriers, then draws and receives on its timer.</summary>
         Public Property bActive As Boolean
+            Get
+                Return rxTimer.Enabled
+            End Get
+            Set(value As Boolean)
+                rxTimer.Enabled = value
+                If Not value Then Return
+                RaiseEvent OnRxCarrier(Me, New _DMMVARIEvents_OnRxCarrierEvent(0, wRxCarrier(0)))
+                RaiseEvent OnTxCarrier(Me, New _DMMVARIEvents_OnTxCarrierEvent(_wTxCarrier))
+            End Set
+        End Property
         Public bAFC As Boolean ' a field: the wrapper also has set_bAFC(channel, value)
         Public Property bReqRX As Boolean
         Public Property bCOMFSK As Boolean
@@ -218,6 +234,7 @@ Namespace AxMMVARILib
             If Not _bTX Then Return
             If txBuffer.Length > 0 Then
                 SentText &= txBuffer.ToString()
+                IO.File.AppendAllText(SentFile, txBuffer.ToString())
                 txBuffer.Clear()
             ElseIf bReqRX Then
                 bTX = False
@@ -226,6 +243,14 @@ Namespace AxMMVARILib
 
         Private Sub txTimer_Tick(sender As Object, e As EventArgs) Handles txTimer.Tick
             Pump()
+        End Sub
+
+        Private Sub rxTimer_Tick(sender As Object, e As EventArgs) Handles rxTimer.Tick
+            RaiseEvent OnDrawFFT(Me, New _DMMVARIEvents_OnDrawFFTEvent())
+            If Not IO.File.Exists(RxFile) Then Return
+            Dim text = IO.File.ReadAllText(RxFile)
+            IO.File.Delete(RxFile)
+            FeedRx(text)
         End Sub
 
         ''' <summary>What the sound card would have decoded on channel 0: raised as OnRxChar, one character each.</summary>
@@ -241,7 +266,7 @@ Namespace AxMMVARILib
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing Then txTimer.Dispose()
+            If disposing Then txTimer.Dispose() : rxTimer.Dispose()
             MyBase.Dispose(disposing)
         End Sub
     End Class

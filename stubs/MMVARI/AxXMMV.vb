@@ -1,6 +1,7 @@
 ' Stand-in for the MMVARI ActiveX display controls (AxXMMVView waterfall/spectrum, AxXMMVLvl level meter,
 ' AxXMMVBtn latching button). Plain controls: they hold what the program sets, paint a blank view, and
-' turn mouse clicks into the controls' events (frequency = wBaseFreq + x * wWidthFreq / Width).
+' turn mouse clicks into the controls' events (frequency = wBaseFreq + x * wWidthFreq / Width). A left
+' click on the view tunes the RX carrier of the modem whose handle it was last given in Draw.
 Namespace AxMMVARILib
 
     Public Class AxXMMVView
@@ -36,7 +37,10 @@ Namespace AxMMVARILib
         Public ReadOnly ColorFFT As New ChannelValues(Of Integer)
         Public ReadOnly wWaterLevel As New ChannelValues(Of Short)
 
+        Private modem As AxMMVARI
+
         Public Sub Draw(handle As Integer)
+            modem = TryCast(FromHandle(New IntPtr(handle)), AxMMVARI)
             Invalidate()
         End Sub
 
@@ -74,6 +78,7 @@ Namespace AxMMVARILib
             MyBase.OnMouseUp(e)
             If e.Button <> MouseButtons.Left Then Return
             Dim f = FreqAt(e.X)
+            If modem IsNot Nothing Then modem.set_wRxCarrier(0, f)
             RaiseEvent OnLMouseUp(Me, New _DXMMVViewEvents_OnLMouseUpEvent(f, CShort(e.X), CShort(e.Y)))
             If bWindowsMouseEvent Then RaiseEvent OnWindowsLMouseUp(Me, New _DXMMVViewEvents_OnWindowsLMouseUpEvent(f, CShort(e.X), CShort(e.Y)))
         End Sub
