@@ -1,8 +1,10 @@
 ' Stand-in for the PSK core library (pskcoreLib, the program's wrapper of the native PSKCORE.DLL, a
 ' sound-card PSK31 modem with nine receive channels). A device, so a plain stand-in: it holds what the
 ' program sets (frequencies, squelch, AFC, modes, PTT port), queues the text it is told to send and
-' "sends" it (into SentText) while reporting TX/RX state, and turns text fed to it with FeedRx (what
-' the sound card would have decoded) into the core's window messages to the registered window:
+' "sends" it (into SentText, appended to pskcore.sent.txt beside the program) while reporting TX/RX state,
+' and turns text fed to it with FeedRx (what the sound card would have decoded) into the core's window
+' messages to the registered window. While the sound card runs it receives on channel N (0-8) the text of
+' pskcore.rxN.txt beside the program (the file is read, then deleted). Messages:
 ' &H7E8 data ready, &H7E9 character (wParam = char, lParam = channel), &H7EA status (wParam 1 = TX,
 ' 0 = RX), &H7EB IMD. Messages are handed to that window's WndProc on its UI thread.
 Imports System.Reflection
@@ -23,6 +25,8 @@ Public NotInheritable Class pskcoreLib
     Private Shared ReadOnly txQueue As New Queue(Of Char)
     Private Shared WithEvents ticker As Timer
     Private Shared stopPending As Boolean
+    Private Shared cwidPending As Boolean
+    Private Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
 
     Public Shared SoundCardRunning As Boolean
     Public Shared IsTransmitting As Boolean
@@ -64,17 +68,29 @@ Public NotInheritable Class pskcoreLib
     ''' <summary>One step of the modem: sends up to 4 queued characters, ends a stopped TX, reports data ready.</summary>
     Public Shared Sub Pump()
         If IsTransmitting Then
+            Dim sent As String = ""
             For i As Integer = 1 To 4
                 If txQueue.Count = 0 Then Exit For
-                SentText &= txQueue.Dequeue()
+                sent &= txQueue.Dequeue()
             Next
-            If txQueue.Count = 0 AndAlso stopPending Then EndTX()
+            SentText &= sent
+            If sent <> "" Then IO.File.AppendAllText(IO.Path.Combine(Folder, "pskcore.sent.txt"), sent)
+            If txQueue.Count = 0 AndAlso stopPending Then
+                If cwidPending Then fnTransmitCWID() Else EndTX()
+            End If
         End If
         Post(MSG_DATA, 0, 0)
     End Sub
 
     Private Shared Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         Pump()
+        For channel As Integer = 0 To 8
+            Dim rxFile As String = IO.Path.Combine(Folder, "pskcore.rx" & channel & ".txt")
+            If Not IO.File.Exists(rxFile) Then Continue For
+            Dim text As String = IO.File.ReadAllText(rxFile)
+            IO.File.Delete(rxFile)
+            FeedRx(channel, text)
+        Next
     End Sub
 
     ''' <summary>Text the sound card would have decoded on a channel: one character message each.</summary>
@@ -143,13 +159,16 @@ Public NotInheritable Class pskcoreLib
         ComPort = port : ComLines = lines
     End Sub
 
-    ''' <summary>flag 1 marks a control character: 2 = go back to receive when the queue is empty.</summary>
+    ''' <summary>flag 1 marks a control code: 1 = back to receive when the queue is empty, 2 = send the
+    ''' CW ID at the end of the transmission, 3 = no squelch tail. Other control characters (the macro
+    ''' markers 3, 4, 5) are not sent as text; backspace, line feed and carriage return are.</summary>
     Public Shared Sub fnSendTXCharacter(c As Integer, flag As Integer)
         If flag <> 0 Then
-            If c = 2 Then fnStopTX()
-            If c = 5 Then fnTransmitCWID()
+            If c = 1 Then fnStopTX()
+            If c = 2 Then cwidPending = True
             Return
         End If
+        If c < 32 AndAlso c <> 8 AndAlso c <> 10 AndAlso c <> 13 Then Return
         txQueue.Enqueue(ChrW(c))
     End Sub
 
@@ -174,7 +193,7 @@ Public NotInheritable Class pskcoreLib
     Public Shared Sub fnStopTX()
         If Not IsTransmitting Then Return
         stopPending = True
-        If txQueue.Count = 0 Then EndTX()
+        If txQueue.Count = 0 AndAlso Not cwidPending Then EndTX()
     End Sub
 
     Public Shared Sub fnAbortTX()
@@ -193,6 +212,7 @@ Public NotInheritable Class pskcoreLib
     End Sub
 
     Public Shared Sub fnTransmitCWID()
+        cwidPending = False
         If IsTransmitting Then fnSendTXString(" " & CWIDString)
     End Sub
 
