@@ -60,9 +60,8 @@ Public Class PTTPort
                 pskcoreLib.fnSetComPort(0, 0)
                 Exit Property
             Else
-                ' This takes the digits after the first three characters, so "COM4" gives 4. A
-                ' name without a number there makes CInt throw.
-                Dim txt As Integer = CInt(fCOMPort.Substring(3))
+                ' The port number is the name's trailing digits, so "COM4" gives 4 and "/dev/ttyS0" 0.
+                Dim txt As Integer = CInt(System.Text.RegularExpressions.Regex.Match(fCOMPort, "\d+$").Value)
                 ' Mode code is 3 for both lines, 2 for DTR only and 1 for RTS only. When neither
                 ' line is set, no call is made.
                 If fDTR And fRTS Then pskcoreLib.fnSetComPort(txt, 3)
