@@ -83,6 +83,24 @@ Public Class TextBoxEx
 
   End Function
 
+  ' Mono's TextBox does its own cut, copy and paste on these keys and never sends WM_CUT, WM_COPY or
+  ' WM_PASTE, so the keys raise the events here as well.
+  Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+
+    Select Case keyData
+      Case Keys.Control Or Keys.C, Keys.Control Or Keys.Insert
+        RaiseEvent OnClipboardCopy()
+      Case Keys.Control Or Keys.X, Keys.Shift Or Keys.Delete
+        RaiseEvent OnClipboardCut()
+      Case Keys.Control Or Keys.V, Keys.Shift Or Keys.Insert
+        RaiseEvent OnClipboardPaste()
+      Case Else
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Select
+    Return True
+
+  End Function
+
   Protected Overrides Sub WndProc(ByRef m As Message)
 
     Select Case m.Msg
