@@ -308,7 +308,7 @@ Partial Public Class ComPortCWw
             Case Else
                 'CW Interface is not defined
         End Select
-        RXTextcolor = System.Drawing.ColorTranslator.FromWin32(Val(ModuleCW.GetSettings("RXTextcolor", "16777215")))
+        RXTextcolor = System.Drawing.ColorTranslator.FromWin32(Val(ModuleCW.GetSettings("RXTextcolor", "0")))
         Dim AA As String = ModuleCW.GetSettings("RXTextFont", "Microsoft Sans Serif,12")
         Parts = Split(AA, ",")
         ' The setting must be "name,size"; without a comma Parts(1) throws.

@@ -508,9 +508,8 @@ Partial Public Class ConfigurationsOSH
         Dim s As String
         Dim DefaultValue As String
 
-        ' Val turns a stored value that is not a number into 0, which is black. The default
-        ' 16777215 is white as a Win32 colour.
-        Me.ColorDialog.Color = System.Drawing.ColorTranslator.FromWin32(CInt(Val(GetSettings("RXTextcolor", "16777215"))))
+        ' Val turns a stored value that is not a number into 0, which is black, as is the default.
+        Me.ColorDialog.Color = System.Drawing.ColorTranslator.FromWin32(CInt(Val(GetSettings("RXTextcolor", "0"))))
         ' The dialog result is not checked. On Cancel, the dialog still holds the preloaded stored
         ' colour, so that colour is applied and saved again.
         ColorDialog.ShowDialog()

@@ -134,7 +134,7 @@ Partial Public Class ConfigurationsOSH
 
         ' This is read as a Win32 colour, where the low byte is red, unlike the ARGB main colours
         ' above.
-        BtnFontColor.BackColor = ColorTranslator.FromWin32(Val(ModuleCW.GetSettings("RXTextcolor", "16777215")))
+        BtnFontColor.BackColor = ColorTranslator.FromWin32(Val(ModuleCW.GetSettings("RXTextcolor", "0")))
 
 
         TextRead = GetSettings("CWKeyingInterface", "CWType")
