@@ -255,6 +255,8 @@ Partial Public Class ComPortCWw
     Private Sub TimeGetTime_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimeGetTime.Tick
         ' The status label mirrors the rig selected in the configuration form on every tick.
         ToolStripStatusLabel1.Text = ConfigurationsOSH.ComboRTX.Text
+        ' Mono never raises DataReceived, so what the open port has received is read here too.
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then updateRTB()
     End Sub
 
     Public Function ValidateComPort(ByVal port As String) As Boolean
