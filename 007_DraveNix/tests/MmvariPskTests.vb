@@ -175,6 +175,45 @@ Public Class MmvariPskTests
     End Sub
 
     <Fact>
+    Public Sub CwIdFromActions_GoesOutAtTheEndOfTheTransmission()
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        f.btnQSO.PerformClick()
+        DraveNix.pskcoreLib.SentText = ""
+        f.SendCWIDToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("IZ4XYZ", DraveNix.pskcoreLib.SentText.Trim())
+        Assert.False(DraveNix.pskcoreLib.IsTransmitting)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PasteKeysInTheSendBox_SendTheClipboard()
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        f.btnQSO.PerformClick()
+        DraveNix.pskcoreLib.SentText = ""
+        Clipboard.SetText("RR TNX")
+        DraveNix.GlobalStuff.clsGlobal.TXRX(True, 1500)
+        Fixture1112.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Control Or Keys.V)
+        Fixture1112.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Shift Or Keys.Insert)
+        DraveNix.GlobalStuff.clsGlobal.TXRX(False, 1500)
+        Pump()
+        Assert.Equal("RR TNXRR TNX", DraveNix.pskcoreLib.SentText)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SetupPtt_PortNumberIsTheNamesTrailingDigits()
+        DraveNix.GlobalStuff.clsGlobal.MySettings = WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
+        DraveNix.GlobalStuff.clsGlobal.MySettings.PTTPortName = "/dev/ttyS1" : DraveNix.GlobalStuff.clsGlobal.MySettings.RTS = True
+        DraveNix.GlobalStuff.clsGlobal.SetPTT()
+        Assert.Equal(1, DraveNix.pskcoreLib.ComPort)
+    End Sub
+
+    <Fact>
     Public Sub Setup_OkValidatesAndSavesTheProfileWithItsPhg()
         ' The setup is opened by the PSK window, which exists (not yet loaded) and holds the profile.
         Dim host = DraveNix.My.Forms.MMVARITEST
