@@ -65,7 +65,7 @@ Public NotInheritable Class pskcoreLib
         If ticker IsNot Nothing Then ticker.Stop()
     End Sub
 
-    ''' <summary>One step of the modem: sends up to 4 queued characters, ends a stopped TX, reports data ready.</summary>
+    ''' <summary>One step of the modem: sends up to 4 queued characters, ends a stopped TX (after a CW ID asked for), reports data ready.</summary>
     Public Shared Sub Pump()
         If IsTransmitting Then
             Dim sent As String = ""
