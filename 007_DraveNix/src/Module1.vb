@@ -1459,11 +1459,13 @@ ByVal action As MethodInvoker)
 
     ''' <summary>
     ''' Expects full Hz digits. "14.074.000" and "14,074,000" both become 14074 kHz and give "20M".
-    ''' "14.074" becomes 14.074 kHz and gives "".
+    ''' Text that reads below every band as Hz digits is kHz typed into the FreqID box ("7010",
+    ''' "7010.5") and is read as kHz. "14.074" becomes 14.074 kHz and gives "".
     ''' </summary>
     Public Function GetBandForFrequency(ByVal Frequency As String) As String
         'Frequency is given in Hz; separators are removed first
         Dim freq As Double
+        Dim typedKhz As String = Replace(Frequency, thousandSeparator, "")
 
         Frequency = Replace(Frequency, ",", "")
         Frequency = Replace(Frequency, ".", "")
@@ -1475,6 +1477,7 @@ ByVal action As MethodInvoker)
         ' Non-numeric text jumps to PopError and returns "". So does any frequency outside the
         ' listed ranges.
         freq = CDbl(Frequency) / 1000
+        If freq < 1800 Then freq = CDbl(typedKhz)
 
         If freq >= 1800 And freq <= 2000 Then
             Return "160M"

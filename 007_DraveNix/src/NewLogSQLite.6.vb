@@ -426,10 +426,11 @@ Partial Public Class NewLogSQLite
         DetermineFrequencyMode = ""
         chrcntr = InStr(Freq, decimalSeparator)
         If chrcntr = 0 Then chrcntr = InStr(Freq, thousandSeparator)
+        If chrcntr = 0 Then chrcntr = Len(Freq) + 1
         ' The text before the first decimal separator (or, failing that, the first thousand
         ' separator) is used both as the band key and as the kHz value. With "." as the decimal
-        ' separator, "14074.000" gives "14074". If neither separator is present, chrcntr stays 0
-        ' and Strings.Left with length -1 throws ArgumentException.
+        ' separator, "14074.000" gives "14074". Text with neither separator (typed "7010") is a
+        ' whole number of kHz and is taken whole.
         Dim thisband As Int32 = MeterBandFor(Strings.Left(Freq, chrcntr - 1))
         ' Implicit String to Int32 conversion, so non-numeric leading text throws
         ' InvalidCastException here.
