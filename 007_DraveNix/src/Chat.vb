@@ -69,6 +69,5 @@ Public Class Chat
 
     Private Sub Chat_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         If Listener IsNot Nothing Then Listener.Close()
-        Listener = Nothing
     End Sub
 End Class
