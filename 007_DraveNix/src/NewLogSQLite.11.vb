@@ -32,7 +32,7 @@ Partial Public Class NewLogSQLite
         Using command As New SQLiteCommand(connection)
             If connection.State = ConnectionState.Closed Then connection.Open()
             rtfQsoBefore.Text = ""
-            rtfQsoBefore.Text = "  Qso-Date         Time On        Mode         Call         BAND     LotwR" & vbCr
+            rtfQsoBefore.Text = "  Qso-Date         Time On        Mode         Call         BAND     LotwR" & vbCrLf
             QsoOrder = GetSettings("PreviousQsosOrder", "NewestFirst")
             ' The callsign is trimmed before matching, so surrounding spaces never stop OPCALL
             ' from matching.
@@ -75,7 +75,7 @@ Partial Public Class NewLogSQLite
                 ' Splits a six-digit time into hours, minutes and seconds, e.g. 143005 becomes
                 ' 14:30:05.
                 TimeOn = Microsoft.VisualBasic.Left(TimeOn, 2) + ":" + Mid(TimeOn, 3, 2) + ":" + Microsoft.VisualBasic.Right(TimeOn, 2)
-                Dim Prf As String = qsoDate + "   -   " + TimeOn + "   -   " + Mode + "   -   " + Call1 + "    -   " + band + "     -    " + LotW + vbCr
+                Dim Prf As String = qsoDate + "   -   " + TimeOn + "   -   " + Mode + "   -   " + Call1 + "    -   " + band + "     -    " + LotW + vbCrLf
                 rtfQsoBefore.AppendText(Prf)
             End While
         End Using
