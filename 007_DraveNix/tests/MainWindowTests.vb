@@ -231,6 +231,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub PreviousQsos_HeaderAndEachQsoStandOnTheirOwnLine()
+        MainWindowFixture.Exec("INSERT INTO TBLNewLog (OPCALL, QSO_DATE, TimeON, MODE, BAND) VALUES ('DL1ABC', '20261201', '101500', 'CW', '20M'), ('DL1ABC', '20261205', '183000', 'SSB', '40M')")
+        Dim f As New NewLogSQLite
+        f.QsoBefore("DL1ABC")
+        Assert.Equal({"Qso-Date", "2026/12/05", "2026/12/01"}, f.rtfQsoBefore.Lines.Take(3).Select(Function(l) l.Trim.Split(" "c)(0)))
+    End Sub
+
+    <Fact>
     Public Sub Help_WritesTheEmbeddedManualBesideTheProgram()
         Dim old = IO.Directory.GetCurrentDirectory()
         IO.Directory.SetCurrentDirectory(Dir)
@@ -255,8 +263,23 @@ Public Class MainWindowTests
         Assert.Equal("40M", f.TXTBAND.Text)
         Assert.Equal("FT8", f.TXTMODE.Text)
         Assert.Equal(OmniRig.RigParamX.PM_SSB_U, engine.Rig1.Mode)
-        f.TXTFreqID.Text = "7010" & Module1.decimalSeparator & "000"
+        f.TXTFreqID.Text = "7010" ' typed: whole kHz, no separator
+        Assert.Equal("40M", f.TXTBAND.Text)
         Assert.Equal("CW", f.TXTMODE.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChatRoom_ListsASentLine()
+        Dim f As New Chat
+        f.Show()
+        f.TxtMessage.Text = "hello"
+        f.BtnSend.PerformClick()
+        Dim until = Date.Now.AddSeconds(5)
+        While Not f.TxtLines.Text.Contains(": hello") AndAlso Date.Now < until
+            Application.DoEvents()
+        End While
+        Assert.Contains(": hello", f.TxtLines.Text)
+        f.Close()
     End Sub
 
     <Fact>
