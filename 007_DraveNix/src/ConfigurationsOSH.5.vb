@@ -459,6 +459,9 @@ Partial Public Class ConfigurationsOSH
 
             End If
             ' Update or Insert entry for table
+            If Miscconnection.State = ConnectionState.Closed Then
+                Miscconnection.Open()
+            End If
             Dim returnvalue As Integer = Misccommand.ExecuteNonQuery
 
             If returnvalue = -1 Then
