@@ -26,8 +26,8 @@ Partial Public Class ComPortCWw
 
     'to run the last connected port'
     Private Sub Load_Settings()
-        ' Lines are taken by position after blank lines are dropped, so a blank line never shifts
-        ' the fields. At least eight non-blank lines are required or lines(7) throws; a missing
+        ' Lines are taken by position, blank lines included, so an empty setting never shifts
+        ' the fields. At least eight lines are required or lines(7) throws; a missing
         ' file throws too.
         Dim FILE_NAME As String = Application.StartupPath + "\SettingsCWKEYER.txt"
         Dim objReader As New System.IO.StreamReader(FILE_NAME)
@@ -37,9 +37,7 @@ Partial Public Class ComPortCWw
             sInput = objReader.ReadLine()
 
             If Not sInput Is Nothing Then
-                If sInput <> "" Then
-                    lines.Add(sInput)
-                End If
+                lines.Add(sInput)
             End If
         Loop Until sInput Is Nothing
         objReader.Close()

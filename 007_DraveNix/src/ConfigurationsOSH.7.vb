@@ -511,10 +511,9 @@ Partial Public Class ConfigurationsOSH
                 line = objStreamReader.ReadLine()
 
                 If line IsNot Nothing Then
-                    ' Blank lines are dropped, so the list index is not the file line number. If
-                    ' cboParity was saved empty, the format value moves into slot 2 and every
-                    ' later setting shifts up by one.
-                    If line <> "" Then settingsList.Add(line)
+                    ' Blank lines are kept, so the list index is the file line number that
+                    ' Save_Settings wrote, even where a setting (e.g. the RTX combo) is empty.
+                    settingsList.Add(line)
                 End If
             Loop While line IsNot Nothing
 
