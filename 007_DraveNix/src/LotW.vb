@@ -226,7 +226,8 @@ Public Class LotW
                         If Trim(Mode) = "MFSK" Then Mode = Trim(SubMode)
                     End If
                     QSODate = Extract(LogRecord, "<QSO_DATE:", "<")
-                    QSODate = Mid(QSODate, 5)
+                    ' The date is taken after the ">" so both <QSO_DATE:8:D> and <QSO_DATE:8> fit.
+                    QSODate = Mid(QSODate, InStr(QSODate, ">") + 1)
                     ' The first record missing a call, mode or date ends the whole pass, so the
                     ' records after it keep their old flags.
                     If CallSign = "" Or Mode = "" Or QSODate = "" Then Exit Sub
@@ -654,7 +655,7 @@ Public Class LotW
     ''' <summary>
     ''' Checking the box makes the next upload pass "all" instead of "compliant".
     ''' </summary>
-    Private Sub chkTurnOffDupeChecking_Click(sender As Object, e As EventArgs)
+    Private Sub chkTurnOffDupeChecking_Click(sender As Object, e As EventArgs) Handles chkTurnOffDupeChecking.Click
         If chkTurnOffDupeChecking.Checked Then
             UploadAll = True
         Else
