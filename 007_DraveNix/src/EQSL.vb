@@ -616,8 +616,9 @@ Public Class EQSL
     End Sub
 
     Private Sub cmbQTHNickName_TextChanged(sender As Object, e As EventArgs) Handles cmbQTHNickName.TextChanged
-        ' Only the setting is saved here. EQSLQTHNickName is updated on Click, so changes made in
-        ' code during Initialize also save the setting.
+        ' Every change of the selection, by the user or in code, sets both the name the upload
+        ' reads and the setting.
+        EQSLQTHNickName = cmbQTHNickName.Text
         SaveSettings("EQSLQTHNickName", cmbQTHNickName.Text)
     End Sub
 
@@ -760,7 +761,6 @@ Public Class EQSL
     End Sub
 
     Private Sub cmbQTHNickName_Click(sender As Object, e As EventArgs) Handles cmbQTHNickName.Click
-        ' This is the only place EQSLQTHNickName is set from the combo box.
         EQSLQTHNickName = cmbQTHNickName.Text
         SaveSettings("EQSLQTHNickName", cmbQTHNickName.Text)
     End Sub
