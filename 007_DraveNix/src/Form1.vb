@@ -78,24 +78,10 @@ Partial Friend Class Form1
     Public workingFreq As Double
     Dim Btn As Integer
     Public CheckName As Boolean
-    Public CM70 As Boolean
     Public GetMainFreq As Boolean
     Public GetRadioModes As Boolean
     Public GetRigMode As Boolean
     Public KeyBuffer As String
-    Public M10 As Boolean
-    Public M12 As Boolean
-    Public M125 As Boolean
-    Public M15 As Boolean
-    Public M160 As Boolean
-    Public M17 As Boolean
-    Public M2 As Boolean
-    Public M20 As Boolean
-    Public M30 As Boolean
-    Public M40 As Boolean
-    Public M6 As Boolean
-    Public M60 As Boolean
-    Public M80 As Boolean
     Public paused As Boolean
     Public pausedtext As String
     Public RowIndex As Integer

@@ -71,7 +71,7 @@ Public Class ClusterOnlineTests
         ' The cluster window's own ini sits beside the program.
         File.WriteAllText(Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini"),
                           "[Settings]" & vbLf & "DefaultHost=Test - 127.0.0.1 - " & S.ClusterPort & vbLf & "user=dl1xyz" & vbLf & "Password=secret" & vbLf &
-                          "AutoLogin=True" & vbLf & "DirectionofSpots=1" & vbLf & "NumberofSpots=200" & vbLf)
+                          "AutoLogin=True" & vbLf & "DirectionofSpots=1" & vbLf & "NumberofSpots=200" & vbLf & "ListboxCheckedItems=0,0,0,0,0,0,0,0,0,0,0,0,0,0" & vbLf)
         arylstComments.Clear() : arylstCallwatch.Clear() : arylstHighlightComments.Clear()
     End Sub
 
@@ -259,7 +259,11 @@ Public Class ClusterOnlineTests
     <Fact>
     Public Sub CheckedBandsAndBlockedCommentsDropTheSpot()
         Dim f = OpenCluster()
-        f.M20 = True
+        ' 20M ticked in the filter window while the cluster window is open.
+        Dim filter = DraveNix.My.MyProject.Forms.Form3
+        filter.Show()
+        filter.CheckedListBox1.SetItemChecked(8, True)
+        filter.CheckedListBox1.SelectedIndex = 8
         arylstComments.Add("pirate")
         Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "cw"))
         Parse(f, DxDe("N0XYZ", "7010.0", "K5XX", "a PIRATE"))
