@@ -290,6 +290,28 @@ Public Class LoggerConfigTests
     End Sub
 
     <Fact>
+    Public Sub Config_KeyerSettingsWithAnEmptyRtxReadBackAsWritten()
+        Dim file = IO.Path.Combine(Application.StartupPath, "SettingsCWKEYER.txt")
+        Try
+            Dim c As New ConfigurationsOSH
+            c.Show()
+            c.rbInterface2.Checked = True                            ' Winkey
+            c.txtDelayTX.Text = "10" : c.txtDelayRX.Text = "20" : c.ComboRTX.Text = ""
+            c.chkMMVARIKeyingLineDTR.Checked = True : c.chkMMVARIKeyingLineRTS.Checked = False
+            ClickOn(c.ButtonSAVESETTING)
+            Dim c2 As New ConfigurationsOSH
+            c2.Show()
+            Assert.Equal({"20", "", "True", "False"}, {c2.txtDelayRX.Text, c2.ComboRTX.Text, CStr(c2.chkMMVARIKeyingLineDTR.Checked), CStr(c2.chkMMVARIKeyingLineRTS.Checked)})
+            Dim cw As New ComPortCWw                                   ' the CW window's Winkey set-up
+            cw.GetType().GetMethod("Load_Settings", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cw, Nothing)
+            Assert.Equal({"20", "", "True", "False"}, {cw.DelayRX, cw.RTX, cw.LineDTR, cw.LineRTS})
+            cw.Dispose()
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Map_PlotsClusterSpotsAndAClickHandsTheCallToTheMainWindow()
         Sql(DbModule.MiscconString, "DELETE FROM Spots; INSERT INTO Spots(Callsign, TimeStamp, Freq, Mode, Band, Comment, Latitude, Longitude, Type, RadioMode) " &
             $"VALUES ('K1ABC', '{Module1.uTS(Module1.GMTNow())}', 14025.5, 'CW', '20', 'CQ', 42.0, 71.0, 'S', 'CW')")
