@@ -141,8 +141,8 @@ Public Class PrintLabelsNew
 
 
                 BasePanel.Controls.Add(pnLabel(LabelCount))
-                BasePanel.Width = pnLabel(0).Width * 3 + 7
-                BasePanel.Height = (pnLabel(0).Height * Val(txtLabelRows.Text - 1)) + 2
+                BasePanel.Width = pnLabel(0).Left + pnLabel(0).Width * Val(txtLabelsAcross.Text) + 7
+                BasePanel.Height = pnLabel(0).Top + (pnLabel(0).Height * Val(txtLabelRows.Text)) + 2
                 Me.Width = BasePanel.Width + GroupBox1.Width + 30
                 LabelCount = LabelCount + 1
                 If xVal > Val(txtLabelsAcross.Text) - 1 Then Exit For

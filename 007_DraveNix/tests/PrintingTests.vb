@@ -74,6 +74,7 @@ Public Class PrintingTests
             Dim sticker = PrintedPage(f.PrintDocument2)
             ' The group box alone is a frame; the QSO text inside it must be on the page too.
             Assert.True(DarkPixels(sticker, New Rectangle(10, 20, f.GroupBoxLABEL.Width - 20, f.GroupBoxLABEL.Height - 30)) > 300)
+            Assert.True(DarkPixels(sticker, f.TableLayoutPanel1.Bounds) > 100)              ' the QSO lines
             f.MtabControl1.SelectedTab = f.TabPage3
             Dim card = PrintedPage(f.PrintDocument3)
             Assert.True(DarkPixels(card, New Rectangle(10, 20, f.GroupBoxQSL.Width - 20, f.GroupBoxQSL.Height - 30)) > 300)
@@ -118,6 +119,7 @@ Public Class PrintingTests
             Assert.Equal(6, panels.Count)
             Assert.Equal(CInt(70 / 0.2646), panels(0).Width)
             Assert.Equal(panels(0).Top + panels(0).Height, panels(3).Top)
+            Assert.True(sheet.BasePanel.Height >= panels(3).Bottom AndAlso sheet.BasePanel.Width >= panels(2).Right)   ' the last row and column print
             Assert.True(panels(1).Visible And Not panels(2).Visible)
             Assert.Contains(panels(1).Controls.Cast(Of Control), Function(c) c.Text = "DL1AA")
         Finally
