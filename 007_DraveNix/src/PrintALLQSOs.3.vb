@@ -40,6 +40,8 @@ Partial Public Class PrintALLQSOs
 
         ' Resets any copy count left over from earlier settings.
         PrintDocument1.PrinterSettings.Copies = 1
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument1.Print()
         '--- Ask user to change the QSL flags in DB ------
 

@@ -16,6 +16,8 @@ Public Class PrintLabelQSL
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintLabel.Click
         ' Copies is reset to 1 on every print, whatever was chosen earlier.
         PrintDocument1.PrinterSettings.Copies = 1
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument1.Print()
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -93,6 +95,8 @@ Public Class PrintLabelQSL
 
     Private Sub ButtonPrintLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrintLabel.Click
         PrintDocument2.PrinterSettings.Copies = 1
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument2.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument2.Print()
     End Sub
     Private Sub PrintDocument2_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
@@ -131,6 +135,8 @@ Public Class PrintLabelQSL
 
     Private Sub ButtonPrintQSL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrintQSL.Click
         PrintDocument3.PrinterSettings.Copies = 1
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument3.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument3.Print()
     End Sub
     Private Sub PrintDocument3_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage

@@ -267,6 +267,8 @@ Public Class PrintLabelsNew
     Private Sub btnPrintLabels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintLabels.Click
         PrintDocument1.PrinterSettings.Copies = 1
         ' The prompt appears after Print returns. Marking is a separate choice the user makes.
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument1.Print()
         Dim result As DialogResult = MessageBox.Show("Do you want to mark these QSL labels as printed??", "Mark as Printed?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then
