@@ -403,8 +403,8 @@ Public Class ClusterOnlineTests
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, ClublogRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
 
-    <Fact>
-    Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
+    ''' <summary>The LoTW window with tqsl (the stand-in beside the tests) and the LoTW stand-in set up.</summary>
+    Private Function OpenLotw() As LotW
         AddQsos()
         ' tqsl (the stand-in beside the tests) finds the station location in its station_data.
         Dim config = Path.Combine(Dir, "config")
@@ -417,10 +417,24 @@ Public Class ClusterOnlineTests
                            "LOTWDownloadCallsign=DL1XYZ" & vbLf & "LOTWMultipleCallsListCalls=DL1XYZ" & vbLf & "LOTWAutoImport=True" & vbLf & "LastLOTWQSODownload=01/01/2020" & vbLf)
         Dim l As New LotW
         l.Show()
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
+        Dim l = OpenLotw()
         Click(l.cmdCreateExportFile0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
         Click(l.cmbDownloadfromService0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID")
+    End Sub
+
+    <Fact>
+    Public Sub LotwUploadOfAChosenFileWithPlainDatesMarksItsQsosSent()
+        Dim l = OpenLotw()
+        l.txtUploadADIFPath0.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200").Replace("<QSO_DATE:8:D>", "<QSO_DATE:8>"))
+        Click(l.cmbProcessandUpload0)
+        AssertRows({"W1AW|Y", "G4ABC|"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
