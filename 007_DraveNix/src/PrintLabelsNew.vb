@@ -141,8 +141,8 @@ Public Class PrintLabelsNew
 
 
                 BasePanel.Controls.Add(pnLabel(LabelCount))
-                BasePanel.Width = pnLabel(0).Width * 3 + 7
-                BasePanel.Height = (pnLabel(0).Height * Val(txtLabelRows.Text - 1)) + 2
+                BasePanel.Width = pnLabel(0).Left + pnLabel(0).Width * Val(txtLabelsAcross.Text) + 7
+                BasePanel.Height = pnLabel(0).Top + (pnLabel(0).Height * Val(txtLabelRows.Text)) + 2
                 Me.Width = BasePanel.Width + GroupBox1.Width + 30
                 LabelCount = LabelCount + 1
                 If xVal > Val(txtLabelsAcross.Text) - 1 Then Exit For
@@ -267,6 +267,8 @@ Public Class PrintLabelsNew
     Private Sub btnPrintLabels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintLabels.Click
         PrintDocument1.PrinterSettings.Copies = 1
         ' The prompt appears after Print returns. Marking is a separate choice the user makes.
+        ' A preview leaves its own preview controller on the document here; printing puts a printer's one back.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument1.Print()
         Dim result As DialogResult = MessageBox.Show("Do you want to mark these QSL labels as printed??", "Mark as Printed?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then

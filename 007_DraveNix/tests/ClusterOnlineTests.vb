@@ -71,7 +71,7 @@ Public Class ClusterOnlineTests
         ' The cluster window's own ini sits beside the program.
         File.WriteAllText(Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini"),
                           "[Settings]" & vbLf & "DefaultHost=Test - 127.0.0.1 - " & S.ClusterPort & vbLf & "user=dl1xyz" & vbLf & "Password=secret" & vbLf &
-                          "AutoLogin=True" & vbLf & "DirectionofSpots=1" & vbLf & "NumberofSpots=200" & vbLf)
+                          "AutoLogin=True" & vbLf & "DirectionofSpots=1" & vbLf & "NumberofSpots=200" & vbLf & "ListboxCheckedItems=0,0,0,0,0,0,0,0,0,0,0,0,0,0" & vbLf)
         arylstComments.Clear() : arylstCallwatch.Clear() : arylstHighlightComments.Clear()
     End Sub
 
@@ -259,7 +259,11 @@ Public Class ClusterOnlineTests
     <Fact>
     Public Sub CheckedBandsAndBlockedCommentsDropTheSpot()
         Dim f = OpenCluster()
-        f.M20 = True
+        ' 20M ticked in the filter window while the cluster window is open.
+        Dim filter = DraveNix.My.MyProject.Forms.Form3
+        filter.Show()
+        filter.CheckedListBox1.SetItemChecked(8, True)
+        filter.CheckedListBox1.SelectedIndex = 8
         arylstComments.Add("pirate")
         Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "cw"))
         Parse(f, DxDe("N0XYZ", "7010.0", "K5XX", "a PIRATE"))
@@ -399,8 +403,8 @@ Public Class ClusterOnlineTests
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, ClublogRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
 
-    <Fact>
-    Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
+    ''' <summary>The LoTW window with tqsl (the stand-in beside the tests) and the LoTW stand-in set up.</summary>
+    Private Function OpenLotw() As LotW
         AddQsos()
         ' tqsl (the stand-in beside the tests) finds the station location in its station_data.
         Dim config = Path.Combine(Dir, "config")
@@ -413,10 +417,24 @@ Public Class ClusterOnlineTests
                            "LOTWDownloadCallsign=DL1XYZ" & vbLf & "LOTWMultipleCallsListCalls=DL1XYZ" & vbLf & "LOTWAutoImport=True" & vbLf & "LastLOTWQSODownload=01/01/2020" & vbLf)
         Dim l As New LotW
         l.Show()
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
+        Dim l = OpenLotw()
         Click(l.cmdCreateExportFile0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
         Click(l.cmbDownloadfromService0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID")
+    End Sub
+
+    <Fact>
+    Public Sub LotwUploadOfAChosenFileWithPlainDatesMarksItsQsosSent()
+        Dim l = OpenLotw()
+        l.txtUploadADIFPath0.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200").Replace("<QSO_DATE:8:D>", "<QSO_DATE:8>"))
+        Click(l.cmbProcessandUpload0)
+        AssertRows({"W1AW|Y", "G4ABC|"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
