@@ -34,9 +34,9 @@ Partial Public Class Form1Summary
     End Sub
     Private Sub ClearTable()
         With DataGridTotal
-            ' Rows.Add appends rather than replaces, so indexes 0 to 12 below address these rows
-            ' only when the grid starts empty. Row 12 is the yearly total under the twelve month
-            ' rows.
+            ' The old rows go first, so indexes 0 to 12 below address these rows on every
+            ' reload. Row 12 is the yearly total under the twelve month rows.
+            .Rows.Clear()
             .Rows.Add(13)
             .Rows(0).Cells(0).Value = "01"
             .Rows(1).Cells(0).Value = "02"
@@ -65,6 +65,7 @@ Partial Public Class Form1Summary
             ' Four rows by eight columns, the same shape as the four groups of eight award
             ' counters declared above. Here column 0 is zeroed as well, since this grid has no
             ' label column.
+            .Rows.Clear()
             .Rows.Add(4)
             For i = 0 To 3
                 For j As Integer = 0 To 7

@@ -350,7 +350,7 @@ Partial Public Class Form1Summary
                         posBand = InStr(strLine, "<BAND:")
                         lenBand = Val(Mid(strLine, posBand + 6, 1))
                         strBand = Mid(strLine, posBand + 8, lenBand)
-                        Select Case strBand
+                        Select Case LCase(strBand)
                             Case "160m"
                                 total160 = total160 + 1
                             Case "80m"

@@ -189,10 +189,7 @@ Partial Public Class Form1Summary
 
                 .ClearSelection()
 
-                ' Each Rows.Add creates the next index filled below. Row 0 has to exist already
-                ' for the DXCC lines above.
-                .Rows.Add()
-
+                ' ClearTable has made the four rows DXCC, WAZ, WAS and WAC filled here.
                 .Rows(1).HeaderCell.Value = "WAZ"
                 .Rows(1).Cells(0).Value = totalWAZCW
                 .Rows(1).Cells(1).Value = totalWAZFT4
@@ -216,8 +213,6 @@ Partial Public Class Form1Summary
 
                 .ClearSelection()
 
-                .Rows.Add()
-
                 .Rows(2).HeaderCell.Value = "WAS"
                 .Rows(2).Cells(0).Value = totalWASCW
                 .Rows(2).Cells(1).Value = totalWASFT4
@@ -240,8 +235,6 @@ Partial Public Class Form1Summary
                 Next
 
                 .ClearSelection()
-
-                .Rows.Add()
 
                 .Rows(3).HeaderCell.Value = "WAC"
                 .Rows(3).Cells(0).Value = totalWACCW

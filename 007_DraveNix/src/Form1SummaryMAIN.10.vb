@@ -237,7 +237,7 @@ Partial Public Class Form1SummaryMAIN
             End If
             ' Same per-year distinct count as Check_7, but over the state value in column 7. It
             ' also relies on DT being grouped by year.
-            If InStr(tempWAS, DT.Rows(i).Item(7)) = 0 Then
+            If DT.Rows(i).Item(7) <> "" And InStr(tempWAS, DT.Rows(i).Item(7)) = 0 Then
                 mWAS += 1
                 tempWAS = tempWAS + DT.Rows(i).Item(7) + vbCrLf
             End If

@@ -19,17 +19,17 @@ Public Class StatisticsTests
         Return s
     End Function
 
-    ''' <summary>Five QSOs this year (one on 160m) and one last year.</summary>
+    ''' <summary>Five QSOs this year (one on 160M) and one last year, bands upper-case as the log exports them.</summary>
     Private Shared Function WriteLog() As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-stat-" & Guid.NewGuid.ToString("N") & ".adi")
         IO.File.WriteAllLines(path, {
             "Test log <ADIF_VER:5>3.1.0 <EOH>",
-            Rec("G4OLD", LastYear & "1231", "223", "14", "", "EU", "20m", "CW", qslR:="Y"),
-            Rec("K1ABC", ThisYear & "0105", "291", "5", "NY", "NA", "20m", "CW", qslR:="Y"),
-            Rec("W6XYZ", ThisYear & "0110", "291", "3", "CA", "NA", "20m", "SSB"),
-            Rec("DL1AA", ThisYear & "0201", "230", "14", "", "EU", "40m", "FT8", qslR:="Y"),
-            Rec("DL2BB", ThisYear & "0202", "230", "14", "", "EU", "20m", "MFSK", "FT4"),
-            Rec("JA1CC", ThisYear & "0303", "339", "25", "", "AS", "160m", "CW")})
+            Rec("G4OLD", LastYear & "1231", "223", "14", "", "EU", "20M", "CW", qslR:="Y"),
+            Rec("K1ABC", ThisYear & "0105", "291", "5", "NY", "NA", "20M", "CW", qslR:="Y"),
+            Rec("W6XYZ", ThisYear & "0110", "291", "3", "CA", "NA", "20M", "SSB"),
+            Rec("DL1AA", ThisYear & "0201", "230", "14", "", "EU", "40M", "FT8", qslR:="Y"),
+            Rec("DL2BB", ThisYear & "0202", "230", "14", "", "EU", "20M", "MFSK", "FT4"),
+            Rec("JA1CC", ThisYear & "0303", "339", "25", "", "AS", "160M", "CW")})
         Return path
     End Function
 
@@ -67,6 +67,8 @@ Public Class StatisticsTests
             Assert.Equal(3, CInt(f.DataGridMode.Rows(3).Cells(7).Value))
             ' QSOs per continent AF AS EU NA OC SA AN.
             Assert.Equal({"0", "1", "2", "2"}, Enumerable.Range(1, 4).Select(Function(i) CStr(f.DataGridView3.Rows(0).Cells(i).Value)))
+            ' QSOs per band: 160 40 20.
+            Assert.Equal({1.0, 1.0, 3.0}, {"160", "40", "20"}.Select(Function(b) YOf(f.Chart4, "QSOs", b)))
             ' Worked states and zones leave the WAZ/WAS checklists; the month chart holds the counts.
             Assert.False(DraveNix.My.Forms.Form6WazWas.LblWAS.Items.Contains("NY"))
             Assert.True(DraveNix.My.Forms.Form6WazWas.LblWAS.Items.Contains("TX"))
@@ -84,6 +86,9 @@ Public Class StatisticsTests
         Try
             f.CmbSelectyear.Text = LastYear
             CallPrivate(f, "ComboBox1_Selectonchangecommitted")
+            ' The grids keep their 13 and 4 rows: no blank rows are added.
+            Assert.Equal(13, f.DataGridTotal.Rows.Count)
+            Assert.Equal(4, f.DataGridMode.Rows.Count)
             Assert.Equal(1, CInt(f.DataGridTotal.Rows(12).Cells(7).Value))
             Assert.Equal(1, CInt(f.DataGridTotal.Rows(11).Cells(0).Value))
         Finally
@@ -162,6 +167,9 @@ Public Class StatisticsTests
             Assert.Equal(3.0, YOf(DraveNix.My.Forms.Form6DXCCbyyearallmix.Chart1, "DXCC", ThisYear))
             f.WAZByYearAllBandMixModeToolStripMenuItem.PerformClick()
             Assert.Equal(4.0, YOf(DraveNix.My.Forms.Form7.Chart1, "WAZ", ThisYear))
+            ' Last year's only QSO is not in the US: no state.
+            f.WASByYearAllBandMixModeToolStripMenuItem.PerformClick()
+            Assert.Equal({0.0, 2.0}, {LastYear, ThisYear}.Select(Function(y) YOf(DraveNix.My.Forms.Form8.Chart1, "WAS", y)))
             f.ToolStripMenuItem1.PerformClick()
             Assert.Equal(6.0, DraveNix.My.Forms.Form10CUMULATIVEQSO.Chart1.Series.Sum(Function(s) s.Points.Last.YValues(0)))
             ' This month activity for January of this year: modes of the month.
