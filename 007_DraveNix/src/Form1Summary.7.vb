@@ -548,7 +548,7 @@ nextLoop:
             ' eQSL, in that order.
             .Rows.Add(3)
             .AllowUserToAddRows = False
-            .Height = 70
+            .Height = 80
             .Width = 232
             .Rows(0).Cells(0).Value = "Rcvd"
             .Rows(0).Cells(1).Value = QSLr

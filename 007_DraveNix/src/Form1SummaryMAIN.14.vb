@@ -190,7 +190,7 @@ Partial Public Class Form1SummaryMAIN
             'Column settings
             Dim r As Integer
             For r = 0 To 3
-                .Rows(r).Height = 17
+                .Rows(r).Height = 19
             Next r
 
             ' Row order here must match the value rows filled later: 0 mix, 1 CW, 2 digital, 3
@@ -213,7 +213,7 @@ Partial Public Class Form1SummaryMAIN
             'Column settings
             Dim r As Integer
             For r = 0 To 3
-                .Rows(r).Height = 17
+                .Rows(r).Height = 19
             Next r
 
             .Rows(0).Cells(0).Value = "DXCC_Mix"
@@ -232,7 +232,7 @@ Partial Public Class Form1SummaryMAIN
             'Column settings
             Dim r As Integer
             For r = 0 To 4
-                .Rows(r).Height = 17
+                .Rows(r).Height = 19
             Next r
 
             ' These labels line up with value rows 0 to 4 below. FT4 & FT8 is the combined count,
@@ -254,7 +254,7 @@ Partial Public Class Form1SummaryMAIN
             'Column settings
             Dim r As Integer
             For r = 0 To 4
-                .Rows(r).Height = 17
+                .Rows(r).Height = 19
             Next r
 
             .Rows(0).Cells(0).Value = "FT4"
@@ -272,19 +272,19 @@ Partial Public Class Form1SummaryMAIN
 
         With Form13AWARDSummary.DataGridView2
             .RowCount = 1
-            .Rows(0).Height = 15
+            .Rows(0).Height = 19
             .Rows(0).Cells(0).Value = "Mix"
         End With
 
         With Form13AWARDSummary.DataGridView3
             .RowCount = 1
-            .Rows(0).Height = 15
+            .Rows(0).Height = 19
             .Rows(0).Cells(0).Value = "Mix"
         End With
 
         With Form13AWARDSummary.DataGridView5
             .RowCount = 1
-            .Rows(0).Height = 15
+            .Rows(0).Height = 19
             .Rows(0).Cells(0).Value = "Mix"
         End With
 
@@ -292,7 +292,7 @@ Partial Public Class Form1SummaryMAIN
         ' confirmed.
         With Form13AWARDSummary.DataGridView8
             .RowCount = 1
-            .Rows(0).Height = 15
+            .Rows(0).Height = 19
             .Rows(0).Cells(0).Value = "Total"
             .Columns(0).HeaderText = "DXCC challenge"
         End With
@@ -933,7 +933,7 @@ Partial Public Class Form1SummaryMAIN
             'Column settings
             Dim r As Integer
             For r = 0 To 1
-                .Rows(r).Height = 15
+                .Rows(r).Height = 19
             Next r
 
             .Rows(0).Cells(0).Value = "Worked"

@@ -105,11 +105,11 @@ Partial Public Class Form1SummaryMAIN
         With DataGridView3
             .RowCount = 6
             For I As Integer = 0 To 5
-                .Rows(I).Height = 15
+                .Rows(I).Height = 19
             Next I
-            ' Six rows of 15 px take 90 px, and Height 97 leaves 7 px beyond them; adding a row
-            ' needs Height raised too.
-            .Height = 97
+            ' Height 107 reaches the charts below; the header and six rows of 19 px need more, so
+            ' the last rows are scrolled to.
+            .Height = 107
             .Width = 680
             .Rows(0).Cells(0).Value = "QSO"
             .Rows(1).Cells(0).Value = "DXCC"

@@ -51,7 +51,7 @@ Partial Class Form5QSoDxcc
         Me.DataGridViewDxcc.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.DataGridViewDxcc.Name = "DataGridViewDxcc"
         Me.DataGridViewDxcc.RowHeadersVisible = False
-        Me.DataGridViewDxcc.RowTemplate.Height = 16
+        Me.DataGridViewDxcc.RowTemplate.Height = 19
         Me.DataGridViewDxcc.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewDxcc.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DataGridViewDxcc.Size = New System.Drawing.Size(136, 178)

@@ -60,7 +60,7 @@ Partial Class Form7Cumulative
         Me.DataGridCumulative.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.DataGridCumulative.Name = "DataGridCumulative"
         Me.DataGridCumulative.RowHeadersVisible = False
-        Me.DataGridCumulative.RowTemplate.Height = 16
+        Me.DataGridCumulative.RowTemplate.Height = 19
         Me.DataGridCumulative.Size = New System.Drawing.Size(167, 178)
         Me.DataGridCumulative.TabIndex = 0
         '

@@ -89,7 +89,7 @@ Partial Class Form8AllTime
         Me.DataGridViewRCVDSENT.RowHeadersVisible = False
         Me.DataGridViewRCVDSENT.RowHeadersWidth = 100
         Me.DataGridViewRCVDSENT.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
-        Me.DataGridViewRCVDSENT.RowTemplate.Height = 16
+        Me.DataGridViewRCVDSENT.RowTemplate.Height = 19
         Me.DataGridViewRCVDSENT.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewRCVDSENT.ScrollBars = System.Windows.Forms.ScrollBars.None
         Me.DataGridViewRCVDSENT.ShowCellToolTips = False
