@@ -100,6 +100,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class SeriesCollection
         Inherits NamedCollection(Of Series)
 
+        Friend Owner As Control
+
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            MyBase.InsertItem(index, item)
+            item.Owner = Owner
+        End Sub
+
         Public Overloads Function Add(name As String) As Series
             Dim s As New Series With {.Name = name}
             Add(s)
@@ -161,7 +168,19 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property ChartType As SeriesChartType = SeriesChartType.Column
         Public Property XValueMember As String = ""
         Public Property YValueMembers As String = ""
-        Public Property Label As String = ""
+        Friend Owner As Control
+        Private labelText As String = ""
+
+        ''' <summary>Point label such as "#VALY"; setting it redraws the chart.</summary>
+        Public Property Label As String
+            Get
+                Return labelText
+            End Get
+            Set(value As String)
+                labelText = value
+                If Owner IsNot Nothing Then Owner.Invalidate()
+            End Set
+        End Property
         Public Property LabelForeColor As Color = Color.Black
         Public Property LabelBackColor As Color = Color.Empty
         Public Property LabelToolTip As String = ""
@@ -309,6 +328,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
             BackColor = Color.White
+            Series.Owner = Me
         End Sub
 
         Public ReadOnly Property Series As New SeriesCollection
