@@ -245,9 +245,9 @@ Partial Public Class QRZ
             If DebugEnabled Then
                 DebugLog("QRZLogbookUpload QRZLogbookUploadString", strUpload)
             End If
-            ' With every CR removed, each record is one unbroken run of text, whether the file
-            ' used CRLF or lone CR line endings.
-            strUpload = Replace(strUpload, vbCr, "")
+            ' With every CR and LF removed, each record is one unbroken run of text, whether the
+            ' file used CRLF, lone CR or lone LF line endings.
+            strUpload = Replace(Replace(strUpload, vbCr, ""), vbLf, "")
             ' Each <EOR> becomes "<EOR>>," so the split on ">," below keeps "<EOR>" on its own
             ' record. For example, "<CALL:1>X<EOR><CALL:1>Y<EOR>" becomes
             ' "<CALL:1>X<EOR>>,<CALL:1>Y<EOR>>," and splits into "<CALL:1>X<EOR>",

@@ -344,17 +344,16 @@ Public Class ClusterOnlineTests
     End Sub
 
     <Fact>
-    Public Sub QrzLogbookUploadSetsTheQrzFlagsAndStatusCountsTheQsos()
+    Public Sub QrzLogbookExportAndUploadSetsTheQrzFlagsAndStatusCountsTheQsos()
         AddQsos()
+        MyCall = "DL1XYZ"
         Dim q = DraveNix.My.MyProject.Forms.QRZ
         q.Show()
         QRZActiveLogbookKey = "k123"
-        NumQRZLogbookRecords = 1
-        q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"))
-        Click(q.cmbProcessandUpload)
-        AssertRows({"W1AW|Y|N", "G4ABC||Y"}, "SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID")
+        Click(q.Button2)
+        AssertRows({"W1AW|Y|N", "G4ABC|Y|N"}, "SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID")
         Click(q.btnQRZLogStatus)
-        Assert.Equal("Qso Count: 1", DraveNix.My.MyProject.Forms.QRZStatusForm.QsoCount.Text)
+        Assert.Equal("Qso Count: 2", DraveNix.My.MyProject.Forms.QRZStatusForm.QsoCount.Text)
     End Sub
 
     <Fact>
