@@ -123,7 +123,7 @@ Partial Class Form8AllTime
         Me.Panel1.Controls.Add(Me.DataGridViewRCVDSENT)
         Me.Panel1.Location = New System.Drawing.Point(12, 215)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(277, 85)
+        Me.Panel1.Size = New System.Drawing.Size(277, 95)
         Me.Panel1.TabIndex = 2
         '
         'Panel2
@@ -185,7 +185,7 @@ Partial Class Form8AllTime
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.ActiveCaption
-        Me.ClientSize = New System.Drawing.Size(448, 308)
+        Me.ClientSize = New System.Drawing.Size(448, 318)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
