@@ -48,16 +48,6 @@ Partial Public Class ConfigurationsOSH
     Private Sub btnSaveMyInformation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveMyInformation.Click
         ' SAVE MY INFORMATION
 
-        If chkActiveID.Checked = True Then
-            ' The active profile is stored as callsign, a hyphen, then ID, e.g. "CALL-3". This
-            ' happens before the confirmation and the database write, so it stays saved even if
-            ' the save is declined or fails.
-            Dim key = "ActiveID"
-            Dim value As String = TxtMYCALL.Text & "-" & IDTextBox.Text
-            SaveSettings(key, value)
-        End If
-
-
         'SAVE ALL TEXTBOX
         If connection.State = ConnectionState.Closed Then connection.Open()
 
@@ -210,6 +200,14 @@ Partial Public Class ConfigurationsOSH
 
             'Execute NonQuery to save data in SQLite database table
             Dim i As Integer = command.ExecuteNonQuery()
+
+            If chkActiveID.Checked = True Then
+                ' The active profile is stored as callsign, a hyphen, then ID, e.g. "CALL-3". A new
+                ' record's ID is the one the INSERT just gave it.
+                Dim key = "ActiveID"
+                Dim value As String = TxtMYCALL.Text & "-" & If(dbCommand = "INSERT", CStr(connection.LastInsertRowId), IDTextBox.Text)
+                SaveSettings(key, value)
+            End If
 
             ' Only -1 is treated as failure. Any other count, including 0 rows when no record has
             ' that ID, takes the success path.

@@ -439,8 +439,8 @@ Module DbModule
     End Function
     ''' <summary>
     ''' Fills the module-level Country with entity data for CallSign by longest-prefix matching
-    ''' against the cached Prefixes table. Nothing is returned. On any early exit, Country keeps the
-    ''' values from the previous lookup.
+    ''' against the cached Prefixes table. Nothing is returned. Country is cleared first, so a call
+    ''' with no match leaves it empty.
     ''' </summary>
     Sub FindCountry(CallSign As String)
 
@@ -463,6 +463,7 @@ Module DbModule
         Dim rdr As SQLiteDataReader = Nothing
 
         Try
+            Country.ClearProperties()
             If connection.State = ConnectionState.Closed Then connection.Open()
 
             CountryPrefix = NormalizeCall(CallSign)
@@ -525,7 +526,7 @@ Module DbModule
                     End If
                 Next i
             End If
-            ' With no match, Country is left as it was.
+            ' With no match, Country stays cleared.
             If String.IsNullOrEmpty(Prefix) Then Exit Sub
             If Lookup = "K" Then
                 If LenCallsign = 2 Then Prefix = "W"
@@ -547,8 +548,8 @@ Module DbModule
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@MasterPrefix", Lookup)
 
+            rdr = command.ExecuteReader()
             Using rdr
-                rdr = command.ExecuteReader()
                 While rdr.Read()
 
                     Country.CountryPrefix = rdr.Item("MasterPrefix")
@@ -598,8 +599,8 @@ Module DbModule
             command.CommandText = SqlCmnd
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@CountryName", Country.Name)
+            rdr = command.ExecuteReader()
             Using rdr
-                rdr = command.ExecuteReader()
                 While rdr.Read()
 
                     Country.DXCCID = rdr.Item("DxccID")
@@ -1915,8 +1916,7 @@ Module DbModule
         FindCountry(strOpcall)
 
         ' Country is module state. When FindCountry exits early (no prefix match, no DXCC cache
-        ' row, or an error), it keeps the values of the last successful lookup, and those values
-        ' are what get bound for this contact.
+        ' row, or an error), it holds the cleared values, and those are bound for this contact.
         dxccID = Country.DXCCID
         Continent = Country.Continent
         IARUZONE = Country.IARUZone

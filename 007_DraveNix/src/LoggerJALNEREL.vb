@@ -316,10 +316,11 @@ Partial Public Class LoggerOSH
                 DataGridView2.SelectionMode = DataGridViewSelectionMode.FullRowSelect
 
                 DataGridView2.Columns(0).Width = 100
-                ' CurrentRowIndex must be inside the loaded row count. An empty table or a stale
-                ' index beyond the last row throws here.
-                DataGridView2.CurrentCell = DataGridView2.Rows(CurrentRowIndex).Cells(0)
-                DataGridView2.Rows(CurrentRowIndex).Selected = True
+                ' Only an index inside the loaded rows is selected; an empty table selects nothing.
+                If CurrentRowIndex < DataGridView2.Rows.Count Then
+                    DataGridView2.CurrentCell = DataGridView2.Rows(CurrentRowIndex).Cells(0)
+                    DataGridView2.Rows(CurrentRowIndex).Selected = True
+                End If
                 Call DisplayPosition()
 
             End Using

@@ -301,7 +301,7 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
     ''' Stores the record that AddADIFtoLog gathered in QsoData as one TBLNewLog row, unless
     ''' IsDuplicate finds the same call, mode, date and time on; then empties QsoData for the next
     ''' record. Row i of QsoData goes to column ADIFColumns(i); the Mark*Send answers set the
-    ''' Send flags.
+    ''' Send flags. DXCC and CONT left empty by the file come from the call's country.
     ''' </summary>
     Public Sub LogADIFQso()
         Dim ADIFColumns() As String = {"OPCALL", "OPNAME", "CQZONE", "ITUZONE", "RSTSENT", "RSTRCVD", "MODE", "SUBMODE", "FreqID", "BAND",
@@ -318,6 +318,9 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
                 DuplicateQsos += 1
             Else
                 If QsoData(13, 1) = "" Then QsoData(13, 1) = If(QsoData(41, 1) <> "", QsoData(41, 1), Module1.MyCall)
+                FindCountry(UCase(QsoData(0, 1)))
+                If QsoData(31, 1) = "" Then QsoData(31, 1) = Country.DXCCID
+                If QsoData(38, 1) = "" Then QsoData(38, 1) = Country.Continent
                 If connection.State = ConnectionState.Closed Then connection.Open()
                 sql = "INSERT INTO TBLNewLog(" & String.Join(", ", ADIFColumns) & ", QSLCSend, LOTWSend, eQSLSend, QRZSend, ClublogSend, HRDLogSend) " &
                       "VALUES (@" & String.Join(", @", ADIFColumns) & ", @QSLCSend, @LOTWSend, @eQSLSend, @QRZSend, @ClublogSend, @HRDLogSend)"

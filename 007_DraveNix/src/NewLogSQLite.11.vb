@@ -82,8 +82,8 @@ Partial Public Class NewLogSQLite
     End Sub
     ''' <summary>
     ''' Finds the DXCC entity for a callsign by its longest matching prefix. It then fills Country
-    ''' and the status label. Every Exit Sub before the last step, and any exception, leaves the
-    ''' label and the Country fields from the previous lookup.
+    ''' and the status label. Country is cleared first; every Exit Sub before the last step, and
+    ''' any exception, leaves the label from the previous lookup.
     ''' </summary>
     Private Sub FindCountry(ByVal CallSign As String)
         Dim CallLen As Integer
@@ -99,6 +99,7 @@ Partial Public Class NewLogSQLite
         Dim IaruZone As String = ""
 
         Try
+            Country.ClearProperties()
             If connection.State = ConnectionState.Closed Then connection.Open()
             CallBase = NormalizeCall(CallSign)
             CallLen = Len(CallSign)
@@ -161,8 +162,8 @@ Partial Public Class NewLogSQLite
             command.CommandText = CmdR
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@MasterPrefix", CtyFile)
+            CSRead = command.ExecuteReader()
             Using CSRead
-                CSRead = command.ExecuteReader()
                 While (CSRead.Read())
                     Country.CountryPrefix = CSRead.Item("MasterPrefix")
                     If Not IsDBNull(CSRead.Item("CQZone")) Then Cqz = CSRead.Item("CQZone")
@@ -201,8 +202,8 @@ Partial Public Class NewLogSQLite
             ' The name is wrapped in % wildcards, so several rows can match. The loop overwrites
             ' the result each time, so the last row read wins.
             command.Parameters.AddWithValue("@CountryName", "%" & Country.Name & "%")
+            CSRead = command.ExecuteReader()
             Using CSRead
-                CSRead = command.ExecuteReader()
                 While (CSRead.Read())
                     Country.DXCCID = CSRead.Item("DxccID")
                     dxccCountryName = CSRead.Item("CountryName")

@@ -365,9 +365,6 @@ Partial Public Class NewLogSQLite
                         qsoNumberProcessed += 1
                         ToolStripProgressBar1.Value = qsoNumberProcessed
                         ToolStripProgressBar1.PerformStep()
-                        ' DoEvents lets the bar repaint during long imports, but it also lets
-                        ' other UI events run in the middle of an import.
-                        Application.DoEvents()
                         Exit While
                     Else
                         ' strDataElement is the data element NAME and length of value >>> user:6

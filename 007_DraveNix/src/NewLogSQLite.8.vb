@@ -202,8 +202,8 @@ Partial Public Class NewLogSQLite
 
                 'Here I have to add the missing Data
                 'It is too late, but for now
+                FindCountry(UCase(QsoData(0, 1)))
                 If QsoData(2, 1) = "" And QsoData(3, 1) = "" Then
-                    FindCountry(UCase(QsoData(0, 1)))
                     QsoData(2, 1) = Country.CQZone
                     QsoData(3, 1) = Country.IARUZone
                 End If

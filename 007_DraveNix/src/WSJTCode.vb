@@ -21,6 +21,7 @@ Public Class WSJTCode
 
     Private Const Magic As UInteger = &HADBCCBDAUI
     Private Udp As UdpClient
+    Private LogUdp As UdpClient
     Private WSJTEndPoint As IPEndPoint
     Private WSJTId As String = "WSJT-X"
     Private StatusMode As String = ""
@@ -35,7 +36,12 @@ Public Class WSJTCode
         Try
             Dim ip = IPAddress.Parse(GetSettings("WSJTJTDXUDPIP", "127.0.0.1"))
             Udp = New UdpClient(New IPEndPoint(ip, CInt(Val(GetSettings("WSJTJTDXUDPPort", "2237")))))
-            Udp.BeginReceive(AddressOf UdpReceived, Nothing)
+            Udp.BeginReceive(AddressOf UdpReceived, Udp)
+            ' WSJT secondary logging: logged QSOs come on the WSJT logging port instead.
+            If CBool(GetSettings("EnableWSJTSecondaryLogging", "True")) Then
+                LogUdp = New UdpClient(New IPEndPoint(IPAddress.Parse(GetSettings("WSJTLoggingUDPIP", "127.0.0.1")), CInt(Val(GetSettings("WSJTLoggingUDPPort", "2333")))))
+                LogUdp.BeginReceive(AddressOf UdpReceived, LogUdp)
+            End If
         Catch ex As Exception
             DebugLog("WSJTCode UDP listen error", ex.Message)
         End Try
@@ -44,31 +50,36 @@ Public Class WSJTCode
     Private Sub UdpReceived(ar As IAsyncResult)
         Dim remote As New IPEndPoint(IPAddress.Any, 0)
         Dim data As Byte()
+        Dim u = CType(ar.AsyncState, UdpClient)
         Try
-            data = Udp.EndReceive(ar, remote)
+            data = u.EndReceive(ar, remote)
         Catch ex As ObjectDisposedException
             Exit Sub
         End Try
-        WSJTEndPoint = remote
+        If u Is Udp Then WSJTEndPoint = remote
         Try
-            Dim d = ParseMessage(data)
+            Dim d = ParseMessage(data, u Is LogUdp OrElse LogUdp Is Nothing)
             If d IsNot Nothing AndAlso WSJTBandDetails1 IsNot Nothing Then
                 WSJTBandDetails1.BeginInvoke(Sub() WSJTBandDetails1.SetWSJTBandmap(d(0), CShort(d(1)), d(2), d(3), d(4), d(5), d(6), d(7), d(8)))
             End If
         Catch ex As Exception
             DebugLog("WSJTCode message error", ex.Message)
         End Try
-        Udp.BeginReceive(AddressOf UdpReceived, Nothing)
+        u.BeginReceive(AddressOf UdpReceived, u)
     End Sub
 
     ''' <summary>
     ''' Reads one WSJT-X message. For a Decode it returns the SetWSJTBandmap arguments: time, background
     ''' (0 for a CQ), call, audio offset, message, data string (what a Reply sends back), grid, mode,
-    ''' SNR. Status messages only keep the mode; other types return Nothing.
+    ''' SNR. Status messages only keep the mode; other types return Nothing. Where logging is set, a
+    ''' Logged ADIF (type 12), or plain ADIF as WSJT-X broadcasts to the logging port, goes to the log.
     ''' </summary>
-    Public Function ParseMessage(data As Byte()) As String()
+    Public Function ParseMessage(data As Byte(), Optional logging As Boolean = False) As String()
         Using r As New BinaryReader(New MemoryStream(data))
-            If ReadUInt32(r) <> Magic Then Return Nothing
+            If ReadUInt32(r) <> Magic Then
+                If logging Then LogAdif(Encoding.UTF8.GetString(data))
+                Return Nothing
+            End If
             ReadUInt32(r) ' schema
             Dim type = ReadUInt32(r)
             WSJTId = ReadUtf8(r)
@@ -101,10 +112,19 @@ Public Class WSJTCode
                     ' Tab-separated: FT8's mode code is "~".
                     Dim dataString = String.Join(vbTab, ms, snr, dt.ToString(Globalization.CultureInfo.InvariantCulture), df, mode, msg, lowConfidence)
                     Return New String() {stime, If(isCQ, "0", "1"), callsgn, CStr(df), msg, dataString, grid, If(StatusMode = "", mode, StatusMode), CStr(snr)}
+                Case 12 ' Logged ADIF
+                    If logging Then LogAdif(ReadUtf8(r))
             End Select
         End Using
         Return Nothing
     End Function
+
+    ' Called on the receiving thread: the main window's log is reached from this form's UI thread.
+    Private Sub LogAdif(adif As String)
+        If InStr(1, adif, "<eor>", CompareMethod.Text) = 0 Then Exit Sub
+        If InStr(1, adif, "<EOH>", CompareMethod.Text) = 0 Then adif = "<EOH>" & adif
+        BeginInvoke(Sub() NewLogSQLite.ImportExternalADIFStringInvoke(adif))
+    End Sub
 
     ''' <summary>
     ''' Sends a Reply (type 4) for the decode held in the data string, as if it were double-clicked
@@ -178,7 +198,9 @@ Public Class WSJTCode
 
     Private Sub WSJTCode_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         If Udp IsNot Nothing Then Udp.Close()
+        If LogUdp IsNot Nothing Then LogUdp.Close()
         Udp = Nothing
+        LogUdp = Nothing
     End Sub
 
 #Region "QDataStream (big-endian) reading and writing"
