@@ -318,7 +318,7 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
                 DuplicateQsos += 1
             Else
                 If QsoData(13, 1) = "" Then QsoData(13, 1) = If(QsoData(41, 1) <> "", QsoData(41, 1), Module1.MyCall)
-                FindCountry(UCase(QsoData(0, 1)))
+                DbModule.FindCountry(UCase(QsoData(0, 1)))
                 If QsoData(31, 1) = "" Then QsoData(31, 1) = Country.DXCCID
                 If QsoData(38, 1) = "" Then QsoData(38, 1) = Country.Continent
                 If connection.State = ConnectionState.Closed Then connection.Open()

@@ -276,7 +276,6 @@ Partial Class LoggerOSH
       ' Matches only when the call is a station callsign and not a prefix
 
       Try
-         Country.ClearProperties()
          If connection.State = ConnectionState.Closed Then
             connection.Open()
          End If
@@ -308,7 +307,7 @@ Partial Class LoggerOSH
                      Exit For                         ' Found the best prefix
                   End If
                   ' A prefix whose first letter differs from the call's first letter ends the
-                  ' whole lookup, leaving Country cleared, unless only one character is left to
+                  ' whole lookup, leaving Country unchanged, unless only one character is left to
                   ' try.
                   If (Strings.Left(NormalizedCallin, 1) <> Strings.Left(TempPrefix, 1)) And (Pos > 1) Then Exit Sub
                End If
@@ -360,8 +359,8 @@ Partial Class LoggerOSH
          command.Parameters.Clear()
          command.Parameters.AddWithValue("@MasterPrefix", Prefix)
 
-         CountryReader = command.ExecuteReader()
          Using CountryReader
+            CountryReader = command.ExecuteReader()
 
 
             ' If a match wasn't found, then set the static conditions to reflect previous values.
@@ -414,8 +413,8 @@ Partial Class LoggerOSH
          command.Parameters.AddWithValue("@CountryName", Country.Name)
 
 
-         CountryReader = command.ExecuteReader()
          Using CountryReader
+            CountryReader = command.ExecuteReader()
 
             ' The LIKE match can hit several countries. Country.DXCCID keeps the id of the last
             ' row read.
