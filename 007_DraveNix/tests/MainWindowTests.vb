@@ -200,6 +200,36 @@ Public Class MainWindowTests
         Assert.Equal("VK2ABC|40M|SSB|20261201|QF56OC|Bob", MainWindowFixture.Row("SELECT OPCALL, BAND, MODE, QSO_DATE, GridSquare, OPNAME FROM TBLNewLog"))
     End Sub
 
+    ''' <summary>
+    ''' Records queued from another thread, as the TCP listener queues them, with empty and then
+    ''' filled country tables, and a contest copied to the main log: one whole row each, with the
+    ''' continent and DXCC number of its own call.
+    ''' </summary>
+    <Fact>
+    Public Sub RecordsFromOtherPrograms_EachStoredWholeWithItsOwnCountry()
+        DbModule.InitializeCachedData()
+        Dim f As New NewLogSQLite
+        Dim handle = f.Handle ' BeginInvoke queues on this thread, as in the program
+        Fixture1112.Answer("OK")
+        Dim log = Sub(records() As String)
+                      Dim t As New Threading.Thread(Sub()
+                                                        For Each r In records
+                                                            f.ImportExternalADIFStringInvoke("<EOH>" & r & "<band:3>20m<mode:3>FT8<qso_date:8>20261201<time_on:6>101500<eor>")
+                                                        Next
+                                                    End Sub)
+                      t.Start() : t.Join()
+                      For i = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
+                  End Sub
+        log({"<call:5>DL2XX", "<call:5>K9ZZZ<cqz:2>05<ituz:2>08"})
+        MainWindowFixture.ImportCty()
+        Fixture1112.Answer("OK")
+        log({"<call:4>W1AW", "<call:6>DL1ABC", "<call:6>JA1XYZ", "<call:5>K9ZZZ<cqz:2>05<ituz:2>08"})
+        MainWindowFixture.Exec("INSERT INTO TBLcontest (OPCALL, BAND, MODE, QsoDate, TimeON) VALUES ('JA2XYZ','40M','CW','20261128','1200'), ('W2AW','40M','CW','20261128','1201')")
+        DbModule.SaveContesttoMainDb()
+        Assert.Equal("DL2XX|20M|FT8||0 K9ZZZ|20M|FT8||0 W1AW|20M|FT8|NA|291 DL1ABC|20M|FT8|EU|230 JA1XYZ|20M|FT8|AS|339 K9ZZZ|20M|FT8|NA|291 JA2XYZ|40M|CW|AS|339 W2AW|40M|CW|NA|291",
+                     MainWindowFixture.Row("SELECT group_concat(OPCALL||'|'||BAND||'|'||MODE||'|'||CONT||'|'||DXCC, ' ') FROM (SELECT * FROM TBLNewLog ORDER BY ID)"))
+    End Sub
+
     <Fact>
     Public Sub BandButton_TunesTheActiveRigToItsFrequency()
         Dim f As New NewLogSQLite

@@ -284,6 +284,28 @@ Public Class MmvariPskTests
         wsjtx.Close()
     End Sub
 
+    ''' <summary>A WSJT-X Logged ADIF (type 12) sent to the WSJT logging port the configuration saves.</summary>
+    <Fact>
+    Public Sub WsjtLoggedAdif_OnTheLoggingPort_IsLogged()
+        Dim port = 23370 + New Random().Next(500)
+        DraveNix.Module1.SaveSettings("WSJTJTDXUDPPort", CStr(port))
+        DraveNix.Module1.SaveSettings("WSJTLoggingUDPPort", CStr(port + 1))
+        DraveNix.My.MyProject.Forms.NewLogSQLite = Nothing
+        DraveNix.My.Forms.WSJTCode.Show()
+        Using w As New IO.BinaryWriter(New IO.MemoryStream), wsjtx As New Net.Sockets.UdpClient
+            Put(w, &HADBCCBDAUI) : Put(w, 2) : Put(w, 12) : PutText(w, "WSJT-X")
+            PutText(w, "<adif_ver:5>3.1.0 <programid:6>WSJT-X <EOH> <call:6>JA1XYZ <mode:3>FT8 <qso_date:8>20261214 <time_on:6>130000 <band:3>20m <EOR>")
+            Dim dgram = CType(w.BaseStream, IO.MemoryStream).ToArray
+            wsjtx.Send(dgram, dgram.Length, New Net.IPEndPoint(Net.IPAddress.Loopback, port + 1))
+        End Using
+        For i = 1 To 50
+            Application.DoEvents()
+            If Fixture1112.Count("SELECT COUNT(*) FROM TBLNewLog") > 0 Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Assert.Equal(1, Fixture1112.Count("SELECT COUNT(*) FROM TBLNewLog WHERE OPCALL='JA1XYZ' AND MODE='FT8' AND BAND='20M' AND TimeON='130000'"))
+    End Sub
+
     <Fact>
     Public Sub MacroEditor_SavesCaptionAndTextOfTheButton()
 
