@@ -234,9 +234,9 @@ Partial Public Class ContestmodeRTTY
         TXTRSTSENT.Text = NewLogSQLite.TXTRSTSENT.Text
         TXTRSTRCVD.Text = NewLogSQLite.TXTRSTRCVD.Text
         NewLogSQLite.TXTCQZONE.Text = TXTCQZONE.Text
-        ' ID and serial number both follow the bound row count. With 42 rows shown, both become
-        ' 43.
-        textID.Text = bindingSrc.Count + 1
+        ' The serial number follows the bound row count, the ID the highest ID, so a Delete leaves
+        ' the next ID free. With 42 rows shown, IDs 1 to 42, both become 43.
+        textID.Text = Val(DirectCast(bindingSrc.DataSource, DataTable).Compute("MAX(ID)", "").ToString) + 1
         TXTnSent.Text = bindingSrc.Count + 1
         Label3.Text = Format(GMTNow, "yyyy/MM/dd")
 

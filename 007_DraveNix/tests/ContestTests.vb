@@ -145,6 +145,11 @@ Public Class ContestTests
         f.DeleteToolStripMenuItem.PerformClick()
         Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
         Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest WHERE OPCALL='W1AW'"))
+        ' The ID the sync timer offers after a Delete is free, so the next contact is stored.
+        Fixture1112.Invoke(f, "TimerContQSO_Tick", f, EventArgs.Empty)
+        f.txtOPCALL.Text = "I2XYZ"
+        f.btnSave.PerformClick()
+        Assert.Equal(3, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
     End Sub
 
     <Fact>
