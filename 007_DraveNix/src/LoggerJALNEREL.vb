@@ -317,7 +317,7 @@ Partial Public Class LoggerOSH
 
                 DataGridView2.Columns(0).Width = 100
                 ' Only an index inside the loaded rows is selected; an empty table selects nothing.
-                If CurrentRowIndex < DataGridView2.Rows.Count Then
+                If CurrentRowIndex < bindingSrc.Count Then
                     DataGridView2.CurrentCell = DataGridView2.Rows(CurrentRowIndex).Cells(0)
                     DataGridView2.Rows(CurrentRowIndex).Selected = True
                 End If
