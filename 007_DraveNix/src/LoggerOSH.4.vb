@@ -66,7 +66,8 @@ Partial Public Class LoggerOSH
                     QsoData(8, 1) = ADIFData
 
                 Case "BAND"
-                    QsoData(9, 1) = ADIFData
+                    ' Bands are stored upper-case, as the main window logs them ("20m" as "20M").
+                    QsoData(9, 1) = UCase(ADIFData)
                 Case "GRIDSQUARE"
                     ' Locators are stored upper-case, so "jn45" is kept as "JN45".
                     QsoData(10, 1) = UCase(ADIFData)
