@@ -500,7 +500,7 @@ Partial Public Class QRZ
             End If
 
             sQrzLog.Close()
-            command.Dispose()
+            RdrQrzLog.Close()
             RdrQrzLog = Nothing
 
             txtUploadADIFPathQRZ.Text = Application.StartupPath & "\QRZLogbook.adi"
