@@ -318,9 +318,11 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
                 DuplicateQsos += 1
             Else
                 If QsoData(13, 1) = "" Then QsoData(13, 1) = If(QsoData(41, 1) <> "", QsoData(41, 1), Module1.MyCall)
-                DbModule.FindCountry(UCase(QsoData(0, 1)))
-                If QsoData(31, 1) = "" Then QsoData(31, 1) = Country.DXCCID
-                If QsoData(38, 1) = "" Then QsoData(38, 1) = Country.Continent
+                If QsoData(31, 1) = "" Or QsoData(38, 1) = "" Then
+                    DbModule.FindCountry(UCase(QsoData(0, 1)))
+                    If QsoData(31, 1) = "" Then QsoData(31, 1) = Country.DXCCID
+                    If QsoData(38, 1) = "" Then QsoData(38, 1) = Country.Continent
+                End If
                 If connection.State = ConnectionState.Closed Then connection.Open()
                 sql = "INSERT INTO TBLNewLog(" & String.Join(", ", ADIFColumns) & ", QSLCSend, LOTWSend, eQSLSend, QRZSend, ClublogSend, HRDLogSend) " &
                       "VALUES (@" & String.Join(", @", ADIFColumns) & ", @QSLCSend, @LOTWSend, @eQSLSend, @QRZSend, @ClublogSend, @HRDLogSend)"
