@@ -103,7 +103,7 @@ Partial Friend Class Form1
                         Case 6      ' 15M
                             M15 = True
                         Case 7      ' 17M
-                            M17 = False
+                            M17 = True
                         Case 8      ' 20M
                             M20 = True
                         Case 9      ' 30M

@@ -470,8 +470,8 @@ Public Class PrintLabelQSL
 
         ' Loading is raised while the grid is rebuilt and filled, because clearing and re-adding
         ' rows fires SelectionChanged. Without this guard the handler would read empty or
-        ' half-filled rows.
-        If Loading Then Exit Sub
+        ' half-filled rows. It also stays quiet with no row selected, as when the window closes.
+        If Loading OrElse dgvQsostoPrint.SelectedRows.Count = 0 Then Exit Sub
 
         index = dgvQsostoPrint.SelectedRows(0).Index
         strData = dgvQsostoPrint.CurrentRow.Cells(1).Value

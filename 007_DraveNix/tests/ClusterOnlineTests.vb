@@ -271,6 +271,16 @@ Public Class ClusterOnlineTests
     End Sub
 
     <Fact>
+    Public Sub BandsTickedInTheSavedFilterDropTheirSpotsAfterARestart()
+        ' 17M saved ticked (item 7), as the filter window leaves it for the next start.
+        Dim ini = Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini")
+        File.WriteAllText(ini, File.ReadAllText(ini).Replace("ListboxCheckedItems=0,0,0,0,0,0,0,0", "ListboxCheckedItems=0,0,0,0,0,0,0,1"))
+        Dim f = OpenCluster()
+        Parse(f, DxDe("K1TTT", "18082.0", "W1AW", "cw"))
+        Assert.Equal({"G4ABC|14025.0|cw|DL1ABC|1234Z|CW|CW"}, Parse(f, DxDe("DL1ABC", "14025.0", "G4ABC", "cw")))
+    End Sub
+
+    <Fact>
     Public Sub WwvLinesGoToThePropagationList()
         Dim f = OpenCluster()
         Parse(f, "WWV de VE7CC <18>:   SFI=150, A=8, K=2, No Storms -> No Storms" & vbCrLf)

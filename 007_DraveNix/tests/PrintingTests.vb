@@ -84,6 +84,18 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheWindowWithASelectedQso_LeavesNoErrorAndItOpensAgain()
+        Dim f = OpenQslWindow()
+        f.dgvQsostoPrint.CurrentCell = f.dgvQsostoPrint.Rows(0).Cells(2)
+        f.Close()
+        Assert.True(f.IsDisposed)
+        Dim again = DraveNix.My.Forms.PrintLabelQSL
+        again.Show()
+        Assert.Equal(2, again.dgvQsostoPrint.RowCount)
+        again.Close()
+    End Sub
+
+    <Fact>
     Public Sub LabelSheet24_FillsLabelsFromTheList()
         Dim f = OpenQslWindow()
         Dim sheet As New PrintALLQSOs
