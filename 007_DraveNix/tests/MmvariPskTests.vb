@@ -112,6 +112,16 @@ Public Class MmvariPskTests
         Return s
     End Function
 
+    ''' <summary>Opens the PSK window on the test profile in QSO mode, with nothing sent yet.</summary>
+    Private Function OpenInQsoMode() As DraveNix.MMVARITEST
+        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
+        Dim f As New DraveNix.MMVARITEST
+        f.Show()
+        f.btnQSO.PerformClick()
+        DraveNix.pskcoreLib.SentText = ""
+        Return f
+    End Function
+
     Private Shared Sub Pump(Optional times As Integer = 20)
         For i = 1 To times
             DraveNix.pskcoreLib.Pump()
@@ -162,11 +172,7 @@ Public Class MmvariPskTests
 
     <Fact>
     Public Sub QsoMacro_SendsExpandedTextAndReturnsToReceive()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
-        Dim f As New DraveNix.MMVARITEST
-        f.Show()
-        f.btnQSO.PerformClick()
-        DraveNix.pskcoreLib.SentText = ""
+        Dim f = OpenInQsoMode()
         Fixture1112.Invoke(f, "CompileMacro", 0)
         Pump()
         Assert.Equal("CQ CQ DE IZ4XYZ JN54PM", DraveNix.pskcoreLib.SentText.Trim(ChrW(3), " "c))
@@ -176,11 +182,7 @@ Public Class MmvariPskTests
 
     <Fact>
     Public Sub CwIdFromActions_GoesOutAtTheEndOfTheTransmission()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
-        Dim f As New DraveNix.MMVARITEST
-        f.Show()
-        f.btnQSO.PerformClick()
-        DraveNix.pskcoreLib.SentText = ""
+        Dim f = OpenInQsoMode()
         f.SendCWIDToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal("IZ4XYZ", DraveNix.pskcoreLib.SentText.Trim())
@@ -190,11 +192,7 @@ Public Class MmvariPskTests
 
     <Fact>
     Public Sub PasteKeysInTheSendBox_SendTheClipboard()
-        WriteProfile("IZ4XYZ", "JN54PM", "PHG513260")
-        Dim f As New DraveNix.MMVARITEST
-        f.Show()
-        f.btnQSO.PerformClick()
-        DraveNix.pskcoreLib.SentText = ""
+        Dim f = OpenInQsoMode()
         Clipboard.SetText("RR TNX")
         DraveNix.GlobalStuff.clsGlobal.TXRX(True, 1500)
         Fixture1112.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Control Or Keys.V)
