@@ -42,7 +42,7 @@ Public Class RunningProgram
 
     Public Function Rows(sql As String) As List(Of String)
         Dim result As New List(Of String)
-        Using c As New SQLiteConnection("Data Source=" & IO.Path.Combine(Dir, "newlog.db") & ";Version=3;")
+        Using c As New SQLiteConnection("Data Source=" & IO.Path.Combine(Dir, "newlog.db") & ";Version=3;BusyTimeout=30000;")
             c.Open()
             Using cmd As New SQLiteCommand(sql, c), r = cmd.ExecuteReader()
                 While r.Read()
@@ -53,9 +53,11 @@ Public Class RunningProgram
         Return result
     End Function
 
-    ''' <summary>Polls until the query returns a row (the program logs on its own threads).</summary>
+    ''' <summary>Polls until the query returns a row (the program logs on its own threads), for up to
+    ''' 30 s: on a busy disk the program's commit of one contact has been seen to take 12 s (Rows then
+    ''' waits for the program's lock too).</summary>
     Public Function WaitRow(sql As String) As String
-        For i = 1 To 40
+        For i = 1 To 120
             Dim r = Rows(sql)
             If r.Count > 0 Then Return r(0)
             Threading.Thread.Sleep(250)
