@@ -33,14 +33,13 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var value = entity.Get<bool>(propertyInfo.Name, display);
                         propertyInfo.SetValue(returnObject, value);
                     }
-                    else if (typeof(IList).IsAssignableFrom(propType) &&
-                             propType.GetGenericArguments()[0].Name == typeof(bool).Name)
+                    else if (typeof(IList<bool>).IsAssignableFrom(propType))
                     {
                         var value = entity.Get<IList<bool>>(propertyInfo.Name, display);
                         propertyInfo.SetValue(returnObject, (object)value);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(propType) &&
-                             propType.GetGenericArguments()[0].Name == typeof(int).Name)
+                             propType.GetGenericArguments()[0].Name == typeof(bool).Name)
                     {
                         DictionaryReader.Read(returnObject, entity, propertyInfo, display);
                     }
