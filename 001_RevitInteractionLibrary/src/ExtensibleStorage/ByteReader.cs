@@ -33,8 +33,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var value = entity.Get<byte>(propertyInfo.Name, display);
                         propertyInfo.SetValue(returnObject, value);
                     }
-                    else if (typeof(IList).IsAssignableFrom(propType) &&
-                             propType.GetGenericArguments()[0].Name == typeof(byte).Name)
+                    else if (typeof(IList<byte>).IsAssignableFrom(propType))
                     {
                         var value = entity.Get<IList<byte>>(propertyInfo.Name, display);
                         propertyInfo.SetValue(returnObject, (object)value);
