@@ -25,6 +25,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
             Type valueType = propertyType.GetGenericArguments()[1];
 
             //Keys
+            if (keyType == typeof(bool))
+            {
+                BoolValues(objectToWrite, entity, property, keyType, valueType, displayUnitType);
+            }
             if (keyType == typeof(byte))
             {
                 ByteValues(objectToWrite,entity, property, keyType,valueType,displayUnitType);
@@ -358,14 +362,23 @@ namespace RevitInteractionLibrary.ExtensibleStorage
             }
         }
         /// <summary>
-        /// Handles dictionaries whose key type is an enum. Only the enum-to-enum case is converted
-        /// to integers explicitly.
+        /// Handles dictionaries whose key type is an enum. Enum keys are converted to integers
+        /// before the value type tests; the enum-to-enum case converts the values as well.
         /// </summary>
         private static void EnumValues(object objectToWrite, Entity entity, PropertyInfo property, Type keyType, Type valueType, DisplayUnitType displayUnitType)
         {
             // If the property value is null, every type test below fails and the field is left
             // unwritten without an error.
             object value = property.GetValue(objectToWrite);
+            if (!valueType.IsEnum && value is IDictionary enumKeyed)
+            {
+                IDictionary converted = (IDictionary)Activator.CreateInstance(typeof(Dictionary<,>).MakeGenericType(typeof(int), valueType));
+                foreach (DictionaryEntry item in enumKeyed)
+                {
+                    converted.Add(Convert.ToInt32(item.Key), item.Value);
+                }
+                value = converted;
+            }
             if (value is IDictionary<int, bool> dictionaryIntBool)
             {
                 entity.Set(property.Name, dictionaryIntBool, displayUnitType);
