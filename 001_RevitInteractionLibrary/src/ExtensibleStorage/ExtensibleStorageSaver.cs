@@ -44,12 +44,12 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var entityAttribute = valueType.GetAttribute<CW_Entity>();
                         if (entityAttribute != null)
                         {
-                            // Any failure while reading or writing this property is caught here,
-                            // so one bad property does not stop the remaining properties from
-                            // being saved.
+                            // A null list is skipped; any other failure while writing this
+                            // property is passed on to the caller.
                             try
                             {
                                 var list = propertyInfo.GetValue(inputToSave);
+                                if (list == null) continue;
                                 var inputList = (IList)list;
                                 IList<Entity> entities = new List<Entity>();
                                 foreach (var valueInput in inputList)
@@ -71,7 +71,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                                 // field held before; an empty source list writes an empty list.
                                 entity.Set(propertyInfo.Name, entities);
                             }
-                            catch (Exception e) { var message = e.Message; }
+                            catch (Exception e) { var message = e.Message; throw; }
                         }
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(propertyType))
@@ -87,6 +87,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                             try
                             {
                                 var dict = propertyInfo.GetValue(inputToSave);
+                                if (dict == null) continue;
                                 // Held as dynamic so each entry's Key and Value can be read
                                 // without knowing the generic arguments at compile time.
                                 dynamic inputDict = (IDictionary)dict;
@@ -201,7 +202,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                                     entity.Set(propertyInfo.Name, entities);
                                 }
                             }
-                            catch (Exception e) { var message = e.Message; }
+                            catch (Exception e) { var message = e.Message; throw; }
                         }
                     }
                     else
@@ -212,6 +213,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                             try
                             {
                                 var value = propertyInfo.GetValue(inputToSave);
+                                if (value == null) continue;
                                 var propEntity = entity.Get<Entity>(propertyInfo.Name);
 
                                 // An unset sub-record comes back from Get with an empty schema id;
@@ -231,7 +233,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                                 // returned by Get is not attached to the parent.
                                 entity.Set(propertyInfo.Name, propEntity);
                             }
-                            catch (Exception e) { var message = e.Message; }
+                            catch (Exception e) { var message = e.Message; throw; }
                         }
                     }
                 }
