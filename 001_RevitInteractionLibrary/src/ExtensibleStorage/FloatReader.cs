@@ -33,7 +33,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<float>(property.Name, displayUnitType );
                         property.SetValue(returnObject, convertedValue);
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(float).Name)
+                    else if (typeof(IList<float>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<float>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
