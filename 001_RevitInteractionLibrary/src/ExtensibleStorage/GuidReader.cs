@@ -31,7 +31,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<Guid>(property.Name, displayUnitType);
                         property.SetValue(returnObject, convertedValue);
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(Guid).Name)
+                    else if (typeof(IList<Guid>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<Guid>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
