@@ -31,7 +31,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<int>(property.Name, displayUnitType);
                         property.SetValue(returnObject, convertedValue);
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(int).Name)
+                    else if (typeof(IList<int>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<int>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
