@@ -31,7 +31,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<short>(property.Name, displayUnitType);
                         property.SetValue(returnObject, convertedValue);
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(short).Name)
+                    else if (typeof(IList<short>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<short>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
