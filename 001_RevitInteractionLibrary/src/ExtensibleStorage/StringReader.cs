@@ -32,7 +32,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<string>(property.Name, displayUnitType);
                         property.SetValue(returnObject, convertedValue);
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(string).Name)
+                    else if (typeof(IList<string>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<string>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
