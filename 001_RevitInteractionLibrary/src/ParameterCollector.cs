@@ -262,11 +262,11 @@ namespace RevitInteractionLibrary
 			BuiltInParameter builtInParameter;
 			// Used when no bound internal definition has this id. Built-in parameters use negative
 			// ids, so the numeric string is parsed directly into the enum. GetBuiltInParameter can
-			// return null, and then dereferencing .Definition throws.
+			// return null, and then null is returned.
 			if (Enum.TryParse<BuiltInParameter>(parameterId.ToString(), out builtInParameter) && Enum.IsDefined(typeof(BuiltInParameter), builtInParameter))
 			{
 				Parameter builtInParameter2 = ParameterCollector.GetBuiltInParameter(document, builtInParameter);
-				return builtInParameter2.Definition;
+				return builtInParameter2?.Definition;
 			}
 			return null;
 		}
@@ -352,10 +352,9 @@ namespace RevitInteractionLibrary
 
 		public static Parameter GetBuiltInParameter(Document document, Definition definition, IEnumerable<Element> elements)
 		{
-			// FirstOrDefault yields null when no element has the definition, and calling
-			// get_Parameter on that null throws a NullReferenceException. The caller at line 341
-			// never sees a null result from this path.
-			Parameter result = elements.FirstOrDefault(x => x.get_Parameter(definition) != null).get_Parameter(definition);
+			// FirstOrDefault yields null when no element has the definition, and then the result
+			// is null. The caller checks for a null result from this path.
+			Parameter result = elements.FirstOrDefault(x => x.get_Parameter(definition) != null)?.get_Parameter(definition);
 			return result;
 		}
 
@@ -472,7 +471,11 @@ namespace RevitInteractionLibrary
 				}
 			}
 			// If elementBinding is null and the definition is not an InternalDefinition with a
-			// defined BuiltInParameter, control reaches this line with a null binding.
+			// defined BuiltInParameter, null is returned.
+			if (elementBinding == null)
+			{
+				return null;
+			}
 			CategorySetIterator categorySetIterator = elementBinding.Categories.ForwardIterator();
 			List<ElementId> categories = new List<ElementId>();
 			while (categorySetIterator.MoveNext())
@@ -905,7 +908,7 @@ namespace RevitInteractionLibrary
 			IOrderedEnumerable<Parameter> source2 = from x in source
 			group x by GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x) into g
 			select g.FirstOrDefault<Parameter>() into x
-			orderby x
+			orderby GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x)
 			select x;
 			return source2;
 		}
