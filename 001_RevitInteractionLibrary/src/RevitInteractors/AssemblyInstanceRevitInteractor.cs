@@ -91,18 +91,18 @@ namespace RevitInteractionLibrary.RevitInteractors
                         break;
                     }
                 }
-                // The difference is current minus requested, in the units GetElementRotation
-                // returns. The assembly is only rotated when this is positive. Example: current
-                // 1.0, requested 0.4 gives a 0.6 rotation about a vertical axis through the
-                // placement point; current 0.4, requested 1.0 gives no rotation.
-                var rotVisio = rot - rotation;
-                if (rotVisio > 0 || parameters.Any())
+                // The difference is requested minus current, in the units GetElementRotation
+                // returns. The assembly is rotated when this is non-zero. Example: current
+                // 1.0, requested 0.4 gives a -0.6 rotation about a vertical axis through the
+                // placement point; current 0.4, requested 1.0 gives a 0.6 rotation.
+                var rotVisio = rotation - rot;
+                if (rotVisio != 0 || parameters.Any())
                 {
                     using (Transaction t = new Transaction(document, "Set assembly instance data"))
                     {
                         if (t.Start() == TransactionStatus.Started)
                         {
-                            if (rotVisio > 0)
+                            if (rotVisio != 0)
                             {
                                 var axis = Line.CreateBound(point, point.Add(XYZ.BasisZ));
                                 ElementTransformUtils.RotateElement(
