@@ -156,6 +156,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                 // Moving relies on a point location; the old point is needed to turn the absolute
                 // target into a translation.
                 var oldLocation = unwrappedElement.Location as LocationPoint;
+                if (oldLocation == null) return null;
                 var newLocation = new XYZ(location.Point.X, location.Point.Y, location.Point.Z);
 
             using (var transaction = new Transaction(document, "Move element \"" + unwrappedElement.Id.IntegerValue + "\""))
