@@ -44,6 +44,10 @@ namespace RevitInteractionLibrary.RevitInteractors
 			var cwEntityAttribute = type.GetAttribute<CW_Entity>();
 			// The type must carry a CW_Entity attribute, because its Guid selects the schema.
 			Schema schema = Schema.Lookup(cwEntityAttribute.Guid);
+			if (element == null || schema == null)
+			{
+				return null;
+			}
 
 			//Get entity
 			Entity entity = element.GetEntity(schema);
@@ -90,6 +94,10 @@ namespace RevitInteractionLibrary.RevitInteractors
 					//couldnt get element by either uniqueid or id
 					return;
 				}
+			}
+			if (element == null)
+			{
+				return;
 			}
 
 			//Get schema
@@ -144,7 +152,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 			Schema schema = Schema.Lookup(schemaGuid);
 			// The GUID check ensures only the schema asked for is erased, together with every
 			// entity stored under it.
-			if (schema.GUID == schemaGuid)
+			if (schema != null && schema.GUID == schemaGuid)
 			{
 				using (Transaction tx = new Transaction(document, $"Delete schema {schema.SchemaName}"))
 				{
