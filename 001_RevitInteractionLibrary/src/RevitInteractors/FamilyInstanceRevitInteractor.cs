@@ -200,7 +200,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 			Document document = GetDocument(string.Empty);
 
 			ElementId id = new ElementId(levelId);
-			Level level = document.GetElement(id) as Level;
+			Level level = document.GetElement(id) as Level ?? ElementCollector.GetLevelByElevation(document, location.Z);
 
 			XYZ xyzPoint = new XYZ(location.X, location.Y, location.Z);
 			// The level's ProjectElevation is subtracted, so the location is treated as absolute.
@@ -225,12 +225,6 @@ namespace RevitInteractionLibrary.RevitInteractors
 				return null;
             }
 			
-			// A symbol has to be active before an instance of it can be created.
-			if (!familySymbol.IsActive)
-            {
-				familySymbol.Activate();
-            }
-
 			FamilyInstance createdInstance = null;
 
 			using (Transaction tx = new Transaction(document, $"Create new instance of type \"{familySymbol.Name}\""))
@@ -238,10 +232,16 @@ namespace RevitInteractionLibrary.RevitInteractors
 				var status = tx.Start();
 				if (status == TransactionStatus.Started)
 				{
+					// A symbol has to be active before an instance of it can be created.
+					if (!familySymbol.IsActive)
+					{
+						familySymbol.Activate();
+					}
+
 					if (level == null)
 					{
-						// With no level for levelId, the level is chosen from location.Z. The
-						// elevation offset above has already read level.ProjectElevation, though.
+						// With no level for levelId, the level is chosen from location.Z. This
+						// is normally already done when the level is first looked up above.
 						level = ElementCollector.GetLevelByElevation(document, location.Z);
 					}
 
