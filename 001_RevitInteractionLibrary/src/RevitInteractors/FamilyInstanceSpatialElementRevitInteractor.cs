@@ -76,8 +76,8 @@ namespace RevitInteractionLibrary.RevitInteractors
 
 				//check if its room or space
 				Space space = instance.Space;
-				// An instance's Space is checked first, and its Room only when it has no Space.
-				if(space != null)
+				// An instance's Space is checked first, and its Room only when the Space does not match.
+				if(space != null && space.UniqueId == spatialUniqueId)
                 {
 					spEl = space;
                 }
