@@ -181,7 +181,10 @@ namespace RevitInteractionLibrary.RevitInteractors
                                         oldGroups = new List<string>();
                                         foreach (Group g in groupType.Groups)
                                         {
-                                            oldGroups.Add(g.UniqueId);
+                                            if (group == null || g.UniqueId != group.UniqueId)
+                                            {
+                                                oldGroups.Add(g.UniqueId);
+                                            }
                                         }
                                     }
                                 }
@@ -193,6 +196,19 @@ namespace RevitInteractionLibrary.RevitInteractors
                         {
                             foreach (CW_Parameter parmeter in parameters)
                             {
+
+                                //refresh Element
+                                group = GetNewGroup(activeDocument, groupType, oldGroups);
+                                // The list is rebuilt after every refresh, leaving out the current
+                                // instance, so that the next lookup finds it or its replacement.
+                                oldGroups = new List<string>();
+                                foreach (Group g in groupType.Groups)
+                                {
+                                    if (group == null || g.UniqueId != group.UniqueId)
+                                    {
+                                        oldGroups.Add(g.UniqueId);
+                                    }
+                                }
 
                                 CW_InternalDefinition cwINdef = parmeter.Definition as CW_InternalDefinition;
                                 Parameter pInst;
@@ -211,17 +227,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                                 //refresh Element
                                 if (parmeter != null)
                                 {
-                                    //refresh Element
-                                    group = GetNewGroup(activeDocument, groupType, oldGroups);
-                                    // The list is rebuilt after every refresh so that the next
-                                    // lookup still finds one new instance.
-                                    oldGroups = new List<string>();
-                                    foreach (Group g in groupType.Groups)
-                                    {
-                                        oldGroups.Add(g.UniqueId);
-                                    }
-                                    // pInst was read from the instance held before the refresh
-                                    // above.
+                                    // pInst was read from the instance refreshed above.
                                     ParameterCollector.SetParameter(pInst, parmeter.Value);
 
                                 }
