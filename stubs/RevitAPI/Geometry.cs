@@ -263,12 +263,12 @@ namespace Autodesk.Revit.DB
         IEnumerator IEnumerable.GetEnumerator() => GetEnumerator();
     }
 
-    /// <summary>A family instance's geometry; the stand-in keeps the symbol geometry in model coordinates.</summary>
+    /// <summary>A family instance's geometry; the stand-in keeps it in model coordinates.</summary>
     public class GeometryInstance : GeometryObject
     {
         private readonly Solid m_solid;
         internal GeometryInstance(Solid solid) { m_solid = solid; }
-        public GeometryElement SymbolGeometry => new GeometryElement(new List<GeometryObject> { m_solid });
+        public GeometryElement GetInstanceGeometry() => new GeometryElement(new List<GeometryObject> { m_solid });
     }
 
     public static class GeometryCreationUtilities

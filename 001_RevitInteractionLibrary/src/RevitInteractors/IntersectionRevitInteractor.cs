@@ -141,9 +141,9 @@ namespace RevitInteractionLibrary.RevitInteractors
 						GeometryInstance gInst = gObj as GeometryInstance;
 						if (gInst != null)
 						{
-							// Only the first symbol geometry object is examined; if it is not a
+							// Only the first instance geometry object is examined; if it is not a
 							// Solid, the instance is skipped.
-							Solid geometrySolid = gInst.SymbolGeometry.First() as Solid;
+							Solid geometrySolid = gInst.GetInstanceGeometry().First() as Solid;
 							if (geometrySolid != null)
 							{
 								List<Element> elements = RunIntersectionFilter(documentTitles, categoryNames, filters, geometrySolid);
