@@ -24,8 +24,12 @@ namespace RevitInteractionLibrary.RevitInteractors
 			if (familyInstance != null)
 			{
 				List<CW_MEPSystemLight> retVal = new List<CW_MEPSystemLight>();
-				// MEPModel can be null for family instances that are not MEP, in which case this
-				// line throws.
+				// MEPModel can be null for family instances that are not MEP, in which case an
+				// empty list is returned.
+				if (familyInstance.MEPModel == null)
+				{
+					return retVal;
+				}
 				ElectricalSystemSetIterator iter = familyInstance.MEPModel.ElectricalSystems.ForwardIterator();
 				while (iter.MoveNext())
 				{
@@ -52,7 +56,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 			Element element = GetElement(document, id);
 			List<CW_ElementLight> retVal = new List<CW_ElementLight>();
 			FamilyInstance familyInstance = element as FamilyInstance;
-			if (familyInstance != null)
+			if (familyInstance != null && familyInstance.MEPModel != null)
 			{
 				foreach (Connector connector in familyInstance.MEPModel.ConnectorManager.Connectors)
 				{
@@ -107,7 +111,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 					{
 						MEPSystem system = con.MEPSystem;
 						MEPSystem systems = system;
-						if (systems != null && systems.UniqueId == connector.MEPSystem.UniqueId)
+						if (systems != null && connector.MEPSystem != null && systems.UniqueId == connector.MEPSystem.UniqueId)
 						{
 							// The linked connector comes from the argument connector, not from
 							// con, so every matching con in the loop follows the same link.
@@ -122,6 +126,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 								{ // если low voltage встретился, то проходим мимо него и не берем ни его, ни его потомков.
 									return null;
 								}
+								retVal.Add(linkedConnector);
 								retVal.AddRange(children);
 							}
 							else if (linkedConnector != null && linkedConnector.Flow > connector.Flow)
