@@ -110,6 +110,9 @@ namespace Autodesk.Revit.DB
     {
         public abstract XYZ GetEndPoint(int index);
         internal abstract IList<XYZ> Tessellate();
+
+        /// <summary>The point at a parameter; the stand-in knows only normalized parameters (0 to 1).</summary>
+        public abstract XYZ Evaluate(double parameter, bool normalized);
     }
 
     public class Line : Curve
@@ -128,6 +131,7 @@ namespace Autodesk.Revit.DB
         public double Length => (m_end - m_start).GetLength();
         public override XYZ GetEndPoint(int index) => index == 0 ? m_start : m_end;
         internal override IList<XYZ> Tessellate() => new List<XYZ> { m_start, m_end };
+        public override XYZ Evaluate(double parameter, bool normalized) => m_start + parameter * (m_end - m_start);
     }
 
     public class Arc : Curve
@@ -169,6 +173,7 @@ namespace Autodesk.Revit.DB
 
         private XYZ At(double angle) => Center + Radius * (Math.Cos(angle) * XDirection + Math.Sin(angle) * YDirection);
         public override XYZ GetEndPoint(int index) => At(index == 0 ? m_start : m_end);
+        public override XYZ Evaluate(double parameter, bool normalized) => At(m_start + parameter * (m_end - m_start));
 
         internal override IList<XYZ> Tessellate()
         {

@@ -155,8 +155,8 @@ namespace RevitInteractionLibrary.RevitInteractors
             }
 
             // Shows a message and stops if the active view is not among the open UI views, or the
-            // element is missing or has no location.
-            if (currentUIView == null || element == null || element.Location == null)
+            // element is missing or has no point or curve location.
+            if (currentUIView == null || element == null || !(element.Location is LocationPoint || element.Location is LocationCurve))
             {
                 System.Windows.MessageBox.Show("Cannot show element in active view");
                 return;
@@ -165,9 +165,11 @@ namespace RevitInteractionLibrary.RevitInteractors
             //отдалим панораму на заданное расстояние
             var topRightCorner = new XYZ(zoomDistance, zoomDistance, 0);
             var bottomLeftCorner = new XYZ(-zoomDistance, -zoomDistance, 0);
-            // Only point-based elements work here; an element whose Location is not a
-            // LocationPoint gets null from the as cast and throws on .Point.
-            var elementLocation = (element.Location as LocationPoint).Point;
+            // Point-based elements use their point; curve-based elements such as walls use the
+            // midpoint of their location curve.
+            var elementLocation = element.Location is LocationCurve locationCurve
+                ? locationCurve.Curve.Evaluate(0.5, true)
+                : ((LocationPoint)element.Location).Point;
             var translateTransform = Transform.CreateTranslation(topRightCorner);
             var translateTransform2 = Transform.CreateTranslation(bottomLeftCorner);
             // The rectangle is a square of side 2 * zoomDistance centred on the element; with
