@@ -85,8 +85,12 @@ namespace RevitInteractionLibrary
             // switch then replaces, and those fields would be lost.
             cwMEPSystemLight = (CW_MEPSystemLight) SetElementLightData(cwMEPSystemLight, mepSystem);
 
-            cwMEPSystemLight.BaseEquipmentUniqueId = mepSystem.BaseEquipment.UniqueId;
-            cwMEPSystemLight.BaseEquipmentConnectorId = mepSystem.BaseEquipmentConnector.Id;
+            cwMEPSystemLight.BaseEquipmentUniqueId = mepSystem.BaseEquipment?.UniqueId;
+
+            if (mepSystem.BaseEquipmentConnector != null)
+            {
+                cwMEPSystemLight.BaseEquipmentConnectorId = mepSystem.BaseEquipmentConnector.Id;
+            }
 
             // Member list of light models. Members with no light conversion come back as null from
             // ConvertElementToCW_ElementLight and are left out, so this list can be shorter than
@@ -1083,10 +1087,14 @@ namespace RevitInteractionLibrary
         {
             var cwMEPSystemMinimal = new CW_MEPSystemMinimal
             {
-                BaseEquipmentConnectorId = mepSystem.BaseEquipmentConnector.Id,
-                BaseEquipmentUniqueId = mepSystem.BaseEquipment.UniqueId,
+                BaseEquipmentUniqueId = mepSystem.BaseEquipment?.UniqueId,
                 Elements = new List<string>()
             };
+
+            if (mepSystem.BaseEquipmentConnector != null)
+            {
+                cwMEPSystemMinimal.BaseEquipmentConnectorId = mepSystem.BaseEquipmentConnector.Id;
+            }
 
             foreach (Element memberElement in mepSystem.Elements)
             {
