@@ -39,6 +39,7 @@ namespace RevitInteractionContracts.Filtering
             CompareMethod = filter.CompareMethod;
             ParameterName = filter.ParameterName;
             FilterType = filter.FilterType;
+            StorageType = filter.StorageType;
             Value = filter.Value;
         }
 
@@ -48,7 +49,16 @@ namespace RevitInteractionContracts.Filtering
         }
         public override int GetHashCode()
         {
-            return this.Id.GetHashCode();
+            unchecked
+            {
+                int hash = 17;
+                hash = hash * 31 + Operator.GetHashCode();
+                hash = hash * 31 + FilterType.GetHashCode();
+                hash = hash * 31 + (ParameterName?.GetHashCode() ?? 0);
+                hash = hash * 31 + CompareMethod.GetHashCode();
+                hash = hash * 31 + (Value?.GetHashCode() ?? 0);
+                return hash;
+            }
         }
         public bool Equals(Filter other)
         {
