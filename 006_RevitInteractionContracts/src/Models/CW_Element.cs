@@ -37,7 +37,8 @@ namespace RevitInteractionContracts.Models
 
         public CW_Parameter GetParameter(CW_Definition definition)
         {
-            return Parameters.FirstOrDefault(x => x.Definition == definition);
+            return Parameters.FirstOrDefault(x => x.Definition == definition
+                || (x.Definition != null && definition != null && x.Definition.GetType() == definition.GetType() && x.Definition.Name == definition.Name));
         }
 
         public CW_Parameter GetParameter(string name)
