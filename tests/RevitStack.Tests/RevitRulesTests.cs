@@ -23,6 +23,8 @@ namespace RevitStack.Tests
         [CW_FieldInformation("An enum kept as int")] public CW_StorageType Kind { get; set; }
         [CW_FieldInformation("An enum kept as text")] public CW_CategoryType Category { get; set; }
         [CW_FieldInformation("A list")] public List<int> Values { get; set; }
+        [CW_FieldInformation("A list by interface")] public IList<string> Tags { get; set; }
+        [CW_FieldInformation("An enum list by interface")] public IList<CW_StorageType> Kinds { get; set; }
     }
 
     /// <summary>The rules the jobs rest on: document and element lookup, filter rules, level matching,
@@ -143,6 +145,8 @@ namespace RevitStack.Tests
                 builder.AddSimpleField("Kind", typeof(int));
                 builder.AddSimpleField("Category", typeof(string));
                 builder.AddArrayField("Values", typeof(int));
+                builder.AddArrayField("Tags", typeof(string));
+                builder.AddArrayField("Kinds", typeof(int));
                 schema = builder.Finish();
             }
             var handler = new ExtensibleStorageHandler(
@@ -150,7 +154,8 @@ namespace RevitStack.Tests
                 new IValueReader[] { new IntReader(), new StringReader(), new EnumReader() });
             var document = new Document("Storage");
             var level = document.Add(new Level("Level 1", 0));
-            var note = new StoredNote { Count = 3, Text = "checked", Kind = CW_StorageType.Double, Category = CW_CategoryType.Annotation, Values = new List<int> { 4, 5 } };
+            var note = new StoredNote { Count = 3, Text = "checked", Kind = CW_StorageType.Double, Category = CW_CategoryType.Annotation, Values = new List<int> { 4, 5 },
+                Tags = new List<string> { "a", "b" }, Kinds = new List<CW_StorageType> { CW_StorageType.String } };
 
             var entity = new Entity(schema);
             handler.Save(note, entity);
@@ -167,6 +172,8 @@ namespace RevitStack.Tests
             Assert.Equal(CW_StorageType.Double, read.Kind);
             Assert.Equal(CW_CategoryType.Annotation, read.Category);
             Assert.Equal(new[] { 4, 5 }, read.Values);
+            Assert.Equal(new[] { "a", "b" }, read.Tags);
+            Assert.Equal(new[] { CW_StorageType.String }, read.Kinds);
         }
     }
 }

@@ -33,7 +33,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         var convertedValue = entity.Get<double>(property.Name, displayUnitType);
                         property.SetValue(returnObject, convertedValue);    
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(double).Name)
+                    else if (typeof(IList<double>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<double>>(property.Name, displayUnitType);
                         property.SetValue(returnObject, io);

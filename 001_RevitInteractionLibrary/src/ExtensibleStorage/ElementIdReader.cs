@@ -32,7 +32,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         // document element by object.
                         property.SetValue(returnObject, new CW_ElementId(convertedValue.IntegerValue));
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(CW_ElementId).Name)
+                    else if (typeof(IList<CW_ElementId>).IsAssignableFrom(pType))
                     {
                         // Each ElementId in the stored list is copied into a new List of
                         // CW_ElementId, so the property must accept a List of that type.

@@ -43,13 +43,14 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                             property.SetValue(objectToReturn, Enum.Parse(pType, temp));
                         }                    
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].IsEnum)
+                    else if ((typeof(IList).IsAssignableFrom(pType) || pType.IsGenericType && pType.GetGenericTypeDefinition() == typeof(IList<>)) && pType.GetGenericArguments()[0].IsEnum)
                     {
                         // the nested generic type
                         var nestedgenericListType = pType.GetGenericArguments()[0];
-                        // The list is created from the property's own type, so that type must have
-                        // a public parameterless constructor.
-                        var list = (IList)Activator.CreateInstance(pType);
+                        // The list is created from the property's own type, a List of the enum for
+                        // an IList<> property, so that type must have a public parameterless
+                        // constructor.
+                        var list = (IList)Activator.CreateInstance(pType.IsInterface ? typeof(List<>).MakeGenericType(nestedgenericListType) : pType);
                         try
                         {
                             var temp = entity.Get<IList<int>>(property.Name, displayUnitType);

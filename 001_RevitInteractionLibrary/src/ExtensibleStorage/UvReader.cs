@@ -33,7 +33,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         // a UV of (2, 3) becomes a Point of (2, 3).
                         property.SetValue(returnObject, new Point(uv.U, uv.V));
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(Autodesk.Revit.DB.Point).Name)
+                    else if (typeof(IList<Point>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<UV>>(property.Name, displayUnitType);
                         // A new List of Point is built, so the property must accept that type.

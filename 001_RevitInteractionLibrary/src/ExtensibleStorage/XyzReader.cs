@@ -34,7 +34,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                         // XYZ of (1, 2, 3) becomes a Vector3D of (1, 2, 3).
                         property.SetValue(returnObject, new Vector3D(xyz.X, xyz.Y, xyz.Z));
                     }
-                    else if (typeof(IList).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(Vector3D).Name)
+                    else if (typeof(IList<Vector3D>).IsAssignableFrom(pType))
                     {
                         var io = entity.Get<IList<XYZ>>(property.Name, displayUnitType);
                             // A new List of Vector3D is built, so the property must accept that
