@@ -54,8 +54,8 @@ namespace RevitInteractionLibrary.Filtering.FilteredCollector
                     {
                     }
 
-                    // Space takes priority; the room is only checked when no space is found.
-                    if (space == null)
+                    // Space takes priority; the room is only checked when the space does not pass.
+                    if (space == null || dict[space.Id].FirstOrDefault() == null)
                     {
                         try
                         {
@@ -72,7 +72,7 @@ namespace RevitInteractionLibrary.Filtering.FilteredCollector
                             find = true;
                         }
                     }
-                    else if (room != null)
+                    if (!find && room != null)
                     {
                         if (dict[room.Id].FirstOrDefault() != null)
                         {
