@@ -600,7 +600,7 @@ namespace Autodesk.Revit.DB
         public MEPSystem(string name, FamilyInstance baseEquipment, IEnumerable<FamilyInstance> members, double flowPerMember = 1.0)
         {
             Name = name; BaseEquipment = baseEquipment; m_members = members.ToList();
-            BaseEquipmentConnector = NewConnector(baseEquipment, flowPerMember * m_members.Count);
+            BaseEquipmentConnector = baseEquipment == null ? null : NewConnector(baseEquipment, flowPerMember * m_members.Count);
             foreach (var member in m_members)
             {
                 var memberConnector = NewConnector(member, flowPerMember);

@@ -89,6 +89,8 @@ namespace RevitStack.Tests
                 Assert.Equal(new[] { "Asset Tag", "Load" }, (await definitions.GetAllInstanceDefinitions("")).Select(d => d.Name));
                 Assert.Equal(new[] { "Cost" }, (await definitions.GetAllTypeDefinitions("")).Select(d => d.Name));
                 Assert.Contains("Mark", (await definitions.GetAllBuiltInParameterDefinitions("", new[] { "Furniture" })).Select(d => d.Name));
+                // A built-in parameter that no element carries has no definition to give.
+                Assert.Null(await definitions.Get("", (int)BuiltInParameter.SPACE_ASSOC_ROOM_NUMBER));
                 var common = (await definitions.GetDefinitionsWithinCategories("", new[] { "Furniture", "Lighting Fixtures" })).Select(d => d.Name).ToList();
                 Assert.Contains("Asset Tag", common);
                 Assert.DoesNotContain("Cost", common);
@@ -259,6 +261,17 @@ namespace RevitStack.Tests
         }
 
         [Fact]
+        public async Task ElementLight_OfAnMepSystemWithoutBaseEquipment()
+        {
+            using (var h = new RevitHost())
+            {
+                var system = h.M.Document.Add(new Autodesk.Revit.DB.Mechanical.MechanicalSystem("Unassigned", null, new FamilyInstance[0]));
+                var light = (RevitInteractionContracts.LightModels.CW_MEPSystemLight)await h.Get<IElementController>().GetLight("", system.UniqueId);
+                Assert.Null(light.BaseEquipmentUniqueId);
+            }
+        }
+
+        [Fact]
         public async Task Management_SynchronizesAWorksharedDocument()
         {
             using (var h = new RevitHost())
@@ -319,6 +332,10 @@ namespace RevitStack.Tests
                 Assert.Equal(7, h.M.Desk2.GetEntity(schema).Get<int>("Count"));
                 await storage.Delete(guid);
                 Assert.False(await storage.SchemaExists(guid));
+                await storage.Delete(guid);
+                // No element with the id, or no schema made yet for the type: nothing to read.
+                Assert.Null(await storage.Get<Filter>("", "no-such-element"));
+                Assert.Null(await storage.Get<Filter>("", h.M.Desk1.UniqueId));
             }
         }
     }
