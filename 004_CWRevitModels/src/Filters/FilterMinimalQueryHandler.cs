@@ -12,19 +12,19 @@ namespace CW_Revit.Models.Filters
     /// </summary>
     public class FilterMinimalQueryHandler : IQueryHandler<FilterMinimalQuery, List<CW_ElementMinimal>>
     {
-        private readonly IFilterRevitInteractor m_parameterRevitInteractor;
+        private readonly IFilterRevitInteractor m_filterRevitInteractor;
 
         public FilterMinimalQueryHandler(
-            IFilterRevitInteractor parameterRevitInteractor)
+            IFilterRevitInteractor filterRevitInteractor)
         {
-            m_parameterRevitInteractor = parameterRevitInteractor;
+            m_filterRevitInteractor = filterRevitInteractor;
         }
 
         public List<CW_ElementMinimal> Handle(FilterMinimalQuery query)
         {
             // Filters come before categories here, unlike the intersection calls, so keep this
             // order when editing.
-            var filters = m_parameterRevitInteractor.GetMinimal(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
+            var filters = m_filterRevitInteractor.GetMinimal(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
 
             return filters?.ToList();
         }

@@ -11,17 +11,17 @@ namespace CW_Revit.Models.Filters
     /// </summary>
     public class FilterQueryHandler : IQueryHandler<FilterQuery, List<CW_ElementLight>>
     {
-        private readonly IFilterRevitInteractor m_parameterRevitInteractor;
+        private readonly IFilterRevitInteractor m_filterRevitInteractor;
 
         public FilterQueryHandler(
-            IFilterRevitInteractor parameterRevitInteractor)
+            IFilterRevitInteractor filterRevitInteractor)
         {
-            m_parameterRevitInteractor = parameterRevitInteractor;
+            m_filterRevitInteractor = filterRevitInteractor;
         }
 
         public List<CW_ElementLight> Handle(FilterQuery query)
         {
-            var filters = m_parameterRevitInteractor.Get(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
+            var filters = m_filterRevitInteractor.Get(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
 
             // Null stays null; otherwise a list copy is returned.
             return filters?.ToList();

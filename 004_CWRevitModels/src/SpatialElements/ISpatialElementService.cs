@@ -32,8 +32,8 @@ namespace CW_Revit.Models.SpatialElements
         Task<string> GetElementRoomNumberAsync(string documentTitle, string elementId);
 
         /// <summary>
-        /// The second parameter is named empty, yet callers must still pass a string.
+        /// An empty uniqueId asks for every room and space of the document.
         /// </summary>
-        Task<IEnumerable<CW_SpatialElementMinimal>> GetMinimalAsync(string documentTitle, string empty);
+        Task<IEnumerable<CW_SpatialElementMinimal>> GetMinimalAsync(string documentTitle, string uniqueId);
     }
 }

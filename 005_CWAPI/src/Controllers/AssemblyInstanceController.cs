@@ -16,37 +16,37 @@ namespace CW_API.Controllers
     /// </summary>
     public class AssemblyInstanceController : IAssemblyInstanceController
     {
-        private readonly IAssemblyInstanceService m_assemblyInstanceCategoryService;
+        private readonly IAssemblyInstanceService m_assemblyInstanceService;
 
-        public AssemblyInstanceController(IAssemblyInstanceService assemblyInstanceCategoryService)
+        public AssemblyInstanceController(IAssemblyInstanceService assemblyInstanceService)
         {
-            m_assemblyInstanceCategoryService = assemblyInstanceCategoryService;
+            m_assemblyInstanceService = assemblyInstanceService;
         }
 
         public async Task<IEnumerable<CW_AssemblyInstanceLight>> GetByTypeLight(string documentTitle, string typeUniqueId)
-            => await m_assemblyInstanceCategoryService.GetByTypeLightAsync(documentTitle, typeUniqueId);
+            => await m_assemblyInstanceService.GetByTypeLightAsync(documentTitle, typeUniqueId);
 
         public async Task<IEnumerable<CW_AssemblyInstanceLight>> GetByTypeLight(string documentTitle, int typeId)
-            => await m_assemblyInstanceCategoryService.GetByTypeLightAsync(documentTitle, typeId.ToString());
+            => await m_assemblyInstanceService.GetByTypeLightAsync(documentTitle, typeId.ToString());
 
         public async Task<IEnumerable<CW_AssemblyInstanceMinimal>> GetByTypeMinimal(string documentTitle, string typeUniqueId)
-            => await m_assemblyInstanceCategoryService.GetByTypeMinimalAsync(documentTitle, typeUniqueId);
+            => await m_assemblyInstanceService.GetByTypeMinimalAsync(documentTitle, typeUniqueId);
 
         public async Task<IEnumerable<CW_AssemblyInstanceMinimal>> GetByTypeMinimal(string documentTitle, int typeId)
-            => await m_assemblyInstanceCategoryService.GetByTypeMinimalAsync(documentTitle, typeId.ToString());
+            => await m_assemblyInstanceService.GetByTypeMinimalAsync(documentTitle, typeId.ToString());
 
         /// <summary>
         /// Results come back in whatever shape and order the service returns; nothing is matched to
         /// requests here.
         /// </summary>
         public async Task<IEnumerable<CreateAssemblyInstanceResponse>> Post(IEnumerable<CreateAssemblyInstanceRequest> requests)
-            => await m_assemblyInstanceCategoryService.PostAsync(requests);
+            => await m_assemblyInstanceService.PostAsync(requests);
 
         /// <summary>
         /// Wraps a single request in a one-item list and returns the first response, or null when
         /// the service returns none.
         /// </summary>
         public async Task<CreateAssemblyInstanceResponse> Post(CreateAssemblyInstanceRequest request)
-            => (await m_assemblyInstanceCategoryService.PostAsync(new List<CreateAssemblyInstanceRequest> { request })).FirstOrDefault();
+            => (await m_assemblyInstanceService.PostAsync(new List<CreateAssemblyInstanceRequest> { request })).FirstOrDefault();
     }
 }

@@ -11,20 +11,20 @@ namespace CW_API.Controllers
     /// </summary>
     public class AssemblyTypeController : IAssemblyTypeController
     {
-        private readonly IAssemblyTypeService m_assemblyTypeCategoryService;
+        private readonly IAssemblyTypeService m_assemblyTypeService;
 
-        public AssemblyTypeController(IAssemblyTypeService assemblyTypeCategoryService)
+        public AssemblyTypeController(IAssemblyTypeService assemblyTypeService)
         {
-            m_assemblyTypeCategoryService = assemblyTypeCategoryService;
+            m_assemblyTypeService = assemblyTypeService;
         }
 
         public async Task<System.Collections.Generic.IEnumerable<CW_AssemblyTypeLight>> GetLight(string documentTitle)
-            => await m_assemblyTypeCategoryService.GetLightAsync(documentTitle, null);
+            => await m_assemblyTypeService.GetLightAsync(documentTitle, null);
 
         public async Task<CW_AssemblyTypeLight> GetLight(string documentTitle, string typeUniqueId)
-            => (await m_assemblyTypeCategoryService.GetLightAsync(documentTitle, typeUniqueId)).FirstOrDefault();
+            => (await m_assemblyTypeService.GetLightAsync(documentTitle, typeUniqueId)).FirstOrDefault();
 
         public async Task<CW_AssemblyTypeLight> GetLight(string documentTitle, int typeId)
-            => (await m_assemblyTypeCategoryService.GetLightAsync(documentTitle, typeId.ToString())).FirstOrDefault();
+            => (await m_assemblyTypeService.GetLightAsync(documentTitle, typeId.ToString())).FirstOrDefault();
     }
 }

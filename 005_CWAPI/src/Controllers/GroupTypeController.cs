@@ -15,23 +15,23 @@ namespace CW_API.Controllers
     /// </summary>
     public class GroupTypeController : IGroupTypeController
     {
-        private readonly IGroupTypeService m_groupService;
+        private readonly IGroupTypeService m_groupTypeService;
 
-        public GroupTypeController(IGroupTypeService groupService)
+        public GroupTypeController(IGroupTypeService groupTypeService)
         {
-            m_groupService = groupService;
+            m_groupTypeService = groupTypeService;
         }
 
         public async Task<CW_GroupTypeLight> GetLight(string documentTitle, string id)
         {
             // First match only; null when the id finds nothing.
-            return (await m_groupService.GetLightAsync(documentTitle, id)).FirstOrDefault();
+            return (await m_groupTypeService.GetLightAsync(documentTitle, id)).FirstOrDefault();
         }
         
         public async Task<IEnumerable<CW_GroupTypeLight>> GetLight(string documentTitle)
         {
             // An empty id asks the service for all group types.
-            return await m_groupService.GetLightAsync(documentTitle, string.Empty);
+            return await m_groupTypeService.GetLightAsync(documentTitle, string.Empty);
         }
     }
 }
