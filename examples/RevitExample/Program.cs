@@ -218,7 +218,7 @@ namespace RevitExample
                 Run("CW-SPA-1 rooms and spaces (light)", () => spatial.Get(""));
                 Run("CW-FSE-1 instances inside space S-101", () => instancesInRooms.Get("", m.OfficeSpace.UniqueId));
                 Run("CW-EXS-3 create the Filter schema", async () => { await storage.Create("", new Filter()); return await storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")); });
-                Run("CW-INT-* intersection controller", () => Task.FromResult((object)container.GetInstance<IIntersectionController>()));
+                Run("CW-INT-* intersection controller", () => Task.FromResult(container.GetInstance<IIntersectionController>()));
             }
             return 0;
         }

@@ -22,18 +22,17 @@ namespace CW_API.Controllers
         public async Task<T> Get<T>(string documentTitle, int elementId)
         {
             var type = typeof (T);
-            // The service returns a non-generic result that is cast to Task<object>; this throws
-            // InvalidCastException if the runtime task is of another type, and the final cast to T
-            // throws if the stored object is not a T.
-            var retval = await (Task<object>) m_extensibleStorageService.GetAsync(documentTitle, elementId.ToString(), type);
+            // The service returns the stored object untyped; the cast to T throws if it is not
+            // a T.
+            var retval = await m_extensibleStorageService.GetAsync(documentTitle, elementId.ToString(), type);
             return (T) retval;
         }
 
         public async Task<T> Get<T>(string documentTitle, string elementUniqueId)
         {
             var type = typeof (T);
-            // Same casts as the integer overload, keyed here by unique id.
-            var retval = await (Task<object>) m_extensibleStorageService.GetAsync(documentTitle, elementUniqueId, type);
+            // Same cast as the integer overload, keyed here by unique id.
+            var retval = await m_extensibleStorageService.GetAsync(documentTitle, elementUniqueId, type);
             return (T) retval;
         }
 
