@@ -24,9 +24,9 @@ namespace CW_Revit.Models.Filters
         {
             // Filters come before categories here, unlike the intersection calls, so keep this
             // order when editing.
-            var filters = m_filterRevitInteractor.GetMinimal(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
+            var elements = m_filterRevitInteractor.GetMinimal(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
 
-            return filters?.ToList();
+            return elements?.ToList();
         }
     }
 }

@@ -21,10 +21,10 @@ namespace CW_Revit.Models.Filters
 
         public List<CW_ElementLight> Handle(FilterQuery query)
         {
-            var filters = m_filterRevitInteractor.Get(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
+            var elements = m_filterRevitInteractor.Get(query.DocumentTitles, query.Filters, query.CategoryNames, query.FilterType);
 
             // Null stays null; otherwise a list copy is returned.
-            return filters?.ToList();
+            return elements?.ToList();
         }
     }
 }
