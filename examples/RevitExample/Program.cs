@@ -155,54 +155,54 @@ namespace RevitExample
                 var assetTagId = m.AssetTag.Id.IntegerValue;
                 var office = new[] { "Office" };
 
-                Run("CW-DOC-1 documents", () => doc.Get());
-                Run("CW-PRJ-1 project information", () => project.Get(""));
-                Run("CW-RLI-1 link instances", () => links.Get(""));
-                Run("CW-CAT-1 categories with elements", () => categories.Get("", true));
-                Run("CW-DEF-1 definition by name", () => definitions.Get("", "Asset Tag"));
-                Run("CW-DEF-2 instance definitions", () => definitions.GetAllInstanceDefinitions(""));
-                Run("CW-DEF-3 type definitions", () => definitions.GetAllTypeDefinitions(""));
-                Run("CW-DEF-4 built-in definitions of Furniture", () => definitions.GetAllBuiltInParameterDefinitions("", new[] { "Furniture" }));
-                Run("CW-DEF-5 definitions within Furniture", () => definitions.GetDefinitionsWithinCategories("", new[] { "Furniture" }));
-                Run("CW-PAR-6 parameters of desk 1", () => parameters.GetElementParameters("", m.Desk1.UniqueId));
-                Run("CW-PAR-2 Asset Tag of desk 1", () => parameters.Get("", m.Desk1.UniqueId, "Asset Tag"));
-                Run("CW-PAR-2 number of room 101 by built-in parameter", () => parameters.Get("", m.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER));
-                Run("CW-PAR-3 a Load parameter", () => parameters.Get("", "Load"));
-                Run("CW-PAR-4 Asset Tag values", () => parameters.GetParameterVariations("", assetTagId));
-                Run("CW-PAR-4 values of the shared Load parameter by GUID", () => parameters.GetParameterVariations("", OfficeModel.LoadGuid));
-                Run("CW-PAR-1 set desk 2 Asset Tag", () => parameters.Set(new SetParameterRequest { ElementId = m.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-010" }));
-                Run("CW-PAR-5 copy Comments desk 1 -> desk 2", async () =>
+                Run("documents", () => doc.Get());
+                Run("project information", () => project.Get(""));
+                Run("link instances", () => links.Get(""));
+                Run("categories with elements", () => categories.Get("", true));
+                Run("definition by name", () => definitions.Get("", "Asset Tag"));
+                Run("instance definitions", () => definitions.GetAllInstanceDefinitions(""));
+                Run("type definitions", () => definitions.GetAllTypeDefinitions(""));
+                Run("built-in definitions of Furniture", () => definitions.GetAllBuiltInParameterDefinitions("", new[] { "Furniture" }));
+                Run("definitions within Furniture", () => definitions.GetDefinitionsWithinCategories("", new[] { "Furniture" }));
+                Run("parameters of desk 1", () => parameters.GetElementParameters("", m.Desk1.UniqueId));
+                Run("Asset Tag of desk 1", () => parameters.Get("", m.Desk1.UniqueId, "Asset Tag"));
+                Run("number of room 101 by built-in parameter", () => parameters.Get("", m.Office.UniqueId, CW_BuiltInParameter.ROOM_NUMBER));
+                Run("a Load parameter", () => parameters.Get("", "Load"));
+                Run("Asset Tag values", () => parameters.GetParameterVariations("", assetTagId));
+                Run("values of the shared Load parameter by GUID", () => parameters.GetParameterVariations("", OfficeModel.LoadGuid));
+                Run("set desk 2 Asset Tag", () => parameters.Set(new SetParameterRequest { ElementId = m.Desk2.UniqueId, ParameterId = "Asset Tag", Value = "A-010" }));
+                Run("copy Comments desk 1 -> desk 2", async () =>
                 {
                     await parameters.CopyParameters(new CopyParameterRequest { FromElementDocumentTitle = "", FromElementUniqueId = m.Desk1.UniqueId, FromParameterName = "ALL_MODEL_INSTANCE_COMMENTS", ToElementUniqueId = m.Desk2.UniqueId, ToParameterName = "ALL_MODEL_INSTANCE_COMMENTS" });
                     return await parameters.Get("", m.Desk2.UniqueId, "Comments");
                 });
-                Run("CW-PAR-7 instance parameters of the desk type", () => parameters.GetSymbolInstanceParameters("", m.Desk.Id.IntegerValue));
-                Run("CW-PAR-8 storage of ROOM_NUMBER", () => parameters.GetBuiltInParameterStorageType(CW_BuiltInParameter.ROOM_NUMBER));
-                Run("CW-LVL-1 levels", () => levels.GetLight(""));
-                Run("CW-LVL-4 level matching the link's Structural Level 2", () => levels.GetMatching("Structure", m.LinkLevel.Id.IntegerValue));
-                Run("CW-LVL-2 level id of the lamp", () => levels.GetElementLevelId("", m.Lamp1.UniqueId));
-                Run("CW-LVL-3 the lamp's level in the current document", () => levels.GetElementLevelInCurrentDocumentLight("", m.Lamp1.UniqueId));
-                Run("CW-FSY-1 family symbols", () => symbols.GetLight(""));
-                Run("CW-FSY-2 desk type has instances", () => symbols.SymbolHasInstances("", m.Desk.Id.IntegerValue));
-                Run("CW-FIN-2 desks (minimal)", () => instances.GetBySymbolIdMinimal("", m.Desk.Id.IntegerValue));
-                Run("CW-GRT-1 group types", () => groupTypes.GetLight(""));
-                Run("CW-GRP-2 groups of Desk set (minimal)", () => groups.GetByGroupTypeMinimal("", m.DeskSet.Id.IntegerValue));
-                Run("CW-AST-1 assembly types", () => assemblyTypes.GetLight(""));
-                Run("CW-AIN-1 Workstation assemblies (minimal)", () => assemblies.GetByTypeMinimal("", m.Workstation.Id.IntegerValue));
-                Run("CW-SPA-1 rooms and spaces (minimal)", () => spatial.GetMinimal(""));
-                Run("CW-SPA-2 room parameters", () => spatial.GetRoomParameters(""));
-                Run("CW-SPA-3 instances in room 101", () => spatial.FilterElementByRoomNumber("", new[] { m.Desk1.UniqueId, m.Desk2.UniqueId, m.Chair1.UniqueId }, "101"));
-                Run("CW-SPA-4 room / space number of desk 1", async () => await spatial.GetElementRoomNumber("", m.Desk1.UniqueId) + " / " + await spatial.GetElementSpaceNumber("", m.Desk1.UniqueId));
-                Run("CW-FLT-1 Furniture with Asset Tag beginning A-00 (minimal)", () => filter.GetMinimal(office,
+                Run("instance parameters of the desk type", () => parameters.GetSymbolInstanceParameters("", m.Desk.Id.IntegerValue));
+                Run("storage of ROOM_NUMBER", () => parameters.GetBuiltInParameterStorageType(CW_BuiltInParameter.ROOM_NUMBER));
+                Run("levels", () => levels.GetLight(""));
+                Run("level matching the link's Structural Level 2", () => levels.GetMatching("Structure", m.LinkLevel.Id.IntegerValue));
+                Run("level id of the lamp", () => levels.GetElementLevelId("", m.Lamp1.UniqueId));
+                Run("the lamp's level in the current document", () => levels.GetElementLevelInCurrentDocumentLight("", m.Lamp1.UniqueId));
+                Run("family symbols", () => symbols.GetLight(""));
+                Run("desk type has instances", () => symbols.SymbolHasInstances("", m.Desk.Id.IntegerValue));
+                Run("desks (minimal)", () => instances.GetBySymbolIdMinimal("", m.Desk.Id.IntegerValue));
+                Run("group types", () => groupTypes.GetLight(""));
+                Run("groups of Desk set (minimal)", () => groups.GetByGroupTypeMinimal("", m.DeskSet.Id.IntegerValue));
+                Run("assembly types", () => assemblyTypes.GetLight(""));
+                Run("Workstation assemblies (minimal)", () => assemblies.GetByTypeMinimal("", m.Workstation.Id.IntegerValue));
+                Run("rooms and spaces (minimal)", () => spatial.GetMinimal(""));
+                Run("room parameters", () => spatial.GetRoomParameters(""));
+                Run("instances in room 101", () => spatial.FilterElementByRoomNumber("", new[] { m.Desk1.UniqueId, m.Desk2.UniqueId, m.Chair1.UniqueId }, "101"));
+                Run("room / space number of desk 1", async () => await spatial.GetElementRoomNumber("", m.Desk1.UniqueId) + " / " + await spatial.GetElementSpaceNumber("", m.Desk1.UniqueId));
+                Run("Furniture with Asset Tag beginning A-00 (minimal)", () => filter.GetMinimal(office,
                     new[] { new Filter { ParameterName = "Asset Tag", Operator = OperatorType.And, CompareMethod = CompareType.BeginsWith, StorageType = CW_StorageType.String, Value = "A-00" } }, new[] { "Furniture" }));
-                Run("CW-VIW-1 view plans", () => views.GetAllViewPlansLight(""));
-                Run("CW-VIW-3 activate Level 2", async () => { await views.SetActiveView(m.Plan2.UniqueId); return await views.GetActiveViewLight(); });
-                Run("CW-VIW-4 zoom to the lamp", async () => { await views.ZoomToElement("", m.Lamp1.UniqueId, 5); return string.Join(" to ", uiDocument.GetOpenUIViews().Last().ZoomCorners.Select(p => p.ToString())); });
-                Run("CW-ELM-5 type of desk 1", () => elements.GetElementType("", m.Desk1.UniqueId));
-                Run("CW-ELM-9 checkout status", () => elements.GetWorksharingStatus("", new[] { m.Desk1.UniqueId, m.Chair1.UniqueId }));
-                Run("CW-ELM-3 delete the meeting room", async () => { await elements.Delete(m.Meeting.UniqueId); return await spatial.GetMinimal(""); });
-                Run("CW-MGT-2 synchronize with central", async () => { await management.Sync(true, true, false, "example"); return m.Document.Synchronizations.Last().Comment; });
-                Run("CW-MGT-1 requests from another thread wait in the work queue, or are cleared", () =>
+                Run("view plans", () => views.GetAllViewPlansLight(""));
+                Run("activate Level 2", async () => { await views.SetActiveView(m.Plan2.UniqueId); return await views.GetActiveViewLight(); });
+                Run("zoom to the lamp", async () => { await views.ZoomToElement("", m.Lamp1.UniqueId, 5); return string.Join(" to ", uiDocument.GetOpenUIViews().Last().ZoomCorners.Select(p => p.ToString())); });
+                Run("type of desk 1", () => elements.GetElementType("", m.Desk1.UniqueId));
+                Run("checkout status", () => elements.GetWorksharingStatus("", new[] { m.Desk1.UniqueId, m.Chair1.UniqueId }));
+                Run("delete the meeting room", async () => { await elements.Delete(m.Meeting.UniqueId); return await spatial.GetMinimal(""); });
+                Run("synchronize with central", async () => { await management.Sync(true, true, false, "example"); return m.Document.Synchronizations.Last().Comment; });
+                Run("requests from another thread wait in the work queue, or are cleared", () =>
                 {
                     var cleared = FromAnotherThread(() => parameters.Set(new SetParameterRequest { ElementId = m.Desk1.UniqueId, ParameterId = "Asset Tag", Value = "A-100" }));
                     management.ClearWorkQueue().Wait();
@@ -212,13 +212,13 @@ namespace RevitExample
                     Task.WhenAny(cleared).Wait();
                     return Task.FromResult($"set {cleared.Status}; read {waiting} until the queue ran, then {read.Result.Value}");
                 });
-                Run("CW-EXS-5 Filter schema exists", () => storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")));
+                Run("Filter schema exists", () => storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")));
                 // These carry Point3D (WPF PresentationCore) in their results or signatures.
-                Run("CW-FIN-1 family instances (light)", () => instances.GetLight(""));
-                Run("CW-SPA-1 rooms and spaces (light)", () => spatial.Get(""));
-                Run("CW-FSE-1 instances inside space S-101", () => instancesInRooms.Get("", m.OfficeSpace.UniqueId));
-                Run("CW-EXS-3 create the Filter schema", async () => { await storage.Create("", new Filter()); return await storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")); });
-                Run("CW-INT-* intersection controller", () => Task.FromResult(container.GetInstance<IIntersectionController>()));
+                Run("family instances (light)", () => instances.GetLight(""));
+                Run("rooms and spaces (light)", () => spatial.Get(""));
+                Run("instances inside space S-101", () => instancesInRooms.Get("", m.OfficeSpace.UniqueId));
+                Run("create the Filter schema", async () => { await storage.Create("", new Filter()); return await storage.SchemaExists(new Guid("b3406cb7-abed-4ddf-8f4a-3d15ae73be21")); });
+                Run("intersection controller", () => Task.FromResult(container.GetInstance<IIntersectionController>()));
             }
             return 0;
         }
