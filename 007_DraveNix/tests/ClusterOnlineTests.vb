@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 Imports System.Windows.Forms
 Imports DraveNix
 
-' DX cluster window (issue 9) and online services (issue 10). The stand-in servers of stubs/OnlineServices
+' DX cluster window and online services. The stand-in servers of stubs/OnlineServices
 ' run in this process on free loopback ports with a data folder of their own; the program's windows are
 ' created here, pointed at them through their settings (TelnetOSHHosts / DefaultHost, <Service>BaseURL)
 ' and driven through their own handlers.
@@ -161,7 +161,7 @@ Public Class ClusterOnlineTests
         Return f
     End Function
 
-    ' ---- issue 9: the cluster window ----
+    ' ---- the cluster window ----
 
     <Fact>
     Public Sub ClusterConnectsLogsInFillsTheGridAndDisconnects()
@@ -222,7 +222,7 @@ Public Class ClusterOnlineTests
         End Using
     End Sub
 
-    ' ---- issue 9: spot parsing rules ----
+    ' ---- spot parsing rules ----
 
     Private Shared Function DxDe(spotter As String, freq As String, dxcall As String, comment As String) As String
         Return OnlineServices.ClusterServer.DxLine(spotter, freq, dxcall, comment, "1234Z") & vbCrLf
@@ -287,7 +287,7 @@ Public Class ClusterOnlineTests
         Assert.Contains("SFI=150", f.cmbWWV.Items(0).ToString())
         Assert.Contains("K=2", f.cmbWWV.Items(0).ToString())
     End Sub
-    ' ---- issue 10: online services ----
+    ' ---- online services ----
 
     Private Shared Sub Sql(text As String)
         Using c As New SQLiteConnection(DbModule.conString)

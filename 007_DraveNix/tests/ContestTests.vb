@@ -1,7 +1,7 @@
 Imports System.Data.SQLite
 Imports System.Windows.Forms
 
-' Contest mode (issue 11): setup, contest log window, rules classes, score, exports, digital
+' Contest mode: setup, contest log window, rules classes, score, exports, digital
 ' contest windows. Each test works on a fresh newlog.db built from src/Data/contest.sql and its own
 ' Settings.ini.
 <Collection("WinForms")>
@@ -339,7 +339,7 @@ Public Class ContestTests
 
 End Class
 
-''' <summary>Shared set-up of the issue 11/12 tests: a work folder, the database and ini there, and an answerer for message boxes.</summary>
+''' <summary>Shared set-up of the contest and digital tests: a work folder, the database and ini there, and an answerer for message boxes.</summary>
 Friend Module Fixture1112
 
     Private WithEvents answerTimer As Timer

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports DraveNix
 
-' The CW window, its macros and the sound setup (issue 13), through the program's own classes.
+' The CW window, its macros and the sound setup, through the program's own classes.
 ' The CW sender's queue is the DXSOFTEX stand-in's, in a folder of this test.
 <Collection("WinForms")>
 Public Class CwSoundTests

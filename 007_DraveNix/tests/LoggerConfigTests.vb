@@ -4,7 +4,7 @@ Imports System.Drawing
 Imports DraveNix
 
 ' Log window (LoggerOSH), configuration window (ConfigurationsOSH), map (MapLogJALNEREL) and the
-' DXCC windows (issue 8). Each test points the program's database and Settings.ini at a fresh
+' DXCC windows. Each test points the program's database and Settings.ini at a fresh
 ' temporary folder, then drives the forms through their own handlers.
 <Collection("WinForms")>
 Public Class LoggerConfigTests

@@ -5,7 +5,7 @@ Imports System.Text
 Imports System.Windows.Forms
 Imports DraveNix
 
-' Main window (issue 7). The first tests start the program itself (DraveNix.exe under mono, in a
+' Main window. The first tests start the program itself (DraveNix.exe under mono, in a
 ' folder of its own with the databases the build makes) and talk to it over loopback the way
 ' other programs do. The others drive the program's classes in this process on a copy of the same
 ' databases.

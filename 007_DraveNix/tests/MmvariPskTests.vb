@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' MMVARI terminal, PSK beacon window and its setup, macro editors, WSJT list (issue 12), on the
+' MMVARI terminal, PSK beacon window and its setup, macro editors, WSJT list, on the
 ' modem stand-ins (stubs/MMVARI, stubs/pskcore).
 <Collection("WinForms")>
 Public Class MmvariPskTests

@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Imports System.Windows.Forms
 Imports DraveNix
 
-' QSL and label printing (issue 15) on a copy of the program's log database. Printed pages are
+' QSL and label printing on a copy of the program's log database. Printed pages are
 ' drawn by the forms' own PrintPage handlers into a bitmap, the way a print controller hands
 ' them a page.
 <Collection("WinForms")>

@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Windows.Forms
 
-' Statistics windows (issue 14): the year summary (Form1Summary) and the all-time summary
+' Statistics windows: the year summary (Form1Summary) and the all-time summary
 ' (Form1SummaryMAIN) read an ADIF file the test writes.
 <Collection("WinForms")>
 Public Class StatisticsTests
