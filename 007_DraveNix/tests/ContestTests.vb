@@ -8,11 +8,11 @@ Imports System.Windows.Forms
 Public Class ContestTests
     Implements IDisposable
 
-    Private ReadOnly dir As String = Fixture1112.NewWorkDir()
+    Private ReadOnly dir As String = ContestDigitalFixture.NewWorkDir()
 
     Public Sub New()
-        Fixture1112.UseDatabase(dir)
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.UseDatabase(dir)
+        ContestDigitalFixture.Answer("OK")
         DraveNix.Module1.MyCountryPrefix = "I"
 
         DraveNix.Module1.MyContinent = "EU"
@@ -22,7 +22,7 @@ Public Class ContestTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Fixture1112.CloseForms()
+        ContestDigitalFixture.CloseForms()
     End Sub
 
     ''' <summary>A contact as the contest window's lookup would fill it.</summary>
@@ -64,7 +64,7 @@ Public Class ContestTests
         f.TXTFreqID.Text = "14080000"
         f.TXTBAND.Text = "20M"
         f.TXTMODE.Text = "RTTY"
-        f.textID.Text = CStr(Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest") + 1)
+        f.textID.Text = CStr(ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest") + 1)
         f.TXTnSent.Text = f.textID.Text
         f.txtOPCALL.Text = callsign
         f.ct.CountryPrefix = prefix
@@ -79,13 +79,13 @@ Public Class ContestTests
     Public Sub Setup_ListsContestsAndSavesStationAndCategory()
         Dim f As New DraveNix.ContestSetup2
         f.Show()
-        Dim combo = Fixture1112.Ctl(Of ComboBox)(f, "ComboContest")
+        Dim combo = ContestDigitalFixture.Ctl(Of ComboBox)(f, "ComboContest")
         Dim names = CType(combo.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))).ToList
         Assert.Contains("JARTSWWRTY", names)
         combo.SelectedValue = "CQWPXRTTY"
-        Assert.Equal("RTTY", Fixture1112.Ctl(Of TextBox)(f, "txtContestMode").Text)
+        Assert.Equal("RTTY", ContestDigitalFixture.Ctl(Of TextBox)(f, "txtContestMode").Text)
         f.TextBoxcallsignContest.Text = "IZ4XYZ"
-        Fixture1112.Ctl(Of ComboBox)(f, "cmbContestBand").Text = "ALL"
+        ContestDigitalFixture.Ctl(Of ComboBox)(f, "cmbContestBand").Text = "ALL"
         Assert.Equal("IZ4XYZ", DraveNix.Module1.GetSettings("ContestMyStationCallsign", ""))
         Assert.StartsWith("CQWPXRTTY--ALL--", DraveNix.Module1.GetSettings("ContestConfig", ""))
 
@@ -99,9 +99,9 @@ Public Class ContestTests
         f.CClass.Mode = "RTTY"
         EnterContact(f, "DL1ABC", "DL", "EU", "14")
         EnterContact(f, "W1AW", "K", "NA", "5")
-        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
-        Assert.Equal(2, Fixture1112.Count("SELECT Points FROM TBLcontest WHERE OPCALL='DL1ABC'"))
-        Assert.Equal(3, Fixture1112.Count("SELECT Points FROM TBLcontest WHERE OPCALL='W1AW'"))
+        Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(2, ContestDigitalFixture.Count("SELECT Points FROM TBLcontest WHERE OPCALL='DL1ABC'"))
+        Assert.Equal(3, ContestDigitalFixture.Count("SELECT Points FROM TBLcontest WHERE OPCALL='W1AW'"))
         ' 5 points x (2 zones + 2 countries)
         Assert.Equal(20, f.CClass.TotalScore)
         Assert.Equal("20", DraveNix.Module1.GetSettings("ContestTotalScore", ""))
@@ -117,10 +117,10 @@ Public Class ContestTests
         Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
         Dim f As New DraveNix.ContestSetup2
         f.Show()
-        Fixture1112.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
-        Fixture1112.Answer("No")
-        Fixture1112.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
-        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        ContestDigitalFixture.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
+        ContestDigitalFixture.Answer("No")
+        ContestDigitalFixture.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
+        Assert.Equal(0, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
         Assert.True(DraveNix.My.Forms.ContestmodeRTTY.Visible)
     End Sub
 
@@ -128,8 +128,8 @@ Public Class ContestTests
     Public Sub StartNewContest_OnAnEmptyLogOpensTheContestWindow()
         Dim f As New DraveNix.ContestSetup2
         f.Show()
-        Fixture1112.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
-        Fixture1112.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
+        ContestDigitalFixture.Ctl(Of TextBox)(f, "txtSentExchange").Text = "#"
+        ContestDigitalFixture.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
         Assert.True(DraveNix.My.Forms.ContestmodeRTTY.Visible)
     End Sub
 
@@ -141,15 +141,15 @@ Public Class ContestTests
         EnterContact(f, "JA1ABC", "JA", "AS", "25")
         f.textID.Text = "4"
         f.DataGridContest.CurrentCell = f.DataGridContest.Rows(1).Cells(0)
-        Fixture1112.Answer("Yes")
+        ContestDigitalFixture.Answer("Yes")
         f.DeleteToolStripMenuItem.PerformClick()
-        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
-        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest WHERE OPCALL='W1AW'"))
+        Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(0, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest WHERE OPCALL='W1AW'"))
         ' The ID the sync timer offers after a Delete is free, so the next contact is stored.
-        Fixture1112.Invoke(f, "TimerContQSO_Tick", f, EventArgs.Empty)
+        ContestDigitalFixture.Invoke(f, "TimerContQSO_Tick", f, EventArgs.Empty)
         f.txtOPCALL.Text = "I2XYZ"
         f.btnSave.PerformClick()
-        Assert.Equal(3, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(3, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
     End Sub
 
     <Fact>
@@ -158,26 +158,26 @@ Public Class ContestTests
         Insert("W1AW", "20M", "RTTY", 3, "5", "K", "CT")
         Dim f = OpenContestWindow("CQWWRTTY")
         Dim file = IO.Path.Combine(dir, "contest.adi")
-        Fixture1112.Answer("Save", file)
+        ContestDigitalFixture.Answer("Save", file)
         f.ExportALLQSOsToolStripMenuItem.PerformClick()
         Dim adif = IO.File.ReadAllText(file)
         Assert.Contains("<CALL:6>DL1ABC", adif)
         Assert.Contains("<EOH>", adif)
-        Fixture1112.Answer("Yes")
+        ContestDigitalFixture.Answer("Yes")
         f.DeleteALLRecordToolStripMenuItem.PerformClick()
         f.ProcessADIFString(adif)
-        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
         f.ProcessADIFString(adif)
-        Assert.Equal(2, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
     End Sub
 
     <Fact>
     Public Sub DeleteAll_EmptiesTheContestLog()
         Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
         Dim f = OpenContestWindow("CQWWRTTY")
-        Fixture1112.Answer("Yes")
+        ContestDigitalFixture.Answer("Yes")
         f.DeleteALLRecordToolStripMenuItem.PerformClick()
-        Assert.Equal(0, Fixture1112.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Assert.Equal(0, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
     End Sub
 
     <Fact>
@@ -191,7 +191,7 @@ Public Class ContestTests
             cmd.ExecuteNonQuery()
         End Using
         Dim file = IO.Path.Combine(dir, "log.log")
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.Answer("OK")
         DraveNix.Cabrillo2.CreateCabrilloFile(file)
         Dim lines = IO.File.ReadAllLines(file)
         Assert.Equal("START-OF-LOG: 3.0", lines(0))
@@ -231,10 +231,10 @@ Public Class ContestTests
         Dim f = DraveNix.My.Forms.DigitalContestMode
         f.Show()
         f.RadioButton1.Checked = True
-        Fixture1112.Answer("OK", "14080000")
-        Fixture1112.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        ContestDigitalFixture.Answer("OK", "14080000")
+        ContestDigitalFixture.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
         Assert.Equal("14080000", DraveNix.Module1.GetSettings("BandButtonrtx1" & CStr(f.btn20m.Tag), ""))
-        Fixture1112.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        ContestDigitalFixture.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(14080000, DraveNix.Module1.Rig1.FreqA)
     End Sub
 
@@ -242,13 +242,13 @@ Public Class ContestTests
     Public Sub DigitalContestSettings_ChannelIsStoredAndShownAgain()
         Dim s As New DraveNix.DigitalContestSET
         s.Show()
-        Fixture1112.Ctl(Of RadioButton)(s, "rbIC3").Checked = True
-        Fixture1112.Ctl(Of RadioButton)(s, "rbIC3").PerformClick()
+        ContestDigitalFixture.Ctl(Of RadioButton)(s, "rbIC3").Checked = True
+        ContestDigitalFixture.Ctl(Of RadioButton)(s, "rbIC3").PerformClick()
         Assert.Equal("2", DraveNix.Module1.GetSettings("WaterfallwSoundCH", ""))
         s.Close()
         Dim again As New DraveNix.DigitalContestSET
         again.Show()
-        Assert.True(Fixture1112.Ctl(Of RadioButton)(again, "rbIC3").Checked)
+        Assert.True(ContestDigitalFixture.Ctl(Of RadioButton)(again, "rbIC3").Checked)
     End Sub
 
     <Fact>
@@ -340,7 +340,7 @@ Public Class ContestTests
 End Class
 
 ''' <summary>Shared set-up of the contest and digital tests: a work folder, the database and ini there, and an answerer for message boxes.</summary>
-Friend Module Fixture1112
+Friend Module ContestDigitalFixture
 
     Private WithEvents answerTimer As Timer
     Private answerText As String = "OK"
@@ -366,7 +366,7 @@ Friend Module Fixture1112
     Function NewWorkDir() As String
 
 
-        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "dnx1112-" & Guid.NewGuid.ToString("N"))
+        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-contest-" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(d)
         Return d
     End Function

@@ -10,7 +10,7 @@ Imports DraveNix
 Public Class LoggerConfigTests
     Implements IDisposable
 
-    Private ReadOnly Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "dnx8-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-logger-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(Dir)

@@ -135,19 +135,19 @@ Public Class MainWindowTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Fixture1112.CloseForms()
+        ContestDigitalFixture.CloseForms()
     End Sub
 
     <Fact>
     Public Sub CtyImport_FillsTheCountryTablesFromTheChosenFile()
-        Fixture1112.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
+        ContestDigitalFixture.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
         Assert.Equal(1, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC WHERE MasterPrefix='JA' AND CQZone=25 AND IARUZone=45 AND Continent='AS'"))
         Assert.Equal(1, MainWindowFixture.Count("SELECT COUNT(*) FROM Prefixes WHERE Prefix='W6XYZ' AND IsCall=1 AND CQZone=3"))
         Assert.Equal(2, MainWindowFixture.Count("SELECT COUNT(*) FROM CTYPrefix WHERE MasterPrefix='KG4'"))
         MainWindowFixture.Exec("DELETE FROM DXCC WHERE MasterPrefix='JA'")
-        Fixture1112.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
+        ContestDigitalFixture.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
     End Sub
@@ -212,7 +212,7 @@ Public Class MainWindowTests
         DbModule.InitializeCachedData()
         Dim f As New NewLogSQLite
         Dim handle = f.Handle ' BeginInvoke queues on this thread, as in the program
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.Answer("OK")
         Dim log = Sub(records() As String)
                       Dim t As New Threading.Thread(Sub()
                                                         For Each r In records
@@ -224,7 +224,7 @@ Public Class MainWindowTests
                   End Sub
         log({"<call:5>DL2XX", "<call:5>K9ZZZ<cqz:2>05<ituz:2>08"})
         MainWindowFixture.ImportCty()
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.Answer("OK")
         log({"<call:4>W1AW", "<call:6>DL1ABC", "<call:6>JA1XYZ", "<call:5>K9ZZZ<cqz:2>05<ituz:2>08"})
         MainWindowFixture.Exec("INSERT INTO TBLcontest (OPCALL, BAND, MODE, QsoDate, TimeON) VALUES ('JA2XYZ','40M','CW','20261128','1200'), ('W2AW','40M','CW','20261128','1201')")
         DbModule.SaveContesttoMainDb()
@@ -257,7 +257,7 @@ Public Class MainWindowTests
         f.txtOPCALL.Text = "JA1XYZ"
         f.TXTFreqID.Text = "14.025000"
         f.TXTMODE.Text = "CW"
-        Fixture1112.Answer("Yes")
+        ContestDigitalFixture.Answer("Yes")
         MainWindowFixture.Invoke(f, "btnSave_Click", f, EventArgs.Empty)
         Assert.Equal("JA1XYZ|CW|20M|599|599", MainWindowFixture.Row("SELECT OPCALL, MODE, BAND, RSTSENT, RSTRCVD FROM TBLNewLog"))
     End Sub
@@ -351,7 +351,7 @@ Friend Module MainWindowFixture
     End Function
 
     Function NewWorkDir() As String
-        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "dnx7-" & Guid.NewGuid.ToString("N"))
+        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-main-" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(d)
         Return d
     End Function
@@ -389,7 +389,7 @@ Friend Module MainWindowFixture
 
     ''' <summary>The country tables from tests/Data/wl_cty.dat, read by the program's own import.</summary>
     Sub ImportCty()
-        Fixture1112.Answer("Open", TestFile("wl_cty.dat"))
+        ContestDigitalFixture.Answer("Open", TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         DbModule.command = New SQLiteCommand("", DbModule.connection)
     End Sub

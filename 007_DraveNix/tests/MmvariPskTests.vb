@@ -6,17 +6,17 @@ Imports System.Windows.Forms
 Public Class MmvariPskTests
     Implements IDisposable
 
-    Private ReadOnly dir As String = Fixture1112.NewWorkDir()
+    Private ReadOnly dir As String = ContestDigitalFixture.NewWorkDir()
 
     Public Sub New()
-        Fixture1112.UseDatabase(dir)
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.UseDatabase(dir)
+        ContestDigitalFixture.Answer("OK")
         DraveNix.Module1.ContestMode = ""
 
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Fixture1112.CloseForms()
+        ContestDigitalFixture.CloseForms()
     End Sub
 
     Private Shared Function OpenTerminal() As DraveNix.MainMMV
@@ -34,7 +34,7 @@ Public Class MmvariPskTests
         Assert.Equal("rtty-U", f.MMVARI.get_strMode(0))
         Assert.Equal(170.0, f.MMVARI.dblTxShift)
         f.CBRX.Text = "1200"
-        Fixture1112.Invoke(f, "CBRX_SelectedIndexChanged", Nothing, EventArgs.Empty)
+        ContestDigitalFixture.Invoke(f, "CBRX_SelectedIndexChanged", Nothing, EventArgs.Empty)
         Assert.Equal(1200S, f.MMVARI.wRxCarrier(0))
     End Sub
 
@@ -70,7 +70,7 @@ Public Class MmvariPskTests
         DraveNix.Module1.SaveSettings("AutoCQEnabled", "True")
         Dim f = OpenTerminal()
         Assert.Equal("CQ", f.BtnMacro1.Text)
-        Fixture1112.Invoke(f, "btnMacro1_MouseUp", f.BtnMacro1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        ContestDigitalFixture.Invoke(f, "btnMacro1_MouseUp", f.BtnMacro1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.True(f.MMVARI.bTX)
         f.MMVARI.Pump() : f.MMVARI.Pump()
         Assert.Equal("CQ TEST DE IZ4XYZ " & Date.Now.ToShortDateString, f.MMVARI.SentText)
@@ -84,11 +84,11 @@ Public Class MmvariPskTests
         Dim c = DraveNix.My.Forms.ContestmodeRTTY
         c.Show() : c.TimerContQSO.Stop() : c.Timer4.Stop()
         Dim f = OpenTerminal()
-        Fixture1112.SetMember(f, "Txt", "dl1abc")
-        Fixture1112.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        ContestDigitalFixture.SetMember(f, "Txt", "dl1abc")
+        ContestDigitalFixture.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal("DL1ABC", c.txtOPCALL.Text)
-        Fixture1112.SetMember(f, "Txt", "14")
-        Fixture1112.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        ContestDigitalFixture.SetMember(f, "Txt", "14")
+        ContestDigitalFixture.Invoke(f, "RXWindow_MouseUp", f.RXWindow, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal("14", c.TXTCQZONE.Text)
     End Sub
 
@@ -147,7 +147,7 @@ Public Class MmvariPskTests
     <Fact>
     Public Sub MissingCallOrGrid_AsksForSetup_CancelAborts()
         WriteProfile("", "", "")
-        Fixture1112.Answer("Cancel")
+        ContestDigitalFixture.Answer("Cancel")
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         Assert.True(f.isAbort)
@@ -160,8 +160,8 @@ Public Class MmvariPskTests
         Dim f As New DraveNix.MMVARITEST
         f.Show()
         DraveNix.pskcoreLib.SentText = ""
-        Fixture1112.Invoke(f, "SendBeacon")
-        Fixture1112.Invoke(f, "PreambleTimer_Timeout")
+        ContestDigitalFixture.Invoke(f, "SendBeacon")
+        ContestDigitalFixture.Invoke(f, "PreambleTimer_Timeout")
         Pump()
         Dim payload = "IZ4XYZ>20m:[jn54pm]PHG513260/"
         Assert.Contains("TEST", DraveNix.pskcoreLib.SentText)
@@ -173,7 +173,7 @@ Public Class MmvariPskTests
     <Fact>
     Public Sub QsoMacro_SendsExpandedTextAndReturnsToReceive()
         Dim f = OpenInQsoMode()
-        Fixture1112.Invoke(f, "CompileMacro", 0)
+        ContestDigitalFixture.Invoke(f, "CompileMacro", 0)
         Pump()
         Assert.Equal("CQ CQ DE IZ4XYZ JN54PM", DraveNix.pskcoreLib.SentText.Trim(ChrW(3), " "c))
         Assert.False(DraveNix.pskcoreLib.IsTransmitting)
@@ -195,8 +195,8 @@ Public Class MmvariPskTests
         Dim f = OpenInQsoMode()
         Clipboard.SetText("RR TNX")
         DraveNix.GlobalStuff.clsGlobal.TXRX(True, 1500)
-        Fixture1112.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Control Or Keys.V)
-        Fixture1112.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Shift Or Keys.Insert)
+        ContestDigitalFixture.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Control Or Keys.V)
+        ContestDigitalFixture.Invoke(f.TextBoxEx2, "ProcessCmdKey", New Message(), Keys.Shift Or Keys.Insert)
         DraveNix.GlobalStuff.clsGlobal.TXRX(False, 1500)
         Pump()
         Assert.Equal("RR TNXRR TNX", DraveNix.pskcoreLib.SentText)
@@ -222,7 +222,7 @@ Public Class MmvariPskTests
         c.edcall.Text = "IZ4XYZ" : c.edcwid.Text = "IZ4XYZ" : c.txtgrid1.Text = "JN54PM"
         c.txtAltitude1.Text = "100" : c.txtAntHeight1.Text = "30" : c.txtGain1.Text = "3" : c.txtrfout1.Text = "50"
         c.cboAntDir1.SelectedIndex = 0 : c.cboBand1.SelectedIndex = 7 : c.udTXRate1.Value = 4
-        Fixture1112.Answer("OK")
+        ContestDigitalFixture.Answer("OK")
         c.btnOK.PerformClick()
         Dim r As New DraveNix.tsetting(ProfileName())
         r.Read(DraveNix.GlobalStuff.clsGlobal.UserDir)
@@ -283,7 +283,7 @@ Public Class MmvariPskTests
         Next
         Assert.Equal("DL1ABC", list.ListView1.Items(0).SubItems(1).Text)
         list.ListView1.Items(0).Focused = True
-        Fixture1112.Invoke(list, "ListView1_Click", list.ListView1, EventArgs.Empty)
+        ContestDigitalFixture.Invoke(list, "ListView1_Click", list.ListView1, EventArgs.Empty)
         Assert.Equal("DL1ABC", DraveNix.My.Forms.NewLogSQLite.txtOPCALL.Text)
         wsjtx.Client.ReceiveTimeout = 3000
         Dim from As New Net.IPEndPoint(Net.IPAddress.Any, 0)
@@ -315,10 +315,10 @@ Public Class MmvariPskTests
         End Using
         For i = 1 To 50
             Application.DoEvents()
-            If Fixture1112.Count("SELECT COUNT(*) FROM TBLNewLog") > 0 Then Exit For
+            If ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLNewLog") > 0 Then Exit For
             Threading.Thread.Sleep(50)
         Next
-        Assert.Equal(1, Fixture1112.Count("SELECT COUNT(*) FROM TBLNewLog WHERE OPCALL='JA1XYZ' AND MODE='FT8' AND BAND='20M' AND TimeON='130000'"))
+        Assert.Equal(1, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLNewLog WHERE OPCALL='JA1XYZ' AND MODE='FT8' AND BAND='20M' AND TimeON='130000'"))
     End Sub
 
     <Fact>
