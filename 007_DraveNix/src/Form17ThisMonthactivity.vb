@@ -139,7 +139,7 @@ Public Class Form17ThisMonthactivity
     End Sub
 
     Private Sub ChangeYear_Month()
-        Form1SummaryMAIN.XX
+        Form1SummaryMAIN.ShowThisMonthActivity
         ' The labels are set again after the call, from the current menu checks rather than from
         ' the settings, so each chart keeps the user's choice.
         If ShowDataLabelToolStripMenuItem.Checked Then

@@ -178,7 +178,7 @@ Partial Public Class Form1SummaryMAIN
     End Sub
 
 
-    Public Sub XX()
+    Public Sub ShowThisMonthActivity()
         ' These counters are class fields that keep their values between calls. Without this
         ' reset, each click of ToolStripMenuItem10 would add the month's contacts on top of the
         ' previous run.
@@ -423,13 +423,13 @@ Partial Public Class Form1SummaryMAIN
     End Sub
     Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
 
-        XX()
+        ShowThisMonthActivity()
 
     End Sub
 
     ''' <summary>
-    ''' This builds the mode chart on the monthly window from the month counters that XX has just
-    ''' filled. It follows the same column-to-series steps as Chart_19.
+    ''' This builds the mode chart on the monthly window from the month counters that
+    ''' ShowThisMonthActivity has just filled. It follows the same column-to-series steps as Chart_19.
     ''' </summary>
     Private Sub Chart_20()
 

@@ -176,7 +176,7 @@ Public Class StatisticsTests
             Dim month = DraveNix.My.Forms.Form17ThisMonthactivity
             month.ComboBox1.Text = ThisYear
             month.ComboBox2.Text = "01"
-            f.XX()
+            f.ShowThisMonthActivity()
             Assert.Equal(1.0, YOf(month.Chart1, "QSO", "CW"))
             Assert.Equal(1.0, YOf(month.Chart1, "QSO", "SSB"))
             f.ToolStripMenuItem7.PerformClick()
