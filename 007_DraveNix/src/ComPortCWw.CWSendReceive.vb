@@ -476,9 +476,9 @@ Partial Public Class ComPortCWw
     End Sub
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Message 16 is WM_CLOSE. PostMessage does not wait, so both decoder-side windows are
+        ' PostMessage does not wait, so both decoder-side windows are
         ' asked to close as this form goes away.
-        PostMessage(ModuleCW.cwGhw, 16, 0, 0)
-        PostMessage(ModuleCW.cwThw, 16, 0, 0)
+        PostMessage(ModuleCW.cwGhw, WM_CLOSE, 0, 0)
+        PostMessage(ModuleCW.cwThw, WM_CLOSE, 0, 0)
     End Sub
 End Class
