@@ -697,10 +697,9 @@ namespace RevitInteractionLibrary
         /// <returns></returns>
         public static IEnumerable<Document> LinkedDocuments(Document document)
         {
-            var doc = document;
             var elementTypesToGet = new List<Type>();
             elementTypesToGet.Add(typeof(RevitLinkInstance));
-            var collector = ByClasses(doc, elementTypesToGet);
+            var collector = ByClasses(document, elementTypesToGet);
             var modelInstances = collector.Cast<RevitLinkInstance>();
             var documents = new List<Document>();
             foreach (var instance in modelInstances)
@@ -723,10 +722,9 @@ namespace RevitInteractionLibrary
         /// <returns></returns>
         public static bool DocumentLinkExists(Document document, string name)
         {
-            var doc = document;
             var elementTypesToGet = new List<Type>();
             elementTypesToGet.Add(typeof(RevitLinkInstance));
-            var collector = ByClasses(doc, elementTypesToGet);
+            var collector = ByClasses(document, elementTypesToGet);
             var modelInstances = collector.Cast<RevitLinkInstance>();
             // Link instance names are matched by substring, so a name that is part of another
             // link's name also counts as existing.
@@ -918,10 +916,9 @@ namespace RevitInteractionLibrary
         /// <returns></returns>
         public static RevitLinkInstance GetLinkTypeInstance(Document document, RevitLinkType linkType)
         {
-            var doc = document;
             var elementTypesToGet = new List<Type>();
             elementTypesToGet.Add(typeof(RevitLinkInstance));
-            var collector = ByClasses(doc, elementTypesToGet);
+            var collector = ByClasses(document, elementTypesToGet);
             var modelInstances = collector.Cast<RevitLinkInstance>();
             // Returns the first instance whose name contains the type name. Types whose names
             // overlap can therefore resolve to the wrong instance.

@@ -506,10 +506,9 @@ namespace RevitInteractionLibrary
 			{
 				Element element = filteredElementCollector.FirstElement();
 				Parameter parameter = element.get_Parameter(definition);
-				Parameter parameter2;
-				if ((parameter2 = parameter) != null)
+				if (parameter != null)
 				{
-					return parameter2;
+					return parameter;
 				}
 			}
 			return null;

@@ -23,10 +23,9 @@ namespace RevitInteractionLibrary.RevitInteractors
 			while (iter.MoveNext())
 			{
 				ExternalDefinition extDef = iter.Key as ExternalDefinition;
-				ExternalDefinition intDef = extDef;
-				if (extDef != null && intDef.GUID == guid)
+				if (extDef != null && extDef.GUID == guid)
 				{
-					CW_ExternalDefinition retVal = RvtToCwConverter.SetExternalDefinition(new CW_ExternalDefinition(), intDef);
+					CW_ExternalDefinition retVal = RvtToCwConverter.SetExternalDefinition(new CW_ExternalDefinition(), extDef);
 					return retVal;
 				}
 			}

@@ -93,7 +93,6 @@ namespace RevitInteractionLibrary.RevitInteractors
 
                 if (groupType != null)
                 {
-                    var groups = groupType.Groups;
                     foreach (Group g in groupType.Groups)
                     {
                         CW_GroupLight groupLight = RvtToCwConverter.SetGroupLightData(new CW_GroupLight(), g);

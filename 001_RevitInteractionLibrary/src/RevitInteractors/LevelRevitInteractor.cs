@@ -42,8 +42,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                     if (gis)
                     {
                         ElementId itemId = new ElementId(intId);
-                        var edId = document.GetElement(itemId);
-                        var level = edId as Level;
+                        var level = document.GetElement(itemId) as Level;
                         if (level != null)
                         {
                             var cwlevel = RvtToCwConverter.SetLevelData(new CW_Level(), level);
@@ -52,8 +51,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                     }
                     else
                     {
-                        var edName = document.GetElement(levelId) as Level;
-                        var level = edName;
+                        var level = document.GetElement(levelId) as Level;
                         if (level != null)
                         {
                             var cwlevel = RvtToCwConverter.SetLevelData(new CW_Level(), level);
@@ -88,8 +86,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                     if (gis)
                     {
                         ElementId itemId = new ElementId(intId);
-                        var edId = document.GetElement(itemId);
-                        var level = edId as Level;
+                        var level = document.GetElement(itemId) as Level;
                         if (level != null)
                         {
                             var cwlevel = RvtToCwConverter.SetLevelLightData(new CW_LevelLight(), level);
@@ -98,8 +95,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                     }
                     else
                     {
-                        var edName = document.GetElement(id) as Level;
-                        var level = edName;
+                        var level = document.GetElement(id) as Level;
                         if (level != null)
                         {
                             var cwlevel = RvtToCwConverter.SetLevelLightData(new CW_LevelLight(), level);

@@ -63,10 +63,9 @@ namespace RevitInteractionLibrary.RevitInteractors
 					if (connector.IsConnected)
 					{
 						MEPSystem system = connector.MEPSystem;
-						MEPSystem systemis = system;
 						// The element may have several connected connectors in the same system;
 						// each one walks the tree, so owners can be added more than once.
-						if (systemis != null && systemis.UniqueId == systemId)
+						if (system != null && system.UniqueId == systemId)
 						{
 							IEnumerable<Connector> downstreamConnectors = GetDownstreamConnectors(connector);
 							// Null means the walk reached a connector with larger flow, and that
@@ -110,8 +109,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 					if (con.IsConnected)
 					{
 						MEPSystem system = con.MEPSystem;
-						MEPSystem systems = system;
-						if (systems != null && connector.MEPSystem != null && systems.UniqueId == connector.MEPSystem.UniqueId)
+						if (system != null && connector.MEPSystem != null && system.UniqueId == connector.MEPSystem.UniqueId)
 						{
 							// The linked connector comes from the argument connector, not from
 							// con, so every matching con in the loop follows the same link.
