@@ -683,7 +683,7 @@ namespace RevitInteractionLibrary
 		}
 		private T ConvertToType<T>(object input)
 		{
-			return (T)((object)Convert.ChangeType(input, typeof(T)));
+			return (T)Convert.ChangeType(input, typeof(T));
 		}
 
 		public static Definition GetDefinitionByIdFromList(IEnumerable<Definition> definitions, string parameterId)

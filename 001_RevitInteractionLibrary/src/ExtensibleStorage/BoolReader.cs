@@ -36,7 +36,7 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     else if (typeof(IList<bool>).IsAssignableFrom(propType))
                     {
                         var value = entity.Get<IList<bool>>(propertyInfo.Name, display);
-                        propertyInfo.SetValue(returnObject, (object)value);
+                        propertyInfo.SetValue(returnObject, value);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(propType) &&
                              propType.GetGenericArguments()[0].Name == typeof(bool).Name)
