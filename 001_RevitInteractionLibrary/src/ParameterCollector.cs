@@ -41,19 +41,19 @@ namespace RevitInteractionLibrary
 			{
 			case StorageType.Integer:
 			{
-				int num;
-				if (int.TryParse(value, out num))
+				int integerValue;
+				if (int.TryParse(value, out integerValue))
 				{
-					parameter.Set(num);
+					parameter.Set(integerValue);
 				}
 				break;
 			}
 			case StorageType.Double:
 			{
-				double num2;
-				if (double.TryParse(value, out num2))
+				double doubleValue;
+				if (double.TryParse(value, out doubleValue))
 				{
-					parameter.Set(num2);
+					parameter.Set(doubleValue);
 				}
 				break;
 			}
@@ -62,12 +62,12 @@ namespace RevitInteractionLibrary
 				break;
 			case StorageType.ElementId:
 			{
-				int num3;
-				if (int.TryParse(value, out num3))
+				int idValue;
+				if (int.TryParse(value, out idValue))
 				{
 					// For element-id storage the text must be the id's integer, such as "-1" for
 					// the invalid id.
-					parameter.Set(new ElementId(num3));
+					parameter.Set(new ElementId(idValue));
 				}
 				break;
 			}
@@ -156,7 +156,7 @@ namespace RevitInteractionLibrary
 						}
 						// Instance-bound parameters appear on these instance-level classes. The
 						// element must match one of the classes and one of the bound categories.
-						List<ElementFilter> elementFilters2 = new List<ElementFilter>
+						List<ElementFilter> instanceClassFilters = new List<ElementFilter>
 						{
 							new ElementClassFilter(typeof(SpatialElement)),
 							new ElementClassFilter(typeof(FamilyInstance)),
@@ -164,26 +164,26 @@ namespace RevitInteractionLibrary
 							new ElementClassFilter(typeof(Group))
 						};
 						LogicalOrFilter filter = new LogicalOrFilter(elementFilters);
-						LogicalOrFilter filter2 = new LogicalOrFilter(elementFilters2);
-						f = new LogicalAndFilter(filter2, filter);
+						LogicalOrFilter instanceClassFilter = new LogicalOrFilter(instanceClassFilters);
+						f = new LogicalAndFilter(instanceClassFilter, filter);
 					}
 					else
 					{
 						TypeBinding typeBinding = definitionBindingMapIterator.Current as TypeBinding;
-						List<ElementFilter> elementFilters3 = new List<ElementFilter>();
-						foreach (Category category2 in typeBinding.Categories)
+						List<ElementFilter> typeCategoryFilters = new List<ElementFilter>();
+						foreach (Category typeCategory in typeBinding.Categories)
 						{
-							elementFilters3.Add(new ElementCategoryFilter(category2.Id));
+							typeCategoryFilters.Add(new ElementCategoryFilter(typeCategory.Id));
 						}
-						LogicalOrFilter filter3 = new LogicalOrFilter(elementFilters3);
-						List<ElementFilter> elementFilters4 = new List<ElementFilter>
+						LogicalOrFilter typeCategoryFilter = new LogicalOrFilter(typeCategoryFilters);
+						List<ElementFilter> typeClassFilters = new List<ElementFilter>
 						{
 							new ElementClassFilter(typeof(FamilySymbol)),
 							new ElementClassFilter(typeof(AssemblyType)),
 							new ElementClassFilter(typeof(GroupType))
 						};
-						LogicalOrFilter filter4 = new LogicalOrFilter(elementFilters4);
-						f = new LogicalAndFilter(filter4, filter3);
+						LogicalOrFilter typeClassFilter = new LogicalOrFilter(typeClassFilters);
+						f = new LogicalAndFilter(typeClassFilter, typeCategoryFilter);
 					}
 					FilteredElementCollector filteredElementCollector = new FilteredElementCollector(document).WherePasses(f);
 					foreach (Element element in filteredElementCollector)
@@ -363,11 +363,11 @@ namespace RevitInteractionLibrary
 			// Lookups keyed by category id hold the type-level (FamilySymbol) and instance-level
 			// candidates, so each definition looks up one sample element per bound category
 			// instead of running a new collector.
-			ILookup<ElementId, Element> lookup = ElementCollector.ByClasses(document, new List<Type>
+			ILookup<ElementId, Element> symbolsByCategory = ElementCollector.ByClasses(document, new List<Type>
 			{
 				typeof(FamilySymbol)
 			}).ToLookup<Element, ElementId>((Element x) => x.Category.Id);
-			ILookup<ElementId, Element> lookup2 = ElementCollector.ByClasses(document, new List<Type>
+			ILookup<ElementId, Element> instancesByCategory = ElementCollector.ByClasses(document, new List<Type>
 			{
 				typeof(FamilyInstance),
 				typeof(AssemblyInstance),
@@ -399,11 +399,11 @@ namespace RevitInteractionLibrary
 						IEnumerable<Element> enumerable = new List<Element>();
 						if (elementBinding is InstanceBinding)
 						{
-							enumerable = lookup2[(categorySetIterator.Current as Category).Id];
+							enumerable = instancesByCategory[(categorySetIterator.Current as Category).Id];
 						}
 						else
 						{
-							enumerable = lookup[(categorySetIterator.Current as Category).Id];
+							enumerable = symbolsByCategory[(categorySetIterator.Current as Category).Id];
 						}
 						Element element;
 						if ((element = enumerable.FirstOrDefault<Element>()) != null)
@@ -762,18 +762,18 @@ namespace RevitInteractionLibrary
 		public static IEnumerable<Definition> GetBuiltInParameters(List<string> documentNames, Document document, IEnumerable<ElementId> categoryIds)
 		{
 			List<Document> list = new List<Document>();
-			List<Document> list2 = new List<Document>
+			List<Document> hostAndLinkedDocuments = new List<Document>
 			{
 				document
 			};
-			list2.AddRange(ElementCollector.LinkedDocuments(document));
-			foreach (Document document2 in list2)
+			hostAndLinkedDocuments.AddRange(ElementCollector.LinkedDocuments(document));
+			foreach (Document candidateDocument in hostAndLinkedDocuments)
 			{
 				// Documents are matched by the name ElementCollector.GetDocumentName gives. The
 				// host document takes part only when its own name is in documentNames.
-				if (documentNames.Contains(ElementCollector.GetDocumentName(document2)))
+				if (documentNames.Contains(ElementCollector.GetDocumentName(candidateDocument)))
 				{
-					list.Add(document2);
+					list.Add(candidateDocument);
 				}
 			}
 			// When categoryIds is null no documents are queried and the result is an empty
@@ -781,17 +781,17 @@ namespace RevitInteractionLibrary
 			IEnumerable<Definition> definitions = new List<Definition>();
 			if (categoryIds != null)
 			{
-				List<Parameter> list3 = new List<Parameter>();
-				foreach (Document document3 in list)
+				List<Parameter> parameters = new List<Parameter>();
+				foreach (Document matchedDocument in list)
 				{
 					FilterCategoryRule evaluator = new FilterCategoryRule(categoryIds.ToList<ElementId>());
-					List<Parameter> parametersFromDocument = ParameterCollector.GetParametersFromDocument(document3, evaluator);
-					list3.AddRange(parametersFromDocument);
+					List<Parameter> parametersFromDocument = ParameterCollector.GetParametersFromDocument(matchedDocument, evaluator);
+					parameters.AddRange(parametersFromDocument);
 				}
 				// Parameters gathered from several documents are merged by definition name, and
 				// the first one met wins. Two definitions with the same name in different
 				// documents therefore collapse into one entry.
-				definitions = from x in list3
+				definitions = from x in parameters
 				group x by x.Definition.Name into g
 				select g.FirstOrDefault<Parameter>().Definition;
 			}
@@ -825,7 +825,7 @@ namespace RevitInteractionLibrary
 				BuiltInParameter item = (BuiltInParameter)obj;
 				list.Add(item);
 			}
-			List<Parameter> list2 = new List<Parameter>();
+			List<Parameter> foundParameters = new List<Parameter>();
 			// Samples one element per distinct (runtime type, category name) pair, so each class
 			// and category combination is probed once rather than every element.
 			IEnumerable<Element> enumerable = (from x in elements
@@ -841,7 +841,7 @@ namespace RevitInteractionLibrary
 					{
 						if (parameter.HasValue)
 						{
-							list2.Add(parameter);
+							foundParameters.Add(parameter);
 							checkedBips.Add(builtInParameter);
 						}
 					}
@@ -857,7 +857,7 @@ namespace RevitInteractionLibrary
 					break;
 				}
 			}
-			return list2;
+			return foundParameters;
 		}
 
 		public static ElementId GetParameterElementId(Document document, string parameterId)
@@ -904,12 +904,12 @@ namespace RevitInteractionLibrary
 			// Distinct values are found by grouping on the boxed value, with element ids shown as
 			// their display string. One Parameter is kept per distinct value, so the result holds
 			// Parameter objects, not the values themselves.
-			IOrderedEnumerable<Parameter> source2 = from x in source
+			IOrderedEnumerable<Parameter> distinctByValue = from x in source
 			group x by GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x) into g
 			select g.FirstOrDefault<Parameter>() into x
 			orderby GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x)
 			select x;
-			return source2;
+			return distinctByValue;
 		}
 	}
 }
