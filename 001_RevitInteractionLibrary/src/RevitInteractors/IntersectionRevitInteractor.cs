@@ -88,10 +88,6 @@ namespace RevitInteractionLibrary.RevitInteractors
 		}
 
 		/// <summary>
-		/// Uses only the first solid of the first geometry instance found on the element with the
-		/// given id; elements without an instance yield nothing.
-		/// </summary>
-		/// <summary>
 		/// A box standing on basePoint (the middle of its base), length along X and width along Y
 		/// once turned by boxRotation radians about the vertical through basePoint.
 		/// </summary>
@@ -124,6 +120,10 @@ namespace RevitInteractionLibrary.RevitInteractors
 			return retVal;
 		}
 
+		/// <summary>
+		/// Uses only the first solid of the first geometry instance found on the element with the
+		/// given id; elements without an instance yield nothing.
+		/// </summary>
 		public IEnumerable<CW_ElementMinimal> GetElementIntersectionFilter(IEnumerable<string> documentTitles, IEnumerable<string> categoryNames, IEnumerable<Filter> filters, string id)
 		{
 			List<CW_ElementMinimal> retVal = new List<CW_ElementMinimal>();
