@@ -72,22 +72,22 @@ namespace RevitInteractionLibrary.Filtering
                 }
             }
             var filterList = new List<ElementFilter>();
-            ElementFilter finalS = null;
+            ElementFilter orGroup = null;
             // All Or rules form one OR group, and that group is ANDed with the rest below.
             if (orFilters.Count > 1)
             {
-                finalS = new LogicalOrFilter(orFilters);
+                orGroup = new LogicalOrFilter(orFilters);
             }
 
             else if (orFilters.Count == 1)
             {
-                finalS = orFilters.First();
+                orGroup = orFilters.First();
             }
 
             if (andFilters.Count > 1)
             {
-                var epfOr = new LogicalAndFilter(andFilters);
-                filterList.Add(epfOr);
+                var epfAnd = new LogicalAndFilter(andFilters);
+                filterList.Add(epfAnd);
             }
             else if (andFilters.Count == 1)
             {
@@ -109,8 +109,8 @@ namespace RevitInteractionLibrary.Filtering
                 if (catFilters.Count > 0)
                 {
                     var catFilter = new FilterCategoryRule(catFilters);
-                    var epf2 = new ElementParameterFilter(catFilter);
-                    filterList.Add(epf2);
+                    var epfCategory = new ElementParameterFilter(catFilter);
+                    filterList.Add(epfCategory);
                 }
             }
 
@@ -124,13 +124,13 @@ namespace RevitInteractionLibrary.Filtering
                 final = filterList.First();
             }
 
-            if (final != null && finalS != null)
+            if (final != null && orGroup != null)
             {
-                final = new LogicalAndFilter(final, finalS);
+                final = new LogicalAndFilter(final, orGroup);
             }
-            if (filterList.Count == 0 && finalS != null)
+            if (filterList.Count == 0 && orGroup != null)
             {
-                final = finalS;
+                final = orGroup;
             }
 
             return final;
