@@ -42,8 +42,8 @@ namespace RevitInteractionLibrary.RevitInteractors
                     int intId;
                     // A string that parses as an integer is treated as an element id; anything
                     // else is looked up as a unique id.
-                    bool gis = int.TryParse(id, out intId);
-                    if (gis)
+                    bool isNumericId = int.TryParse(id, out intId);
+                    if (isNumericId)
                     {
                         group = document.GetElement(new ElementId(intId));
                     }
@@ -81,8 +81,8 @@ namespace RevitInteractionLibrary.RevitInteractors
             {
                 GroupType groupType;
                 int intId;
-                bool gis = int.TryParse(id, out intId);
-                if (gis)
+                bool isNumericId = int.TryParse(id, out intId);
+                if (isNumericId)
                 {
                     groupType = document.GetElement(new ElementId(intId)) as GroupType;
                 }
@@ -115,8 +115,8 @@ namespace RevitInteractionLibrary.RevitInteractors
 
             GroupType groupType;
             int intId;
-            bool gis = int.TryParse(groupTypeId, out intId);
-            if (gis)
+            bool isNumericId = int.TryParse(groupTypeId, out intId);
+            if (isNumericId)
             {
                 groupType = activeDocument.GetElement(new ElementId(intId)) as GroupType;
             }

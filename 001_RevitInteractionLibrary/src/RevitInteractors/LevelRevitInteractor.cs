@@ -38,8 +38,8 @@ namespace RevitInteractionLibrary.RevitInteractors
                 else
                 {
                     int intId;
-                    bool gis = int.TryParse(levelId, out intId);
-                    if (gis)
+                    bool isNumericId = int.TryParse(levelId, out intId);
+                    if (isNumericId)
                     {
                         ElementId itemId = new ElementId(intId);
                         var level = document.GetElement(itemId) as Level;
@@ -82,8 +82,8 @@ namespace RevitInteractionLibrary.RevitInteractors
                 else
                 {
                     int intId;
-                    bool gis = int.TryParse(id, out intId);
-                    if (gis)
+                    bool isNumericId = int.TryParse(id, out intId);
+                    if (isNumericId)
                     {
                         ElementId itemId = new ElementId(intId);
                         var level = document.GetElement(itemId) as Level;
