@@ -238,13 +238,6 @@ namespace RevitInteractionLibrary.RevitInteractors
 						familySymbol.Activate();
 					}
 
-					if (level == null)
-					{
-						// With no level for levelId, the level is chosen from location.Z. This
-						// is normally already done when the level is first looked up above.
-						level = ElementCollector.GetLevelByElevation(document, location.Z);
-					}
-
 					createdInstance = document.Create.NewFamilyInstance(sum, familySymbol, level, Autodesk.Revit.DB.Structure.StructuralType.NonStructural);
 					// The rotation is applied about a vertical axis through the given point, not
 					// the shifted point, in the unit RotateElement expects.
