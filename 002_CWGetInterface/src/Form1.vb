@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 
 Public Class Form1
     <DllImport("user32.dll", SetLastError:=True, CharSet:=CharSet.Auto)>
-    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As String) As IntPtr
+    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
     End Function
     <DllImport("user32.dll", CharSet:=CharSet.Auto)>
     Private Shared Function RegisterWindowMessage(ByVal lpString As String) As UInteger
@@ -49,7 +49,10 @@ Public Class Form1
             ' The pause matters. Process reports a zero MainWindowHandle until the started program
             ' has shown its main window, and this handle is what WndProc echoes to and what
             ' FormClosed closes.
-            sSleep(1000)
+            Do
+                sSleep(1000)
+                Proc1.Refresh()
+            Loop While IsWindow(Proc1.MainWindowHandle) = 0 AndAlso Not Proc1.HasExited
             cwGhw = Proc1.MainWindowHandle.ToInt32
 
             ' ResetFPCR runs whether or not the init call throws.
@@ -269,6 +272,7 @@ Public Class Form1
         For Index As Integer = 1 To 12
             Dim tempstr As String = GetSettings("BtnMacroString" & Index, "Not Set")
             Dim tempcap As String = GetSettings("BtnMacroCaption" & Index, "Button" & Index)
+            BtnMacroCaption(Index) = tempcap
             Select Case Index
                 Case 1
                     Btn1.Text = tempcap
@@ -331,7 +335,7 @@ Public Class Form1
             If TypeOf (sender) Is Button Then
                 ButtonSender = CType(sender, Button)
                 ' Tag holds "1" to "12" and is converted to the array index. A non-numeric Tag
-                ' throws, and the Catch below swallows it.
+                ' throws, and the Catch below reports it.
                 index = ButtonSender.Tag
             End If
 
@@ -370,6 +374,7 @@ Public Class Form1
             End Select
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

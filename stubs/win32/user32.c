@@ -14,7 +14,7 @@
  *           to each of their windows.
  *   0xFFFF  HWND_BROADCAST: every form on the display (client window of each titled top-level window).
  *   other   that X window.
- * SendMessage does not wait for the receiver. Its string lParam ("1") is passed on as its number.
+ * SendMessage does not wait for the receiver.
  * A peer file holds "<window handle> <process start time>"; files of processes that are gone are removed.
  * libX11 is loaded when first needed; without a display messages are dropped. */
 #include <stdio.h>
@@ -248,13 +248,13 @@ static int post_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr
 int PostMessageA(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return post_message(hwnd, msg, wParam, lParam); }
 int PostMessage(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return post_message(hwnd, msg, wParam, lParam); }
 
-static intptr_t send_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam)
+static intptr_t send_message(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam)
 {
-    deliver(hwnd, msg, (long)wParam, lParam ? strtol(lParam, NULL, 10) : 0);
+    deliver(hwnd, msg, (long)wParam, (long)lParam);
     return 0;
 }
-intptr_t SendMessageA(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam) { return send_message(hwnd, msg, wParam, lParam); }
-intptr_t SendMessage(intptr_t hwnd, unsigned int msg, intptr_t wParam, const char *lParam) { return send_message(hwnd, msg, wParam, lParam); }
+intptr_t SendMessageA(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return send_message(hwnd, msg, wParam, lParam); }
+intptr_t SendMessage(intptr_t hwnd, unsigned int msg, intptr_t wParam, intptr_t lParam) { return send_message(hwnd, msg, wParam, lParam); }
 
 intptr_t IsWindow(intptr_t hwnd)
 {
