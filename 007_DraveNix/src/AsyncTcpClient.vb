@@ -47,6 +47,7 @@ Friend Class AsyncTcpClient
             ' within the timeout.
             If Not Me.IsConnected Then
                 PrintTrace("Connection to {0} failed.", hostname)
+                Me.Close()
                 Return False
             End If
 
@@ -73,6 +74,7 @@ Friend Class AsyncTcpClient
             Try
                 ' Return inside Try still runs Finally, so client becomes Nothing on every path.
                 If Not Me.IsConnected Then
+                    If client IsNot Nothing Then client.Close()
                     PrintTrace("AsyncTcpClient.Close: Already closed.")
                     Return
                 End If
@@ -219,6 +221,7 @@ Friend Class AsyncTcpClient
 
         Catch ex As Exception
             Debug.Print("ReceiveCallback() Exception" & ex.Message)
+            Me.Close()
         End Try
     End Sub
 
@@ -237,10 +240,11 @@ Friend Class AsyncTcpClient
             ' Complete sending the data to the remote device.
             Dim bytesSent As Integer = client.EndSend(ar)
 
-            ' Signal that all bytes have been sent.
-            sendDone.Set()
         Catch ex As Exception
             PrintTrace("SendCallback() Exception" & ex.Message)
+        Finally
+            ' Signal that the send attempt has finished, whether or not it succeeded.
+            sendDone.Set()
         End Try
     End Sub 'SendCallback
 
@@ -264,6 +268,7 @@ Friend Class AsyncTcpClient
                 MsgBox("Not connected to cluster.", MsgBoxStyle.Exclamation, "Not Connected")
             End If
             'Begin sending the data to the remote device.
+            sendDone.Reset()
             client.BeginSend(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf SendCallback), client)
 
         Catch ex As SocketException
@@ -272,6 +277,7 @@ Friend Class AsyncTcpClient
             Exit Sub
         Catch ex As Exception 'to send data
             PrintTrace("Senddata() Exception" & ex.Message)
+            Exit Sub
         End Try
         'Wait for the data to be sent
 
