@@ -20,6 +20,7 @@ Public Class BtnCwJALNEREL
             ' when a macro is edited.
             tmp = ModuleCW.GetSettings("BtnMacroString" & CStr(i), "Not Set")
             tmpCaption = ModuleCW.GetSettings("BtnMacroCaption" & CStr(i), "Button" & CStr(i))
+            BtnMacroCaption(i) = tmpCaption
             Select Case i
                 Case 1
                     Btn1.Text = tmpCaption
