@@ -158,16 +158,16 @@ Public Class ClusterSetup
         Dim ListHostName As String
         Dim ListHostAddress As String
         Dim ListHostPort As String
-        ' Each line needs at least name,address,port. A shorter line raises an index error, which
-        ' jumps to errLoadHosts, so the remaining lines are not read and the saved host is not
-        ' selected.
+        ' Each line needs at least name,address,port. A shorter line is skipped.
         Do While Not EOF(chan)
             Linea = LineInput(chan)
             arrWork = Split(Linea, ",")
-            ListHostName = arrWork(0)
-            ListHostAddress = arrWork(1)
-            ListHostPort = arrWork(2)
-            cmbClusterSelect.Items.Add(ListHostName & " - " & ListHostAddress & " - " & ListHostPort)
+            If UBound(arrWork) >= 2 Then
+                ListHostName = arrWork(0)
+                ListHostAddress = arrWork(1)
+                ListHostPort = arrWork(2)
+                cmbClusterSelect.Items.Add(ListHostName & " - " & ListHostAddress & " - " & ListHostPort)
+            End If
         Loop
         FileClose(chan)
         Dim host As String = GetSettings2("DefaultHost", "DXC.NODE.EXAMPLE - 203.0.113.17 - 41112")
