@@ -85,6 +85,7 @@ Partial Public Class ComPortCWw
             MsgBox("Attention: you cannot enter chars, but only numbers less than 256", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Info")
             Me.TXWindow.Text = String.Empty
             Me.TXWindow.Focus()
+            Exit Sub
         End If
 
         ' Val("300") is 300, so anything above one byte is rejected before it is written.
@@ -97,8 +98,8 @@ Partial Public Class ComPortCWw
             ' The array holds indexes 0 and 1. Only index 1 is filled and written, with offset 1
             ' and count 1, so exactly one byte goes out. For example, "65" sends &H41.
             Dim txBuffer(1) As Byte
-            txBuffer(1) = Val(message)
             Try
+                txBuffer(1) = Val(message)
                 SerialPort1.Write(txBuffer, 1, 1)
                 With Me.RXWindow
                     .SelectionColor = Color.Black
@@ -198,8 +199,8 @@ Partial Public Class ComPortCWw
         Try
             With Me.RXWindow
 
-                ' Display modes: 1 is the received text in red, 2 is one byte value per event in
-                ' green, 3 is one byte value per line in blue, and 4 is each received chunk
+                ' Display modes: 1 is the received text in red, 2 is each byte value followed by a
+                ' carriage return in green, 3 is one byte value per line in blue, and 4 is each received chunk
                 ' followed by a carriage return in maroon.
                 If Me.RadioButton1.Checked Then
                     'Reads string from input buffer (seriale)
@@ -209,15 +210,19 @@ Partial Public Class ComPortCWw
                 ElseIf Me.RadioButton2.Checked Then
                     .SelectionColor = Color.Green
                     ' Reads byte of character from buffer as an integer
-                    .AppendText(Me.SerialPort1.ReadByte)
-                    .AppendText(vbCr)
+                    Do While Me.SerialPort1.BytesToRead > 0
+                        .AppendText(Me.SerialPort1.ReadByte)
+                        .AppendText(vbCr)
+                    Loop
                     Me.TXWindow.Text = String.Empty
                     Me.TXWindow.Focus()
                     .ScrollToCaret()
                 ElseIf Me.RadioButton3.Checked Then
                     .SelectionColor = Color.Blue
                     ' Reads byte of character from buffer as an integer and displays it on its own line
-                    .AppendText(Me.SerialPort1.ReadByte & vbNewLine)
+                    Do While Me.SerialPort1.BytesToRead > 0
+                        .AppendText(Me.SerialPort1.ReadByte & vbNewLine)
+                    Loop
                     Me.TXWindow.Text = String.Empty
                     Me.TXWindow.Focus()
                     .ScrollToCaret()
@@ -273,7 +278,7 @@ Partial Public Class ComPortCWw
         Loop
         Dim bAnswer As List(Of Byte)
         bAnswer = lstByteResponse
-
+        Return True
     End Function
 
     Private Function FillBuffer() As List(Of Byte)
