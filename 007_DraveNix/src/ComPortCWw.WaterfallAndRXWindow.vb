@@ -264,12 +264,12 @@ Partial Public Class ComPortCWw
                 ' character under the pointer and both scans start there.
                 i = Rtf.GetCharIndexFromPosition(Pnt)
                 If i > 0 Then
-                    If Asc(Mid(.Text, i, 1)) = 10 Or Asc(Mid(.Text, i, 1)) = 13 Then
+                    If Mid(.Text, i + 1, 1) = vbLf Or Mid(.Text, i + 1, 1) = vbCr Then
                         RV = ""
                         GoTo External_Exit
                     End If
                 End If
-                If i > 0 Then
+                If i >= 0 Then
 
                     ' Example: in "CQ DE K1ABC" with the pointer on "A", i is 8; this scan stops
                     ' on the space at 6, and the scan below runs off the end, so the result is
@@ -442,7 +442,11 @@ External_Exit:
                     ' The whole macro is replaced by the file's contents plus a carriage return;
                     ' if the open fails, the message is shown and the macro keeps its text, <FILE>
                     ' tag included.
-                    s = FileStr.ReadToEnd
+                    Try
+                        s = FileStr.ReadToEnd
+                    Finally
+                        FileStr.Close()
+                    End Try
                     s = s + vbCr
 
                 End If
