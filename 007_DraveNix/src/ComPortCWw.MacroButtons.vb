@@ -27,7 +27,7 @@ Partial Public Class ComPortCWw
         Public wMid As Short
         Public wPid As Short
         Public vDriverVersion As Integer
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=52)>
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=32)>
         Public szPname As String
         Public dwFormats As Integer
         Public wChannels As Short
@@ -144,7 +144,7 @@ Partial Public Class ComPortCWw
             tmpStr = ModuleCW.GetSettings("CWBtnMacroString" & i, "Not Set")
             tmpStr1 = ModuleCW.GetSettings("CWBtnMacroCaption" & i, "Button" & i)
             MacroButtonsCW(i).Text = "F" & i & " " & tmpStr1
-            BtnMacroCaptionCW(i) = "F" & i & " " & tmpStr1
+            BtnMacroCaptionCW(i) = tmpStr1
             BtnMacroStringcw(i) = tmpStr
             ' The tooltip shows the raw macro text before compilation.
             ToolTip1.SetToolTip(MacroButtonsCW(i), tmpStr)
