@@ -522,7 +522,7 @@ Partial Class ComPortCWw
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
-        Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro8CW, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro8CW, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro12CW, 5, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro1CW, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro2CW, 1, 0)
