@@ -502,6 +502,7 @@ Partial Public Class ConfigurationsOSH
             Dim val As String = f.Font.Name & "," & f.Font.Size
             ModuleCW.SaveSettings(s, val)
         End If
+        f.Dispose()
     End Sub
 
     Private Sub BtnFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFontColor.Click
