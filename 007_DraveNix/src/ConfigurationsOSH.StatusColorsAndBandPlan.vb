@@ -159,6 +159,7 @@ Partial Public Class ConfigurationsOSH
         Dim strSQL As String = ""
         Dim strFileName As String = ""
         Dim strData As String = Nothing
+        Dim blnFailed As Boolean = False
 
         If Miscconnection.State = ConnectionState.Closed Then
             Miscconnection.Open()
@@ -187,6 +188,10 @@ Partial Public Class ConfigurationsOSH
                 strData = sr.ReadToEnd()
             End Using
         End Using
+
+        Misccommand.Parameters.Clear()
+        Misccommand.CommandText = "BEGIN TRANSACTION"
+        Misccommand.ExecuteNonQuery()
 
         'Clean up any previous records in the BandModes.
         Call DeleteBandplan()
@@ -234,11 +239,22 @@ Partial Public Class ConfigurationsOSH
 
 
             Catch ex As Exception
+                blnFailed = True
                 DebugLog("FrequencySetup-LoadBandplanFromFile - Error!", ex.Message + vbCrLf + ex.StackTrace)
             End Try
 
         Next
-        ' This message is shown even when some lines failed and were only logged.
+        If blnFailed Then
+            Misccommand.Parameters.Clear()
+            Misccommand.CommandText = "ROLLBACK"
+            Misccommand.ExecuteNonQuery()
+            MessageBox.Show("Band Limits were not re-loaded. The previous band plan has been kept.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Misccommand.Parameters.Clear()
+        Misccommand.CommandText = "COMMIT"
+        Misccommand.ExecuteNonQuery()
+        ' This message is shown only when every line was stored.
         MessageBox.Show("Band Limits has been successfully re-loaded.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
@@ -313,10 +329,12 @@ Partial Public Class ConfigurationsOSH
                 idx = idx + 1
             End While
 
-            Misccommand.Dispose()
-
         Catch ex As Exception
             DebugLog("FrequencySetup-LoadBandLimits Error", ex.Message + vbCrLf + ex.StackTrace)
+        Finally
+            If dr IsNot Nothing Then
+                dr.Close()
+            End If
         End Try
 
     End Sub
@@ -416,14 +434,14 @@ Partial Public Class ConfigurationsOSH
                 AddCmdParameters()
             Else
 
-                Sql = "UPDATE BandModes SET"
+                Sql = "UPDATE BandModes SET Band = Band"
 
                 ' Update entry
                 Misccommand.Parameters.Clear()
 
                 ' An empty box leaves its column unchanged instead of writing an empty value.
                 If Not txtBand.Text = "" Then
-                    Sql += " Band = @Band"
+                    Sql += ", Band = @Band"
                     Misccommand.Parameters.AddWithValue("@Band", txtBand.Text.Trim)
                 End If
                 If Not txtMode.Text = "" Then
@@ -511,7 +529,7 @@ Partial Public Class ConfigurationsOSH
 
                 Dim returnvalue As Integer = Misccommand.ExecuteNonQuery
 
-                If returnvalue = -1 Then
+                If returnvalue < 1 Then
                     MessageBox.Show("Band/Modes Entry Not Deleted. Error Happened.", "Entry Deleted!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     UpdateDataBindings()
                 Else
