@@ -41,7 +41,7 @@ Partial Public Class ConfigurationsOSH
             Using cmd = New SQLiteCommand(Miscconnection)
                 cmd.CommandText = "SELECT * FROM BandModes order by LowFreq"
 
-                Dim rdr As SQLiteDataReader = cmd.ExecuteReader()
+                Using rdr As SQLiteDataReader = cmd.ExecuteReader()
 
                 With SaveFileDialog
                     ' The suggested name is BandModes.ini in the program's startup folder.
@@ -74,6 +74,7 @@ Partial Public Class ConfigurationsOSH
                             objWriter = File.AppendText(strFile)
                         Catch lError As Exception
                             MsgBox("Error Creating " & strFile & ". " & lError.ToString, MsgBoxStyle.OkOnly, Nothing)
+                            Exit Sub
                         End Try
                     Else
                         objWriter = File.AppendText(strFile)
@@ -133,15 +134,17 @@ Partial Public Class ConfigurationsOSH
 
                     End While
                     objWriter.Close()
-                End If
-            End Using
 
-            MsgBox("Export of has completed successfully.", MsgBoxStyle.OkOnly, "Export Complete!")
+                    MsgBox("Export of has completed successfully.", MsgBoxStyle.OkOnly, "Export Complete!")
+                End If
+                End Using
+            End Using
 
             ' The connection is closed only on this path. An exception skips this line.
             Miscconnection.Close()
 
         Catch ex As Exception
+            If objWriter IsNot Nothing Then objWriter.Close()
             DebugLog("FrequencySetup-mnuExportBandList - Error!", ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
@@ -508,9 +511,11 @@ Partial Public Class ConfigurationsOSH
             ' fallback is "-", which splits into two empty strings that match the two empty boxes.
             Dim Ids() As String = Split(activeID, Chr(45))
 
-            ' A mismatch leaves chkActiveID as it was; this code only ever sets it to True.
+            ' A mismatch clears chkActiveID.
             If Ids(0) = TxtMYCALL.Text And Ids(1) = IDTextBox.Text Then
                 chkActiveID.Checked = True
+            Else
+                chkActiveID.Checked = False
             End If
 
             DisplayPosition()
