@@ -730,8 +730,7 @@ Public Class Contact
    End Property
 
    ''' <summary>
-   ''' Set only by the OPCALL setter and not reset by ClearFields. It keeps the last looked-up
-   ''' description until the call changes to a different value.
+   ''' Set by the OPCALL setter and emptied by ClearFields.
    ''' </summary>
    Public CountryDescription As String = ""
 
@@ -749,7 +748,7 @@ Public Class Contact
 
 
    ''' <summary>
-   ''' Filled by the OPCALL setter from the country lookup. ClearFields does not reset it and
+   ''' Filled by the OPCALL setter from the country lookup. ClearFields empties it and
    ''' FromRow does not read it.
    ''' </summary>
    Property CountryPrefix() As String
@@ -773,9 +772,8 @@ Public Class Contact
       Try
          ClearFields()
          ' Assigned to the field rather than through OPCALL so the setter's country lookup is
-         ' skipped. The row's own CQZONE, ITUZONE and DXCC are then kept, and no lookup runs while
-         ' Country is Nothing after ClearFields. If OPCALL is NULL, CStr throws, the Catch
-         ' swallows it, and every field stays cleared.
+         ' skipped. The row's own CQZONE, ITUZONE and DXCC are then kept. If OPCALL is NULL, CStr
+         ' throws, the Catch swallows it, and every field stays cleared.
          mvarOPCALL = CStr(rdr("OPCALL"))
          ID = NullsOk(rdr("ID"))
          OPNAME = NullsOk(rdr("OPNAME"))
@@ -911,9 +909,10 @@ Public Class Contact
       SRX = ""
       mvarMY_NAME = ""
       MY_NAME = ""
-      ' Drops the country lookup object. Country stays Nothing until something assigns it again,
-      ' which FromRow does not do.
-      mvarCountry = Nothing
+      ' Replaces the country lookup object with a fresh one so the OPCALL setter can still run.
+      mvarCountry = New CountryClass
+      mvarCountryPrefix = ""
+      CountryDescription = ""
       mvarMY_CQ_ZONE = ""
       MY_CQ_ZONE = ""
       mvarMY_IOTA = ""
@@ -1062,7 +1061,7 @@ Public Class Contact
          newcountrybndmod = False
          newcountrybnd = False
          newcountrymod = False
-         If DebugEnabled Then DebugLog("Main Coloring for New Country", Callsgn & " Dxcc#- " & DXCC & vbCrLf & _
+         If DebugEnabled Then DebugLog("Main Coloring for New Country", Callsgn & " Dxcc#- " & DXCCId & vbCrLf & _
                                        "Country- NC-" & CStr(newcountry) & vbCrLf & "AM - " & AM & vbCrLf & "ARF - " & ARF)
          Return ReturnColor
       End If
@@ -1140,7 +1139,7 @@ Public Class Contact
          newstationbndmod = False
       End If
 
-      If DebugEnabled Then DebugLog("Main Coloring for ", Callsgn & " Dxcc#- " & DXCC & vbCrLf & _
+      If DebugEnabled Then DebugLog("Main Coloring for ", Callsgn & " Dxcc#- " & DXCCId & vbCrLf & _
                                     "Country- NCBM-" & CStr(newcountrybndmod) & " - NCB-" & CStr(newcountrybnd) & _
                                     " - NCM-" & CStr(newcountrymod) & " - " & vbCrLf & "Station- NSBM-" & CStr(newstationbndmod) & _
                                     " - NSB-" & CStr(newstationbnd) & " - NSM-" & CStr(newstationmod) & vbCrLf & _
