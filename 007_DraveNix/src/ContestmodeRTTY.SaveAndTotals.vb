@@ -76,6 +76,9 @@ Partial Public Class ContestmodeRTTY
 
             If CClass IsNot Nothing Then Points = CClass.Points(ct)
             WPXPrefix = ct.WPXPrefix
+            command.Parameters.Clear()
+            command.CommandText = "SELECT COALESCE(MAX(ID), 0) + 1 FROM TBLcontest"
+            textID.Text = CStr(command.ExecuteScalar())
             dbCommand = "INSERT"
 
             sql = "INSERT INTO TBLcontest(ID, OPCALL,  RSTSENT, RSTRCVD, N_Sent, N_Rcved, CQZONE, MODE,  BAND, FreqID, TimeOFF, TimeON, State_Prov, QsoDate, SentExchange, RcvdExchange, ContestName, CountryPrefix, WPXPrefix, Points) VALUES (@ID, @OPCALL, @RSTSENT, @RSTRCVD, @N_Sent, @N_Rcved, @CQZONE, @MODE, @BAND, @FreqID, @TimeOFF, @TimeON, @State_Prov, @QsoDate, @SentExchange, @RcvdExchange, @ContestName, @CountryPrefix, @WPXPrefix, @Points)"
@@ -251,8 +254,8 @@ Partial Public Class ContestmodeRTTY
     End Sub
 
     Private Sub EXITToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EXITToolStripMenuItem.Click
-        Me.Close()
         SaveWindowPosition()
+        Me.Close()
 
     End Sub
 
@@ -308,7 +311,7 @@ Partial Public Class ContestmodeRTTY
             If i = 1 Then
                 MessageBox.Show("Your SQL " + dbCommand + " QUERY has been executed successfully.", "Database (DELETE)", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 UpdateDataBiding(Nothing)
-                CClass.CalculatePoints_Multipliers()
+                If CClass IsNot Nothing Then CClass.CalculatePoints_Multipliers()
 
             End If
 
