@@ -239,6 +239,7 @@ Partial Public Class ContestmodeRTTY
         Catch ex As Exception
             Debug.Print(ex.Message)
             DebugLog("Error ProcessADIFString", ex.Message & vbCrLf & ex.StackTrace)
+            MsgBox("Error in ADIF file. The import stopped before the end of the file: " & ex.Message, MsgBoxStyle.Critical, "Import Error!")
 
 
         End Try
@@ -321,6 +322,7 @@ Partial Public Class ContestmodeRTTY
 
         Try
 
+            If QsoData(6, 1) = "LSB" Or QsoData(6, 1) = "lsb" Or QsoData(6, 1) = "USB" Or QsoData(6, 1) = "usb" Then QsoData(6, 1) = "SSB"
             If IsImportDuplicate(QsoData(0, 1), QsoData(6, 1), QsoData(13, 1), QsoData(10, 1)) = True Then
                 DuplicateQsos += 1
             Else
@@ -355,13 +357,13 @@ Partial Public Class ContestmodeRTTY
                     ImportedQsos += 1
                 End If
 
-                i = 0
-                For i = 0 To UBound(QsoData, 1)
-                    QsoData(i, 0) = ""
-                    QsoData(i, 1) = ""
-                Next
-
             End If
+
+            i = 0
+            For i = 0 To UBound(QsoData, 1)
+                QsoData(i, 0) = ""
+                QsoData(i, 1) = ""
+            Next
 
 
         Catch ex As Exception
@@ -448,16 +450,19 @@ Partial Public Class ContestmodeRTTY
                 Do While myReader.Read()
 
                     IsImportDuplicate = True
+                    myReader.Close()
                     myCommand.Dispose()
                     myReader = Nothing
                     Return True
 
                 Loop
+                myReader.Close()
 
             End Using
 
             IsImportDuplicate = False
         Catch ex As Exception
+            If myReader IsNot Nothing Then myReader.Close()
             myReader = Nothing
             IsImportDuplicate = False
         End Try
