@@ -657,11 +657,11 @@ Partial Class ContestmodeRTTY
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.Filter = """File c#|*.adi| Tutti i file|*.*""."
+        Me.OpenFileDialog1.Filter = "File c#|*.adi| Tutti i file|*.*"
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.Filter = """File c#|*.adi| Tutti i file|*.*""."
+        Me.SaveFileDialog1.Filter = "File c#|*.adi| Tutti i file|*.*"
         '
         'MenuStrip1
         '
