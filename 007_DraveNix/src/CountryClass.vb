@@ -302,9 +302,8 @@ Public Class CountryClass
     End Function
 
     ''' <summary>
-    ''' Properties are not cleared here. Every early exit (short call, no prefix, letter mismatch,
-    ''' missing CTY row, an exception) leaves the values of the previous lookup or of
-    ''' ClearProperties.
+    ''' Properties are cleared at the start. Every early exit (short call, no prefix, letter mismatch,
+    ''' missing CTY row, an exception) leaves the values of ClearProperties.
     ''' </summary>
     Public Sub FindCountry(ByVal CallSign As String)
         ' Find the most likely Country class given a Call Sign
@@ -319,13 +318,14 @@ Public Class CountryClass
         Dim strCountryName As String = ""
 
         Try
+            ClearProperties()
 
             If connection.State = ConnectionState.Closed Then
                 connection.Open()
             End If
 
             ' j measures the trimmed call as given, not the normalized CS. A call shorter than two
-            ' characters ends the lookup with every property unchanged.
+            ' characters ends the lookup with every property cleared.
             CallSign = Trim(CallSign)
             ' Obtain a NORMALIZED call
             CS = NormalizeCall(CallSign)
@@ -419,11 +419,11 @@ LoopWePut:
             command.CommandText = StrSQL
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@MasterPrefix", strMasterPrefix)
+            reader = command.ExecuteReader
             Using reader
-                reader = command.ExecuteReader
                 ' When several DXCC rows share one master prefix, the last row read wins. A NULL
-                ' column throws on conversion, and the Catch below then ends the lookup with only
-                ' the earlier fields filled.
+                ' column throws on conversion, and the Catch below then ends the lookup with the
+                ' properties cleared.
                 While reader.Read
                     CountryPrefix = reader.Item("MasterPrefix")
                     Dim strCQZone As String = reader.Item("CQZone")
@@ -573,6 +573,7 @@ LoopWePut:
                 DXCCID = intDX
                 strCountryName = reader.Item("CountryName")
             End While
+            reader.Close()
             command.Reset()
             reader = Nothing
 
@@ -593,6 +594,7 @@ LoopWePut:
                         strCountryName = reader.Item("CountryName")
                     End While
                 End If
+                reader.Close()
                 command.Reset()
                 reader = Nothing
             End If
@@ -603,10 +605,11 @@ LoopWePut:
                          "CountryName=" & strCountryName)
             End If
         Catch ex As Exception
-            ' Errors are logged and not rethrown. Callers see whatever properties were set before
-            ' the failure.
+            ' Errors are logged and not rethrown. Callers see cleared properties.
             DebugLog("Country.FindCountry Error", ex.Message & vbNewLine & ex.StackTrace)
             command.Dispose()
+            command = New SQLiteCommand("", connection)
+            ClearProperties()
         End Try
     End Sub
 
