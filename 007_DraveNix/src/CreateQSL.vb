@@ -10,7 +10,8 @@ Public Class CreateQSL
         QSLPanel.DrawWithChildren(page, New Rectangle(0, 0, page.Width, page.Height))
         ' The relative path resolves against the process working directory, and every save
         ' overwrites the same file.
-        page.Save("./QSL_CREATE.bmp")
+        page.Save("./QSL_CREATE.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        page.Dispose()
         OpenFileDialog1.SafeFileName.Clone()
 
         For Each ctrl As Control In QSLPanel.Controls
@@ -34,7 +35,7 @@ Public Class CreateQSL
         picaux.Width = 600
         picaux.SizeMode = PictureBoxSizeMode.StretchImage
 
-        picaux.Location = Me.Location
+        picaux.Location = Point.Empty
 
         AddHandler picaux.MouseMove, AddressOf control_Event_MouseMove
         AddHandler picaux.MouseDown, AddressOf control_Event_MouseDown
@@ -85,9 +86,9 @@ Public Class CreateQSL
 
     Private Sub control_Event_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         If currentControl IsNot Nothing Then
-            ' Cursor.Position is in screen coordinates and is converted relative to the form's
+            ' Cursor.Position is in screen coordinates and is converted relative to the panel's
             ' client area; the grab offset from MouseDown is then subtracted.
-            Dim dragScreenPosition As Point = PointToClient(Cursor.Position)
+            Dim dragScreenPosition As Point = QSLPanel.PointToClient(Cursor.Position)
             currentControl.Location = New Point(dragScreenPosition.X - dragPoint.X, dragScreenPosition.Y - dragPoint.Y)
         End If
     End Sub
@@ -96,10 +97,10 @@ Public Class CreateQSL
         Dim textaux = New Label
 
         textaux.Location = PointToClient(New Point(QSLPanel.Location.X + 500, QSLPanel.Location.Y + 500))
-        ' Implicit String to Integer conversion: empty or non-numeric text throws
-        ' InvalidCastException.
-        textaux.Height = TextBox5.Text
-        textaux.Width = TextBox4.Text
+        ' Empty or non-numeric text leaves the default size.
+        Dim size As Integer
+        If Integer.TryParse(TextBox5.Text, size) Then textaux.Height = size
+        If Integer.TryParse(TextBox4.Text, size) Then textaux.Width = size
         textaux.Text = TextBox3.Text.ToString
         ' The NumericUpDown minimum is 0 by default, and a Font of size 0 throws
         ' ArgumentException.
@@ -127,10 +128,11 @@ Public Class CreateQSL
         Dim textaux = New Label
 
         textaux.Location = PointToClient(New Point(QSLPanel.Location.X + 500, QSLPanel.Location.Y + 500))
-        textaux.Height = TextBox2.Text
-        textaux.Width = TextBox1.Text
+        Dim size As Integer
+        If Integer.TryParse(TextBox2.Text, size) Then textaux.Height = size
+        If Integer.TryParse(TextBox1.Text, size) Then textaux.Width = size
         textaux.Text = TextBoxCall.Text
-        textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown1.Value))
+        If NumericUpDown1.Value > 0 Then textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown1.Value))
         textaux.ForeColor = Color.Black
 
         textaux.Location = Me.Location
@@ -192,8 +194,9 @@ Public Class CreateQSL
         Dim picaux = New PictureBox
         picaux.Image = Image.FromFile(OpenFileDialog1.FileName)
         picaux.Location = PointToClient(New Point(QSLPanel.Location.X + 100, QSLPanel.Location.Y + 100))
-        picaux.Height = TextBox7.Text
-        picaux.Width = TextBox6.Text
+        Dim size As Integer
+        If Integer.TryParse(TextBox7.Text, size) Then picaux.Height = size
+        If Integer.TryParse(TextBox6.Text, size) Then picaux.Width = size
         picaux.SizeMode = PictureBoxSizeMode.StretchImage
 
         picaux.Location = Me.Location
@@ -210,12 +213,19 @@ Public Class CreateQSL
     End Sub
 
     ''' <summary>
-    ''' LayerList keeps its entries and LayerNumber keeps counting, so the next layer is not
+    ''' LayerNumber keeps counting, so the next layer is not
     ''' numbered 1.
     ''' </summary>
     Private Sub btncancel_Click(sender As Object, e As EventArgs) Handles btncancel.Click
+        Dim removed(QSLPanel.Controls.Count - 1) As Control
+        QSLPanel.Controls.CopyTo(removed, 0)
         QSLPanel.Controls.Clear()
+        For Each ctrl As Control In removed
+            If TypeOf ctrl Is PictureBox AndAlso DirectCast(ctrl, PictureBox).Image IsNot Nothing Then DirectCast(ctrl, PictureBox).Image.Dispose()
+            ctrl.Dispose()
+        Next
         LayerHasMap.Clear()
+        LayerList.Items.Clear()
         TextBoxCall.Clear()
 
     End Sub
