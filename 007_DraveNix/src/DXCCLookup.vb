@@ -38,6 +38,7 @@ Public Class DXCCLookup
                     iModeCount = iModeCount + 1
                 End While
 
+                readerCountryList.Close()
                 cmdLookupCountyMode.Dispose()
                 readerCountryList = Nothing
             End Using
@@ -90,7 +91,10 @@ Public Class DXCCLookup
             RestoreWindowPosition()
 
         Catch ex As Exception
+            If readerCountryList IsNot Nothing Then readerCountryList.Close()
             readerCountryList = Nothing
+            MsgBox(ex.Message)
+            RestoreWindowPosition()
         End Try
     End Sub
     ''' <summary>
