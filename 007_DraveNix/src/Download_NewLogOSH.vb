@@ -5,7 +5,12 @@ Public Class Download_NewLogOSH
     Private Sub BtnDownload_Click(sender As Object, e As EventArgs) Handles BtnDownload.Click
 
         If System.IO.File.Exists(Application.StartupPath & "\NewLogOSHCurrent1.msi") Then   ' file exists
-            System.IO.File.Delete(Application.StartupPath & "\NewLogOSHCurrent1.msi") 'delete file
+            Try
+                System.IO.File.Delete(Application.StartupPath & "\NewLogOSHCurrent1.msi") 'delete file
+            Catch ex As System.IO.IOException
+                MessageBox.Show("A download is already in progress, please wait until it completes.")
+                Exit Sub
+            End Try
 
         End If
         Dim DownloadFile As WebClient = New WebClient()
@@ -28,6 +33,7 @@ Public Class Download_NewLogOSH
 
     Private Sub OnDownloadComplete(sender As Object,
                                     e As AsyncCompletedEventArgs)
+        DirectCast(sender, WebClient).Dispose()
         If (Not e.Cancelled AndAlso e.Error Is Nothing) Then
             ProgressBar1.Value = 0
             Label1.Hide()
@@ -52,6 +58,7 @@ Public Class Download_NewLogOSH
     End Sub
     Private Sub OnDownloadCompleteCurrent(sender As Object,
                                     e As AsyncCompletedEventArgs)
+        DirectCast(sender, WebClient).Dispose()
         If (Not e.Cancelled AndAlso e.Error Is Nothing) Then
             ProgressBar1.Value = 0
             Label1.Hide()
@@ -143,7 +150,12 @@ Public Class Download_NewLogOSH
 
     Private Sub BtnDownloadUpdate_Click(sender As Object, e As EventArgs) Handles BtnDownloadUpdate.Click
         If System.IO.File.Exists(Application.StartupPath & "\NewLogOSHUpdate2.msi") Then   ' file exists
-            System.IO.File.Delete(Application.StartupPath & "\NewLogOSHUpdate2.msi") 'delete file
+            Try
+                System.IO.File.Delete(Application.StartupPath & "\NewLogOSHUpdate2.msi") 'delete file
+            Catch ex As System.IO.IOException
+                MessageBox.Show("A download is already in progress, please wait until it completes.")
+                Exit Sub
+            End Try
 
         End If
         Dim DownloadFile As WebClient = New WebClient()
