@@ -351,7 +351,7 @@ L0:
     Private Sub FullToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FullToolStripMenuItem.Click
         Dim s As String
         s = InputBox("Enter you announcement:", "Full Network Announcement")
-        If TelnetJALNERELConnected Then
+        If TelnetJALNERELConnected AndAlso Not s = "" Then
             TelnetJALNEREL.Send("announce/full " & s)
         End If
     End Sub
