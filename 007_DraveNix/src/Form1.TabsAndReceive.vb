@@ -40,6 +40,12 @@ Partial Friend Class Form1
                 Me.Height = Val(GetSettings2("WNDHeight", 310))
                 Me.Width = Val(GetSettings2("WNDWidth", 500))
                 ClearGridToolStripMenuItem.Visible = True
+            Case "Bandmap1"
+                Me.Top = Val(GetSettings2("BMWNDTop", 150))
+                Me.Left = Val(GetSettings2("BMWNDLeft", 250))
+                Me.Height = Val(GetSettings2("BMWNDHeight", 310))
+                Me.Width = Val(GetSettings2("BMWNDWidth", 500))
+                ClearGridToolStripMenuItem.Visible = False
             Case Else
                 Me.Top = Val(GetSettings2("WNDTop", 150))
                 Me.Left = Val(GetSettings2("WNDLeft", 250))
