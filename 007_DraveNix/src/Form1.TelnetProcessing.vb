@@ -155,170 +155,170 @@ Partial Friend Class Form1
                                             If CDbl(Strings.Left(newcallsign, 1)) = 1 And M160 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 3 And M80 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 5 And M60 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 7 And M40 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                         Case Is = 7
                                             If CDbl(Strings.Left(newcallsign, 2)) = 10 And M30 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 14 And M20 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 18 And M17 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 21 And M15 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 24 And M12 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 28 And M10 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 50 And M6 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                         Case Is = 8
                                             If CDbl(Strings.Left(newcallsign, 3)) = 144 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 145 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 146 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 147 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 148 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 145 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 220 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 221 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 222 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 223 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 224 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
 
                                             If CDbl(Strings.Left(newcallsign, 3)) = 430 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 431 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 432 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 433 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 434 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 435 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 436 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 437 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 438 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 439 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 440 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                     End Select
 
@@ -327,7 +327,7 @@ Partial Friend Class Form1
                                         If InStr(1, TelnetMessageTime, Form3.lstComments.Items(i), CompareMethod.Text) > 0 Then
                                             OshTimerCheck.Enabled = True
                                             thespot = Nothing
-                                            Continue Do
+                                            Exit Select
                                         End If
                                     Next
 
@@ -406,10 +406,11 @@ Partial Friend Class Form1
                                     End If
                                     If Len(InData) < 72 Then
                                         OshTimerCheck.Enabled = True
-                                        Exit For
+                                        promptLine = True
+                                        Exit Select
                                     End If
 
-                                    If InStr(1, InData, "To All", CompareMethod.Text) > 0 Then Exit For
+                                    If InStr(1, InData, "To All", CompareMethod.Text) > 0 Then Exit Select
 
                                     TelnetMessageTime = Trim(Mid(InData, 40, 31))
                                     TelnetMessageTime = Replace(TelnetMessageTime, "'", "")
@@ -471,169 +472,169 @@ Partial Friend Class Form1
                                             If CDbl(Strings.Left(newcallsign, 1)) = 1 And M160 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 3 And M80 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 5 And M60 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 1)) = 7 And M40 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                         Case Is = 7
                                             If CDbl(Strings.Left(newcallsign, 2)) = 10 And M30 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 14 And M20 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 18 And M17 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 21 And M15 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 24 And M12 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 28 And M10 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 2)) = 50 And M6 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                         Case Is = 8
                                             If CDbl(Strings.Left(newcallsign, 3)) = 144 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 145 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 146 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 147 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 148 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 145 And M2 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 220 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 221 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 222 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 223 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 224 And M125 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 430 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 431 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 432 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 433 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 434 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 435 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 436 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 437 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 438 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 439 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                             If CDbl(Strings.Left(newcallsign, 3)) = 440 And CM70 = True Then
                                                 OshTimerCheck.Enabled = True
                                                 thespot = Nothing
-                                                Continue Do
+                                                Continue For
                                             End If
                                     End Select
 
@@ -642,7 +643,7 @@ Partial Friend Class Form1
                                         If InStr(1, TelnetMessageTime, arylstComments(i), CompareMethod.Text) > 0 Then
                                             OshTimerCheck.Enabled = True
                                             thespot = Nothing
-                                            Continue Do
+                                            Exit Select
                                         End If
                                     Next
 
@@ -813,7 +814,8 @@ Partial Friend Class Form1
                                     If DebugEnabled Then DebugLog("ANN to ALL Callsign", TelnetFreqString)
 
 
-                                    If InStr(SpotTime, "<") > 0 Then
+                                    SpotTime = ""
+                                    If InStr(InData, "<") > 0 Then
                                         SpotTime = Extract(InData, "<", ">", False)
                                     End If
                                     If SpotTime = "" Then SpotTime = Format(DateTime.UtcNow, "HHmm") & "Z"
