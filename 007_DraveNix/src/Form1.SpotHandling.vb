@@ -95,9 +95,11 @@ Partial Friend Class Form1
                     Dim i As Integer
                     For i = 0 To UBound(BandModes)
                         If fBand = BandModes(i, 0) Then
-                            If BandModes(i, 1) = "PSK31" Then DetermineMode = "PSK31" & "," & BandModes(i, 5)
-                            DetermineMode = DetermineMode
-                            Exit Function
+                            If BandModes(i, 1) = "PSK31" Then
+                                DetermineMode = "PSK31" & "," & BandModes(i, 5)
+                                DetermineMode = DetermineMode
+                                Exit Function
+                            End If
                         End If
                     Next
                 ' With no keyword, the mode is that of the first row for this band whose range,
@@ -172,7 +174,7 @@ Partial Friend Class Form1
     End Sub
     Private Sub txtSendData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSendData.KeyPress
         If e.KeyChar = ControlChars.Cr Then
-            rtfRecievedData.Text = rtfRecievedData.Text & vbBack & txtSendData.Text
+            rtfRecievedData.Text = rtfRecievedData.Text & vbCrLf & txtSendData.Text
             If TelnetJALNERELConnected Then TelnetOSH.Send(txtSendData.Text)
             txtSendData.Text = ""
         End If
