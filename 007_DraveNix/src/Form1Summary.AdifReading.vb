@@ -50,10 +50,13 @@ Partial Public Class Form1Summary
                     ' carried into the next one.
                     strLine = strTemp2 + strTemp
                     strTemp2 = ""
-                    ' The state and zone are cleared for every record so values from the previous
-                    ' contact are not counted again.
+                    ' The state, zone, continent and submode are cleared for every record so values
+                    ' from the previous contact are not counted again.
                     strWAS = ""
                     strWAZ = ""
+                    strWAC = ""
+                    strWAC2 = ""
+                    strSubMode = ""
                     numAll = numAll + 1
                     posCall = InStr(strLine, "<CALL:")
                     ' ADIF fields are written as <NAME:len>value. If the character after the first
@@ -77,7 +80,7 @@ Partial Public Class Form1Summary
                     ' tempYear is a CR-LF separated list of years already seen, so each year is
                     ' added to the combo box once. This runs before the year filter, so the combo
                     ' box lists every year in the file.
-                    If InStr(tempYear, strYear) = 0 Then
+                    If posDate <> 0 And InStr(tempYear, strYear) = 0 Then
                         tempYear = tempYear + strYear + vbCrLf
                         CmbSelectyear.Items.Add(strYear)
                     End If
@@ -92,7 +95,8 @@ Partial Public Class Form1Summary
                         ' The DXCC length is read as a single digit, and the value starts at
                         ' posDXCC+8.
                         posDXCC = InStr(strLine, "<DXCC:")
-                        lenDXCC = Val(Mid(strLine, posDXCC + 6, 1))
+                        lenDXCC = 0
+                        If posDXCC <> 0 Then lenDXCC = Val(Mid(strLine, posDXCC + 6, 1))
                         strDXCC = Mid(strLine, posDXCC + 8, lenDXCC)
                         ' DXCC codes are padded to three digits, so "1" becomes "001" and "12"
                         ' becomes "012". Every entry in the CR-LF lists then has the same width. A
@@ -401,11 +405,11 @@ Partial Public Class Form1Summary
                     Select Case strMode
                         Case "CW"
                             totalAllCW = totalAllCW + 1
-                            If InStr(tempDXCCCW, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCCW, strDXCC) = 0 Then
                                 tempDXCCCW = tempDXCCCW + strDXCC + vbCrLf
                                 totalDXCCCW = totalDXCCCW + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
@@ -441,11 +445,11 @@ Partial Public Class Form1Summary
                         Case "MFSK"
                             If strSubMode = "FT4" Then
                                 totalAllFT4 = totalAllFT4 + 1
-                                If InStr(tempDXCCFT4, strDXCC) = 0 Then
+                                If strDXCC <> "" And InStr(tempDXCCFT4, strDXCC) = 0 Then
                                     tempDXCCFT4 = tempDXCCFT4 + strDXCC + vbCrLf
                                     totalDXCCFT4 = totalDXCCFT4 + 1
                                 End If
-                                If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                                If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                     tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                     totalDXCCTotal = totalDXCCTotal + 1
                                 End If
@@ -476,11 +480,11 @@ Partial Public Class Form1Summary
                             End If
                         Case "FT8"
                             totalAllFT8 = totalAllFT8 + 1
-                            If InStr(tempDXCCFT8, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCFT8, strDXCC) = 0 Then
                                 tempDXCCFT8 = tempDXCCFT8 + strDXCC + vbCrLf
                                 totalDXCCFT8 = totalDXCCFT8 + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
@@ -514,14 +518,14 @@ Partial Public Class Form1Summary
                             totalAllPSK31 = totalAllPSK31 + 1
                             ' tempPSK31 gathers each distinct PSK31 submode, separated by two
                             ' spaces, for display.
-                            If InStr(tempPSK31, strSubMode) = 0 Then
+                            If strSubMode <> "" And InStr(tempPSK31, strSubMode) = 0 Then
                                 tempPSK31 = tempPSK31 + strSubMode + "  "
                             End If
-                            If InStr(tempDXCCPSK31, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCPSK31, strDXCC) = 0 Then
                                 tempDXCCPSK31 = tempDXCCPSK31 + strDXCC + vbCrLf
                                 totalDXCCPSK31 = totalDXCCPSK31 + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
@@ -553,11 +557,11 @@ Partial Public Class Form1Summary
 
                         Case "RTTY"
                             totalAllRTTY = totalAllRTTY + 1
-                            If InStr(tempDXCCRTTY, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCRTTY, strDXCC) = 0 Then
                                 tempDXCCRTTY = tempDXCCRTTY + strDXCC + vbCrLf
                                 totalDXCCRTTY = totalDXCCRTTY + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
@@ -591,11 +595,11 @@ Partial Public Class Form1Summary
 
 
                             totalAllSSB = totalAllSSB + 1
-                            If InStr(tempDXCCSSB, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCSSB, strDXCC) = 0 Then
                                 tempDXCCSSB = tempDXCCSSB + strDXCC + vbCrLf
                                 totalDXCCSSB = totalDXCCSSB + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
@@ -633,11 +637,11 @@ Partial Public Class Form1Summary
                             If InStr(tempOthers, strMode) = 0 Then
                                 tempOthers = tempOthers + strMode + "  "
                             End If
-                            If InStr(tempDXCCOthers, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCOthers, strDXCC) = 0 Then
                                 tempDXCCOthers = tempDXCCOthers + strDXCC + vbCrLf
                                 totalDXCCOthers = totalDXCCOthers + 1
                             End If
-                            If InStr(tempDXCCTotal, strDXCC) = 0 Then
+                            If strDXCC <> "" And InStr(tempDXCCTotal, strDXCC) = 0 Then
                                 tempDXCCTotal = tempDXCCTotal + strDXCC + vbCrLf
                                 totalDXCCTotal = totalDXCCTotal + 1
                             End If
