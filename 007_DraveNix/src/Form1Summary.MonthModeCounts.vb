@@ -17,10 +17,9 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total01CW = total01CW + 1
                     Case "MFSK"
-                        ' An MFSK contact counts only when its submode is exactly FT4. Any other
-                        ' submode, or none, increases no counter at all, so the contact is absent
-                        ' from both FT4 and Others.
-                        If strSubMode = "FT4" Then total01FT4 = total01FT4 + 1
+                        ' An MFSK contact counts as FT4 only when its submode is exactly FT4. Any
+                        ' other submode, or none, counts as Others.
+                        If strSubMode = "FT4" Then total01FT4 = total01FT4 + 1 Else total01Others = total01Others + 1
                     ' FT8 is matched on the mode alone, while FT4 is matched only through MFSK
                     ' plus its submode. The two therefore depend on different fields.
                     Case "FT8"
@@ -42,7 +41,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total02CW = total02CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total02FT4 = total02FT4 + 1
+                        If strSubMode = "FT4" Then total02FT4 = total02FT4 + 1 Else total02Others = total02Others + 1
                     Case "FT8"
                         total02FT8 = total02FT8 + 1
                     Case "PSK31"
@@ -59,7 +58,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total03CW = total03CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total03FT4 = total03FT4 + 1
+                        If strSubMode = "FT4" Then total03FT4 = total03FT4 + 1 Else total03Others = total03Others + 1
                     Case "FT8"
                         total03FT8 = total03FT8 + 1
                     Case "PSK31"
@@ -76,7 +75,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total04CW = total04CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total04FT4 = total04FT4 + 1
+                        If strSubMode = "FT4" Then total04FT4 = total04FT4 + 1 Else total04Others = total04Others + 1
                     Case "FT8"
                         total04FT8 = total04FT8 + 1
                     Case "PSK31"
@@ -93,7 +92,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total05CW = total05CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total05FT4 = total05FT4 + 1
+                        If strSubMode = "FT4" Then total05FT4 = total05FT4 + 1 Else total05Others = total05Others + 1
                     Case "FT8"
                         total05FT8 = total05FT8 + 1
                     Case "PSK31"
@@ -111,7 +110,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total06CW = total06CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total06FT4 = total06FT4 + 1
+                        If strSubMode = "FT4" Then total06FT4 = total06FT4 + 1 Else total06Others = total06Others + 1
                     Case "FT8"
                         total06FT8 = total06FT8 + 1
                     Case "PSK31"
@@ -128,7 +127,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total07CW = total07CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total07FT4 = total07FT4 + 1
+                        If strSubMode = "FT4" Then total07FT4 = total07FT4 + 1 Else total07Others = total07Others + 1
                     Case "FT8"
                         total07FT8 = total07FT8 + 1
                     Case "PSK31"
@@ -145,7 +144,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total08CW = total08CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total08FT4 = total08FT4 + 1
+                        If strSubMode = "FT4" Then total08FT4 = total08FT4 + 1 Else total08Others = total08Others + 1
                     Case "FT8"
                         total08FT8 = total08FT8 + 1
                     Case "PSK31"
@@ -162,7 +161,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total09CW = total09CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total09FT4 = total09FT4 + 1
+                        If strSubMode = "FT4" Then total09FT4 = total09FT4 + 1 Else total09Others = total09Others + 1
                     Case "FT8"
                         total09FT8 = total09FT8 + 1
                     Case "PSK31"
@@ -179,7 +178,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total10CW = total10CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total10FT4 = total10FT4 + 1
+                        If strSubMode = "FT4" Then total10FT4 = total10FT4 + 1 Else total10Others = total10Others + 1
                     Case "FT8"
                         total10FT8 = total10FT8 + 1
                     Case "PSK31"
@@ -196,7 +195,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total11CW = total11CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total11FT4 = total11FT4 + 1
+                        If strSubMode = "FT4" Then total11FT4 = total11FT4 + 1 Else total11Others = total11Others + 1
                     Case "FT8"
                         total11FT8 = total11FT8 + 1
                     Case "PSK31"
@@ -213,7 +212,7 @@ Partial Public Class Form1Summary
                     Case "CW"
                         total12CW = total12CW + 1
                     Case "MFSK"
-                        If strSubMode = "FT4" Then total12FT4 = total12FT4 + 1
+                        If strSubMode = "FT4" Then total12FT4 = total12FT4 + 1 Else total12Others = total12Others + 1
                     Case "FT8"
                         total12FT8 = total12FT8 + 1
                     Case "PSK31"
