@@ -177,9 +177,9 @@ Partial Public Class Form1Summary
 
                 ' Color here
                 For i As Integer = 0 To 7
-                    ' Green marks a DXCC total above 100 entities. Any other value resets the cell
+                    ' Green marks a DXCC total of 100 entities or more. Any other value resets the cell
                     ' to white, so colours from an earlier year don't carry over.
-                    If .Rows(0).Cells(i).Value > 100 Then
+                    If .Rows(0).Cells(i).Value >= 100 Then
                         .Rows(0).Cells(i).Style.BackColor = Color.LightGreen
                     Else
                         .Rows(0).Cells(i).Style.BackColor = Color.White
