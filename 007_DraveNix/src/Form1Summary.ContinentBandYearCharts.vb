@@ -198,7 +198,7 @@ Partial Public Class Form1Summary
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Form2QSocontinent.Text = "QSOs by year"
+        Form2QSocontinent.Text = "QSOs by continent"
         Chart_3()
         Form2QSocontinent.Show()
         ' Disabled so this button cannot open the window a second time.
