@@ -31,8 +31,8 @@ Partial Public Class Form1Summary
             'Set the member column for the drawing of the Bar.
             Form8AllTime.ChartQSLRCVDSENT.Series(series).YValueMembers = series
         Next
-        ' Y axis labels and gridlines step in fixed units of 10000, whatever the counts are.
-        Form8AllTime.ChartQSLRCVDSENT.ChartAreas(0).AxisY.Interval = 10000
+        ' Y axis labels and gridlines step in an interval chosen by the chart from the counts.
+        Form8AllTime.ChartQSLRCVDSENT.ChartAreas(0).AxisY.Interval = 0
         'Set custom property DrawingStyle.
         Form8AllTime.ChartQSLRCVDSENT.Series.Item(0)("DrawingStyle") = "Cylinder"
         ' Series 0 and 1 exist because GetData_8 always adds exactly two numeric columns.
