@@ -399,9 +399,9 @@ Partial Public Class Form1SummaryMAIN
                     If InStr(DxccTOTALMIXCONF, DT.Rows(v).Item(3)) = 0 Then
                         DxccTOTALMIXCONF = DxccTOTALMIXCONF + DT.Rows(v).Item(3) + vbNewLine
                         DxccTOTALCONF = DxccTOTALCONF + 1
-                        ' This confirmed-current test also accepts an empty item 17. The
-                        ' worked-current test above and the per-mode tests below accept only "N".
-                        If DT.Rows(v).Item(17) = "N" Or DT.Rows(v).Item(17) = "" Then
+                        ' This confirmed-current test accepts only "N" in item 17, like the
+                        ' worked-current test above and the per-mode tests below.
+                        If DT.Rows(v).Item(17) = "N" Then
                             If InStr(DxccTOTALCURRENTMIXCONF, DT.Rows(v).Item(3)) = 0 Then
                                 DxccTOTALCURRENTMIXCONF = DxccTOTALCURRENTMIXCONF + DT.Rows(v).Item(3) + vbNewLine
                                 DxccCURRENTTOTALCONF = DxccCURRENTTOTALCONF + 1
@@ -626,11 +626,11 @@ Partial Public Class Form1SummaryMAIN
                 ' zone value ends with a line break. Adding the terminator before the search makes
                 ' each lookup match a whole list entry plus its end marker.
                 DT.Rows(v).Item(16) = DT.Rows(v).Item(16) + vbNewLine
-                If InStr(WazMIX, DT.Rows(v).Item(16)) = 0 Then
+                If InStr(vbNewLine & WazMIX, vbNewLine & DT.Rows(v).Item(16)) = 0 Then
                     WazTOTAL = WazTOTAL + 1
                     WazMIX = WazMIX + DT.Rows(v).Item(16)
                 End If
-                If InStr(WazMIXCONF, DT.Rows(v).Item(16)) = 0 Then
+                If InStr(vbNewLine & WazMIXCONF, vbNewLine & DT.Rows(v).Item(16)) = 0 Then
                     ' A zone is added to the confirmed list only by a confirmed row. A worked-only
                     ' row leaves it free, so a later confirmed row for the same zone still counts.
                     If DT.Rows(v).Item(10) = "Y" Or DT.Rows(v).Item(12) = "Y" Then
@@ -648,11 +648,11 @@ Partial Public Class Form1SummaryMAIN
                 ' As with the zone, this writes the trailing vbNewLine back into DT's item 9. The
                 ' search then runs against entries that each end in the same terminator.
                 DT.Rows(v).Item(9) = DT.Rows(v).Item(9) + vbNewLine
-                If InStr(PotaMIX, DT.Rows(v).Item(9)) = 0 Then
+                If InStr(vbNewLine & PotaMIX, vbNewLine & DT.Rows(v).Item(9)) = 0 Then
                     PotaTOTAL = PotaTOTAL + 1
                     PotaMIX = PotaMIX + DT.Rows(v).Item(9)
                 End If
-                If InStr(PotaMIXCONF, DT.Rows(v).Item(9)) = 0 Then
+                If InStr(vbNewLine & PotaMIXCONF, vbNewLine & DT.Rows(v).Item(9)) = 0 Then
                     ' This follows the same rule as the zone: only a row with item 10 or 12 set to
                     ' "Y" adds the reference to the confirmed list.
                     If DT.Rows(v).Item(10) = "Y" Or DT.Rows(v).Item(12) = "Y" Then
