@@ -69,6 +69,7 @@ Partial Public Class Form1SummaryMAIN
             strGrid = ""
             strWPX = ""
             strCall = ""
+            strSubMode = ""
 
             ' "<QSO_DATE:8:D>" is 14 characters long. For "<QSO_DATE:8:D>20230517" this gives year
             ' "2023", month "05", day "17" and strDate "0517".
@@ -330,7 +331,7 @@ Nextstep:
         ' "Mix" is inserted after Sorted is turned off so that it stays at index 0.
         ComboBox2.Items.Insert(0, "Mix")
 
-        If My.Settings.ModeIndex >= 0 Then
+        If My.Settings.ModeIndex >= 0 AndAlso My.Settings.ModeIndex < ComboBox2.Items.Count Then
             ' The saved index must be below the item count, or the assignment throws.
             ComboBox2.SelectedIndex = My.Settings.ModeIndex
         Else
@@ -341,8 +342,10 @@ Nextstep:
 
         ' The range comes from the first and last rows in file order, not from the minimum and
         ' maximum years.
-        fromYear = DT.Rows(0).Item(0)
-        toYear = DT.Rows(DT.Rows.Count - 1).Item(0)
+        If DT.Rows.Count > 0 Then
+            fromYear = DT.Rows(0).Item(0)
+            toYear = DT.Rows(DT.Rows.Count - 1).Item(0)
+        End If
 
         numAll = DT.Rows.Count - 1
 
