@@ -144,6 +144,14 @@ Public Class Form3
         Next
     End Sub
 
+    Private Sub CheckedListBox1_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles CheckedListBox1.ItemCheck
+        ' ItemCheck is raised before the new state is applied, so the band flags are read and
+        ' saved once the change has been made.
+        If IsHandleCreated Then
+            BeginInvoke(New MethodInvoker(Sub() CheckedListBox1_SelectedIndexChanged(CheckedListBox1, EventArgs.Empty)))
+        End If
+    End Sub
+
     Private Sub chkPlayWavFile_CheckedChanged(sender As Object, e As EventArgs) Handles chkPlayWavFile.CheckedChanged
         ' The path box and browse button can be used only while the alert is on. The flag is saved
         ' on each change.
