@@ -126,5 +126,29 @@ Public Class Lingue
             Exit Sub
         End If
 
+        If String.Equals(My.Settings.Lingua, "GERMAN", StringComparison.OrdinalIgnoreCase) Then
+
+            RadioButton3.Checked = True
+            Exit Sub
+        End If
+
+        If String.Equals(My.Settings.Lingua, "INDONESIA", StringComparison.OrdinalIgnoreCase) Then
+
+            RadioButton4.Checked = True
+            Exit Sub
+        End If
+
+        If String.Equals(My.Settings.Lingua, "Japan", StringComparison.OrdinalIgnoreCase) Then
+
+            RadioButton5.Checked = True
+            Exit Sub
+        End If
+
+        If String.Equals(My.Settings.Lingua, "Espanol", StringComparison.OrdinalIgnoreCase) Then
+
+            RadioButton6.Checked = True
+            Exit Sub
+        End If
+
     End Sub
 End Class
