@@ -67,10 +67,10 @@ Partial Public Class LoggerOSH
             'Call HamQTH as client send Username & Password
 
             StrLogin = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
-            ' The username and password are inserted into the query string without encoding, so
-            ' they must not contain characters such as & or #.
-            StrLogin = Replace(StrLogin, "xxxxx", HamQTHUsername)
-            StrLogin = Replace(StrLogin, "yyyyy", HamQTHPassword)
+            ' The username and password are URL-encoded before being inserted into the query
+            ' string.
+            StrLogin = Replace(StrLogin, "xxxxx", Uri.EscapeDataString(HamQTHUsername))
+            StrLogin = Replace(StrLogin, "yyyyy", Uri.EscapeDataString(HamQTHPassword))
 
             ' Clear removes rows but keeps tables inferred from earlier replies. Table existence
             ' checks can therefore see tables from a previous response.
@@ -222,14 +222,14 @@ Partial Public Class LoggerOSH
                                 Dim decLatitude As String = arr(0) & decimalSeparator & dec
                                 tmpLatitude = CDbl(decLatitude)
                                 arr = Split(Lon, ".")
-                                dec = arr(1)
+                                If UBound(arr) > 0 Then dec = arr(1) Else dec = "0"
                                 If Len(dec) > 6 Then dec = Strings.Left(dec, 6)
                                 Dim decLongitude As String = arr(0) & decimalSeparator & dec
                                 tmpLongitude = CDbl(decLongitude)
                             End If
                         Else
-                            tmpLatitude = CDbl(Lat)
-                            tmpLongitude = CDbl(Lon)
+                            tmpLatitude = Val(Lat)
+                            tmpLongitude = Val(Lon)
                         End If
 
                         ' If either coordinate is exactly zero, the position is taken from the
@@ -384,10 +384,11 @@ NextFunction:
         If DataGridView2.SelectedRows.Count = 0 Then Return
         DataGridView2.FirstDisplayedScrollingRowIndex = DataGridView2.SelectedRows(0).Index
         DisplayPosition()
-        ' Double-click opens only GroupBox1 and adds its height without the extra 15 px that the
-        ' menu adds.
+        ' Double-click opens GroupBox1 and the tab control and adds the height of GroupBox1
+        ' without the extra 15 px that the menu adds.
         If Not GroupBox1.Visible Then
             GroupBox1.Visible = True
+            MtabControl1.Visible = True
             Me.Height += GroupBox1.Height
             mnuOpenEditor.Text = "Close Editor"
         End If
