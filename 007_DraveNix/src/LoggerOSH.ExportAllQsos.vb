@@ -55,7 +55,7 @@ Partial Public Class LoggerOSH
 
             ' The reader is opened before the save dialog, so the query runs even when the user
             ' then cancels.
-            Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader
+            Using reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader
 
             SaveFileDialog1.Filter = "ADIF Files (*.adi*)|*.adi"
 
@@ -88,12 +88,13 @@ Partial Public Class LoggerOSH
                         MsgBox("Error Creating Log File. " & ex.ToString)
 
                         MessageBox.Show("Tutti i record sono stati creati regolarmente", "Ora puoi aprire la directory dove hai destinato il file.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        ToolStripProgressBar.Value = 0
+                        Exit Sub
 
                     End Try
                 Else
-                    ' This branch is reached when an existing file was kept. The new header, <EOH>
-                    ' and records follow the old content, so the file then holds two header
-                    ' blocks.
+                    ' This branch is reached when an existing file was kept. Only the new records
+                    ' follow the old content; the header is written only to a newly created file.
                     ExpAdiWriter = System.IO.File.AppendText(LOGFILE)
                 End If
                 ' ADIF treats text before <EOH> as the header. Str puts a leading space before a
@@ -103,7 +104,8 @@ Partial Public Class LoggerOSH
                 ' The header is held in LogRecord rather than written now, so it goes out in the
                 ' same WriteLine as the first record. With an empty table the loop body never
                 ' runs, and nothing, not even the header, reaches the file.
-                LogRecord = HEADERS & vbCr & "<EOH>" & vbCr
+                If ExpAdiFs IsNot Nothing Then LogRecord = HEADERS & vbCr & "<EOH>" & vbCr Else LogRecord = ""
+                Try
                 While reader.Read = True
 
                     ' -----Scrive il file adif riga per riga---------------
@@ -1005,53 +1007,36 @@ ENDEDMODE:
 
                     ' FreqID is rewritten as text with exactly six decimals and '.' as the
                     ' separator. For example, stored 14.074 becomes 14.074000 and 7.1 becomes
-                    ' 7.100000. The integer part is expected to have one to three digits.
+                    ' 7.100000.
                     If Not IsDBNull(reader.Item("FreqID")) Then 'IL CAMPO FREQ X ADIF TYPE -> 1,000000 IL SEPARATORE DEC E' "."
 
                         If Not Trim(reader.Item("FreqID")) = "" Then
                             Dim freq_A As String = ""
                             Dim freq_Reader As String = reader.Item("FreqID")
                             If freq_Reader <> "" Or Val(freq_Reader) = 0 Then
-                                ' InStr is 1-based and returns 0 when there is no point, so
-                                ' SubFreq is then the whole string. For example, "14.074" gives
-                                ' pos 3 and SubFreq "074".
-                                Dim pos As Int16 = InStr(freq_Reader, ".")
-                                Dim SubFreq As String = Microsoft.VisualBasic.Right(freq_Reader, Len(freq_Reader) - pos)
-                                ' Fewer than six digits after the point means the value must be
-                                ' padded through FormatNumber. CDbl and FormatNumber both follow
-                                ' the current culture, so these steps work only where '.' is the
-                                ' decimal separator and ',' the group separator. Then 14.074 →
-                                ' "14.074000" and 1296.1 → "1,296.100000", whose comma is stripped
-                                ' next.
-                                If Len(SubFreq) < 6 Then
-                                    freq_A = FormatNumber(CDbl(freq_Reader), 6)
+                                ' A value with two or more separators holds the MHz, kHz and Hz
+                                ' groups as the rig display writes them, such as 14,074.000 or
+                                ' 14.074,000. Any other value is MHz with a decimal point or comma,
+                                ' rounded to six decimals with '.' whatever the culture: 14.074 →
+                                ' "14.074000" and 1296.1 → "1296.100000".
+                                If Len(freq_Reader) - Len(Replace(Replace(freq_Reader, ".", ""), ",", "")) < 2 Then
+                                    freq_A = Val(Replace(freq_Reader, ",", ".")).ToString("0.000000", System.Globalization.CultureInfo.InvariantCulture)
                                     freq_Reader = Replace(freq_A, ",", "")
                                 Else
-                                    ' With six or more decimals the text is kept as stored, apart
-                                    ' from dropping commas, before the points are removed below.
+                                    ' The groups are kept as stored, apart from dropping commas,
+                                    ' before the points are removed below.
                                     freq_Reader = Replace(freq_Reader, ",", "") ' toglie i separatori
                                 End If
                                 Dim Freq_B As String = ""
 
-                                ' With the points removed only digits remain, and the Select below
-                                ' puts the point back by total length. That assumes exactly six
-                                ' decimals: 7 digits give one integer digit (7074000 → 7.074000),
-                                ' 8 give two (14074000 → 14.074000), and 9 give three (144300000 →
-                                ' 144.300000).
+                                ' With the points removed only digits remain, the last six of them
+                                ' decimals, and the point is put back before them whatever the
+                                ' number of integer digits.
                                 freq_Reader = Replace(freq_Reader, ".", "")
                                 ' non lo convertiamo in MHZ INTERI
-                                Select Case Len(freq_Reader)
-                                    Case 7
-                                        Freq_B = Microsoft.VisualBasic.Left(freq_Reader, 1) & "." & Microsoft.VisualBasic.Mid(freq_Reader, 2)
-                                    Case 8
-                                        Freq_B = Microsoft.VisualBasic.Left(freq_Reader, 2) & "." & Microsoft.VisualBasic.Mid(freq_Reader, 3)
-                                    Case 9
-                                        Freq_B = Microsoft.VisualBasic.Left(freq_Reader, 3) & "." & Microsoft.VisualBasic.Mid(freq_Reader, 4)
-                                End Select
+                                Freq_B = Microsoft.VisualBasic.Left(freq_Reader, Len(freq_Reader) - 6) & "." & Microsoft.VisualBasic.Right(freq_Reader, 6)
 
-                                ' A length other than 7, 8 or 9 matches no Case and leaves Freq_B
-                                ' empty. For example, 1296.1 becomes 1296100000 (ten digits), so
-                                ' FREQ is passed an empty string.
+                                ' For example, 1296.1 becomes 1296100000 and then 1296.100000.
                                 Call AppendField("FREQ", Freq_B)
                             Else
                                 Call AppendField("FREQ", reader.Item("FreqID"))
@@ -1544,7 +1529,7 @@ ENDEDMODE:
 
                             NAME = "STX_STRING"
                             CallSigns = reader.Item("STX_STRING")
-                            Call AppendDateField(NAME, CallSigns)
+                            Call AppendField(NAME, CallSigns)
 
                         End If
 
@@ -1653,14 +1638,17 @@ ENDEDMODE:
                     ' is read.
                     System.Windows.Forms.Application.DoEvents()
                 End While
+                Finally
                 ' Close flushes the buffered writer, so records reach the file only once it runs.
                 ' It is reached only when the save dialog returned OK.
                 ExpAdiWriter.Close()
+                End Try
             End If
+            End Using
         End Using
         ' Buttons value 4 is Yes/No. Yes returns 6, the same number as DialogResult.Yes, which
-        ' makes the comparison below hold. This prompt runs even when the save dialog was
-        ' cancelled.
+        ' makes the comparison below hold. This prompt runs only when a file was chosen.
+        If LOGFILE <> "" Then
         response = MsgBox("EXPORT HAS COMPLETED SUCCESSFULLY." & vbCrLf & " YOU WANT TO SEE IT ON NOTEPAD.EXE ?", 4, "Export Complete!")
 
         If response = DialogResult.Yes Then
@@ -1677,6 +1665,7 @@ ENDEDMODE:
             Catch ex As Exception
                 MsgBox("Can't start notepad.exe - you need to fix your windows installation")
             End Try
+        End If
         End If
 
         ' Resetting to 0 stays inside the range set before the loop, whether or not any records
