@@ -37,6 +37,7 @@ Partial Class LoggerOSH
                 command.Parameters.AddWithValue("@QsoDate", QsoDate)
                 command.Parameters.AddWithValue("@TimeOn", TimeOn)
                 curDataReader = command.ExecuteReader()
+                Using curDataReader
 
 
                 Do While curDataReader.Read()
@@ -47,6 +48,7 @@ Partial Class LoggerOSH
                     curDataReader = Nothing
                     Return (retReader)
                 Loop
+                End Using
             End Using
             retReader = False
             Return (retReader)
@@ -359,8 +361,8 @@ Partial Class LoggerOSH
          command.Parameters.Clear()
          command.Parameters.AddWithValue("@MasterPrefix", Prefix)
 
+         CountryReader = command.ExecuteReader()
          Using CountryReader
-            CountryReader = command.ExecuteReader()
 
 
             ' If a match wasn't found, then set the static conditions to reflect previous values.
@@ -395,6 +397,7 @@ Partial Class LoggerOSH
          End Using
 
          command.Dispose()
+         command = New SQLiteCommand(connection)
          CountryReader = Nothing
 
          If InStr(1, Country.Name, "island", CompareMethod.Text) <> 0 Then
@@ -413,8 +416,8 @@ Partial Class LoggerOSH
          command.Parameters.AddWithValue("@CountryName", Country.Name)
 
 
+         CountryReader = command.ExecuteReader()
          Using CountryReader
-            CountryReader = command.ExecuteReader()
 
             ' The LIKE match can hit several countries. Country.DXCCID keeps the id of the last
             ' row read.
@@ -428,11 +431,13 @@ Partial Class LoggerOSH
             Loop
          End Using
          command.Dispose()
+         command = New SQLiteCommand(connection)
          CountryReader = Nothing
 
       Catch ex As Exception
          ' Every error is swallowed. Country keeps whatever fields were set before the failure.
          command.Dispose()
+         command = New SQLiteCommand(connection)
 
       End Try
    End Sub
@@ -484,9 +489,9 @@ Partial Class LoggerOSH
                   TxtNote.Text = UCase(QRZModule.QRZField(dr, "call")) & vbCrLf
 
                   If QRZModule.QRZField(dr, "nickname") = "" Then
-                     TxtNote.Text = QRZModule.QRZField(dr, "fname") & " " & QRZModule.QRZField(dr, "name") & vbCrLf
+                     TxtNote.Text &= QRZModule.QRZField(dr, "fname") & " " & QRZModule.QRZField(dr, "name") & vbCrLf
                   Else
-                     TxtNote.Text = QRZModule.QRZField(dr, "fname") & " " & Chr(34) & QRZModule.QRZField(dr, "nickname") & Chr(34) & " " & QRZModule.QRZField(dr, "name") & vbCrLf
+                     TxtNote.Text &= QRZModule.QRZField(dr, "fname") & " " & Chr(34) & QRZModule.QRZField(dr, "nickname") & Chr(34) & " " & QRZModule.QRZField(dr, "name") & vbCrLf
                   End If
 
                   TxtNote.Text &= QRZModule.QRZField(dr, "addr1") & vbCrLf
@@ -553,7 +558,7 @@ Partial Class LoggerOSH
                         HisLongitude = Longitude
                         Longitude *= -1
 
-                     Else
+                     ElseIf HisLatText <> "" AndAlso HisLonText <> "" Then
                         HisLatitude = CDbl(HisLatText)
                         HisLongitude = CDbl(HisLonText)
                         Latitude = CDbl(HisLatText)
@@ -624,7 +629,7 @@ Partial Class LoggerOSH
          GroupBox1.Visible = False
          MtabControl1.Visible = False
          GroupBox4.Visible = True
-         Me.Height = Me.Height - GroupBox1.Height - 100 + 0
+         Me.Height = Me.Height - GroupBox1.Height - 15 + 0
          mnuOpenEditor.Text = "Open Editor"
 
       End If
