@@ -84,7 +84,7 @@ Public Class LotW
         ' trailing space.
         Dim pos As Integer = InStrRev(cmbTQSLStationName.Text, "-")
         StationCall = Trim(Mid(cmbTQSLStationName.Text, pos + 1))
-        StationName = Trim(Microsoft.VisualBasic.Left(cmbTQSLStationName.Text, Len(cmbTQSLStationName.Text) - (Len(StationCall) + 2)))
+        StationName = Trim(Microsoft.VisualBasic.Left(cmbTQSLStationName.Text, Math.Max(0, Len(cmbTQSLStationName.Text) - (Len(StationCall) + 2))))
 
         ' Must run after StationCall is set above, because the file's first OPERATOR value is
         ' compared with it.
@@ -118,8 +118,9 @@ Public Class LotW
         ' The last four characters are taken to be the extension: "C:\Logs\LOTW.adi" gives
         ' "C:\Logs\LOTW.tq8".
         TQ8FileName = Microsoft.VisualBasic.Left(txtUploadADIFPath0.Text, Len(txtUploadADIFPath0.Text) - 4) & ".tq8"
-        ' Removed before signing so that only output from this run can exist at that path.
-        If Dir(TQ8FileName) <> "" Then 'delete the .tq8 file if it exists
+        ' Removed before signing, unless it is the selected file itself, so that only output from
+        ' this run can exist at that path.
+        If Dir(TQ8FileName) <> "" And Not String.Equals(TQ8FileName, txtUploadADIFPath0.Text, StringComparison.OrdinalIgnoreCase) Then 'delete the .tq8 file if it exists
             Kill(TQ8FileName)
         End If
         Panel1.Text = "Loading Tqsl.exe and Signing ADIF File and Uploading to ARRL Server."
@@ -149,15 +150,15 @@ Public Class LotW
                     If ret > 0 Then
                         If GetSettings("SetOnTop", "True") Then SetonTop(True, Me.Handle)
                     End If
-                    Uploading = False
                     Panel1.Text = "Uploading Complete!"
                     ' Contacts are flagged as sent whether or not tqsl.exe wrote to stderr; that
                     ' text is only displayed.
                     setLOTWFlags()
-                Else
                     Uploading = False
+                Else
                     Panel1.Text = "Uploading Complete! No Results from TQSL returned."
                     setLOTWFlags()
+                    Uploading = False
                 End If
                 ' The source ADIF file is removed only in this branch, and only when
                 ' DeleteADIFandTQ8Files is set.
@@ -179,12 +180,12 @@ Public Class LotW
                     Dim ret As Short
                     ret = MsgBox(errmessage, MsgBoxStyle.OkOnly, "Upload Results")
                     Panel1.Text = "Uploading Complete! "
-                    Uploading = False
                     setLOTWFlags()
-                Else
                     Uploading = False
+                Else
                     Panel1.Text = "Uploading Complete! No Results from TQSL returned."
                     setLOTWFlags()
+                    Uploading = False
                 End If
         End Select
         ' Per-upload choices are cleared so the next upload starts from "compliant" with dupe
@@ -198,8 +199,8 @@ Public Class LotW
 
     ''' <summary>
     ''' Marks every contact in the uploaded ADIF file as sent: LOTWSend N, LOTWSent Y, and
-    ''' LOTWSentDate set to the current date. Any exception ends the pass silently in the empty
-    ''' Catch.
+    ''' LOTWSentDate set to the current date. Any exception ends the pass and is shown in a
+    ''' message box.
     ''' </summary>
     Public Sub setLOTWFlags()
         Dim LogRecord As String
@@ -230,7 +231,7 @@ Public Class LotW
                     QSODate = Mid(QSODate, InStr(QSODate, ">") + 1)
                     ' The first record missing a call, mode or date ends the whole pass, so the
                     ' records after it keep their old flags.
-                    If CallSign = "" Or Mode = "" Or QSODate = "" Then Exit Sub
+                    If CallSign = "" Or Mode = "" Or QSODate = "" Then Exit Do
                     Dim Numrows As Integer
                     ' command and connection are shared with the rest of the program, so the
                     ' connection is reopened here if it was closed.
@@ -267,6 +268,9 @@ Public Class LotW
             SR.Close()
             dbCommand = ""
         Catch ex As Exception
+            SR.Close()
+            dbCommand = ""
+            MsgBox("Contacts could not be marked as sent. " & ex.Message)
         End Try
     End Sub
 
@@ -347,7 +351,7 @@ Public Class LotW
         ' Stored as dd/MM/yyyy to match ParseExact in Initialize. The saved value is the date
         ' picked for this request, not today's date, so the next run asks from the same date
         ' unless the user changes it.
-        SaveSettings("LastLOTWQSODownload", DateofLastDownload0.Value.ToString("dd/MM/yyyy"))
+        SaveSettings("LastLOTWQSODownload", DateofLastDownload0.Value.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
         Panel1.Text = "Processing Complete! " + Str(Recnum) & " Records downloaded from the LOTW server."
         If Recnum > 0 Then
             ' An OK-only message box always returns a positive result, so the sync starts once the
@@ -693,6 +697,10 @@ L0:
             Case 0  'add callsign
                 SetonTop(False, Me.Handle)
                 MyCall = UCase(InputBox("Enter Callsign to Add.", "Enter Callsign"))
+                If MyCall = "" Then
+                    SetonTop(True, Me.Handle)
+                    Exit Sub
+                End If
                 For z = 0 To LOTWMultipleCallsList.Items.Count - 1
                     Debug.Print(LOTWMultipleCallsList.Items(z).ToString & "-" & MyCall)
                     If LOTWMultipleCallsList.Items(z).ToString = MyCall Then
@@ -1126,15 +1134,18 @@ L0:
                 End While
             End If
             Outputfile.Close()
-            command.Dispose()
+            reader.Close()
+            command.Parameters.Clear()
             reader = Nothing
             ' The upload follows at once on the file just written.
             txtUploadADIFPath0.Text = Application.StartupPath & "\LOTW.adi"
+            NumLOTWRecords = 0
             Uploadtolotw()
         Catch ex As Exception
             MsgBox("Error Creating Log File. " & ex.Message + Chr(13) + ex.StackTrace)
             DebugLog("ExportQsosforLOTW Error", ex.Message & "   -   " & ex.StackTrace)
-            command.Dispose()
+            If reader IsNot Nothing Then reader.Close()
+            command.Parameters.Clear()
             reader = Nothing
         End Try
 
@@ -1636,13 +1647,14 @@ L0:
                             DebugLog("LOTWImportSyncFile - Update Record SQL -" & LOTWImportType & vbCrLf, file3)
                             UpdateCommand.CommandText = file3
                             Dim sqlexc As SQLiteException
+                            Numrows = -1
                             Try
                                 UpdateCommand.CommandText = file3
                                 Numrows = UpdateCommand.ExecuteNonQuery()
                             Catch sqlexc
                                 DebugLog("LOTWImportSyncFile SQLError- " & MyCall & "   ", sqlexc.Message & vbCrLf & sqlexc.StackTrace)
                             Finally
-                                If Numrows = -1 Then
+                                If Numrows <= 0 Then
                                     Panel1.Text = MyCall & " LOTW Record failed to update!"
                                     DebugLog("LOTWImportSyncFile - " & MyCall & " LOTW Record failed to update!", LOTWImportType & "  -  " & AcceptLOTW)
                                 Else
@@ -1766,13 +1778,14 @@ L0:
                             UpdateCommand.Parameters.AddWithValue("@ID", MyID)
                             DebugLog("LOTWImportSyncFile - Update Record SQL -" & LOTWImportType & vbCrLf, file3)
                             Dim sqlexc As SQLiteException
+                            Numrows = -1
                             Try
                                 UpdateCommand.CommandText = file3
                                 Numrows = UpdateCommand.ExecuteNonQuery()
                             Catch sqlexc
                                 DebugLog("LOTWImportSyncFile SQLError- " & MyCall & "   ", sqlexc.Message & vbCrLf & sqlexc.StackTrace)
                             Finally
-                                If Numrows = -1 Then
+                                If Numrows <= 0 Then
                                     Panel1.Text = MyCall & " LOTW Record failed to update!"
                                     DebugLog("LOTWImportSyncFile - " & MyCall & " LOTW Record failed to update!", LOTWImportType & "  -  " & AcceptLOTW)
                                 Else
