@@ -32,6 +32,7 @@ Partial Public Class MMVARITEST
         End If
 
         If Date.UtcNow.Hour = 0 And Date.UtcNow.Minute = 0 And Date.UtcNow.Second = 1 Then
+            If CatchListFileName.Contains("SummaryList") Then CatchListFileName = CatchListFileName.Substring(0, CatchListFileName.IndexOf("SummaryList"))
             CatchListFileName = CatchListFileName & "SummaryList" & Date.UtcNow.ToString("MMMddyyyy") & ".bin"
             CatchList.Clear()
         End If
@@ -167,8 +168,8 @@ Partial Public Class MMVARITEST
             'Disable rx channels for inactive radios
             For c As Integer = 1 To 8
                 Call fnEnableRXChannel(c, 0) 'Disable
-                fnSetSquelchThreshold(MySettings.Squelch(c), MySettings.SquelchResponse, 0)
             Next
+            fnSetSquelchThreshold(MySettings.Squelch(0), MySettings.SquelchResponse, 0)
             NotifyIcon1.Text = "PskJALNEREL - BY CALNELIO "
             Me.Text = "PskJALNEREL - BY CALNELIO "
             ' In QSO mode channel 0 text and level go to rtfText and smeter9; monitor mode points
@@ -176,11 +177,11 @@ Partial Public Class MMVARITEST
             RXBuffer(0) = rtfText
             MMLevel(0) = smeter9
 
-            fnSetTXFrequency(txfrequency)
             mnuLockTX.Visible = True
             If lockTXRX Then
                 txfrequency = FreqArray(0)
             End If
+            fnSetTXFrequency(txfrequency)
             ' The single QSO channel gets a wider AFC limit (300) than the monitor channels (100).
             fnSetAFCLimit(300, 0)
             btnQSO.Text = "RX Mode"
@@ -308,12 +309,14 @@ Partial Public Class MMVARITEST
                 ' replaced by the file text plus a carriage return.
                 If InStr(macro, "<FILE>") Then 'We need to send the file content as msg body
                     Dim fname As String = macro.Split(">"c)(1)
-                    Dim sr As StreamReader = IO.File.OpenText(fname)
-                    macro = sr.ReadToEnd & vbCr
+                    Using sr As StreamReader = IO.File.OpenText(fname)
+                        macro = sr.ReadToEnd & vbCr
+                    End Using
                 End If
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message & ex.StackTrace.ToString, "IO Exception", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End Try
             SendMacro(macro.ToCharArray)
         End If
@@ -349,6 +352,7 @@ Partial Public Class MMVARITEST
         Dim bytedata As Byte
         For Each c As Char In macro
             ' Macro characters must have codes 0-255 to fit in the byte.
+            If AscW(c) > 255 Then Continue For
             bytedata = AscW(c)
             ' Each character goes through TextBoxEx2_KeyPress, which passes it on to the
             ' transmitter (a WM_CHAR posted to the box did the same on Windows).
@@ -427,10 +431,9 @@ Partial Public Class MMVARITEST
         ElseIf freq >= 72.0 And freq < 75.0 Then
             band = 19
         ElseIf freq >= 144.0 And freq < 148.0 Then
-            ' Both 144-148 and 220-225 map to band 20.
             band = 20
         ElseIf freq >= 220.0 And freq < 225.0 Then
-            band = 20
+            band = 21
         ElseIf freq >= 430.0 And freq < 450.0 Then
             band = 22
         ElseIf freq >= 0.15 And freq < 0.17 Then
