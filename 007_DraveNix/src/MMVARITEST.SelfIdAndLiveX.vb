@@ -24,6 +24,7 @@ Partial Public Class MMVARITEST
         Catch ex As System.Exception
             Dim msg As String = ex.Message + vbCrLf + "TXFREQ=" + MySettings.TXFreq.ToString + vbCrLf + "Channel=" + chan.ToString
             MessageBox.Show(msg, "Exception Error at 1459")
+            Exit Sub
         End Try
 
         freq = MySettings.TXFreq
@@ -67,6 +68,7 @@ Partial Public Class MMVARITEST
                         freq = MySettings.Channels(chan) + 50
                         If dcd(chan) Then
                             chan -= 4
+                            freq = MySettings.Channels(chan) + 50
                             If dcd(chan) Then
                                 TXCountDown = MySettings.BusyDelay * 60
                                 Exit Sub
@@ -172,7 +174,7 @@ Partial Public Class MMVARITEST
 
             catString = buf.ToUpper
 
-            Dim myPos As Integer = catString.IndexOf("]") Or catString.IndexOf("</")
+            Dim myPos As Integer = If(catString.IndexOf("]") >= 0, catString.IndexOf("]"), catString.IndexOf("</"))
             If myPos > 0 Then
                 Dim hGrid As String
                 ' The three characters end at the found position and are lower-cased wherever they
@@ -353,7 +355,7 @@ Partial Public Class MMVARITEST
         ' PHG must have at least eight characters here.
         If MySettings.LurkerMode = True Then ph(7) = "0"c
 
-        call_str = MySettings.Callsign.ToUpper + ">" + bndstr.ToLower + ":[" + MySettings.Grid.ToLower + "]" + MySettings.PHG + "/"
+        call_str = MySettings.Callsign.ToUpper + ">" + bndstr.ToLower + ":[" + MySettings.Grid.ToLower + "]" + New String(ph) + "/"
         crc = crc16(call_str)
         payload = call_str + "^" + crc.ToString("X4") + vbLf
 
@@ -512,7 +514,7 @@ Partial Public Class MMVARITEST
 #End Region
 
     Private Sub Rig_Error(ByVal msg As String) Handles myrig.OnError
-        MessageBox.Show(msg, "Rig Error", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign Or MessageBoxOptions.RtlReading)
+        MessageBox.Show(msg, "Rig Error", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
         cbCatEnable.Checked = False
         lblMode.Visible = False
         lblfreq.Visible = False
@@ -618,12 +620,12 @@ Partial Public Class MMVARITEST
             cmd += ent.Grid + vbTab
             cmd += CStr(ent.MyBearing) + vbTab
             cmd += CStr(ent.MyDistance) + vbTab
-            cmd += ent.FirstReceived.ToString("hh:mm") + vbTab
+            cmd += ent.FirstReceived.ToString("HH:mm") + vbTab
             ' Catches must hold at least 24 hourly slots.
             For k As Integer = 0 To 23
                 cmd += ent.Catches(k) + vbTab
             Next
-            cmd += ent.LastReceived.ToString("hh:mm") + vbTab
+            cmd += ent.LastReceived.ToString("HH:mm") + vbTab
             cmd += ent.PHG + vbCrLf
             allcalls += cmd
 
@@ -717,7 +719,7 @@ Partial Public Class MMVARITEST
 
         TXRX(False, 1500)
         fspan = tm_end.Subtract(tm_st)
-        seconds = fspan.Seconds * 1000
+        seconds = CInt(Math.Truncate(fspan.TotalSeconds)) * 1000
         mseconds = fspan.Milliseconds
 
         For Each c As Char In msg.ToCharArray
