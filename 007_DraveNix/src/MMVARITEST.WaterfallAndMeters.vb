@@ -168,7 +168,9 @@ Partial Public Class MMVARITEST
                     g.DrawLines(Pens.LimeGreen, points)
                     points = Nothing
                     ' A clone is assigned because bmp is disposed when the Using block ends.
+                    Dim oldImage As Image = waterfall.Image
                     waterfall.Image = bmp.Clone
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                 Else
                     ' Scroll the waterfall down and draw the new top row using the colour palette
                     g.DrawImage(waterfall.Image, 0, 0)
@@ -218,7 +220,9 @@ Partial Public Class MMVARITEST
                     Next
 
                     BytesRGB24.UnlockBitmap()
+                    Dim oldImage As Image = waterfall.Image
                     waterfall.Image = bmp.Clone
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                     RowOffsetCurrent = 0
                     RowOffsetPrevious = 0
                     BytesRGB24 = Nothing
@@ -360,7 +364,7 @@ Partial Public Class MMVARITEST
                 e.Graphics.FillRectangle(myBrush, 0, levelTop, rectangleWidth, rectangleHeight)
                 Dim lineLeft As Single = 0
                 Dim lineRight As Single = rectangleWidth
-                Dim squelchTop As Single = rectangleHeight - clsGlobal.MySettings.Squelch(i)
+                Dim squelchTop As Single = rectangleHeight - (rectangleHeight * clsGlobal.MySettings.Squelch(i) / 100)
                 e.Graphics.DrawLine(Pens.Red, lineLeft, squelchTop, lineRight, squelchTop) ' Draw Squelch Line.
                 e.Graphics.DrawLine(Pens.Red, lineLeft, squelchTop + 1, lineRight, squelchTop + 1) ' Draw Squelch Line.
                 lineLeft = 0 : lineRight = 0 : squelchTop = 0
@@ -433,16 +437,14 @@ Partial Public Class MMVARITEST
     Private Sub Timer_SigLvel_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_SigLvel.Tick
 
         Dim i As Integer
-        ' Timer1_Tick reads SigArray and FreqArray, so while meters are hidden it works from the
-        ' last sampled values.
-        If ShowMeters Then
-            For i = 0 To 8
-                SigArray(i) = pskcoreLib.fnGetSignalLevel(i)
-                FreqArray(i) = pskcoreLib.fnGetRXFrequency(i)
-                FreqBuffer(i).Text = FreqArray(i).ToString
-                MMLevel(i).Refresh()
-            Next
-        End If
+        ' Timer1_Tick reads SigArray and FreqArray, so they are sampled even while meters are
+        ' hidden.
+        For i = 0 To 8
+            SigArray(i) = pskcoreLib.fnGetSignalLevel(i)
+            FreqArray(i) = pskcoreLib.fnGetRXFrequency(i)
+            FreqBuffer(i).Text = FreqArray(i).ToString
+            If ShowMeters Then MMLevel(i).Refresh()
+        Next
     End Sub
 
     Private Sub Rig_RadioMode(ByVal model As String, ByVal client As String) Handles myrig.OnRadioModel
