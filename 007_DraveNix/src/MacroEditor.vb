@@ -44,6 +44,10 @@ Public Class MacroEditor
     Me.Close()
   End Sub
 
+  Private Sub MacroEditor_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+    RemoveHandler Application.ThreadException, AddressOf handler.Application_ThreadException
+  End Sub
+
   Private Sub ListBox1_DoubleClick(sender As Object, e As System.EventArgs) Handles ListBox1.DoubleClick, Button1.Click
     If ListBox1.SelectedIndex < 0 Then Exit Sub
 
