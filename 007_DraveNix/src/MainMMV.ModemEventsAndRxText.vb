@@ -522,11 +522,12 @@ Partial Public Class MainMMV
                 Return SCall
             Else
 
+                Trimcall = SCall
                 For i = 1 To Len(SCall)
                     If IsNumeric(Mid(SCall, i, 1)) Then Trimcall = Strings.Left(SCall, i + 3)
                 Next i
 
-                Return SCall
+                Return Trimcall
             End If
         End If
 
