@@ -271,6 +271,7 @@ Partial Public Class MainMMV
             SetSound()
 
         End If
+        f.Dispose()
         ' The button is released whether or not the dialog was accepted.
         btnSetup.CtlState = False
     End Sub
