@@ -253,9 +253,10 @@ Partial Public Class MainMMV
                 ' The file name is the text between the first and second ">", so <FILE> must hold
                 ' the first ">" in the expanded macro; "<FILE>C:\cq.txt" reads C:\cq.txt.
                 Dim FileNm As String = Macro2.Split(">")(1)
-                Dim sr As StreamReader = File.OpenText(FileNm)
-                ' The file contents replace the whole macro, so any other text in it is dropped.
-                Macro2 = sr.ReadToEnd
+                Using sr As StreamReader = File.OpenText(FileNm)
+                    ' The file contents replace the whole macro, so any other text in it is dropped.
+                    Macro2 = sr.ReadToEnd
+                End Using
                 Macro2 = Macro2 & vbCr
             End If
         Catch ex As Exception
@@ -585,10 +586,9 @@ Partial Public Class MainMMV
         If strVal = "" Then
             'No change - user clicked cancel
         ElseIf strVal <> "" Then
-            If IsNumeric(strVal) = True Then
+            If IsNumeric(strVal) = True AndAlso CInt(strVal) > 0 Then
                 ' CInt rounds fractions to the nearest even integer (2.5 gives 2); values above
-                ' 2147483 overflow the multiplication, and 0 or less is rejected by the Timer
-                ' Interval setter.
+                ' 2147483 overflow the multiplication, and 0 or less changes nothing.
                 AutoCQTime = CInt(strVal) * 1000
                 SaveSettings("AutoCQTime", AutoCQTime)
                 AutoCQTimer.Interval = AutoCQTime
