@@ -105,7 +105,7 @@ Module Cabrillo2
             cmd.CommandText = "SELECT * FROM TBLcontest"
 
             'create a DataReader and execute the SQLCommand
-            Dim reader As SQLiteDataReader = cmd.ExecuteReader()
+            Using reader As SQLiteDataReader = cmd.ExecuteReader()
             'loop through all records
             While reader.Read()
 
@@ -244,6 +244,7 @@ Module Cabrillo2
                 System.Windows.Forms.Application.DoEvents()
 
             End While
+            End Using
 
             ' The footer and the Close that flushes the file run only after every record has been
             ' written.
@@ -296,7 +297,7 @@ Module Cabrillo2
                 cabout.RcvdExch = Left(mExchange + Space(6), 6)
 
             End If
-            If Len(cabout.RcvdExch) = 0 Then
+            If Len(Trim(cabout.RcvdExch)) = 0 Then
                 MsgBox("Bad exchange for: " + strOpcall + " @ " + strTimeOn, MsgBoxStyle.Critical, "QSO Error")
             End If
             mystring = ConvertCabrilloStructStdToString(cabout, n)
