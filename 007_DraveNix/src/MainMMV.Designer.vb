@@ -320,7 +320,7 @@ Partial Class MainMMV
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 16.66667!))
-        Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro8, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro8, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro12, 5, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro1, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.BtnMacro2, 1, 0)
