@@ -199,6 +199,9 @@ Partial Public Class NewLogSQLite
                                 HisLat = HisNewLatitude
                                 HisLong = HisNewLongitude
                                 HisNewLongitude = HisNewLongitude * -1
+                            ElseIf HisLatitudeText = "" Or HisLongitudeText = "" Then
+                                ' Without a position the country-level values set earlier are kept.
+                                Exit Sub
                             Else
                                 HisLat = CDbl(HisLatitudeText)
                                 HisLong = CDbl(HisLongitudeText)
@@ -295,9 +298,14 @@ Partial Public Class NewLogSQLite
 
 
             ' Assigning a different text raises TextChanged again, so lowercase input runs this
-            ' handler a second time with the uppercased call. The outer run then continues as
-            ' well.
-            txtOPCALL.Text = UCase(txtOPCALL.Text)
+            ' handler a second time with the uppercased call. The outer run then restores the
+            ' caret and stops.
+            If txtOPCALL.Text <> UCase(txtOPCALL.Text) Then
+                Dim CaretPos As Integer = txtOPCALL.SelectionStart
+                txtOPCALL.Text = UCase(txtOPCALL.Text)
+                txtOPCALL.SelectionStart = CaretPos
+                Exit Sub
+            End If
 
             QsoBefore(txtOPCALL.Text)
 
@@ -366,8 +374,10 @@ Partial Public Class NewLogSQLite
                 Do While SReader.Read()
                     If Not DXCCLookup Is Nothing Then
 
-                        Dim ModeX As String = SReader("MODE")
-                        Dim BandX As String = SReader("BAND")
+                        Dim ModeX As String = ""
+                        Dim BandX As String = ""
+                        cNr = -1
+                        bNr = -1
 
                         If Not IsDBNull(SReader("MODE")) Then
                             ModeX = SReader("MODE")
@@ -389,16 +399,20 @@ Partial Public Class NewLogSQLite
                                 Exit For
                             End If
                         Next
-                        DXCCLookup.CountryGrid.Rows(cNr).Cells(bNr).Value = "X"
+                        If cNr >= 0 And bNr >= 0 Then
+                            DXCCLookup.CountryGrid.Rows(cNr).Cells(bNr).Value = "X"
+                        End If
                     End If
                 Loop
 
+                SReader.Close()
                 SCommand.Dispose()
                 SReader = Nothing
             End Using
 
         Catch ex As Exception
             DebugLog("LookupWorkedDXCCStatus", ex.Message & vbCrLf & ex.StackTrace)
+            If Not SReader Is Nothing Then SReader.Close()
             SReader = Nothing
         End Try
     End Sub
@@ -533,13 +547,15 @@ Partial Public Class NewLogSQLite
                 If Not BandButtons(BNr) = "Not Set" Then
                     ' The setting is a whole number in hertz, as the prompt's example shows.
                     ' Integer holds up to 2147483647, so 70 cm at 432000000 still fits.
-                    Dim Sfrequence As Integer = BandButtons(BNr)
-                    Select Case ActiveRadioNr
-                        Case 1
-                            Rig1.SetSimplexMode(Sfrequence)
-                        Case 2
-                            Rig2.SetSimplexMode(Sfrequence)
-                    End Select
+                    Dim Sfrequence As Integer
+                    If Integer.TryParse(BandButtons(BNr), Sfrequence) Then
+                        Select Case ActiveRadioNr
+                            Case 1
+                                Rig1.SetSimplexMode(Sfrequence)
+                            Case 2
+                                Rig2.SetSimplexMode(Sfrequence)
+                        End Select
+                    End If
                 End If
             Case MouseButtons.Right
                 Dim SFrequency As String = InputBox("Please enter the frequency that this band will switch to. (ex.14250000)", "Enter Frequency.")
