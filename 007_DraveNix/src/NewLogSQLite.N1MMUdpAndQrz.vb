@@ -65,7 +65,7 @@ Partial Public Class NewLogSQLite
                 MsgBox("Receiving UDP Socket " & N1MMUDPIPPort & " is already in use", MsgBoxStyle.Exclamation, "N1MM UDP Socket error")
                 Return
             Else
-
+                MsgBox("Receiving UDP Socket " & N1MMUDPIPPort & " could not be opened: " & e.Message, MsgBoxStyle.Exclamation, "N1MM UDP Socket error")
             End If
         End Try
 
@@ -338,9 +338,10 @@ loopback:
 
     Private Sub N1MMUDPTimer_Tick(sender As System.Object, e As System.EventArgs) Handles N1MMUDPTimer.Tick
         'Sub to Open Port
-        ConnecttoN1MMUDP()
-        ' One-shot: the timer is disabled after the first attempt, whether or not the port opened.
+        ' One-shot: the timer is disabled before the first attempt, whether or not the port opens,
+        ' so it does not tick again while an error box is open.
         N1MMUDPTimer.Enabled = False
+        ConnecttoN1MMUDP()
     End Sub
     Private Sub mnuColorSetup_Click(sender As Object, e As EventArgs) Handles mnuColorSetup.Click
         ConfigurationsOSH.Show()
@@ -372,9 +373,9 @@ loopback:
                         TXTNote.Text = UCase(QRZField(dr, "call")) & Chr(13) & Chr(10)
 
                         If QRZField(dr, "nickname") = "" Then
-                            TXTNote.Text = QRZField(dr, "fname") & " " & QRZField(dr, "name") & Chr(13) & Chr(10)
+                            TXTNote.Text += QRZField(dr, "fname") & " " & QRZField(dr, "name") & Chr(13) & Chr(10)
                         Else
-                            TXTNote.Text = QRZField(dr, "fname") & " " & Chr(34) & QRZField(dr, "nickname") & Chr(34) & " " & QRZField(dr, "name") & Chr(13) & Chr(10)
+                            TXTNote.Text += QRZField(dr, "fname") & " " & Chr(34) & QRZField(dr, "nickname") & Chr(34) & " " & QRZField(dr, "name") & Chr(13) & Chr(10)
                         End If
 
                         TXTNote.Text += QRZField(dr, "addr1") & Chr(13) & Chr(10)
@@ -414,7 +415,7 @@ loopback:
                                 ' If both values are zero, lat and lon stay 0.
                                 If CDbl(lat1) <> 0 Or CDbl(long1) <> 0 Then
                                     Dim strArray As String() = Split(lat1, ".")
-                                    Dim lt As String = strArray(1)
+                                    Dim lt As String = If(strArray.Length > 1, strArray(1), "0")
 
                                     ' The fraction is cut to 6 digits and rejoined with
                                     ' decimalSeparator so CDbl parses it under the current locale.
@@ -425,7 +426,7 @@ loopback:
                                     lat = CDbl(t)
 
                                     strArray = Split(long1, ".")
-                                    lt = strArray(1)
+                                    lt = If(strArray.Length > 1, strArray(1), "0")
                                     If Len(lt) > 6 Then lt = Strings.Left(lt, 6)
                                     t = strArray(0) & decimalSeparator & lt
                                     lon = CDbl(t)
