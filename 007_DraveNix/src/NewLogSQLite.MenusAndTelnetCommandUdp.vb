@@ -41,7 +41,9 @@ Partial Public Class NewLogSQLite
             Urcert = Trim(Replace(Urcert, ".", ""))
         End If
 
-        If Urcert <= Astr Or Not IsNumeric(Urcert) Then Exit Sub
+        Dim NewVer As Version = Nothing
+        Dim CurVer As Version = Nothing
+        If Not IsNumeric(Urcert) OrElse Not Version.TryParse(UpdateVER.Trim(), NewVer) OrElse Not Version.TryParse(Application.ProductVersion, CurVer) OrElse NewVer <= CurVer Then Exit Sub
 
 
         Dim sp As Short
@@ -229,6 +231,7 @@ Partial Public Class NewLogSQLite
                 ' Port is in use by another program
                 MsgBox("Receiving UDP Socket " & TelnetCommandUDPIPPort & " is already in use", MsgBoxStyle.Exclamation, "N1MM UDP Socket error")
             Else
+                MsgBox("Receiving UDP Socket " & TelnetCommandUDPIPPort & " could not be opened: " & ex.Message, MsgBoxStyle.Exclamation, "N1MM UDP Socket error")
 
             End If
         End Try
@@ -315,11 +318,11 @@ Partial Public Class NewLogSQLite
 
         Resposta = MsgBox("ATTENTION !! YOU ARE ABOUT TO DELETE THE SETTING.INI FILE IF YOU DELETE THIS FILE YOU WILL HAVE TO RUN YOUR CONFIGURATION AGAIN.---" _
                           & "ATTENZIONE !! STAI PER ELIMINARE IL FILE SETTING.INI SE ELIMINI QUESTO FILE DOVRAI ESEGUIRE NUOVAMENTE LA TUA CONFIGURAZIONE.",
-                          MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical,
+                          MsgBoxStyle.YesNo + MsgBoxStyle.Critical,
                           "DELETE FILE SETTING.INI")
 
         If Resposta = DialogResult.Yes Then
-            My.Computer.FileSystem.DeleteFile("./Settings.ini")
+            If My.Computer.FileSystem.FileExists(iniFileName) Then My.Computer.FileSystem.DeleteFile(iniFileName)
         Else
 
         End If
