@@ -262,7 +262,7 @@ Partial Public Class NewLogSQLite
             If Not DisableFrequencyTableLookup Then  ' disable frequency table lookups and use the Mode from the wrapper instead
                 Dim newMode As String = DetermineFrequencyMode(txtFreqID.Text)
                 '" = Radio1ModeBase, Radio1ModeExtended
-                If newMode = "" Then Return
+                If newMode = "" Then GoTo ModeLookupDone
                 Dim strs() As String
 
                 ' DetermineFrequencyMode always joins with a comma, so a non-empty result has at
@@ -307,15 +307,15 @@ Partial Public Class NewLogSQLite
 
                                 Case "DIGI-U"   'determine is USB or LSB DIG
                                     Select Case Radio1ModeBase
-                                        Case "USB" : Rig1.Mode = RigParamX.PM_DIG_L
-                                        Case "LSB" : Rig1.Mode = RigParamX.PM_DIG_U
+                                        Case "USB" : Rig1.Mode = RigParamX.PM_DIG_U
+                                        Case "LSB" : Rig1.Mode = RigParamX.PM_DIG_L
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
                                 Case "DIGI-L"  'determine is USB or LSB CW - Reversds CW-U is normaly your LSB, CW-L is using FSK or something
                                     Select Case Radio1ModeBase
-                                        Case "USB" : Rig1.Mode = RigParamX.PM_DIG_U
-                                        Case "LSB" : Rig1.Mode = RigParamX.PM_DIG_L
+                                        Case "USB" : Rig1.Mode = RigParamX.PM_DIG_L
+                                        Case "LSB" : Rig1.Mode = RigParamX.PM_DIG_U
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
@@ -398,6 +398,7 @@ Partial Public Class NewLogSQLite
             End If
         End If
 
+ModeLookupDone:
         FilleModeandTextboxes()
 
 
