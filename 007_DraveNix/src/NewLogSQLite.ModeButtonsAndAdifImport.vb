@@ -310,9 +310,8 @@ Partial Public Class NewLogSQLite
 
             'show the progress bar only when there are at least enough qso inside the ADIF
             Dim regexAdiFinale = fullAdifString
-            ' This counts runs from a CALL tag up to the nearest <EOR>. A record without CALL is
-            ' imported but not counted.
-            Dim myMatches = Regex.Matches(regexAdiFinale, "(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase)
+            ' This counts the <EOR> markers, one for each record, whether or not it has a CALL tag.
+            Dim myMatches = Regex.Matches(regexAdiFinale, "<EOR>", RegexOptions.IgnoreCase)
             totalQsoInString = myMatches.Count  'qui devo vedere quanti QSO ci sono veramente cosi se sono minori di 2 non faccio vedere la barra
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Minimum = 0
@@ -425,10 +424,11 @@ Partial Public Class NewLogSQLite
             btnRefresh_Click(Me, New EventArgs)
 
         Catch ex As Exception
-            ' Failures here are only logged. No message is shown, and the caller still hides the
+            ' Failures here are logged and shown to the user, and the caller still hides the
             ' bar.
             Debug.Print(ex.Message)
             DebugLog("Error ProcessADIFString", ex.Message & vbCrLf & ex.StackTrace)
+            MsgBox("Import stopped: the ADIF data could not be read (" & ex.Message & "). Records before this point have been saved.", MsgBoxStyle.Critical, "Import Error!")
         End Try
 
     End Sub
