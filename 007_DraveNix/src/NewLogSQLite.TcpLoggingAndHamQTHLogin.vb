@@ -177,13 +177,15 @@ Partial Public Class NewLogSQLite
     Public Sub ExternalLoggingTCPConnectionSetup()
 
         Try
+            ' The new thread is recorded before the old listener stops, so the old thread sees it
+            ' has been replaced and ends instead of listening again.
+            ExternalLoggingTCPthread = New Thread(AddressOf LoggingTCPListening)
             ' Stops any running listener first, so the new thread can create its own on the same
             ' port.
             If ExternalLoggingTcpListener IsNot Nothing Then
                 ExternalLoggingTcpListener.Stop()
                 ExternalLoggingTcpListener = Nothing
             End If
-            ExternalLoggingTCPthread = New Thread(AddressOf LoggingTCPListening)
             ExternalLoggingTCPthread.Start()
         Catch ex As Exception
 
@@ -215,7 +217,8 @@ Partial Public Class NewLogSQLite
         Dim ToBeDisplayed As String = ""
 
 
-        If ClosingListener Then Exit Sub
+StartListening:
+        If ClosingListener OrElse Thread.CurrentThread IsNot ExternalLoggingTCPthread Then Exit Sub
 
         If ExternalLoggingTcpListener Is Nothing Then
             ' Listens on the loopback address only, port 52001. ReuseAddress lets a new listener
@@ -226,13 +229,14 @@ Partial Public Class NewLogSQLite
         End If
 
 
+        Dim client As TcpClient = Nothing
         Try
 
             Dim Response As String = ""
 
-            ' Only one client is served at a time. When it disconnects, the method calls itself to
+            ' Only one client is served at a time. When it disconnects, the method goes back to
             ' wait for the next one.
-            Dim client As TcpClient = ExternalLoggingTcpListener.AcceptTcpClient()
+            client = ExternalLoggingTcpListener.AcceptTcpClient()
             Do
                 networkStream = client.GetStream
                 ' A VB array bound is the upper index, so this buffer holds ReceiveBufferSize + 1
@@ -290,13 +294,14 @@ Partial Public Class NewLogSQLite
 
             Loop
             client.Close()
-            LoggingTCPListening()
+            GoTo StartListening
 
         Catch ex As Exception
+            If client IsNot Nothing Then client.Close()
             ' While closing, the error comes from the stopped listener, so the thread ends here.
             ' Any other error starts listening again.
             If ClosingListener Then Exit Sub
-            LoggingTCPListening()
+            GoTo StartListening
         End Try
     End Sub
     Private Sub NewLogSQLite_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -336,7 +341,13 @@ Partial Public Class NewLogSQLite
             'convert the UriBuilder to an Uri to use in downloading the file 
             Dim uri As Uri = Builder.Uri
             'download the file asynchronously into the startup folder, with an eventhandler to notify of completion 
-            AddHandler webClient.DownloadFileCompleted, AddressOf Download_wlcty_completed
+            AddHandler webClient.DownloadFileCompleted, Sub(s, ev)
+                                                            If ev.Error Is Nothing AndAlso Not ev.Cancelled Then
+                                                                Download_wlcty_completed()
+                                                            Else
+                                                                MsgBox("An error occured during the download", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+                                                            End If
+                                                        End Sub
             ' The download runs in the background. The list is loaded into the database only in
             ' the completion handler.
             webClient.DownloadFileAsync(uri, Application.StartupPath & "\wl_cty.dat")
@@ -358,8 +369,8 @@ Partial Public Class NewLogSQLite
     Public Sub HamQTHLogin()
         Try
             Dim myXmlLink As String = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
-            myXmlLink = Replace(myXmlLink, "xxxxx", HamQTHUsername)
-            myXmlLink = Replace(myXmlLink, "yyyyy", HamQTHPassword)
+            myXmlLink = Replace(myXmlLink, "xxxxx", Uri.EscapeDataString(If(HamQTHUsername, "")))
+            myXmlLink = Replace(myXmlLink, "yyyyy", Uri.EscapeDataString(If(HamQTHPassword, "")))
             ' Clears rows left from the previous reply, so the table checks below see only this
             ' response.
             HamQTHData.Clear()
