@@ -1190,11 +1190,11 @@ Partial Class NewLogSQLite
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.Filter = """File c#|*.adi| Tutti i file|*.*""."
+        Me.OpenFileDialog1.Filter = "File c#|*.adi| Tutti i file|*.*"
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.Filter = """File c#|*.adi| Tutti i file|*.*""."
+        Me.SaveFileDialog1.Filter = "File c#|*.adi| Tutti i file|*.*"
         '
         'Timer5
         '
