@@ -215,7 +215,8 @@ Partial Public Class QRZ
                     Call SaveSettings("WebButtons" & intE, BtnCaption(intE) & "~" & BtnString(intE))
                     Btn(intE).Text = BtnCaption(intE)
             End Select
-        Catch
+        Catch ex As Exception
+            MsgBox("Error- QRZ.Button4_MouseDown" & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -272,6 +273,8 @@ Partial Public Class QRZ
         ' Draw the column header text based on the stringFormat object.
         Dim font As Font = New Font("Arial", 8, FontStyle.Bold)
         e.Graphics.DrawString(e.Header.Text, font, Brushes.Black, e.Bounds, stringFormat)
+        font.Dispose()
+        stringFormat.Dispose()
     End Sub
 
     Private Sub LogbookInfo_DrawItem(ByVal sender As Object, ByVal e As DrawListViewItemEventArgs) Handles LogbookInfo.DrawItem
@@ -503,7 +506,9 @@ Partial Public Class QRZ
                 End Using
 
                 Dim response As System.Net.HttpWebResponse = request.GetResponse()
-                Statuspagetext = New System.IO.StreamReader(response.GetResponseStream()).ReadToEnd()
+                Using reader As New System.IO.StreamReader(response.GetResponseStream())
+                    Statuspagetext = reader.ReadToEnd()
+                End Using
                 StatusResult = Statuspagetext.ToString
                 'Verbindung schliessen
                 request = Nothing
