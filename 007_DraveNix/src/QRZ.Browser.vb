@@ -68,12 +68,12 @@ Partial Public Class QRZ
     End Sub
     Private Sub GetDocumenttext()
 
-        ' Any failure, such as a page whose Body is Nothing, skips to the next statement instead
-        ' of raising.
+        ' Any failure skips to the next statement instead of raising. A page whose Body is
+        ' Nothing exits early.
         On Error Resume Next
         Dim doc As HtmlDocument = WebBrowser1.Document
 
-        If doc Is Nothing Then Exit Sub
+        If doc Is Nothing OrElse doc.Body Is Nothing Then Exit Sub
 
         If Not doc.Body.InnerHtml = "" Then
 
