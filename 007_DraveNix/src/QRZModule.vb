@@ -38,10 +38,10 @@ Module QRZModule
 
             Dim fileContents As String = File.ReadAllText(filename)
 
-            ' Without Singleline, '.' stops at a newline, so a record counts only when its <CALL
-            ' tag and the next <EOR> are on the same line. The lookahead starts each match at
+            ' With Singleline, '.' also matches a newline, so a record counts even when its <CALL
+            ' tag and the next <EOR> are on different lines. The lookahead starts each match at
             ' <CALL, and the lazy '.+?' ends it at the first <EOR> after that.
-            Dim xMatches As MatchCollection = Regex.Matches(fileContents, "(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase)
+            Dim xMatches As MatchCollection = Regex.Matches(fileContents, "(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             CountnumRecordsinFile = xMatches.Count
 
             If DebugEnabled Then DebugLog("CountnumRecordsinFile Finish Records processed ", Str(CountnumRecordsinFile))
@@ -142,7 +142,7 @@ Module QRZModule
             End If
             Application.DoEvents()
 
-            QRZ.LXMLError.Visible = True
+            QRZ.LXMLError.Visible = False
 
 
             Dim r As Data.DataRow = QRZData.Tables("QRZDatabase").Rows(0)
@@ -182,8 +182,10 @@ Module QRZModule
                     Exit Sub
                 ElseIf xmlSession = "" And InStr(xmlError, "Session Timeout") > 0 Then
                     doLogin()
+                    If isOnline Then getCallsign(QRZLookupcall)
                 ElseIf xmlSession = "" And InStr(xmlError, "Invalid session key") > 0 Then
                     doLogin()
+                    If isOnline Then getCallsign(QRZLookupcall)
                 Else
                     MsgBox("QRZ has returned the following Error Message." & vbCrLf & xmlError, MsgBoxStyle.Critical, "Error Message")
                 End If
@@ -425,8 +427,10 @@ Module QRZModule
                     Return r
                 ElseIf xmlSession = "" And InStr(xmlError, "Session Timeout") > 0 Then
                     doLogin()
+                    If isOnline Then Return getRTCallsign(QRZLookupcall)
                 ElseIf xmlSession = "" And InStr(xmlError, "Invalid session key") > 0 Then
                     doLogin()
+                    If isOnline Then Return getRTCallsign(QRZLookupcall)
                 Else
                     MsgBox("QRZ has returned the following Error Message." & vbCrLf & xmlError, MsgBoxStyle.Critical, "Error Message")
                 End If
