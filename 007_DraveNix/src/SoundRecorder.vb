@@ -21,15 +21,20 @@ Public Class SoundRecorder
         BtnStart.Enabled = True  ' set start button enable
         ProgressBar1.Visible = False
         Try
-            FileSave.ShowDialog()
-            ' The name is fixed, so each save replaces ham.wav in the chosen folder.
-            FLocation = FileSave.SelectedPath & "\ham.wav"
-            ' The path is wrapped in double quotes so MCI reads a folder with spaces as one
-            ' argument. The alias must match the one opened in BtnStart_Click.
-            mciSendString("save capture " & Chr(34) & FLocation & Chr(34), Nothing, 0, CType(0, IntPtr))
+            If FileSave.ShowDialog() = DialogResult.OK Then
+                ' The name is fixed, so each save replaces ham.wav in the chosen folder.
+                Dim SavePath As String = FileSave.SelectedPath & "\ham.wav"
+                ' The path is wrapped in double quotes so MCI reads a folder with spaces as one
+                ' argument. The alias must match the one opened in BtnStart_Click.
+                If mciSendString("save capture " & Chr(34) & SavePath & Chr(34), Nothing, 0, CType(0, IntPtr)) = 0 Then
+                    FLocation = SavePath
+                    MsgBox("Your audio has been recorded " & SavePath, MsgBoxStyle.Information, " Audio Recorder")
+                Else
+                    MsgBox("Unable to save sound file " & SavePath, MsgBoxStyle.Exclamation, "Audio Recorder")
+                End If
+            End If
             ' Closing releases the alias so the next Start can open "capture" again.
             mciSendString("close capture", Nothing, 0, CType(0, IntPtr))
-            MsgBox("Your audio has been recorded " & FileSave.SelectedPath & "\ham.wav", MsgBoxStyle.Information, " Audio Recorder")
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
