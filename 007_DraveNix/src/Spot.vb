@@ -156,9 +156,9 @@ Public Class Spot
             ' therefore exits here and leaves Band at 0.
             If value = mvarFreq Then Exit Property
             mvarFreq = value
-            ' Band is only recomputed when the text changes. CDbl uses the current culture and
+            ' Band is only recomputed when the text changes. Parsing uses the invariant culture and
             ' throws on empty or non-numeric text, after mvarFreq has already been updated.
-            Band = BandFor(CDbl(value))
+            Band = BandFor(Double.Parse(value, Globalization.CultureInfo.InvariantCulture))
         End Set
     End Property
 
@@ -377,7 +377,7 @@ Public Class Spot
         "@DataStr)"
 
         Try
-            ' The connection is opened on demand and left open for later calls.
+            ' The connection is opened on demand and closed again when the call ends.
             If connection.State = ConnectionState.Closed Then connection.Open()
             ' The command is shared between calls, so parameters from the previous spot must be
             ' removed first.
@@ -419,6 +419,8 @@ Public Class Spot
         Catch e As Exception
             DebugLog("Spot.ToRow Error Writting to DB", e.Message & vbNewLine & e.StackTrace)
             Return False
+        Finally
+            connection.Close()
         End Try
     End Function
 
