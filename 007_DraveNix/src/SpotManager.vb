@@ -56,6 +56,7 @@ Friend Class SpotManager
         If result = True Then
             Refresh(True)
             mCol = _InnerList
+            AddSpottoDB = s
 
             If s Is Nothing Then
 
@@ -231,7 +232,7 @@ Friend Class SpotManager
             End If
             If DateAdd(DateInterval.Minute, MaxSpotAge, BalloonSpot.Timestamp) < GMTNow() Then
                 DebugLog(" SpotManager Add Spot Row - Old Spot by Time Not adding to Db", GMTNow() & " - " & BalloonSpot.Timestamp & " - " & MaxSpotAge)
-                Exit Sub
+                Continue For
             End If
             If DateDiff("h", GMTNow(), BalloonSpot.Timestamp) > 1 Then
                 BalloonSpot.Timestamp = DateAdd("h", -24, BalloonSpot.Timestamp)
