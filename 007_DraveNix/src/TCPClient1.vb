@@ -149,10 +149,10 @@ Public Class TCPClient1
                     End If
                     Thread.Sleep(200)
                 End While
-                networkStream.Read(bytesFrom, 0, bufferSize)
-                ' The whole array is decoded, not just the bytes read, so the string carries
-                ' trailing NUL characters.
-                dataFromClient = CStr(System.Text.Encoding.ASCII.GetString(bytesFrom))
+                Dim countRead As Integer = networkStream.Read(bytesFrom, 0, bufferSize)
+                ' Only the bytes read are decoded, so the string carries no trailing NUL
+                ' characters.
+                dataFromClient = CStr(System.Text.Encoding.ASCII.GetString(bytesFrom, 0, countRead))
 
                 mMessage = dataFromClient
 
