@@ -205,7 +205,7 @@ Public Class WSJTList
             Case "Q65"
                 NewLogSQLite.TXTMODE.Text = "Q65"
             Case "MSK144"
-                NewLogSQLite.TXTMODE.Text = "FT8"
+                NewLogSQLite.TXTMODE.Text = "MSK144"
             Case "WSPR"
                 NewLogSQLite.TXTMODE.Text = "WSPR"
         End Select
@@ -227,7 +227,7 @@ Public Class WSJTList
         Else
             ' FilterStr holds the typed text uppercased and padded with one space each side, so it
             ' matches whole words only. The comparison is case-sensitive.
-            If FilterStr = "" Or WSJTMsg.Contains(FilterStr) = True Then
+            If FilterStr = "" Or (" " & WSJTMsg & " ").Contains(FilterStr) = True Then
 
                 ' New rows go at the end, so every line below reaches the new row through Count -
                 ' 1.
@@ -492,13 +492,16 @@ Public Class WSJTList
                 ' One matching row is enough to count as a duplicate.
                 While reader.Read()
                     IsDuplicate = True
+                    reader.Close()
                     cmd.Dispose()
                     reader = Nothing
                     Exit Function
                 End While
+                reader.Close()
             End Using
             IsDuplicate = False
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             reader = Nothing
             ' A query error counts as not logged, so the call is shown in the unlogged colour.
             IsDuplicate = False
