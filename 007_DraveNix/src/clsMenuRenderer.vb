@@ -29,6 +29,7 @@ Public Class clsMenuRenderer
 
         'Fill the affected bounds.
         e.Graphics.FillRectangle(toolStripBrush, e.AffectedBounds)
+        toolStripBrush.Dispose()
 
 
     End Sub
