@@ -40,6 +40,8 @@ Public Class clsRigDDE
             ' Assigning a WithEvents field moves the Advise and Disconnected handlers to the new
             ' client. Connect builds new clients again in any case.
             fInterfaceType = value
+            Dim oldFreq As DdeClient = ddeFreq
+            Dim oldMode As DdeClient = ddeMode
             If value = enuInterFaceType.INTER_CMDR Then
                 ddeFreq = New DdeClient(cmdrService, cmdrTXcmd)
                 ddeMode = New DdeClient(cmdrService, cmdrTopic)
@@ -49,6 +51,8 @@ Public Class clsRigDDE
                 ddeMode = New DdeClient(hrdService, hrdTopic)
                 ddeClientName = "HRD"
             End If
+            oldFreq.Dispose()
+            oldMode.Dispose()
         End Set
     End Property
     Public Sub Connect(ByVal state As Boolean, ByVal frm As System.Windows.Forms.Form)
@@ -58,10 +62,14 @@ Public Class clsRigDDE
             If state Then
                 Dim m As String, f As String 'mode and freq, radio
                 Dim ddeRadio As String
+                Dim oldFreq As DdeClient = ddeFreq
+                Dim oldMode As DdeClient = ddeMode
                 If fInterfaceType = enuInterFaceType.INTER_CMDR Then
                     ddeFreq = New DdeClient(cmdrService, cmdrTopic, frm)
+                    oldFreq.Dispose()
                     ddeFreq.Connect()
                     ddeMode = New DdeClient(cmdrService, cmdrTopic, frm)
+                    oldMode.Dispose()
                     ddeMode.Connect()
                     ' Format 1 is CF_TEXT with a hot link, so each change arrives as text through
                     ' the Advise handlers. Advise starts before the first Request so that no
@@ -73,8 +81,10 @@ Public Class clsRigDDE
                     ddeRadio = ddeMode.Request(cmdrRadioItem, 6000)
                 Else
                     ddeFreq = New DdeClient(hrdService, hrdTopic, frm)
+                    oldFreq.Dispose()
                     ddeFreq.Connect()
                     ddeMode = New DdeClient(hrdService, hrdTopic, frm)
+                    oldMode.Dispose()
                     ddeMode.Connect()
                     ddeFreq.StartAdvise(hrdFreqItem, 1, True, 6000)
                     ddeMode.StartAdvise(hrdModeItem, 1, True, 6000)
@@ -230,9 +240,10 @@ Public Class clsRigDDE
                     vitems = strMode.Split(",")
                     myStrings = vitems
                     RaiseEvent OnModeList(myStrings)
-                    Exit For
+                    Exit Sub
                 End If
             Next
+            RaiseEvent OnModeList(strMode.Split(","))
 
         End If
     End Sub
