@@ -213,14 +213,14 @@ Partial Public Class config
         If clsGlobal.MySettings.FFTAverage <= spnAverage.Maximum Then
             spnAverage.Value = clsGlobal.MySettings.FFTAverage
         Else
-            spnAverage.Value = spnClip.Minimum
+            spnAverage.Value = spnAverage.Minimum
         End If
 
 
         If clsGlobal.MySettings.FFTMaxScale <= spnMaxScale.Maximum Then
             spnMaxScale.Value = clsGlobal.MySettings.FFTMaxScale
         Else
-            spnMaxScale.Value = spnClip.Minimum
+            spnMaxScale.Value = spnMaxScale.Minimum
         End If
 
         ' 0 selects fast and 1 slow. Any other value selects medium and is copied into
