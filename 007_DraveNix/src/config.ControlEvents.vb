@@ -160,6 +160,8 @@ Partial Public Class config
     Private Sub rbMediumSQ_CheckedChanged(sender As Object, e As EventArgs) Handles rbMediumSQ.CheckedChanged
         If rbMediumSQ.Checked = True Then
             udSquelchResponse.Enabled = rbMediumSQ.Checked
+        Else
+            udSquelchResponse.Enabled = False
         End If
     End Sub
 
