@@ -959,7 +959,7 @@ Partial Class config
         Me.GroupBox1.ForeColor = System.Drawing.SystemColors.HotTrack
         Me.GroupBox1.Location = New System.Drawing.Point(9, 39)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(329, 120)
+        Me.GroupBox1.Size = New System.Drawing.Size(329, 85)
         Me.GroupBox1.TabIndex = 2
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Skimmer Channels"
