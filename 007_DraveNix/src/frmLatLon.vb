@@ -152,4 +152,8 @@ Public Class frmLatLon
 
     End Sub
 
+    Private Sub frmLatLon_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler Application.ThreadException, AddressOf handler.Application_ThreadException
+    End Sub
+
 End Class
