@@ -72,11 +72,11 @@ Partial Public Class ComPortCWw
     Private g_dwHandle As Integer
 
     ''' <summary>
-    ''' lParam is marshalled as a string, so this overload only suits messages whose lParam points
-    ''' to text. SetLastError lets Marshal.GetLastWin32Error report a failure after the call.
+    ''' lParam is passed as a number. SetLastError lets Marshal.GetLastWin32Error report a failure
+    ''' after the call.
     ''' </summary>
     <DllImport("user32.dll", CharSet:=CharSet.Auto, SetLastError:=True)>
-    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As String) As IntPtr
+    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
     End Function
     ''' <summary>
     ''' Every process that registers the same string gets the same message number for the session.

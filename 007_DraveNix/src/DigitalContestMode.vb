@@ -42,7 +42,7 @@ Public Class DigitalContestMode
     Private Declare Auto Function PostMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As UInt32, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Boolean
     Public Const WM_CLOSE As Integer = &H10
     Private Declare Auto Function SendMessage Lib "user32.dll" _
-        (ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As String) As IntPtr
+        (ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
     <DllImport("user32.dll", EntryPoint:="RegisterWindowMessage", CharSet:=CharSet.Auto)>
     Private Shared Function RegisterWindowMessage(ByVal lpString As String) As UInteger
     End Function
