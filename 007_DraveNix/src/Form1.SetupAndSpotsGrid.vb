@@ -348,8 +348,9 @@ Partial Friend Class Form1
 
         ' Display the announcement input box
         aMsg = InputBox("Enter you announcement:", "Node Announcement")
-        ' The text goes to the node prefixed with "announce ". Nothing is sent while disconnected.
-        If TelnetJALNERELConnected = True Then TelnetJALNEREL.Send("announce " & aMsg)
+        ' The text goes to the node prefixed with "announce ". Nothing is sent while disconnected
+        ' or when the box is left empty or cancelled.
+        If TelnetJALNERELConnected = True AndAlso aMsg <> "" Then TelnetJALNEREL.Send("announce " & aMsg)
 
     End Sub
 
