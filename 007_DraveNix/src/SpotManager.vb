@@ -402,7 +402,7 @@ Friend Class SpotManager
                     End If
                     If Not IsDBNull(dt.Rows(MyCount).Item("Freq")) Then
                         If Not String.IsNullOrEmpty(dt.Rows(MyCount).Item("Freq")) Then
-                            CL.Freq = dt.Rows(MyCount).Item("Freq")
+                            CL.Freq = Convert.ToString(dt.Rows(MyCount).Item("Freq"), Globalization.CultureInfo.InvariantCulture)
                         End If
                     End If
                     If Not IsDBNull(dt.Rows(MyCount).Item("AudioFreq")) Then
@@ -417,7 +417,7 @@ Friend Class SpotManager
                     End If
                     If Not IsDBNull(dt.Rows(MyCount).Item("Band")) Then
                         If Not String.IsNullOrEmpty(dt.Rows(MyCount).Item("Band")) Then
-                            CL.Band = dt.Rows(MyCount).Item("Band")
+                            CL.Band = Convert.ToSingle(dt.Rows(MyCount).Item("Band"), Globalization.CultureInfo.InvariantCulture)
                         End If
                     End If
                     If Not IsDBNull(dt.Rows(MyCount).Item("TimeStamp")) Then
