@@ -166,6 +166,29 @@ Public Class CWGetInterfaceTests
         Assert.Equal(wParam = 111, Sending)
     End Sub
 
+    ''' <summary>A CW program's window that records the lParam of each echo it gets.</summary>
+    Private Class EchoReceiver
+        Inherits Form
+        Public ReadOnly LParams As New List(Of Long)
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg = SendMsgToCwget Then LParams.Add(m.LParam.ToInt64())
+            MyBase.WndProc(m)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub EachMessageIsEchoedToCWGetWithLParamOne()
+        cwGmsg = &HC123
+        SendMsgToCwget = &HC124
+        Dim cwGet As New EchoReceiver
+        cwGet.Show()
+        Win32StubJoin(cwGet.Handle)
+        Deliver(111, 0)
+        Pump(Function() cwGet.LParams.Count > 0)
+        Assert.Equal({1L}, cwGet.LParams)
+        cwGet.Dispose()
+    End Sub
+
     <Fact>
     Public Sub LeftClickSendsTheMacroAndWaitsForTxOff()
         Ini("BtnMacroString1=CQ")
