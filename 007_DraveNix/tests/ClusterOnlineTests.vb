@@ -209,6 +209,14 @@ Public Class ClusterOnlineTests
     End Sub
 
     <Fact>
+    Public Sub SetupSkipsAShortHostLineAndStillSelectsTheSavedHost()
+        File.WriteAllText(Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "TelnetOSHHosts.txt"), vbCrLf & "Test,127.0.0.1," & S.ClusterPort & vbCrLf)
+        Dim setup As New ClusterSetup
+        setup.Show()
+        Assert.Equal("Test - 127.0.0.1 - " & S.ClusterPort, setup.cmbClusterSelect.SelectedItem)
+    End Sub
+
+    <Fact>
     Public Sub ClickingASpotHandsModeFrequencyAndCallToTheMainWindowOverUdp()
         Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
             DraveNix.My.MyProject.Forms.NewLogSQLite.TelnetCommandUDPIPPort = CStr(CType(listener.Client.LocalEndPoint, IPEndPoint).Port)
@@ -254,6 +262,41 @@ Public Class ClusterOnlineTests
         Dim f = OpenCluster()
         Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "first"))
         Assert.Equal({"W1AW|14025.0|second|K1TTT|1234Z|CW|CW"}, Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "second")))
+    End Sub
+
+    <Fact>
+    Public Sub AFreshSpotIsKeptWhileAnOlderOneIsStillHeld()
+        Dim age = MaxSpotAge
+        MaxSpotAge = 30
+        Try
+            Dim m As New SpotManager
+            Dim fresh As New Spot With {.Timestamp = GMTNow()}
+            m.Add(New Spot With {.Timestamp = DateAdd(DateInterval.Minute, -60, GMTNow())})
+            m.Add(fresh)
+            Assert.Contains(fresh, m)
+        Finally
+            MaxSpotAge = age
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SpotsKeepTheirBandUnderACommaLocale()
+        ' A stored spot as ToRow leaves it: the band is text in its TEXT column.
+        Using c As New SQLiteConnection(DbModule.MiscconString), cmd As New SQLiteCommand("INSERT INTO Spots (Callsign, TimeStamp, Freq, Band) VALUES ('W1AW', '" & uTS(GMTNow()) & "', 14025.5, 14.0)", c)
+            c.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Assert.Equal(7.0F, New Spot With {.Freq = "7010.5"}.Band)
+            Dim m As New SpotManager
+            m.Refresh()
+            Assert.Equal("14025.5", m(0).Freq)
+            Assert.Equal(14.0F, m(0).Band)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
