@@ -314,6 +314,16 @@ Public Class ClusterOnlineTests
     End Sub
 
     <Fact>
+    Public Sub DroppedSpotsLeaveTheOtherLinesOfTheirReadToBeShown()
+        ' 20M saved ticked (item 8); the dropped spots come in one read with a spot that stays.
+        Dim ini = Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini")
+        File.WriteAllText(ini, File.ReadAllText(ini).Replace("ListboxCheckedItems=0,0,0,0,0,0,0,0,0", "ListboxCheckedItems=0,0,0,0,0,0,0,0,1"))
+        Dim f = OpenCluster()
+        arylstComments.Add("pirate")
+        Assert.Equal({"G4ABC|7074.0|FT8|DL1ABC|1234Z|FT8|USB"}, Parse(f, DxDe("K1TTT", "14025.0", "W1AW", "cw") & DxDe("N0XYZ", "7010.0", "K5XX", "a PIRATE") & DxDe("DL1ABC", "7074.0", "G4ABC", "FT8")))
+    End Sub
+
+    <Fact>
     Public Sub BandsTickedInTheSavedFilterDropTheirSpotsAfterARestart()
         ' 17M saved ticked (item 7), as the filter window leaves it for the next start.
         Dim ini = Path.Combine(DraveNix.My.MyProject.Application.Info.DirectoryPath, "JalnerelCluster.ini")
