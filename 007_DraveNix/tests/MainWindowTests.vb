@@ -332,6 +332,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub FilterSetup_TickingTheSelectedBandSavesAndAppliesIt()
+        Dim f As New Form3
+        f.Show()
+        f.CheckedListBox1.SelectedIndex = 8
+        f.CheckedListBox1.SetItemChecked(8, True)
+        Application.DoEvents()
+        Assert.True(Module1.M20)
+        Assert.Equal("0,0,0,0,0,0,0,0,1,0,0,0,0,0", Module1.GetSettings2("ListboxCheckedItems", ""))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ProcessFrequency_SetsRigFrequencyAndMode()
         Dim f As New NewLogSQLite
         Dim engine As New OmniRig.OmniRigX
