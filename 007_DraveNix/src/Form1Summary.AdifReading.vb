@@ -401,8 +401,9 @@ Partial Public Class Form1Summary
                     ' count. It then adds the DXCC, zone, state and continent to that mode's CR-LF
                     ' list and to the overall list, but only if InStr does not find the value
                     ' there already, so each distinct value is counted once per list. Zone "00"
-                    ' and empty states or continents are never added.
-                    Select Case strMode
+                    ' and empty states or continents are never added. An MFSK contact other than
+                    ' FT4 is tallied under Others.
+                    Select Case If(strMode = "MFSK" And strSubMode <> "FT4", "", strMode)
                         Case "CW"
                             totalAllCW = totalAllCW + 1
                             If strDXCC <> "" And InStr(tempDXCCCW, strDXCC) = 0 Then
@@ -439,9 +440,7 @@ Partial Public Class Form1Summary
                                 totalWACTotal = totalWACTotal + 1
                             End If
 
-                        ' Only MFSK contacts with submode FT4 reach any mode tally. Other MFSK
-                        ' submodes still count in totalYear, the band counts and the continent
-                        ' counts, but in no mode total or distinct list.
+                        ' Only MFSK contacts with submode FT4 reach this branch.
                         Case "MFSK"
                             If strSubMode = "FT4" Then
                                 totalAllFT4 = totalAllFT4 + 1
