@@ -217,6 +217,7 @@ Partial Public Class Form1Summary
             lenMode = Val(Mid(strLine, posMode + 6, 1))
             strMode = Mid(strLine, posMode + 8, lenMode)
 
+            strSubMode = ""
             posSubMode = InStr(strLine, "<SUBMODE:")
             If posSubMode <> 0 Then
                 lenSubMode = Val(Mid(strLine, posSubMode + 9, 1))
@@ -268,10 +269,12 @@ Partial Public Class Form1Summary
                     Case "CW"
                         pCW = pCW + 1
                     ' An MFSK record counts as FT4 only when its submode reads "FT4". Any other
-                    ' MFSK submode adds to no column.
+                    ' MFSK submode, or none, counts as Others.
                     Case "MFSK"
                         If strSubMode = "FT4" Then
                             pFT4 = pFT4 + 1
+                        Else
+                            pOthers = pOthers + 1
                         End If
                     Case "FT8"
                         pFT8 = pFT8 + 1
