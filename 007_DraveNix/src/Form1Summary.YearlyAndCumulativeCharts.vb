@@ -377,8 +377,9 @@ nextLoop:
             End If
                 ' strCumulativeDXCC holds every code seen so far, one per line. cumulativeDXCC is
                 ' never reset between years, so each row holds the running count of distinct codes
-                ' up to that year, not the count of new codes in that year.
-                If InStr(strCumulativeDXCC, strDXCC) = 0 Then
+                ' up to that year, not the count of new codes in that year. A record without a
+                ' DXCC tag adds no code.
+                If posDXCC <> 0 And InStr(strCumulativeDXCC, strDXCC) = 0 Then
                     cumulativeDXCC = cumulativeDXCC + 1
                     strCumulativeDXCC = strCumulativeDXCC + strDXCC + vbCrLf
                 End If
