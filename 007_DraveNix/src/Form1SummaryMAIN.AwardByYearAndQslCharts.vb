@@ -475,9 +475,8 @@ Partial Public Class Form1SummaryMAIN
             Form9QSLRCVDSentALL.Chart1.Series(seriesName).YValueMembers = seriesName
 
         Next
-        ' A fixed step of 10000 between gridlines; with small counts, only the zero line may get a
-        ' label.
-        Form9QSLRCVDSentALL.Chart1.ChartAreas(0).AxisY.Interval = 10000
+        ' Y axis labels and gridlines step in an interval chosen by the chart from the counts.
+        Form9QSLRCVDSentALL.Chart1.ChartAreas(0).AxisY.Interval = 0
         ' Series(0) and Series(1) are the Rcvd and Sent columns, so both must stay in GetData_12.
         Form9QSLRCVDSentALL.Chart1.Series(0)("DrawingStyle") = "Cylinder"
         Form9QSLRCVDSentALL.Chart1.Series(1)("DrawingStyle") = "Cylinder"
