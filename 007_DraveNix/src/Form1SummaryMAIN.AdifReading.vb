@@ -79,8 +79,8 @@ Partial Public Class Form1SummaryMAIN
             strMonth = Mid(strLine, posYear + 18, 2)
             strDay = Mid(strLine, posYear + 20, 2)
             ' Years are kept newline-separated in tempYear, so each year is added once to both
-            ' pickers, in order of first appearance.
-            If InStr(tempYear, strYear) = 0 Then
+            ' pickers, in order of first appearance. A record without the date tag adds no year.
+            If posYear <> 0 And InStr(tempYear, strYear) = 0 Then
                 tempYear = tempYear + strYear + vbNewLine
                 ComboBox1.Items.Add(strYear)
                 Form17ThisMonthactivity.ComboBox1.Items.Add(strYear)
