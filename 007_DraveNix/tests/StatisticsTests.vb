@@ -20,7 +20,7 @@ Public Class StatisticsTests
     End Function
 
     ''' <summary>Five QSOs this year (one on 160M) and one last year, bands upper-case as the log exports them.</summary>
-    Private Shared Function WriteLog() As String
+    Private Shared Function WriteLog(ParamArray extra() As String) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-stat-" & Guid.NewGuid.ToString("N") & ".adi")
         IO.File.WriteAllLines(path, {
             "Test log <ADIF_VER:5>3.1.0 <EOH>",
@@ -29,7 +29,7 @@ Public Class StatisticsTests
             Rec("W6XYZ", ThisYear & "0110", "291", "3", "CA", "NA", "20M", "SSB"),
             Rec("DL1AA", ThisYear & "0201", "230", "14", "", "EU", "40M", "FT8", qslR:="Y"),
             Rec("DL2BB", ThisYear & "0202", "230", "14", "", "EU", "20M", "MFSK", "FT4"),
-            Rec("JA1CC", ThisYear & "0303", "339", "25", "", "AS", "160M", "CW")})
+            Rec("JA1CC", ThisYear & "0303", "339", "25", "", "AS", "160M", "CW")}.Concat(extra))
         Return path
     End Function
 
@@ -41,9 +41,9 @@ Public Class StatisticsTests
         Return chart.Series(series).Points.First(Function(p) p.AxisLabel = label).YValues(0)
     End Function
 
-    Private Shared Function OpenYearSummary() As DraveNix.Form1Summary
+    Private Shared Function OpenYearSummary(ParamArray extra() As String) As DraveNix.Form1Summary
         Dim f As New DraveNix.Form1Summary
-        f.TextBox1.Text = WriteLog()
+        f.TextBox1.Text = WriteLog(extra)
         f.TextBox2.Text = "log.adi"
         f.Show()
         Return f
@@ -75,6 +75,20 @@ Public Class StatisticsTests
             Assert.False(DraveNix.My.Forms.Form6WazWas.LblWAZ.Items.Contains("14"))
             Assert.Equal(1.0, YOf(f.Chart1, "CW", "01"))
             Assert.Equal(2.0, YOf(f.Chart2, "CW", ThisYear))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub YearSummary_RecordWithoutSubmodeContinentOrDxccTakesNoneFromTheOneBefore()
+        ' An MFSK QSO with no submode, continent or DXCC tag, after the FT4 QSO and the AS one.
+        Dim f = OpenYearSummary("<CQZ:2>25 <CALL:5>OH1AA <QSO_DATE:8:D>" & ThisYear & "0304 <BAND:3>20M <MODE:4>MFSK <EOR>")
+        Try
+            Assert.Equal({0, 1}, {1, 6}.Select(Function(c) CInt(f.DataGridTotal.Rows(2).Cells(c).Value)))   ' March FT4, Others
+            Assert.Equal({1, 1}, {1, 6}.Select(Function(c) CInt(f.DataGridTotal.Rows(12).Cells(c).Value)))  ' year FT4, Others
+            Assert.Equal({0, 3}, {6, 7}.Select(Function(c) CInt(f.DataGridMode.Rows(0).Cells(c).Value)))  ' DXCC Others, all
+            Assert.Equal({"0", "1", "2", "2"}, Enumerable.Range(1, 4).Select(Function(i) CStr(f.DataGridView3.Rows(0).Cells(i).Value)))
         Finally
             f.Dispose()
         End Try
@@ -156,6 +170,26 @@ Public Class StatisticsTests
             Assert.Equal(1, CInt(g.Rows(0).Cells(1).Value))
         Finally
             f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AllTime_LogWithoutQsosAndSavedModeBeyondItsModesLoad()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "dnx-stat-" & Guid.NewGuid.ToString("N") & ".adi")
+        IO.File.WriteAllLines(path, {"New log <ADIF_VER:5>3.1.0 <EOH>"})
+        Dim savedIndex = DraveNix.My.Settings.ModeIndex
+        DraveNix.My.Settings.FileName = path
+        DraveNix.My.Settings.ModeIndex = 3
+        Dim f As New DraveNix.Form1SummaryMAIN
+        Try
+            f.Show()
+            f.Timer1.Enabled = False
+            CallPrivate(f, "Timer1_Tick")
+            Assert.Equal("Mix", f.ComboBox2.SelectedItem)
+            Assert.StartsWith("Total  0 QSOs", f.Text)
+        Finally
+            f.Dispose()
+            DraveNix.My.Settings.ModeIndex = savedIndex
         End Try
     End Sub
 
