@@ -592,12 +592,11 @@ Partial Public Class MMVARITEST
             If .Text Is Nothing Then GetWordUnderMouse = "" : Exit Function
             TextLength = Len(.Text)
             myText = .Text
-            ' The returned index is 0-based while Mid is 1-based, so Mid(.Text, cursorPosition, 1)
-            ' is the character before the one under the mouse.
+            ' The returned index is 0-based while Mid is 1-based, so
+            ' Mid(.Text, cursorPosition + 1, 1) is the character under the mouse.
             cursorPosition = Rtf.GetCharIndexFromPosition(CharUnderMouse)
-            If cursorPosition > 0 Then If Asc(Mid(.Text, cursorPosition, 1)) = 10 Or Asc(Mid(.Text, cursorPosition, 1)) = 13 Then GetWordUnderMouse = "" : Exit Function
-            ' Index 0, the first character, returns Nothing rather than a word.
-            If cursorPosition <= 0 Then Exit Function
+            If cursorPosition > 0 Then If Mid(.Text, cursorPosition + 1, 1) = vbLf Or Mid(.Text, cursorPosition + 1, 1) = vbCr Then GetWordUnderMouse = "" : Exit Function
+            If cursorPosition < 0 Then Exit Function
             ' InWord is never set True here, so the Case Else delimiter list applies and "/" is
             ' not a word break.
             For i = cursorPosition + 1 To 1 Step -1
