@@ -26,16 +26,14 @@ Partial Public Class MainMMV
                 NextCr = Len(.Text)
                 tmp1 = .Text
                 ' GetCharIndexFromPosition is 0-based while Mid is 1-based, so Mid position
-                ' CharIndex + 1 is the character under the mouse and position CharIndex is the one
-                ' before it.
+                ' CharIndex + 1 is the character under the mouse.
                 CharIndex = Rtf.GetCharIndexFromPosition(Pt)
-                ' A hit on the very first character (index 0) returns Nothing, as does empty text.
-                If CharIndex > 0 Then
-                    If Asc(Mid(.Text, CharIndex, 1)) = 10 Or Asc(Mid(.Text, CharIndex, 1)) = 13 Then
+                If CharIndex >= 0 Then
+                    If Mid(.Text, CharIndex + 1, 1) = vbLf Or Mid(.Text, CharIndex + 1, 1) = vbCr Then
                         GetWordUnderMouse = ""
                         Exit Function
                     End If
-                    If CharIndex > 0 Then
+                    If CharIndex >= 0 Then
                         ' The Case keepGoing branches never run because keepGoing stays False, so
                         ' "/" is not a delimiter and a call such as K1ABC/P comes back whole.
                         For j = (CharIndex + 1) To 1 Step -1
