@@ -244,8 +244,7 @@ Partial Public Class MainMMV
             ContestmodeRTTY.Autolog()
         End If
 
-        ' If the file cannot be read, the error is shown and the expanded macro is sent as it
-        ' stands.
+        ' If the file cannot be read, the error is shown and nothing is sent.
         Try
             If InStr(Macro2, "<FILE>") Then
                 ' The file name is the text between the first and second ">", so <FILE> must hold
@@ -260,6 +259,7 @@ Partial Public Class MainMMV
         Catch ex As Exception
             'display error message
             MessageBox.Show(ex.Message + ex.StackTrace.ToString(), "IO Exception", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End Try
         ' SentF1 is True only after macro 1, the one AutoCQ sends.
         If num = 1 Then SentF1 = True Else SentF1 = False
