@@ -440,8 +440,7 @@ External_Exit:
                     filename = s.Split(New Char() {">"c})(1)
                     FileStr = System.IO.File.OpenText(filename)
                     ' The whole macro is replaced by the file's contents plus a carriage return;
-                    ' if the open fails, the message is shown and the macro keeps its text, <FILE>
-                    ' tag included.
+                    ' if the open fails, the message is shown and the macro comes back empty.
                     Try
                         s = FileStr.ReadToEnd
                     Finally
@@ -452,6 +451,7 @@ External_Exit:
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message & ex.StackTrace.ToString, "IO Exception", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return ""
             End Try
             CompileMacro = s
             Exit Function
