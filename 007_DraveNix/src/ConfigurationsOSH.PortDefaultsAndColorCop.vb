@@ -24,7 +24,7 @@ Partial Public Class ConfigurationsOSH
         Public wMid As Short
         Public wPid As Short
         Public vDriverVersion As Integer
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=52)> _
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=32)> _
         Public szPname As String
         Public dwFormats As Integer
         Public wChannels As Short
