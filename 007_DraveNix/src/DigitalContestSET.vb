@@ -697,7 +697,7 @@ Public Structure WAVEINCAPS
         Dim wMid As Short
         Dim wPid As Short
         Dim vDriverVersion As Integer
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=52)> Public szPname As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=32)> Public szPname As String
         Dim dwFormats As Integer
         ''' <summary>
         ''' DetectSoundcard reads this to label a device mono (1) or stereo.
