@@ -105,6 +105,7 @@ Public Class CwSoundTests
                                t.Stop()
                                Dim m = DraveNix.My.Forms.MacroCW
                                Assert.Equal("Not Set", m.TextBoxMacroText.Text)
+                               Assert.Equal("Button3", m.TextBoxMacroID.Text)
                                m.TextBoxMacroID.Text = "CQ"
                                m.TextBoxMacroText.Text = "CQ DE <MYCALL>" & vbCrLf
                                m.Button2.PerformClick()
@@ -174,6 +175,20 @@ Public Class CwSoundTests
         Next
         Assert.Equal("K1ABC", log.txtOPCALL.Text)
         Assert.Equal("14", log.TXTCQZONE.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PointerOnTheFirstCharacterOfALine_ShowsItsWord()
+        Dim f = NewCwWindow("CWType")
+        ContestDigitalFixture.Answer("OK")             ' Load asks for the CW decoder's path
+        f.Show()
+        f.RXWindow.Text = "K1ABC DE IZ4TST" & vbLf & "DL1XYZ K"
+        For Each at In {0, 16}
+            Dim p = f.RXWindow.GetPositionFromCharIndex(at)
+            CallPrivate(f, "RXWindow_MouseMove", f.RXWindow, New MouseEventArgs(MouseButtons.None, 0, p.X + 1, p.Y + 1, 0))
+            Assert.Equal(If(at = 0, "K1ABC", "DL1XYZ"), f.ToolTip1.GetToolTip(f.RXWindow))
+        Next
         f.Dispose()
     End Sub
 
