@@ -242,6 +242,12 @@ Public Class LoggerConfigTests
             c.mnuLoadFreqFromFile.PerformClick()
         End Using
         Assert.Equal("30|CW|10100|10130|599|CW", Sql(DbModule.MiscconString, "SELECT group_concat(Band||'|'||Mode||'|'||LowFreq||'|'||HighFreq||'|'||Report||'|'||RadioMode) FROM BandModes"))
+
+        IO.File.WriteAllText(path, "20,CW,14000,14070,599,CW" & vbLf & "40,CW,7000,7040" & vbLf)   ' the second line lacks two fields
+        Using New Answerer(path, DialogResult.OK)
+            c.mnuLoadFreqFromFile.PerformClick()
+        End Using
+        Assert.Equal("30|CW|10100|10130|599|CW", Sql(DbModule.MiscconString, "SELECT group_concat(Band||'|'||Mode||'|'||LowFreq||'|'||HighFreq||'|'||Report||'|'||RadioMode) FROM BandModes"))
     End Sub
 
     <Fact>
