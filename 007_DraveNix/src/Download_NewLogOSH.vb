@@ -169,7 +169,9 @@ Public Class Download_NewLogOSH
 
 
     Private Sub CheckforUpdate()
-        If UpdateVersion > CurrentVersion Then
+        Dim NewVer As Version = Nothing
+        Dim CurVer As Version = Nothing
+        If Version.TryParse(UpdateVersion, NewVer) AndAlso Version.TryParse(CurrentVersion, CurVer) AndAlso NewVer > CurVer Then
             Label2.Text = "New Updates available."
             BtnDownloadUpdate.Enabled = True
         Else
