@@ -303,9 +303,9 @@ Public Class EQSL
             numRecords = 0
             If DebugEnabled Then DebugLog("CountnumRecordsinFile Start-False", filename)
             Dim text As String = System.IO.File.ReadAllText(filename)
-            ' RegexOptions.Singleline is not set, so "." does not cross line breaks. A record
-            ' whose <CALL and <EOR> sit on different lines is not counted.
-            Dim records As MatchCollection = Regex.Matches(text, "(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase)
+            ' With RegexOptions.Singleline "." also crosses line breaks, so a record whose <CALL
+            ' and <EOR> sit on different lines is counted too.
+            Dim records As MatchCollection = Regex.Matches(text, "(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
 
             numRecords = records.Count
             If DebugEnabled Then DebugLog("CountnumRecordsinFile Finish Records processed", Str(numRecords))
