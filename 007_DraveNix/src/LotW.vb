@@ -838,10 +838,10 @@ L0:
             Dim records_count As Long = 0
             Dim contents As String = Nothing
             contents = System.IO.File.ReadAllText(filename)
-            ' Counts from each <CALL to the next <EOR>, ignoring case. Without Singleline, "."
-            ' stops at line breaks, so a record whose CALL and EOR sit on different lines is not
-            ' counted.
-            Dim rx = System.Text.RegularExpressions.Regex.Matches(contents, "(?=<CALL).+?(<EOR>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            ' Counts from each <CALL to the next <EOR>, ignoring case. With Singleline, "." also
+            ' crosses line breaks, so a record whose CALL and EOR sit on different lines is
+            ' counted too.
+            Dim rx = System.Text.RegularExpressions.Regex.Matches(contents, "(?=<CALL).+?(<EOR>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Singleline)
             CountnumRecordsinFile = rx.Count
             records_count = CountnumRecordsinFile
         Catch ex As Exception
