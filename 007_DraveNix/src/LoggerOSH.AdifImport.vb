@@ -175,9 +175,9 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
 
             ' === STEP 2.5: Count total <EOR> tags to set up progress bar ===
             Dim inputString As String = fullAdifString
-            ' The lookahead counts only records that contain a <CALL field before their <EOR>. The
-            ' count sizes the progress bar and has no effect on which records are parsed.
-            Dim pattern As String = "(?=<CALL).+?(<EOR>)"
+            ' Each <EOR> is one record, whether or not it has a CALL field. The count sizes the
+            ' progress bar and has no effect on which records are parsed.
+            Dim pattern As String = "<EOR>"
             Dim matches As MatchCollection = Regex.Matches(inputString, pattern, RegexOptions.IgnoreCase)
 
             recordCount = matches.Count  ' Save the number of QSOs
