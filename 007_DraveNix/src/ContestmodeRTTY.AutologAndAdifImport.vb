@@ -164,7 +164,7 @@ Partial Public Class ContestmodeRTTY
             Dim re As Regex
             Dim matches As MatchCollection
 
-            re = New Regex("(?=<CALL).+?(<EOR>)", RegexOptions.IgnoreCase)
+            re = New Regex("<EOR>", RegexOptions.IgnoreCase)
             matches = re.Matches(fullAdifString)
             RecCount = matches.Count
 
