@@ -533,7 +533,7 @@ Partial Class LoggerOSH
                         If HisLatText <> 0 Or HisLonText <> 0 Then
 
                            Dim temp() As String = Split(HisLatText, ".")
-                           Dim right2 As String = temp(1)
+                           Dim right2 As String = If(temp.Length > 1, temp(1), "0")
 
                            If Len(right2) > 6 Then
                               right2 = Strings.Left(right2, 6)
@@ -546,7 +546,7 @@ Partial Class LoggerOSH
                            Latitude = CDbl(Lat)
 
                            temp = Split(HisLonText, ".")
-                           right2 = temp(1)
+                           right2 = If(temp.Length > 1, temp(1), "0")
                            If Len(right2) > 6 Then
                               right2 = Strings.Left(right2, 6)
                            End If
