@@ -217,7 +217,7 @@ Partial Public Class LoggerOSH
                                 ' decimalSeparator so that CDbl parses it under the current
                                 ' culture. "50.1234567" becomes 50.123456.
                                 Dim arr() As String = Split(Lat, ".")
-                                Dim dec As String = arr(1)
+                                Dim dec As String = If(UBound(arr) > 0, arr(1), "0")
                                 If Len(dec) > 6 Then dec = Strings.Left(dec, 6)
                                 Dim decLatitude As String = arr(0) & decimalSeparator & dec
                                 tmpLatitude = CDbl(decLatitude)
