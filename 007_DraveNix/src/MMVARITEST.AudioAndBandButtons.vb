@@ -196,9 +196,10 @@ Partial Public Class MMVARITEST
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
 
-                ' A slot holding the "Not Set" sentinel does nothing on left click. An
-                ' ActiveRadioNr other than 1 or 2 also leaves both rigs alone.
-                If Not BandButtonsrtx1(cBandNum) = "Not Set" Then
+                ' A slot holding the "Not Set" sentinel, or text that is not a whole number,
+                ' does nothing on left click. An ActiveRadioNr other than 1 or 2 also leaves both
+                ' rigs alone.
+                If Not BandButtonsrtx1(cBandNum) = "Not Set" AndAlso Integer.TryParse(BandButtonsrtx1(cBandNum), Nothing) Then
                     Select Case ActiveRadioNr
                         Case 1
                             Rig1.SetSimplexMode(CInt(BandButtonsrtx1(cBandNum)))
