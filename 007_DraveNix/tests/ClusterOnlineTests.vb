@@ -18,7 +18,8 @@ Public Class StandInServers
     Public Sub New()
         File.WriteAllText(Path.Combine(DataDir, "accounts.txt"), "dl1xyz secret" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "callbook.txt"), "call|fname|name|nickname|addr1|addr2|state|zip|country|grid|lat|lon" & vbLf &
-                          "W1AW|Hiram|Maxim|HPM|225 Main St|Newington|CT|06111|United States|FN31pr|41.7|-72.7" & vbLf)
+                          "W1AW|Hiram|Maxim|HPM|225 Main St|Newington|CT|06111|United States|FN31pr|41.7|-72.7" & vbLf &
+                          "K2NOP|Ann|Lee||1 Elm St|Albany|NY|12207|United States|||" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "spots.txt"), "K1TTT|14025.0|W1AW|CW up 1" & vbLf & "DL1ABC|7074.0|G4ABC|FT8 -12dB" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "logbooks.txt"), "k123|DL1XYZ|Main" & vbLf)
         Directory.CreateDirectory(Path.Combine(DataDir, "Download"))
@@ -399,6 +400,18 @@ Public Class ClusterOnlineTests
     End Sub
 
     <Fact>
+    Public Sub QrzLookupWithAnExpiredSessionKeyLogsInAgainAndStillFindsTheCall()
+        File.AppendAllText(Module1.iniFileName, "QRZUsername=dl1xyz" & vbLf & "QRZPassword=secret" & vbLf)
+        QRZModule.Initialize()
+        QRZModule.xmlSession = "expired"
+        Assert.Equal("Hiram", QRZModule.getRTCallsign("W1AW")("fname"))
+        QRZModule.xmlSession = "expired"
+        DraveNix.My.MyProject.Forms.QRZ.Lfullname.Text = ""
+        QRZModule.getCallsign("W1AW")
+        Assert.Equal("Hiram Maxim", DraveNix.My.MyProject.Forms.QRZ.Lfullname.Text)
+    End Sub
+
+    <Fact>
     Public Sub HamQthLookupFillsTheNameAndTheMainWindowNote()
         HamQTHUsername = "dl1xyz" : HamQTHPassword = "secret"
         Dim h As New HamQTH
@@ -408,6 +421,16 @@ Public Class ClusterOnlineTests
         h.DoLookup("w1aw")
         Assert.Contains("Hiram Maxim", h.TextBox1.Text)
         Assert.Contains("Newington", DraveNix.My.MyProject.Forms.NewLogSQLite.TXTNote.Text)
+    End Sub
+
+    <Fact>
+    Public Sub HamQthLookupInTheMainWindowOfAStationWithoutPositionFillsTheNoteWithoutAnError()
+        HamQTHUsername = "dl1xyz" : HamQTHPassword = "secret"
+        Dim f As New NewLogSQLite
+        f.HamQTHLogin()
+        f.DoLookup("k2nop")
+        Assert.Contains("Albany", f.TXTNote.Text)
+        Assert.Empty(Dialogs.Seen)
     End Sub
 
     <Fact>
