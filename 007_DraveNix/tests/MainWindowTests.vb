@@ -301,6 +301,24 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub FrequencyEntry_UpperDigitalModeSetsTheUpperDigitalModeOnAnUsbRig()
+        Using c As New SQLiteConnection(DbModule.MiscconString), cmd As New SQLiteCommand("UPDATE BandModes SET RadioMode='DIGI-U' WHERE Mode='FT8'", c)
+            c.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim f As New NewLogSQLite
+        Dim engine As New OmniRig.OmniRigX
+        Module1.Rig1 = engine.Rig1
+        Module1.ActiveRadioNr = 1
+        Module1.Radio1ModeBase = "USB"
+        MainWindowFixture.Invoke(f, "LoadBandLimits")
+        f.TXTMODE.Text = "CW"
+        f.TXTFreqID.Text = "7074" & Module1.decimalSeparator & "000"
+        Module1.Radio1ModeBase = ""
+        Assert.Equal(OmniRig.RigParamX.PM_DIG_U, engine.Rig1.Mode)
+    End Sub
+
+    <Fact>
     Public Sub ChatRoom_ListsASentLine()
         Dim f As New Chat
         f.Show()
