@@ -103,12 +103,12 @@ Public Class CreateQSL
         If Integer.TryParse(TextBox4.Text, size) Then textaux.Width = size
         textaux.Text = TextBox3.Text.ToString
         ' The NumericUpDown minimum is 0 by default, and a Font of size 0 throws
-        ' ArgumentException.
-        textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown2.Value))
+        ' ArgumentException, so 0 keeps the default font.
+        If NumericUpDown2.Value > 0 Then textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown2.Value))
         textaux.ForeColor = Color.Black
         textaux.BackColor = Color.White
 
-        textaux.Location = Me.Location
+        textaux.Location = Point.Empty
 
         AddHandler textaux.MouseMove, AddressOf control_Event_MouseMove
         AddHandler textaux.MouseDown, AddressOf control_Event_MouseDown
@@ -135,7 +135,7 @@ Public Class CreateQSL
         If NumericUpDown1.Value > 0 Then textaux.Font = New Font("Arial", Convert.ToSingle(NumericUpDown1.Value))
         textaux.ForeColor = Color.Black
 
-        textaux.Location = Me.Location
+        textaux.Location = Point.Empty
 
         AddHandler textaux.MouseMove, AddressOf control_Event_MouseMove
         AddHandler textaux.MouseDown, AddressOf control_Event_MouseDown
@@ -199,7 +199,7 @@ Public Class CreateQSL
         If Integer.TryParse(TextBox6.Text, size) Then picaux.Width = size
         picaux.SizeMode = PictureBoxSizeMode.StretchImage
 
-        picaux.Location = Me.Location
+        picaux.Location = Point.Empty
 
         AddHandler picaux.MouseMove, AddressOf control_Event_MouseMove
         AddHandler picaux.MouseDown, AddressOf control_Event_MouseDown
