@@ -337,16 +337,14 @@ NextFunction:
             GroupBox1.Visible = True
             MtabControl1.Visible = True
             GroupBox4.Visible = True
-            ' Opening adds GroupBox1.Height + 15 pixels, and closing removes GroupBox1.Height +
-            ' 100. One open and close cycle leaves the form 85 px shorter unless the Resize
-            ' handler overrides it.
+            ' Opening adds GroupBox1.Height + 15 pixels, and closing removes the same amount.
             Me.Height += GroupBox1.Height + 15
             mnuOpenEditor.Text = "Close Editor"
         Else
             GroupBox1.Visible = False
             MtabControl1.Visible = False
             GroupBox4.Visible = True
-            Me.Height -= GroupBox1.Height + 100
+            Me.Height -= GroupBox1.Height + 15
             mnuOpenEditor.Text = "Open Editor"
         End If
     End Sub
