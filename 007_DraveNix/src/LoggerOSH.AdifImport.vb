@@ -294,6 +294,7 @@ Sub mnuImportADIFFile_Click(sender As Object, e As EventArgs) Handles mnuImportA
         Catch ex As Exception
             Debug.Print(ex.Message)
             DebugLog("Error ProcessADIFString", ex.Message & vbNewLine & ex.StackTrace)
+            MsgBox("Error in ADIF file. The import stopped before the end of the file: " & ex.Message, MsgBoxStyle.Critical, "Import Error!")
         End Try
     End Sub
 
