@@ -174,6 +174,21 @@ Public Class LoggerConfigTests
         Assert.Equal(1, f.DuplicateQsos)
     End Sub
 
+    <Fact>
+    Public Sub Logger_AdifExportWritesFreqWithSixDecimalsWhateverItsDigits()
+        Sql(DbModule.conString, "INSERT INTO TBLNewLog(OPCALL, MODE, FreqID, QSO_DATE, TimeON) VALUES ('W1AW','CW','1296.1','20240102','1200'), ('DL1AA','CW','14.025.000','20240102','1210'), ('G4ABC','CW','7,074.000','20240102','1220')")
+        Dim path = IO.Path.Combine(Dir, "freq.adi")
+        Dim f As New LoggerOSH
+        f.Show()
+        Using New Answerer(path, DialogResult.No)
+            f.mnuExportAllQsos.PerformClick()
+        End Using
+        Dim adif = IO.File.ReadAllText(path)
+        Assert.Contains("<FREQ:11>1296.100000", adif)
+        Assert.Contains("<FREQ:9>14.025000", adif)        ' as the log stores it, points between the digit groups
+        Assert.Contains("<FREQ:8>7.074000", adif)         ' as the rig display writes it here
+    End Sub
+
 
     Private Shared Sub ClickOn(c As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
