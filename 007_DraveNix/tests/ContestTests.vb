@@ -169,6 +169,10 @@ Public Class ContestTests
         Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
         f.ProcessADIFString(adif)
         Assert.Equal(2, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
+        Dim usb = "<CALL:4>K1AB <MODE:3>USB <QSO_DATE:8>20261128 <TIME_ON:4>1300 <EOR>"   ' stored as SSB
+        f.ProcessADIFString(usb)
+        f.ProcessADIFString(usb)
+        Assert.Equal(3, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
     End Sub
 
     <Fact>
