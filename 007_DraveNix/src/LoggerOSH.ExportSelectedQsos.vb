@@ -233,36 +233,23 @@ Partial Class LoggerOSH
                                     ' "14074000" (8 digits), then "14.074000". Likewise "7.1"
                                     ' ends as "7.100000" and "144.3" ends as "144.300000".
                                     If freq <> "" Or Val(freq) = 0 Then
-                                        ' InStr returns 0 when there is no dot, so decimals is
-                                        ' then the whole string. For example, "7" counts as 1
-                                        ' decimal and is reformatted to "7.000000".
-                                        Dim dotPos As Short = CShort(InStr(freq, "."))
-                                        Dim decimals As String = Strings.Right(freq, Len(freq) - dotPos)
-                                        If Len(decimals) < 6 Then
-                                            formatted = FormatNumber(CDbl(freq), 6)
-                                            ' CDbl and FormatNumber follow the current culture.
-                                            ' Removing commas drops a group separator such as
-                                            ' the one in "1,296.500000", or the decimal mark in
-                                            ' decimal-comma cultures. Either way only the digits
-                                            ' are kept, because the dots are stripped next.
+                                        ' Two or more separators mean the MHz, kHz and Hz groups
+                                        ' of the rig display, such as "14,074.000"; they go to the
+                                        ' Else branch. Any other value is MHz with a decimal point
+                                        ' or comma, read by Val and written with '.' whatever the
+                                        ' culture; "7" becomes "7.000000", "1296.5" "1296.500000".
+                                        If Len(freq) - Len(Replace(Replace(freq, ".", ""), ",", "")) < 2 Then
+                                            formatted = Val(Replace(freq, ",", ".")).ToString("0.000000", Globalization.CultureInfo.InvariantCulture)
                                             freq = Replace(formatted, ",", "")
                                         Else
                                             freq = Replace(freq, ",", "")
                                         End If
                                         Dim adifFreq As String = ""
                                         freq = Replace(freq, ".", "")
-                                        ' The digit count only works because the step above
-                                        ' leaves exactly six decimals. A value of 1000 or more
-                                        ' gives 10 digits, matches no Case and leaves adifFreq
-                                        ' empty for the FREQ tag.
-                                        Select Case Len(freq)
-                                            Case 7
-                                                adifFreq = Strings.Left(freq, 1) & "." & Mid(freq, 2)
-                                            Case 8
-                                                adifFreq = Strings.Left(freq, 2) & "." & Mid(freq, 3)
-                                            Case 9
-                                                adifFreq = Strings.Left(freq, 3) & "." & Mid(freq, 4)
-                                        End Select
+                                        ' The step above leaves exactly six decimals, so the
+                                        ' point goes back before the last six digits, whatever
+                                        ' the number of integer digits.
+                                        adifFreq = Strings.Left(freq, Len(freq) - 6) & "." & Strings.Right(freq, 6)
                                         AppendField("FREQ", adifFreq)
                                     Else
                                         AppendField("FREQ", CStr(reader("FreqID")))
