@@ -44,8 +44,8 @@ Partial Class LoggerOSH
                     ' MsgBoxResult and DialogResult share the same numeric value for OK, so
                     ' the cast compares correctly.
                     Dim cm As DialogResult = CType(MsgBox("The file " & fileName & " already exists." & vbCr & "Do you want to Delete it? ", MsgBoxStyle.OkCancel, "Delete LOTW.adi?"), DialogResult)
-                    ' If the user cancels, the file is kept and the export below appends to
-                    ' it, so a second header and the new records follow the existing content.
+                    ' If the user cancels, the file is kept and the export below appends only
+                    ' the new records to it; the header goes only into a new file.
                     If cm = DialogResult.OK Then Kill(fileName)
                 End If
                 If Not File.Exists(fileName) Then
@@ -58,6 +58,8 @@ Partial Class LoggerOSH
                     Catch ex As Exception
                         MsgBox("Error Creating Log File. " & ex.ToString(), MsgBoxStyle.OkOnly)
                         MessageBox.Show("Tutti i record sono stati creati regolarmente", "Ora puoi aprire la directory dove hai destinato il file.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        ToolStripProgressBar.Value = 0
+                        Exit Sub
                     End Try
                 Else
                     writer = File.AppendText(fileName)
@@ -71,7 +73,8 @@ Partial Class LoggerOSH
                 ' LogRecord is written only at the end of each record. If no record is read,
                 ' the header is not written either. The leading space keeps the file's first
                 ' character from being "<", which ADIF takes to mean the file has no header.
-                LogRecord = header & vbCr & "<EOH>" & vbCr
+                If fs IsNot Nothing Then LogRecord = header & vbCr & "<EOH>" & vbCr Else LogRecord = ""
+                Try
                 For Each selRow As DataGridViewRow In DataGridView2.Rows
                     If selRow.Selected Then
                         ' Cell 0 must hold the record ID. CInt throws if the cell is empty or
@@ -473,10 +476,13 @@ Partial Class LoggerOSH
                         reader.Close()
                     End If
                 Next
+                Finally
                 ' Closing the writer flushes the buffered text to the file.
                 writer.Close()
+                End Try
             End If
         End Using
+        If fileName <> "" Then
         answer = CShort(MsgBox("EXPORT HAS COMPLETED SUCCESSFULLY." & vbCrLf & " YOU WANT TO SEE IT ON NOTEPAD.EXE ?", MsgBoxStyle.YesNo, "Export Complete!"))
         If answer = MsgBoxResult.Yes Then
             Dim psi As New ProcessStartInfo()
@@ -490,6 +496,7 @@ Partial Class LoggerOSH
             Catch ex As Exception
                 MsgBox("Can't start notepad.exe - you need to fix your windows installation", MsgBoxStyle.OkOnly)
             End Try
+        End If
         End If
         ' Resets the bar to 0 for the next export.
         ToolStripProgressBar.Value = 0
