@@ -196,6 +196,10 @@ Public Class ClubLog
                 Case 0
                     SetonTop(False, Handle)
                     sNickname = InputBox("Enter Callsign to Add.", "Enter Nickname")
+                    If sNickname = "" Then
+                        SetonTop(True, Handle)
+                        Exit Sub
+                    End If
                     For ilistcounter = 0 To lstClublogCalls.Items.Count - 1
                         If lstClublogCalls.Items(ilistcounter).ToString = sNickname Then
                             lstClublogCalls.Items.RemoveAt(ilistcounter)
