@@ -680,6 +680,10 @@ Public Class EQSL
                 Case 0 ' Add routine
                     SetonTop(False, Me.Handle.ToInt64)
                     Name = InputBox("Enter QTH Nickname to Add.", "Enter Nickname")
+                    If Name = "" Then
+                        SetonTop(True, Me.Handle.ToInt64)
+                        Exit Sub
+                    End If
 
                     ' A name already in the list is moved to the end. The sub then exits without
                     ' saving the setting or rebuilding the combo box.
