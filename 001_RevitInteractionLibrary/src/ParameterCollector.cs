@@ -14,7 +14,7 @@ namespace RevitInteractionLibrary
 	{
 		public static IEnumerable<ElementId> GetDefinitionCategoryIds(Document document, Definition definition)
 		{
-			List<ElementId> list = new List<ElementId>();
+			List<ElementId> categoryIds = new List<ElementId>();
 			ElementBinding elementBinding = document.ParameterBindings[definition] as ElementBinding;
 			if (elementBinding != null)
 			{
@@ -24,11 +24,11 @@ namespace RevitInteractionLibrary
 					Category category = categorySetIterator.Current as Category;
 					if (category != null)
 					{
-						list.Add(category.Id);
+						categoryIds.Add(category.Id);
 					}
 				}
 			}
-			return list;
+			return categoryIds;
 		}
 
 		/// <summary>
@@ -88,13 +88,13 @@ namespace RevitInteractionLibrary
 			DefinitionBindingMapIterator definitionBindingMapIterator = document.ParameterBindings.ForwardIterator();
 			while (definitionBindingMapIterator.MoveNext())
 			{
-				bool flag = false;
+				bool isRequestedDefinition = false;
 				InternalDefinition internalDefinition = definitionBindingMapIterator.Key as InternalDefinition;
 				if (internalDefinition != null)
 				{
 					if (internalDefinition.Id.IntegerValue.ToString() == definitionId)
 					{
-						flag = true;
+						isRequestedDefinition = true;
 					}
 				}
 				else
@@ -102,10 +102,10 @@ namespace RevitInteractionLibrary
 					ExternalDefinition externalDefinition = definitionBindingMapIterator.Key as ExternalDefinition;
 					if (externalDefinition != null && externalDefinition.GUID.ToString() == definitionId)
 					{
-						flag = true;
+						isRequestedDefinition = true;
 					}
 				}
-				if (flag)
+				if (isRequestedDefinition)
 				{
 					// A binding that is neither a type nor an instance binding does not end the
 					// search here.
@@ -265,8 +265,8 @@ namespace RevitInteractionLibrary
 			// return null, and then null is returned.
 			if (Enum.TryParse<BuiltInParameter>(parameterId.ToString(), out builtInParameter) && Enum.IsDefined(typeof(BuiltInParameter), builtInParameter))
 			{
-				Parameter builtInParameter2 = ParameterCollector.GetBuiltInParameter(document, builtInParameter);
-				return builtInParameter2?.Definition;
+				Parameter parameter = ParameterCollector.GetBuiltInParameter(document, builtInParameter);
+				return parameter?.Definition;
 			}
 			return null;
 		}
@@ -287,8 +287,8 @@ namespace RevitInteractionLibrary
 			// branch cannot return a definition.
 			if (Enum.TryParse<BuiltInParameter>(parameterId.ToString(), out builtInParameter) && Enum.IsDefined(typeof(BuiltInParameter), builtInParameter))
 			{
-				Parameter builtInParameter2 = ParameterCollector.GetBuiltInParameter(document, builtInParameter);
-				return builtInParameter2.Definition;
+				Parameter parameter = ParameterCollector.GetBuiltInParameter(document, builtInParameter);
+				return parameter.Definition;
 			}
 			return null;
 		}
@@ -340,14 +340,14 @@ namespace RevitInteractionLibrary
 			}
 			FilterRule filterRule = FilterRuleProvider.GetFilterRule(ruleValue, parameterValueProvider, typeOfStorage, CompareType.Equals);
 			ElementFilter elementFilter = new ElementParameterFilter(filterRule, true);
-			FilteredElementCollector source = new FilteredElementCollector(document).WherePasses(elementFilter);
-			if (!source.Any<Element>())
+			FilteredElementCollector elementsWithParameter = new FilteredElementCollector(document).WherePasses(elementFilter);
+			if (!elementsWithParameter.Any<Element>())
 			{
 				return null;
 			}
 			// Returns null when no element in the document carries the parameter, so callers must
 			// check for null.
-			return source.First<Element>().get_Parameter(bip);
+			return elementsWithParameter.First<Element>().get_Parameter(bip);
 		}
 
 		public static Parameter GetBuiltInParameter(Document document, Definition definition, IEnumerable<Element> elements)
@@ -374,7 +374,7 @@ namespace RevitInteractionLibrary
 				typeof(SpatialElement)
 			}).ToLookup<Element, ElementId>((Element x) => x.Category.Id);
 			IEnumerable<Element> oneElementOfEachTypeAndCategory = ElementCollector.GetOneElementOfEachTypeAndCategory(document);
-			List<Parameter> list = new List<Parameter>();
+			List<Parameter> parameters = new List<Parameter>();
 			foreach (Definition definition in definitions)
 			{
 				ElementBinding elementBinding = document.ParameterBindings[definition] as ElementBinding;
@@ -385,7 +385,7 @@ namespace RevitInteractionLibrary
 					Parameter builtInParameter = ParameterCollector.GetBuiltInParameter(document, definition, oneElementOfEachTypeAndCategory);
 					if (builtInParameter != null)
 					{
-						list.Add(builtInParameter);
+						parameters.Add(builtInParameter);
 					}
 				}
 				else
@@ -396,22 +396,22 @@ namespace RevitInteractionLibrary
 						// A type binding draws from the FamilySymbol lookup and an instance
 						// binding from the instance lookup. A category with no elements gives an
 						// empty group, so the next category is tried.
-						IEnumerable<Element> enumerable = new List<Element>();
+						IEnumerable<Element> categoryElements = new List<Element>();
 						if (elementBinding is InstanceBinding)
 						{
-							enumerable = instancesByCategory[(categorySetIterator.Current as Category).Id];
+							categoryElements = instancesByCategory[(categorySetIterator.Current as Category).Id];
 						}
 						else
 						{
-							enumerable = symbolsByCategory[(categorySetIterator.Current as Category).Id];
+							categoryElements = symbolsByCategory[(categorySetIterator.Current as Category).Id];
 						}
 						Element element;
-						if ((element = enumerable.FirstOrDefault<Element>()) != null)
+						if ((element = categoryElements.FirstOrDefault<Element>()) != null)
 						{
 							Parameter parameter;
 							if ((parameter = element.get_Parameter(definition)) != null)
 							{
-								list.Add(parameter);
+								parameters.Add(parameter);
 								// Only the first matching parameter is kept for each definition,
 								// so the output holds at most one Parameter per input definition.
 								break;
@@ -420,25 +420,25 @@ namespace RevitInteractionLibrary
 					}
 				}
 			}
-			return list;
+			return parameters;
 		}
 
 		public static Definition GetDefinitionById(Document document, string parameterId)
 		{
 			Definition result = null;
-			Guid parameterId2;
+			Guid guid;
 			// GUID strings go to the shared-parameter search and integer strings to the internal
 			// or built-in search. Anything else gives null.
-			if (Guid.TryParse(parameterId, out parameterId2))
+			if (Guid.TryParse(parameterId, out guid))
 			{
-				result = ParameterCollector.GetExternalDefinitionById(document, parameterId2);
+				result = ParameterCollector.GetExternalDefinitionById(document, guid);
 			}
 			else
 			{
-				int parameterId3;
-				if (int.TryParse(parameterId, out parameterId3))
+				int internalId;
+				if (int.TryParse(parameterId, out internalId))
 				{
-					result = ParameterCollector.GetInternalOrBipDefinitionById(document, parameterId3);
+					result = ParameterCollector.GetInternalOrBipDefinitionById(document, internalId);
 				}
 			}
 			return result;
@@ -461,10 +461,10 @@ namespace RevitInteractionLibrary
 						StorageType typeOfStorage = document.get_TypeOfStorage(builtInParameter);
 						FilterRule filterRule = FilterRuleProvider.GetFilterRule(string.Empty, parameterValueProvider, typeOfStorage, CompareType.Equals);
 						ElementFilter elementFilter = new ElementParameterFilter(filterRule, true);
-						FilteredElementCollector source = new FilteredElementCollector(document).WherePasses(elementFilter);
-						if (source.Any<Element>())
+						FilteredElementCollector elementsWithParameter = new FilteredElementCollector(document).WherePasses(elementFilter);
+						if (elementsWithParameter.Any<Element>())
 						{
-							return source.First<Element>().get_Parameter(definition);
+							return elementsWithParameter.First<Element>().get_Parameter(definition);
 						}
 						return null;
 					}
@@ -516,7 +516,7 @@ namespace RevitInteractionLibrary
 
 		public static IEnumerable<Definition> GetTypeParameterDefinitionsWithinCategories(Document document, IEnumerable<ElementId> categoryIds = null)
 		{
-			List<Definition> list = new List<Definition>();
+			List<Definition> definitions = new List<Definition>();
 			DefinitionBindingMapIterator definitionBindingMapIterator = document.ParameterBindings.ForwardIterator();
 			while (definitionBindingMapIterator.MoveNext())
 			{
@@ -539,7 +539,7 @@ namespace RevitInteractionLibrary
 									Category category;
 									if ((category = (categorySetIterator.Current as Category)) != null && category.Id == elementId)
 									{
-										list.Add(definitionBindingMapIterator.Key);
+										definitions.Add(definitionBindingMapIterator.Key);
 										break;
 									}
 								}
@@ -547,15 +547,15 @@ namespace RevitInteractionLibrary
 							continue;
 						}
 					}
-					list.Add(definitionBindingMapIterator.Key);
+					definitions.Add(definitionBindingMapIterator.Key);
 				}
 			}
-			return list;
+			return definitions;
 		}
 
 		public static IEnumerable<Definition> GetInstanceDefinitionsWithinCategories(Document document, IEnumerable<ElementId> categoryIds = null)
 		{
-			List<Definition> list = new List<Definition>();
+			List<Definition> definitions = new List<Definition>();
 			DefinitionBindingMapIterator definitionBindingMapIterator = document.ParameterBindings.ForwardIterator();
 			while (definitionBindingMapIterator.MoveNext())
 			{
@@ -574,7 +574,7 @@ namespace RevitInteractionLibrary
 								Category category;
 								if ((category = (categorySetIterator.Current as Category)) != null && category.Id == elementId)
 								{
-									list.Add(definitionBindingMapIterator.Key);
+									definitions.Add(definitionBindingMapIterator.Key);
 									break;
 								}
 							}
@@ -582,11 +582,11 @@ namespace RevitInteractionLibrary
 					}
 					else
 					{
-						list.Add(definitionBindingMapIterator.Key);
+						definitions.Add(definitionBindingMapIterator.Key);
 					}
 				}
 			}
-			return list;
+			return definitions;
 		}
 
 		public static string GetParameterValueAsString(Parameter parameter)
@@ -632,54 +632,54 @@ namespace RevitInteractionLibrary
 		}
 		public static object GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(Parameter parameter)
 		{
-			object obj = null;
+			object value = null;
 			switch (parameter.StorageType)
 			{
 			case StorageType.Integer:
-				obj = parameter.AsInteger();
+				value = parameter.AsInteger();
 				break;
 			case StorageType.Double:
-				obj = parameter.AsDouble();
+				value = parameter.AsDouble();
 				break;
 			case StorageType.String:
-				obj = parameter.AsString();
+				value = parameter.AsString();
 				break;
 			case StorageType.ElementId:
-				obj =  parameter.AsValueString();
+				value =  parameter.AsValueString();
 				break;
 			}
-			if (obj == null)
+			if (value == null)
 			{
 				return string.Empty;
 			}
 			// Converting the value to its own type gives back the same value. A null string value
 			// is turned into the empty string.
-			return Convert.ChangeType(obj, obj.GetType());
+			return Convert.ChangeType(value, value.GetType());
 		}
 		public static object GetParameterValueAsOriginalFormat(Parameter parameter)
 		{
-			object obj = null;
+			object value = null;
 			switch (parameter.StorageType)
 			{
 			case StorageType.Integer:
-				obj = parameter.AsInteger();
+				value = parameter.AsInteger();
 				break;
 			case StorageType.Double:
-				obj = parameter.AsDouble();
+				value = parameter.AsDouble();
 				break;
 			case StorageType.String:
-				obj = parameter.AsString();
+				value = parameter.AsString();
 				break;
 			case StorageType.ElementId:
 				// An element id is returned as its integer value, so -1 means no element.
-				obj = parameter.AsElementId().IntegerValue;
+				value = parameter.AsElementId().IntegerValue;
 				break;
 			}
-			if (obj == null)
+			if (value == null)
 			{
 				return string.Empty;
 			}
-			return Convert.ChangeType(obj, obj.GetType());
+			return Convert.ChangeType(value, value.GetType());
 		}
 		private T ConvertToType<T>(object input)
 		{
@@ -761,7 +761,7 @@ namespace RevitInteractionLibrary
 		}
 		public static IEnumerable<Definition> GetBuiltInParameters(List<string> documentNames, Document document, IEnumerable<ElementId> categoryIds)
 		{
-			List<Document> list = new List<Document>();
+			List<Document> matchedDocuments = new List<Document>();
 			List<Document> hostAndLinkedDocuments = new List<Document>
 			{
 				document
@@ -773,7 +773,7 @@ namespace RevitInteractionLibrary
 				// host document takes part only when its own name is in documentNames.
 				if (documentNames.Contains(ElementCollector.GetDocumentName(candidateDocument)))
 				{
-					list.Add(candidateDocument);
+					matchedDocuments.Add(candidateDocument);
 				}
 			}
 			// When categoryIds is null no documents are queried and the result is an empty
@@ -782,7 +782,7 @@ namespace RevitInteractionLibrary
 			if (categoryIds != null)
 			{
 				List<Parameter> parameters = new List<Parameter>();
-				foreach (Document matchedDocument in list)
+				foreach (Document matchedDocument in matchedDocuments)
 				{
 					FilterCategoryRule evaluator = new FilterCategoryRule(categoryIds.ToList<ElementId>());
 					List<Parameter> parametersFromDocument = ParameterCollector.GetParametersFromDocument(matchedDocument, evaluator);
@@ -800,13 +800,13 @@ namespace RevitInteractionLibrary
 
 		private static List<Parameter> GetParametersFromDocument(Document document, FilterCategoryRule evaluator)
 		{
-			List<Type> list = new List<Type>
+			List<Type> instanceClasses = new List<Type>
 			{
 				typeof(FamilyInstance),
 				typeof(AssemblyInstance),
 				typeof(SpatialElement)
 			};
-			FilteredElementCollector filteredElementCollector = ElementCollector.ByClasses(document, list).WherePasses(new ElementParameterFilter(evaluator));
+			FilteredElementCollector filteredElementCollector = ElementCollector.ByClasses(document, instanceClasses).WherePasses(new ElementParameterFilter(evaluator));
 			// An empty result skips the scan over every BuiltInParameter value.
 			if (filteredElementCollector.Count<Element>() == 0)
 			{
@@ -819,22 +819,22 @@ namespace RevitInteractionLibrary
 		private static List<Parameter> GetInstanceParametersFromInstances(Document document, FilterCategoryRule evaluator, IEnumerable<Element> elements)
 		{
 			Array values = Enum.GetValues(typeof(BuiltInParameter));
-			List<BuiltInParameter> list = new List<BuiltInParameter>();
-			foreach (object obj in values)
+			List<BuiltInParameter> remainingBips = new List<BuiltInParameter>();
+			foreach (object value in values)
 			{
-				BuiltInParameter item = (BuiltInParameter)obj;
-				list.Add(item);
+				BuiltInParameter item = (BuiltInParameter)value;
+				remainingBips.Add(item);
 			}
 			List<Parameter> foundParameters = new List<Parameter>();
 			// Samples one element per distinct (runtime type, category name) pair, so each class
 			// and category combination is probed once rather than every element.
-			IEnumerable<Element> enumerable = (from x in elements
+			IEnumerable<Element> sampledElements = (from x in elements
 			group x by x.GetType()).SelectMany((IGrouping<Type, Element> x) => from y in x
 			group y by y.Category.Name).Select((IGrouping<string, Element> x) => x.FirstOrDefault<Element>());
-			foreach (Element element in enumerable)
+			foreach (Element element in sampledElements)
 			{
 				List<BuiltInParameter> checkedBips = new List<BuiltInParameter>();
-				foreach (BuiltInParameter builtInParameter in list)
+				foreach (BuiltInParameter builtInParameter in remainingBips)
 				{
 					Parameter parameter = element.get_Parameter(builtInParameter);
 					if (parameter != null)
@@ -849,10 +849,10 @@ namespace RevitInteractionLibrary
 				// Built-in parameters already found with a value are dropped from the pool, so
 				// later elements only probe what is still missing. Each found parameter is
 				// therefore recorded once, from the first sampled element that has it.
-				list.RemoveAll((BuiltInParameter x) => checkedBips.Any((BuiltInParameter y) => y == x));
+				remainingBips.RemoveAll((BuiltInParameter x) => checkedBips.Any((BuiltInParameter y) => y == x));
 				// Stops early once every built-in parameter has been found with a value, since
 				// further elements cannot add anything.
-				if (list.Count == 0)
+				if (remainingBips.Count == 0)
 				{
 					break;
 				}
@@ -876,13 +876,13 @@ namespace RevitInteractionLibrary
 			// A filter with an empty ParameterName does not count. If none remain the result is an
 			// empty collection, although the full filter list, empty names included, is what
 			// FiltersToElementFilter receives below.
-			List<Filter> list = filters.Where((Filter x) => !string.IsNullOrEmpty(x.ParameterName)).ToList<Filter>();
-			if (list.Count<Filter>() == 0)
+			List<Filter> namedFilters = filters.Where((Filter x) => !string.IsNullOrEmpty(x.ParameterName)).ToList<Filter>();
+			if (namedFilters.Count<Filter>() == 0)
 			{
 				return new ObservableCollection<string>();
 			}
 
-			List<Parameter> source = new List<Parameter>();
+			List<Parameter> parameters = new List<Parameter>();
 			foreach (Document document in documents)
 			{
 				ElementFilter elementFilter = FilterUtils.FiltersToElementFilter(document, filters, null);
@@ -893,18 +893,18 @@ namespace RevitInteractionLibrary
 				Definition definition = GetDefinitionById(document, parameterId);
 				if (definition != null)
 				{
-					IEnumerable<Parameter> collection = from x in filteredElementCollector
+					IEnumerable<Parameter> parametersWithValue = from x in filteredElementCollector
 					where x.get_Parameter(definition) != null
 					select x.get_Parameter(definition) into x
 					where x.HasValue
 					select x;
-					source.AddRange(collection);
+					parameters.AddRange(parametersWithValue);
 				}
 			}
 			// Distinct values are found by grouping on the boxed value, with element ids shown as
 			// their display string. One Parameter is kept per distinct value, so the result holds
 			// Parameter objects, not the values themselves.
-			IOrderedEnumerable<Parameter> distinctByValue = from x in source
+			IOrderedEnumerable<Parameter> distinctByValue = from x in parameters
 			group x by GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x) into g
 			select g.FirstOrDefault<Parameter>() into x
 			orderby GetParameterValueAsOriginalFormat_ExceptElementIdAsValueString(x)
