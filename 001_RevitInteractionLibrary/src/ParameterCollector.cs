@@ -241,8 +241,7 @@ namespace RevitInteractionLibrary
 			// parameter against an internal definition, or the reverse, never matches.
 			if ((cw_ExternalDefinition = (cwDefinition as CW_ExternalDefinition)) != null && parameter.IsShared)
 			{
-				bool result = cw_ExternalDefinition.GUID == parameter.GUID;
-				return result;
+				return cw_ExternalDefinition.GUID == parameter.GUID;
 			}
 			CW_InternalDefinition cw_InternalDefinition;
 			return (cw_InternalDefinition = (cwDefinition as CW_InternalDefinition)) != null && !parameter.IsShared && cw_InternalDefinition.Id.IntegerValue == parameter.Id.IntegerValue;
@@ -354,8 +353,7 @@ namespace RevitInteractionLibrary
 		{
 			// FirstOrDefault yields null when no element has the definition, and then the result
 			// is null. The caller checks for a null result from this path.
-			Parameter result = elements.FirstOrDefault(x => x.get_Parameter(definition) != null)?.get_Parameter(definition);
-			return result;
+			return elements.FirstOrDefault(x => x.get_Parameter(definition) != null)?.get_Parameter(definition);
 		}
 
 		public static IEnumerable<Parameter> ConvertDefinitionListToParameterList(Document document, IEnumerable<Definition> definitions)
@@ -713,8 +711,7 @@ namespace RevitInteractionLibrary
 			InternalDefinition internalDefinition;
 			if ((internalDefinition = (definition as InternalDefinition)) != null)
 			{
-				int integerValue = internalDefinition.Id.IntegerValue;
-				return integerValue.ToString();
+				return internalDefinition.Id.IntegerValue.ToString();
 			}
 			ExternalDefinition externalDefinition;
 			if ((externalDefinition = (definition as ExternalDefinition)) != null)
@@ -752,8 +749,7 @@ namespace RevitInteractionLibrary
 			BuiltInParameter builtInParameter;
 			if (Enum.TryParse<BuiltInParameter>(parameterName, out builtInParameter) && Enum.IsDefined(typeof(BuiltInParameter), builtInParameter))
 			{
-				Parameter parameter = element.get_Parameter(builtInParameter);
-				return parameter;
+				return element.get_Parameter(builtInParameter);
 			}
 			// Names that are not built-in enum names fall back to lookup by display name, and the
 			// first match is taken when several share the name.
@@ -812,8 +808,7 @@ namespace RevitInteractionLibrary
 			{
 				return new List<Parameter>();
 			}
-			List<Parameter> instanceParametersFromInstances = ParameterCollector.GetInstanceParametersFromInstances(document, evaluator, filteredElementCollector);
-			return instanceParametersFromInstances;
+			return ParameterCollector.GetInstanceParametersFromInstances(document, evaluator, filteredElementCollector);
 		}
 
 		private static List<Parameter> GetInstanceParametersFromInstances(Document document, FilterCategoryRule evaluator, IEnumerable<Element> elements)
