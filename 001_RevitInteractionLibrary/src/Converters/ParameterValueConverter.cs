@@ -12,22 +12,22 @@ namespace RevitInteractionLibrary.Converters
     {
         public object Convert(object value, Type targetType, object parameter, CultureInfo culture)
         {
-            if(value is Parameter parameter1)
+            if(value is Parameter revitParameter)
             {
-                switch(parameter1.StorageType)
+                switch(revitParameter.StorageType)
                 {
                     case StorageType.Integer:
-                        return parameter1.AsInteger();
+                        return revitParameter.AsInteger();
                     case StorageType.Double:
-                        var val = parameter1.AsDouble();
-                        if(parameter1.Definition.ParameterType == ParameterType.Length)
+                        var val = revitParameter.AsDouble();
+                        if(revitParameter.Definition.ParameterType == ParameterType.Length)
                             return Math.Round(val * 304.8, 1);
                         return val;
                     case StorageType.String:
-                        return parameter1.AsString();
+                        return revitParameter.AsString();
                     case StorageType.ElementId:
                         // ElementId values are shown as Revit's formatted text, not the raw id.
-                        return parameter1.AsValueString();
+                        return revitParameter.AsValueString();
                     default:
                         return string.Empty;
                 }
@@ -40,14 +40,14 @@ namespace RevitInteractionLibrary.Converters
         {
             // The converter parameter, when it is a Parameter, takes precedence over the bound
             // value.
-            if(parameter is Parameter parameters)
+            if(parameter is Parameter converterParameter)
             {
-                return parameters;
+                return converterParameter;
             }
 
-            if(value is Parameter parameter2)
+            if(value is Parameter boundParameter)
             {
-                return parameter2;
+                return boundParameter;
             }
 
             return null;

@@ -83,10 +83,10 @@ namespace RevitInteractionLibrary.RevitInteractors
                 }
 				else
                 {
-					Room room2 = instance.Room;
-					if (room2 != null && room2.UniqueId == spatialUniqueId)
+					Room instanceRoom = instance.Room;
+					if (instanceRoom != null && instanceRoom.UniqueId == spatialUniqueId)
 					{
-						spEl = room2;
+						spEl = instanceRoom;
 					}
 				}
 				

@@ -37,8 +37,8 @@ namespace RevitInteractionLibrary.RevitInteractors
 					MEPSystem system = cur as MEPSystem;
 					if (system != null)
 					{
-						CW_MEPSystemLight system2 = RvtToCwConverter.ConvertMEPSystemDataLight(system);
-						retVal.Add(system2);
+						CW_MEPSystemLight cwSystem = RvtToCwConverter.ConvertMEPSystemDataLight(system);
+						retVal.Add(cwSystem);
 					}
 				}
 				return retVal;

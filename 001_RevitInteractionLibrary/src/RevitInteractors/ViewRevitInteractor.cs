@@ -170,13 +170,13 @@ namespace RevitInteractionLibrary.RevitInteractors
             var elementLocation = element.Location is LocationCurve locationCurve
                 ? locationCurve.Curve.Evaluate(0.5, true)
                 : ((LocationPoint)element.Location).Point;
-            var translateTransform = Transform.CreateTranslation(topRightCorner);
-            var translateTransform2 = Transform.CreateTranslation(bottomLeftCorner);
+            var topRightTranslation = Transform.CreateTranslation(topRightCorner);
+            var bottomLeftTranslation = Transform.CreateTranslation(bottomLeftCorner);
             // The rectangle is a square of side 2 * zoomDistance centred on the element; with
             // zoomDistance 10 and the element at (5, 5, 0) the corners are (15, 15, 0) and (-5,
             // -5, 0). Units are the document's internal units.
-            var outTopRightCorner = translateTransform.OfPoint(elementLocation);
-            var outBottomLeftCorner = translateTransform2.OfPoint(elementLocation);
+            var outTopRightCorner = topRightTranslation.OfPoint(elementLocation);
+            var outBottomLeftCorner = bottomLeftTranslation.OfPoint(elementLocation);
             currentUIView.ZoomAndCenterRectangle(outTopRightCorner, outBottomLeftCorner);
         }
     }
