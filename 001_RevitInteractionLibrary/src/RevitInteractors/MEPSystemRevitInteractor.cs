@@ -33,8 +33,7 @@ namespace RevitInteractionLibrary.RevitInteractors
 				ElectricalSystemSetIterator iter = familyInstance.MEPModel.ElectricalSystems.ForwardIterator();
 				while (iter.MoveNext())
 				{
-					object cur = iter.Current;
-					MEPSystem system = cur as MEPSystem;
+					MEPSystem system = iter.Current as MEPSystem;
 					if (system != null)
 					{
 						CW_MEPSystemLight cwSystem = RvtToCwConverter.ConvertMEPSystemDataLight(system);
