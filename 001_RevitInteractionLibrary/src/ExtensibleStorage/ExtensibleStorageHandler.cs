@@ -139,40 +139,40 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     // IList would throw here.
                     if (typeof(IList).IsAssignableFrom(propertyType))
                     {
-                        var list = propertyType.GetGenericArguments()[0];
+                        var listItemType = propertyType.GetGenericArguments()[0];
 
-                        if (list == typeof(bool) ||
-                            list == typeof(byte) ||
-                            list == typeof(double) ||
-                            list == typeof(float) ||
-                            list == typeof(Guid) ||
-                            list == typeof(int) ||
-                            list == typeof(short) ||
-                            list == typeof(string) ||
-                            list.IsEnum)
+                        if (listItemType == typeof(bool) ||
+                            listItemType == typeof(byte) ||
+                            listItemType == typeof(double) ||
+                            listItemType == typeof(float) ||
+                            listItemType == typeof(Guid) ||
+                            listItemType == typeof(int) ||
+                            listItemType == typeof(short) ||
+                            listItemType == typeof(string) ||
+                            listItemType.IsEnum)
                         {
-                            if (list.IsEnum)
+                            if (listItemType.IsEnum)
                             {
-                                list = typeof(int);
+                                listItemType = typeof(int);
                             }
 
-                            CreateArrayField(builder, list, property);
+                            CreateArrayField(builder, listItemType, property);
                             continue;
                         }
 
-                        if (list == typeof(Vector3D))
+                        if (listItemType == typeof(Vector3D))
                         {
                             CreateArrayField(builder, typeof(XYZ), property);
                             continue;
                         }
 
-                        if (list == typeof(CW_ElementId))
+                        if (listItemType == typeof(CW_ElementId))
                         {
                             CreateArrayField(builder, typeof(ElementId), property);
                             continue;
                         }
 
-                        if (list == typeof(Point))
+                        if (listItemType == typeof(Point))
                         {
                             CreateArrayField(builder, typeof(UV), property);
                             continue;
@@ -180,13 +180,13 @@ namespace RevitInteractionLibrary.ExtensibleStorage
 
                         // A list of annotated objects becomes an array of sub-entities, and their
                         // schema is built first, as for single objects.
-                        var listCwEntity = list.GetAttribute<CW_Entity>();
+                        var listCwEntity = listItemType.GetAttribute<CW_Entity>();
                         if (listCwEntity != null)
                         {
                             var retriveSchema = Schema.Lookup(listCwEntity.Guid);
                             if (retriveSchema == null)
                             {
-                                var listEntity = Activator.CreateInstance(list);
+                                var listEntity = Activator.CreateInstance(listItemType);
                                 Create(document, listEntity);
                             }
                             CreateArrayField(builder, typeof(Entity), property, listCwEntity.Guid);
