@@ -14,12 +14,12 @@ namespace CW_API.Utilities
             return false;
         }
 
-        public static bool CheckIfParameterIdsMatch(CW_Parameter cwParameter1, CW_Definition cwParameter2)
+        public static bool CheckIfParameterIdsMatch(CW_Parameter cwParameter, CW_Definition cwDefinition)
         {
             //internal parameters
-            if (!cwParameter1.IsShared && cwParameter2 is CW_InternalDefinition id2) return Equals(cwParameter1.Id, id2.Id);
+            if (!cwParameter.IsShared && cwDefinition is CW_InternalDefinition internalDefinition) return Equals(cwParameter.Id, internalDefinition.Id);
             //external parameters
-            if (cwParameter1.IsShared && cwParameter2 is CW_ExternalDefinition ed2) return cwParameter1.GUID == ed2.GUID;
+            if (cwParameter.IsShared && cwDefinition is CW_ExternalDefinition externalDefinition) return cwParameter.GUID == externalDefinition.GUID;
 
             return false;
         }
