@@ -35,8 +35,8 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<double>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<double>>(property.Name, displayUnitType);
-                        property.SetValue(returnObject, io);
+                        var storedList = entity.Get<IList<double>>(property.Name, displayUnitType);
+                        property.SetValue(returnObject, storedList);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(double).Name)
                     {

@@ -36,9 +36,9 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     {
                         // Each ElementId in the stored list is copied into a new List of
                         // CW_ElementId, so the property must accept a List of that type.
-                        var io = entity.Get<IList<ElementId>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<ElementId>>(property.Name, displayUnitType);
                         var input = new List<CW_ElementId>();
-                        foreach( var item in io)
+                        foreach( var item in storedList)
                         {
                             input.Add(new CW_ElementId(item.IntegerValue));
                         }

@@ -35,10 +35,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<float>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<float>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<float>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
                         // IList of float.
-                        property.SetValue(returnObject, io);
+                        property.SetValue(returnObject, storedList);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(float).Name)
                     {

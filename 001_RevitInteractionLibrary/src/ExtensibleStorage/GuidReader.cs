@@ -33,10 +33,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<Guid>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<Guid>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<Guid>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
                         // IList of Guid.
-                        property.SetValue(returnObject, io);
+                        property.SetValue(returnObject, storedList);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(Guid).Name)
                     {

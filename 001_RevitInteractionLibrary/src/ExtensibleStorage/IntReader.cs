@@ -33,10 +33,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<int>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<int>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<int>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
                         // IList of int.
-                        property.SetValue(returnObject, io);
+                        property.SetValue(returnObject, storedList);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(int).Name)
                     {

@@ -34,10 +34,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<string>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<string>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<string>>(property.Name, displayUnitType);
                         // The list from Revit is assigned directly, so the property must accept an
                         // IList of string.
-                        property.SetValue(returnObject, io);
+                        property.SetValue(returnObject, storedList);
                     }
                     else if (typeof(IDictionary).IsAssignableFrom(pType) && pType.GetGenericArguments()[0].Name == typeof(string).Name)
                     {

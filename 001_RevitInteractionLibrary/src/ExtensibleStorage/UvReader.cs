@@ -35,10 +35,10 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<Point>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<UV>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<UV>>(property.Name, displayUnitType);
                         // A new List of Point is built, so the property must accept that type.
                         var input = new List<Point>();
-                        foreach (var item in io)
+                        foreach (var item in storedList)
                         {
                             input.Add(new Point(item.U, item.V));
                         }

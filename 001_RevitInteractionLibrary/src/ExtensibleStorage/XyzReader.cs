@@ -36,11 +36,11 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                     }
                     else if (typeof(IList<Vector3D>).IsAssignableFrom(pType))
                     {
-                        var io = entity.Get<IList<XYZ>>(property.Name, displayUnitType);
+                        var storedList = entity.Get<IList<XYZ>>(property.Name, displayUnitType);
                             // A new List of Vector3D is built, so the property must accept that
                             // type.
                             var input = new List<Vector3D>();
-                        foreach (var item in io)
+                        foreach (var item in storedList)
                         {
                             input.Add(new Vector3D(item.X, item.Y, item.Z));
                         }
