@@ -409,8 +409,8 @@ namespace RevitInteractionLibrary.ExtensibleStorage
                 IDictionary<int, int> dictionaryIntInt = new Dictionary<int, int>();
                 // The non-generic IDictionary view lets one loop cover any pair of enum types,
                 // which no single generic type test could match.
-                dynamic test = (IDictionary)value;
-                foreach (dynamic item in test)
+                dynamic enumDictionary = (IDictionary)value;
+                foreach (dynamic item in enumDictionary)
                 {
                     dictionaryIntInt.Add((int)item.Key, (int)item.Value);
                 }

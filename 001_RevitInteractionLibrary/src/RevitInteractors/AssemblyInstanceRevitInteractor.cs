@@ -95,18 +95,18 @@ namespace RevitInteractionLibrary.RevitInteractors
                 // returns. The assembly is rotated when this is non-zero. Example: current
                 // 1.0, requested 0.4 gives a -0.6 rotation about a vertical axis through the
                 // placement point; current 0.4, requested 1.0 gives a 0.6 rotation.
-                var rotVisio = rotation - rot;
-                if (rotVisio != 0 || parameters.Any())
+                var rotationChange = rotation - rot;
+                if (rotationChange != 0 || parameters.Any())
                 {
                     using (Transaction t = new Transaction(document, "Set assembly instance data"))
                     {
                         if (t.Start() == TransactionStatus.Started)
                         {
-                            if (rotVisio != 0)
+                            if (rotationChange != 0)
                             {
                                 var axis = Line.CreateBound(point, point.Add(XYZ.BasisZ));
                                 ElementTransformUtils.RotateElement(
-                                    document, assembly.Id, axis, rotVisio);
+                                    document, assembly.Id, axis, rotationChange);
                             }
                             if (parameters.Any())
                             {

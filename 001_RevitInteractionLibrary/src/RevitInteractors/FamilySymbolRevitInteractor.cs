@@ -17,8 +17,8 @@ namespace RevitInteractionLibrary.RevitInteractors
             var pvp = new ParameterValueProvider(new ElementId((int)BuiltInParameter.SYMBOL_ID_PARAM));
             // A numeric equality rule on the type id parameter matches every element whose type is
             // the given symbol.
-            var test = new FilterNumericEquals();
-            var ruleValue = new FilterElementIdRule(pvp, test, new ElementId(symbolId));
+            var numericEquals = new FilterNumericEquals();
+            var ruleValue = new FilterElementIdRule(pvp, numericEquals, new ElementId(symbolId));
             var filter = new ElementParameterFilter(ruleValue);
             var collector = new FilteredElementCollector(document).WherePasses(filter);
             // Any single matching element is enough for the answer to be true.
