@@ -122,7 +122,7 @@ Partial Class PrintALLQSOs
         Me.Label86.Location = New System.Drawing.Point(3, 20)
         Me.Label86.Name = "Label86"
         Me.Label86.Size = New System.Drawing.Size(63, 13)
-        Me.Label86.TabIndex = LabelAmt
+        Me.Label86.TabIndex = 24
         Me.Label86.Text = "To Radio:"
         '
         'LblDayQso4
@@ -338,7 +338,7 @@ Partial Class PrintALLQSOs
         Me.Label38.Location = New System.Drawing.Point(3, 20)
         Me.Label38.Name = "Label38"
         Me.Label38.Size = New System.Drawing.Size(63, 13)
-        Me.Label38.TabIndex = LabelAmt
+        Me.Label38.TabIndex = 24
         Me.Label38.Text = "To Radio:"
         '
         'LblDayQso2

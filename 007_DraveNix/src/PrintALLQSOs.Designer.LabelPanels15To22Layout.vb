@@ -136,7 +136,7 @@ Partial Class PrintALLQSOs
         Me.Label358.Location = New System.Drawing.Point(3, 20)
         Me.Label358.Name = "Label358"
         Me.Label358.Size = New System.Drawing.Size(63, 13)
-        Me.Label358.TabIndex = LabelAmt
+        Me.Label358.TabIndex = 24
         Me.Label358.Text = "To Radio:"
         '
         'LblDayQso21
@@ -352,7 +352,7 @@ Partial Class PrintALLQSOs
         Me.Label374.Location = New System.Drawing.Point(3, 20)
         Me.Label374.Name = "Label374"
         Me.Label374.Size = New System.Drawing.Size(63, 13)
-        Me.Label374.TabIndex = LabelAmt
+        Me.Label374.TabIndex = 24
         Me.Label374.Text = "To Radio:"
         '
         'LblDayQso22
@@ -568,7 +568,7 @@ Partial Class PrintALLQSOs
         Me.Label294.Location = New System.Drawing.Point(3, 20)
         Me.Label294.Name = "Label294"
         Me.Label294.Size = New System.Drawing.Size(63, 13)
-        Me.Label294.TabIndex = LabelAmt
+        Me.Label294.TabIndex = 24
         Me.Label294.Text = "To Radio:"
         '
         'LblDayQso20
@@ -784,7 +784,7 @@ Partial Class PrintALLQSOs
         Me.Label310.Location = New System.Drawing.Point(3, 20)
         Me.Label310.Name = "Label310"
         Me.Label310.Size = New System.Drawing.Size(63, 13)
-        Me.Label310.TabIndex = LabelAmt
+        Me.Label310.TabIndex = 24
         Me.Label310.Text = "To Radio:"
         '
         'LblDayQso18
@@ -1000,7 +1000,7 @@ Partial Class PrintALLQSOs
         Me.Label326.Location = New System.Drawing.Point(3, 20)
         Me.Label326.Name = "Label326"
         Me.Label326.Size = New System.Drawing.Size(63, 13)
-        Me.Label326.TabIndex = LabelAmt
+        Me.Label326.TabIndex = 24
         Me.Label326.Text = "To Radio:"
         '
         'LblDayQso19
@@ -1216,7 +1216,7 @@ Partial Class PrintALLQSOs
         Me.Label150.Location = New System.Drawing.Point(3, 20)
         Me.Label150.Name = "Label150"
         Me.Label150.Size = New System.Drawing.Size(63, 13)
-        Me.Label150.TabIndex = LabelAmt
+        Me.Label150.TabIndex = 24
         Me.Label150.Text = "To Radio:"
         '
         'LblDayQso17

@@ -53,7 +53,7 @@ Partial Class PrintALLQSOs
         Me.Label166.Location = New System.Drawing.Point(3, 20)
         Me.Label166.Name = "Label166"
         Me.Label166.Size = New System.Drawing.Size(63, 13)
-        Me.Label166.TabIndex = LabelAmt
+        Me.Label166.TabIndex = 24
         Me.Label166.Text = "To Radio:"
         '
         'LblDayQso15
@@ -269,7 +269,7 @@ Partial Class PrintALLQSOs
         Me.Label182.Location = New System.Drawing.Point(3, 20)
         Me.Label182.Name = "Label182"
         Me.Label182.Size = New System.Drawing.Size(63, 13)
-        Me.Label182.TabIndex = LabelAmt
+        Me.Label182.TabIndex = 24
         Me.Label182.Text = "To Radio:"
         '
         'LblDayQso16
@@ -485,7 +485,7 @@ Partial Class PrintALLQSOs
         Me.Label198.Location = New System.Drawing.Point(3, 20)
         Me.Label198.Name = "Label198"
         Me.Label198.Size = New System.Drawing.Size(63, 13)
-        Me.Label198.TabIndex = LabelAmt
+        Me.Label198.TabIndex = 24
         Me.Label198.Text = "To Radio:"
         '
         'LblDayQso14
@@ -701,7 +701,7 @@ Partial Class PrintALLQSOs
         Me.Label214.Location = New System.Drawing.Point(3, 20)
         Me.Label214.Name = "Label214"
         Me.Label214.Size = New System.Drawing.Size(63, 13)
-        Me.Label214.TabIndex = LabelAmt
+        Me.Label214.TabIndex = 24
         Me.Label214.Text = "To Radio:"
         '
         'LblDayQso12
@@ -917,7 +917,7 @@ Partial Class PrintALLQSOs
         Me.Label230.Location = New System.Drawing.Point(3, 20)
         Me.Label230.Name = "Label230"
         Me.Label230.Size = New System.Drawing.Size(63, 13)
-        Me.Label230.TabIndex = LabelAmt
+        Me.Label230.TabIndex = 24
         Me.Label230.Text = "To Radio:"
         '
         'LblDayQso13
@@ -1133,7 +1133,7 @@ Partial Class PrintALLQSOs
         Me.Label246.Location = New System.Drawing.Point(3, 20)
         Me.Label246.Name = "Label246"
         Me.Label246.Size = New System.Drawing.Size(63, 13)
-        Me.Label246.TabIndex = LabelAmt
+        Me.Label246.TabIndex = 24
         Me.Label246.Text = "To Radio:"
         '
         'LblDayQso11
@@ -1349,7 +1349,7 @@ Partial Class PrintALLQSOs
         Me.Label262.Location = New System.Drawing.Point(3, 20)
         Me.Label262.Name = "Label262"
         Me.Label262.Size = New System.Drawing.Size(63, 13)
-        Me.Label262.TabIndex = LabelAmt
+        Me.Label262.TabIndex = 24
         Me.Label262.Text = "To Radio:"
         '
         'LblDayQso9

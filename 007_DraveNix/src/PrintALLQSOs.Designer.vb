@@ -662,7 +662,7 @@ Partial Class PrintALLQSOs
         Me.Label16.Location = New System.Drawing.Point(3, 20)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(63, 13)
-        Me.Label16.TabIndex = LabelAmt
+        Me.Label16.TabIndex = 24
         Me.Label16.Text = "To Radio:"
         '
         'LblDayQso0
@@ -852,7 +852,7 @@ Partial Class PrintALLQSOs
         Me.Label24.Location = New System.Drawing.Point(3, 20)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(63, 13)
-        Me.Label24.TabIndex = LabelAmt
+        Me.Label24.TabIndex = 24
         Me.Label24.Text = "To Radio:"
         '
         'LblDayQso1
@@ -1154,7 +1154,7 @@ Partial Class PrintALLQSOs
         Me.Label342.Location = New System.Drawing.Point(3, 20)
         Me.Label342.Name = "Label342"
         Me.Label342.Size = New System.Drawing.Size(63, 13)
-        Me.Label342.TabIndex = LabelAmt
+        Me.Label342.TabIndex = 24
         Me.Label342.Text = "To Radio:"
         '
         'LblDayQso23
