@@ -1045,7 +1045,7 @@ ByVal action As MethodInvoker)
             Case 7.0
                 Return 40
             Case 10.0
-                Return TotalBandIndex
+                Return 30
             Case 14.0
                 Return 20
             Case 18.0
