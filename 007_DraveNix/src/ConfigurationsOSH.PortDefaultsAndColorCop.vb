@@ -97,8 +97,8 @@ Partial Public Class ConfigurationsOSH
         cboFormat.Text = CStr(cboFormat.Items(3)) ' Format 8 Data
         cboStopbit.Text = CStr(cboStopbit.Items(0)) ' Stopbit 1
 
-        txtDelayTX.Text = CStr(100)
-        txtDelayRX.Text = CStr(10)
+        txtDelayTX.Text = "100"
+        txtDelayRX.Text = "10"
 
         ComboRTX.Items.Add("ICOM")
         ComboRTX.Items.Add("YAESU")

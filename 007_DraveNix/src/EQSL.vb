@@ -48,7 +48,7 @@ Public Class EQSL
 
         txtUploadADIFtoeQSL.Text = GetSettings("LastEQSLUploadFile", "Not Set")
         EQSLQTHNickName = GetSettings("EQSLQTHNickName", "")
-        AlwayssendtoeQsl = CBool(GetSettings("AlwaysSendtoeQsl", CBool(False)))
+        AlwayssendtoeQsl = CBool(GetSettings("AlwaysSendtoeQsl", False))
 
         UploadProgressBar.Visible = False
         UploadProgressbartext.Visible = False

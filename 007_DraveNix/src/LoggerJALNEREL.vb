@@ -141,10 +141,10 @@ Partial Public Class LoggerOSH
     Sub RestoreWindowPosition()
 
 
-        Me.Top = CInt(Val(GetSettings("LogTop", CStr(195))))
-        Me.Left = CInt(Val(GetSettings("LogLeft", CStr(105))))
-        Me.Height = CInt(Val(GetSettings("LogHeight-Y", CStr(430))))
-        Me.Width = CInt(Val(GetSettings("LogWidth-X", CStr(700))))
+        Me.Top = CInt(Val(GetSettings("LogTop", "195")))
+        Me.Left = CInt(Val(GetSettings("LogLeft", "105")))
+        Me.Height = CInt(Val(GetSettings("LogHeight-Y", "430")))
+        Me.Width = CInt(Val(GetSettings("LogWidth-X", "700")))
 
     End Sub
 

@@ -58,8 +58,8 @@ Public Class MapLogJALNEREL
         WSJTXToolStripMenuItem.Checked = Me.ShowWType
         ' Colors are stored as Win32 integers written by ToWin32, so alpha is not kept; 65535
         ' reads back as yellow.
-        Me.SSpotColor = ColorTranslator.FromWin32(Val(GetSettings("SSpotColor", CStr(65535))))
-        Me.WSpotColor = ColorTranslator.FromWin32(Val(GetSettings("WSpotColor", CStr(65535))))
+        Me.SSpotColor = ColorTranslator.FromWin32(Val(GetSettings("SSpotColor", "65535")))
+        Me.WSpotColor = ColorTranslator.FromWin32(Val(GetSettings("WSpotColor", "65535")))
         Me.DuplicateColor = ColorTranslator.FromWin32(Val(GetSettings("DuplicateColor", CStr(-8355712))))
         Me.ShowGrayLine = CBool(GetSettings("ShowGrayLine", "False"))
         ShowGrayLineToolStripMenuItem.Checked = Me.ShowGrayLine

@@ -152,7 +152,7 @@ Public Class frmSound
             Label4.Enabled = True
         End If
         cmbMMVARIFSKPortType.SelectedItem = GetSettings("MMVARIFSKPortType", "Select")
-        MMVARIFskTXFreq.Text = GetSettings("MMVARIFSKTXFreqRTTY", CStr(2210))
+        MMVARIFskTXFreq.Text = GetSettings("MMVARIFSKTXFreqRTTY", "2210")
         ' Window colours are ARGB integers. For example, -16777216 is &HFF000000 (opaque black)
         ' and -1 is opaque white.
         lblSetMyCallsignColor.BackColor = Color.FromArgb(Val(GetSettings("MMVARIMyCallsignColor", "-65536")))
@@ -168,12 +168,12 @@ Public Class frmSound
         Dim MMVARIWFontStyle As New Font(MMVARIWFont(0), MMVARIWFont(1))
         txtRXFontName.Text = GetSettings("MMVARIWindowFont", "Microsoft Sans Serif,12")
         txtRXFontName.Font = MMVARIWFontStyle
-        MMVARISpectLowerLimit.Text = GetSettings("MMVARISpectLowerLimit", CStr(250))
-        MMVARISpectUpperLimit.Text = GetSettings("MMVARISpectUpperLimit", CStr(2700))
+        MMVARISpectLowerLimit.Text = GetSettings("MMVARISpectLowerLimit", "250")
+        MMVARISpectUpperLimit.Text = GetSettings("MMVARISpectUpperLimit", "2700")
         LoadWaterfallSettings()
         ' 0 selects Mono, 1 Left and 2 Right, matching the Tag values on rbIC1, rbIC2 and rbIC3.
         ' Any other value leaves all three unchecked.
-        Dim ICHAN As Double = Val(GetSettings("MMVARIWaterfallwSoundCH", CStr(0)))
+        Dim ICHAN As Double = Val(GetSettings("MMVARIWaterfallwSoundCH", "0"))
         Select Case ICHAN
             Case 0
                 rbIC1.Checked = True
