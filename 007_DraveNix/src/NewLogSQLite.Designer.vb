@@ -345,7 +345,7 @@ Partial Class NewLogSQLite
         Me.LblRtx1.Location = New System.Drawing.Point(3, 13)
         Me.LblRtx1.Name = "LblRtx1"
         Me.LblRtx1.Size = New System.Drawing.Size(46, 16)
-        Me.LblRtx1.TabIndex = PM_VFOAA
+        Me.LblRtx1.TabIndex = 128
         Me.LblRtx1.Text = "RTX1"
         '
         'LblRTX2
@@ -580,7 +580,7 @@ Partial Class NewLogSQLite
         Me.BtnSETRig1.Location = New System.Drawing.Point(387, 9)
         Me.BtnSETRig1.Name = "BtnSETRig1"
         Me.BtnSETRig1.Size = New System.Drawing.Size(70, 30)
-        Me.BtnSETRig1.TabIndex = PM_VFOAA
+        Me.BtnSETRig1.TabIndex = 128
         Me.BtnSETRig1.Text = "SET"
         Me.BtnSETRig1.UseVisualStyleBackColor = False
         '
@@ -658,7 +658,7 @@ Partial Class NewLogSQLite
         Me.Label34.ForeColor = System.Drawing.Color.Black
         Me.Label34.Location = New System.Drawing.Point(4, 20)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(PM_RIT0, 33)
+        Me.Label34.Size = New System.Drawing.Size(64, 33)
         Me.Label34.TabIndex = 132
         Me.Label34.Text = "VFO"
         '
@@ -1451,7 +1451,7 @@ Partial Class NewLogSQLite
         Me.Label26.Location = New System.Drawing.Point(4, 20)
         Me.Label26.Name = "Label26"
         Me.Label26.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Me.Label26.Size = New System.Drawing.Size(PM_RIT0, 33)
+        Me.Label26.Size = New System.Drawing.Size(64, 33)
         Me.Label26.TabIndex = 135
         Me.Label26.Text = "VFO"
         '
@@ -1662,7 +1662,7 @@ Partial Class NewLogSQLite
         Me.TxtQSOdataOFF.Location = New System.Drawing.Point(485, 150)
         Me.TxtQSOdataOFF.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
         Me.TxtQSOdataOFF.Name = "TxtQSOdataOFF"
-        Me.TxtQSOdataOFF.Size = New System.Drawing.Size(PM_VFOAA, 21)
+        Me.TxtQSOdataOFF.Size = New System.Drawing.Size(128, 21)
         Me.TxtQSOdataOFF.TabIndex = 1
         '
         'Label14
@@ -2011,7 +2011,7 @@ Partial Class NewLogSQLite
         '
         Me.GroupBox7.Location = New System.Drawing.Point(70, 111)
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Size = New System.Drawing.Size(103, PM_RIT0)
+        Me.GroupBox7.Size = New System.Drawing.Size(103, 64)
         Me.GroupBox7.TabIndex = 190
         Me.GroupBox7.TabStop = False
         Me.GroupBox7.Text = "GroupBox7"
@@ -2205,7 +2205,7 @@ Partial Class NewLogSQLite
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.HotTrack
-        Me.Label1.Location = New System.Drawing.Point(399, PM_VFOAA)
+        Me.Label1.Location = New System.Drawing.Point(399, 128)
         Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(83, 15)
@@ -2218,7 +2218,7 @@ Partial Class NewLogSQLite
         Me.txtQSODATE.Location = New System.Drawing.Point(485, 122)
         Me.txtQSODATE.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
         Me.txtQSODATE.Name = "txtQSODATE"
-        Me.txtQSODATE.Size = New System.Drawing.Size(PM_VFOAA, 21)
+        Me.txtQSODATE.Size = New System.Drawing.Size(128, 21)
         Me.txtQSODATE.TabIndex = 186
         '
         'btnTimeOn
@@ -2346,7 +2346,7 @@ Partial Class NewLogSQLite
         Me.Label20.AutoSize = True
         Me.Label20.Location = New System.Drawing.Point(2, 17)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(PM_RITOFFSET, 15)
+        Me.Label20.Size = New System.Drawing.Size(32, 15)
         Me.Label20.TabIndex = 9
         Me.Label20.Text = "Snd"
         '
