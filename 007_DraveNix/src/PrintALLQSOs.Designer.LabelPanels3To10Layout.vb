@@ -198,7 +198,7 @@ Partial Class PrintALLQSOs
         Me.Label278.Location = New System.Drawing.Point(3, 20)
         Me.Label278.Name = "Label278"
         Me.Label278.Size = New System.Drawing.Size(63, 13)
-        Me.Label278.TabIndex = Me.LabelAmt
+        Me.Label278.TabIndex = 24
         Me.Label278.Text = "To Radio:"
         '
         'LblDayQso10
@@ -414,7 +414,7 @@ Partial Class PrintALLQSOs
         Me.Label102.Location = New System.Drawing.Point(3, 20)
         Me.Label102.Name = "Label102"
         Me.Label102.Size = New System.Drawing.Size(63, 13)
-        Me.Label102.TabIndex = Me.LabelAmt
+        Me.Label102.TabIndex = 24
         Me.Label102.Text = "To Radio:"
         '
         'LblDayQso8
@@ -630,7 +630,7 @@ Partial Class PrintALLQSOs
         Me.Label118.Location = New System.Drawing.Point(3, 20)
         Me.Label118.Name = "Label118"
         Me.Label118.Size = New System.Drawing.Size(63, 13)
-        Me.Label118.TabIndex = Me.LabelAmt
+        Me.Label118.TabIndex = 24
         Me.Label118.Text = "To Radio:"
         '
         'LblDayQso6
@@ -846,7 +846,7 @@ Partial Class PrintALLQSOs
         Me.Label134.Location = New System.Drawing.Point(3, 20)
         Me.Label134.Name = "Label134"
         Me.Label134.Size = New System.Drawing.Size(63, 13)
-        Me.Label134.TabIndex = Me.LabelAmt
+        Me.Label134.TabIndex = 24
         Me.Label134.Text = "To Radio:"
         '
         'LblDayQso7
@@ -1062,7 +1062,7 @@ Partial Class PrintALLQSOs
         Me.Label54.Location = New System.Drawing.Point(3, 20)
         Me.Label54.Name = "Label54"
         Me.Label54.Size = New System.Drawing.Size(63, 13)
-        Me.Label54.TabIndex = Me.LabelAmt
+        Me.Label54.TabIndex = 24
         Me.Label54.Text = "To Radio:"
         '
         'LblDayQso5
@@ -1278,7 +1278,7 @@ Partial Class PrintALLQSOs
         Me.Label70.Location = New System.Drawing.Point(3, 20)
         Me.Label70.Name = "Label70"
         Me.Label70.Size = New System.Drawing.Size(63, 13)
-        Me.Label70.TabIndex = Me.LabelAmt
+        Me.Label70.TabIndex = 24
         Me.Label70.Text = "To Radio:"
         '
         'LblDayQso3
