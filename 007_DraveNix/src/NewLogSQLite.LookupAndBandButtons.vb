@@ -220,10 +220,10 @@ Partial Public Class NewLogSQLite
 
                         Dim miles_away As Double
                         miles_away = DistanceFrom(MyLatitude, MyLongitude, HisLatitude, HisLongitude)
-                        ' DistanceFrom's result is treated as kilometres. 0.621371192237334
+                        ' DistanceFrom's result is treated as kilometres. MilePerKM
                         ' converts it to miles, so 1000 km shows as 621 mi, and both are rounded
                         ' to whole numbers.
-                        lblBearing.Text = "Bearing (SP/LP): " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     " & "Distance: " & Format(miles_away * 0.621371192237334, "####0") & "mi / " & Format(miles_away, "####0") & "km "
+                        lblBearing.Text = "Bearing (SP/LP): " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     " & "Distance: " & Format(miles_away * MilePerKM, "####0") & "mi / " & Format(miles_away, "####0") & "km "
 
                         If Not RotatorJALNEREL Is Nothing Then
                             RotatorJALNEREL.TextBoxcCALL.Text = txtOPCALL.Text
@@ -289,7 +289,7 @@ Partial Public Class NewLogSQLite
             miles_away = DistanceFrom(MyLatitude, MyLongitude, HisLatitude, HisLongitude)
             ' These are country-level coordinates from ct.Country. DoLookup later replaces them
             ' with the station's own position when the database returns one.
-            lblBearing.Text = "Bearing (SP/LP) " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     " & Format(miles_away * 0.621371192237334, "####0") & "mi / " & Format(miles_away, "####0") & "km "
+            lblBearing.Text = "Bearing (SP/LP) " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     " & Format(miles_away * MilePerKM, "####0") & "mi / " & Format(miles_away, "####0") & "km "
 
             ' The date and time on are stamped again on every edit past two characters, so the
             ' last keystroke sets them.

@@ -449,9 +449,9 @@ loopback:
                         HisLPHeading = LPHeading()
 
                         Dim distance = DistanceFrom(MyLatitude, MyLongitude, HisLatitude, HisLongitude)
-                        ' 0.621371192237334 converts km to miles, so 1000 km shows as 621mi.
+                        ' MilePerKM converts km to miles, so 1000 km shows as 621mi.
                         ' Chr(176) is the degree sign.
-                        lblBearing.Text = "Bearing (SP/LP): " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     Distance: " & Format(distance * 0.621371192237334, "####0") & "mi / " & Format(distance, "####0") & "km "
+                        lblBearing.Text = "Bearing (SP/LP): " & Format(HisHeading, "0") & Chr(176) & " / " & Format(HisLPHeading, "0") & Chr(176) & "     Distance: " & Format(distance * MilePerKM, "####0") & "mi / " & Format(distance, "####0") & "km "
                         If RotatorJALNEREL IsNot Nothing Then
                             RotatorJALNEREL.TextBoxcCALL.Text = txtOPCALL.Text
                             RotatorJALNEREL.TextBoxcCALL.Refresh()
