@@ -172,10 +172,10 @@ Public Class BtnCwJALNEREL
     Public Sub RestoreWindowPosition()
         ' Val returns 0 for non-numeric text, so a garbled setting places the form at 0 rather
         ' than at the default.
-        Me.Top = CInt(Val(Module1.GetSettings("BtnCwJALNERELTop", CStr(195))))
-        Me.Left = CInt(Val(Module1.GetSettings("BtnCwJALNERELLeft", CStr(105))))
-        Me.Height = CInt(Val(Module1.GetSettings("BtnCwJALNERELHeight", CStr(116))))
-        Me.Width = CInt(Val(Module1.GetSettings("BtnCwJALNERELWidth", CStr(401))))
+        Me.Top = CInt(Val(Module1.GetSettings("BtnCwJALNERELTop", "195")))
+        Me.Left = CInt(Val(Module1.GetSettings("BtnCwJALNERELLeft", "105")))
+        Me.Height = CInt(Val(Module1.GetSettings("BtnCwJALNERELHeight", "116")))
+        Me.Width = CInt(Val(Module1.GetSettings("BtnCwJALNERELWidth", "401")))
     End Sub
     Public Sub SaveWindowPosition()
         ' A minimized window reports off-screen coordinates, so hidden or minimized states are not

@@ -238,10 +238,10 @@ Partial Public Class ComPortCWw
         MMVARIMyWeb = Module1.GetSettings("MMVARIMyWeb", "")
 
         ' The stored text "True" or "False" is converted to Boolean implicitly.
-        AutoCQ = Module1.GetSettings("AutoCQEnabled", CStr(False))
+        AutoCQ = Module1.GetSettings("AutoCQEnabled", "False")
         mnuEnableAutoCQ.Checked = AutoCQ
 
-        tmpStr = Module1.GetSettings("AutoCQTime", CStr(10000))
+        tmpStr = Module1.GetSettings("AutoCQTime", "10000")
         ' The interval is in milliseconds, so 10000 is ten seconds. CInt throws on non-numeric
         ' text, and the Timer rejects a value of zero or less.
         AutoCQTime = CInt(tmpStr)

@@ -9,7 +9,7 @@ Partial Public Class ComPortCWw
             SndCardnum = GetSettings("WaterfallSoundCardNum", "0")
             SndCardnum = Replace(SndCardnum, "", "")
             MMVARI.strSoundID = SndCardnum
-            MMVARI.wSoundCH = Val(GetSettings("WaterfallwSoundCH", CStr(0)))
+            MMVARI.wSoundCH = Val(GetSettings("WaterfallwSoundCH", "0"))
 
             'Load Colors 
             XMMVView.ColorWater(0) = Val(GetSettings("WaterfallColor0", "0"))
@@ -81,18 +81,18 @@ Partial Public Class ComPortCWw
         XMMVView.wType = 0
         MMVARI.wCollectType = 0
 
-        SaveSettings("WaterfallType", CStr(0))
+        SaveSettings("WaterfallType", "0")
     End Sub
     Private Sub mnuWaterfallType1_Click(sender As Object, e As EventArgs) Handles mnuWaterfallType1.Click
 
         XMMVView.wType = 1
         MMVARI.wCollectType = 0
 
-        SaveSettings("WaterfallType", CStr(1))
+        SaveSettings("WaterfallType", "1")
     End Sub
     Private Sub WaterfallTimer_Tick(sender As Object, e As EventArgs) Handles WaterfallTimer.Tick
         'draw on timer
-        XMMVView.wType = GetSettings("WaterfallType", CStr(1))
+        XMMVView.wType = GetSettings("WaterfallType", "1")
         MMVARI.wCollectType = 0
         WaterfallTimer.Enabled = False
     End Sub
@@ -345,10 +345,10 @@ External_Exit:
 
 
     Public Sub RestoreWindowPosition()
-        Me.Top = Val(GetSettings("CWOSHTop", CStr(195)))
-        Me.Left = Val(GetSettings("CWOSHLeft", CStr(105)))
-        Me.Height = Val(GetSettings("CWOSHHeight", CStr(355)))
-        Me.Width = Val(GetSettings("CWOSHWidth", CStr(614)))
+        Me.Top = Val(GetSettings("CWOSHTop", "195"))
+        Me.Left = Val(GetSettings("CWOSHLeft", "105"))
+        Me.Height = Val(GetSettings("CWOSHHeight", "355"))
+        Me.Width = Val(GetSettings("CWOSHWidth", "614"))
     End Sub
     Public Sub SaveWindowPosition()
         If Me.Visible = False Then Exit Sub

@@ -89,9 +89,9 @@ Partial Public Class ContestmodeRTTY
         lblDupe.Visible = False
 
         RestoreWindowPosition()
-        ' The default is CStr(False), which is "False", so CBool can parse it when the setting has
+        ' The default is "False", so CBool can parse it when the setting has
         ' never been saved.
-        Dim disable As String = GetSettings("DisableFrequencyTableLookup", CStr(False))
+        Dim disable As String = GetSettings("DisableFrequencyTableLookup", "False")
         DisableFrequencyTableLookup = CBool(disable)
         mnuDisableFrequencyTableLookup.Checked = DisableFrequencyTableLookup
 

@@ -357,7 +357,7 @@ Partial Public Class ContestmodeRTTY
         btnSave.Focus()
         Select Case e.KeyCode
             Case Keys.Enter
-                btnSave.Text = CStr(13)
+                btnSave.Text = "13"
                 btnSave.Focus()
         End Select
 

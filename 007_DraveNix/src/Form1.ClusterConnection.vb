@@ -114,7 +114,7 @@ Partial Friend Class Form1
                     ' The old endpoint is cleared before the host settings are read, so a failed
                     ' or skipped connect does not keep the previous address.
                     .Port = Nothing
-                    .IpAddr = CStr(0)
+                    .IpAddr = "0"
                 End With
 
                 hostport = HostDefaultPort

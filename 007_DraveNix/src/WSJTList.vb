@@ -137,9 +137,9 @@ Public Class WSJTList
     End Sub
 
     Sub RestoreWindowPosition()
-        Me.Top = Val(GetSettings("WSJTListTop", CStr(195)))
-        Me.Left = Val(GetSettings("WSJTListLeft", CStr(430)))
-        Me.Width = Val(GetSettings("WSJTListWidth", CStr(700)))
+        Me.Top = Val(GetSettings("WSJTListTop", "195"))
+        Me.Left = Val(GetSettings("WSJTListLeft", "430"))
+        Me.Width = Val(GetSettings("WSJTListWidth", "700"))
     End Sub
 
     Public Sub SaveWindowPosition()
