@@ -18,7 +18,6 @@ Partial Public Class NewLogSQLite
         Astr = Application.ProductVersion.ToString()
         CurrentVersion = Astr
         SaveSettings("CurrentVersion", CurrentVersion)
-        Astr = Trim(Replace(Astr, ".", ""))
         Using client As New WebClient()
 
             Try
@@ -43,7 +42,7 @@ Partial Public Class NewLogSQLite
 
         Dim NewVer As Version = Nothing
         Dim CurVer As Version = Nothing
-        If Not IsNumeric(Urcert) OrElse Not Version.TryParse(UpdateVER.Trim(), NewVer) OrElse Not Version.TryParse(Application.ProductVersion, CurVer) OrElse NewVer <= CurVer Then Exit Sub
+        If Not IsNumeric(Urcert) OrElse Not Version.TryParse(Trim(UpdateVersion), NewVer) OrElse Not Version.TryParse(CurrentVersion, CurVer) OrElse NewVer <= CurVer Then Exit Sub
 
 
         Dim sp As Short
