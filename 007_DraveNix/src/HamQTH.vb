@@ -15,8 +15,8 @@ Public Class HamQTH
         Try
             Dim SearchURL As String
             SearchURL = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
-            SearchURL = Replace(SearchURL, "xxxxx", Uri.EscapeDataString(If(HamQTHUsername, "")))
-            SearchURL = Replace(SearchURL, "yyyyy", Uri.EscapeDataString(If(HamQTHPassword, "")))
+            SearchURL = Replace(SearchURL, "xxxxx", Uri.EscapeDataString(HamQTHUsername))
+            SearchURL = Replace(SearchURL, "yyyyy", Uri.EscapeDataString(HamQTHPassword))
             ' Clear removes the previous reply's rows but keeps the inferred tables, so Rows(0)
             ' refers to this reply.
             HamQTHData.Clear()

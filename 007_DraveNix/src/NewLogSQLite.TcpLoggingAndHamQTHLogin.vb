@@ -369,8 +369,8 @@ StartListening:
     Public Sub HamQTHLogin()
         Try
             Dim myXmlLink As String = ServiceBaseURL("HamQTH", "https://www.hamqth.com") & "/xml.php?u=xxxxx&p=yyyyy"
-            myXmlLink = Replace(myXmlLink, "xxxxx", Uri.EscapeDataString(If(HamQTHUsername, "")))
-            myXmlLink = Replace(myXmlLink, "yyyyy", Uri.EscapeDataString(If(HamQTHPassword, "")))
+            myXmlLink = Replace(myXmlLink, "xxxxx", Uri.EscapeDataString(HamQTHUsername))
+            myXmlLink = Replace(myXmlLink, "yyyyy", Uri.EscapeDataString(HamQTHPassword))
             ' Clears rows left from the previous reply, so the table checks below see only this
             ' response.
             HamQTHData.Clear()
