@@ -222,7 +222,7 @@ Partial Public Class LoggerOSH
                                 Dim decLatitude As String = arr(0) & decimalSeparator & dec
                                 tmpLatitude = CDbl(decLatitude)
                                 arr = Split(Lon, ".")
-                                If UBound(arr) > 0 Then dec = arr(1) Else dec = "0"
+                                dec = If(UBound(arr) > 0, arr(1), "0")
                                 If Len(dec) > 6 Then dec = Strings.Left(dec, 6)
                                 Dim decLongitude As String = arr(0) & decimalSeparator & dec
                                 tmpLongitude = CDbl(decLongitude)
