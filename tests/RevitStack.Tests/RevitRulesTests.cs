@@ -75,6 +75,9 @@ namespace RevitStack.Tests
                 // group that is ANDed with the rest.
                 Assert.Equal(new[] { m.Desk1.Id.IntegerValue, m.Desk2.Id.IntegerValue, m.WorkstationAssembly.Id.IntegerValue },
                     await Ids(h, furniture, Rule("Asset Tag", OperatorType.Nand, CompareType.Equals, CW_StorageType.String, "a-002")));
+                // DoesNotEqual under And drops the same element as an inverted equality.
+                Assert.Equal(new[] { m.Desk1.Id.IntegerValue, m.Desk2.Id.IntegerValue, m.WorkstationAssembly.Id.IntegerValue },
+                    await Ids(h, furniture, Rule("Asset Tag", OperatorType.And, CompareType.DoesNotEqual, CW_StorageType.String, "a-002")));
                 Assert.Equal(new[] { m.Chair1.Id.IntegerValue, m.Desk2.Id.IntegerValue },
                     await Ids(h, furniture,
                         Rule("Asset Tag", OperatorType.Or, CompareType.Equals, CW_StorageType.String, "A-002"),

@@ -55,10 +55,10 @@ namespace RevitInteractionLibrary.Filtering
                         f.CompareMethod);
 
                 // The second argument inverts the rule, which is how AndNot and OrNot are
-                // expressed.
+                // expressed. DoesNotEqual is built as an equality rule, so it inverts it once more.
                 var epf = new ElementParameterFilter(filterRule,
-                    (f.Operator == OperatorType.Nand) ||
-                    (f.Operator == OperatorType.Nor));
+                    ((f.Operator == OperatorType.Nand) ||
+                    (f.Operator == OperatorType.Nor)) != (f.CompareMethod == CompareType.DoesNotEqual));
 
                 if ((f.Operator == OperatorType.And) ||
                     (f.Operator == OperatorType.Nand))
