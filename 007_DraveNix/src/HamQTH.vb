@@ -103,7 +103,13 @@ Public Class HamQTH
             End Using
 
             If Len(XMLString) > 0 Then
-                CallROw = HamQTHData.Tables("search").Rows(0)
+                ' An error reply (expired session, unknown callsign) holds a session element and no
+                ' search element, so its row is read from the session table.
+                If HamQTHData.Tables.Contains("session") AndAlso HamQTHData.Tables("session").Rows.Count > 0 Then
+                    CallROw = HamQTHData.Tables("session").Rows(0)
+                Else
+                    CallROw = HamQTHData.Tables("search").Rows(0)
+                End If
                 If InStr(XMLString, "error") > 0 Then
                     XMLError = HamQTHField(CallROw, "error")
                     If Len(XMLError) > 0 Then

@@ -421,6 +421,11 @@ Public Class ClusterOnlineTests
         h.DoLookup("w1aw")
         Assert.Contains("Hiram Maxim", h.TextBox1.Text)
         Assert.Contains("Newington", DraveNix.My.MyProject.Forms.NewLogSQLite.TXTNote.Text)
+        ' A lookup with an expired session logs in again, without an error box.
+        h.SessionKey = "expired"
+        h.DoLookup("w1aw")
+        Assert.NotEqual("expired", h.SessionKey)
+        Assert.Empty(Dialogs.Seen)
     End Sub
 
     <Fact>
