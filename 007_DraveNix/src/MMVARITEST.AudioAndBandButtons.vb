@@ -170,9 +170,15 @@ Partial Public Class MMVARITEST
 
         Dim cBandNum As Integer
 
-        ' The stored value must be integer text, because CInt converts it before it is sent to the
-        ' rig.
-        If Not BandButtonsrtx1(cBandNum) = "Not Set" Then
+        ' The button's Tag picks the band slot, matching the 1 to 12 order in SetBandButtonsrtx1.
+        ' If the sender is not a Button, cBandNum stays 0.
+        If TypeOf sender Is Button Then
+            Dim b As Button = CType(sender, Button)
+            cBandNum = CInt(b.Tag)
+        End If
+
+        ' Only integer text is sent to the rig, as on a left click below.
+        If Not BandButtonsrtx1(cBandNum) = "Not Set" AndAlso Integer.TryParse(BandButtonsrtx1(cBandNum), Nothing) Then
             Select Case ActiveRadioNr
                 Case 1
                     Rig1.SetSimplexMode(CInt(BandButtonsrtx1(cBandNum)))
@@ -182,13 +188,6 @@ Partial Public Class MMVARITEST
 
         End If
 
-
-        ' The button's Tag picks the band slot, matching the 1 to 12 order in SetBandButtonsrtx1.
-        ' If the sender is not a Button, cBandNum stays 0.
-        If TypeOf sender Is Button Then
-            Dim b As Button = CType(sender, Button)
-            cBandNum = CInt(b.Tag)
-        End If
 
         ' Reloads the stored frequencies so a click uses the latest saved value.
         Call SetBandButtonsrtx1()
