@@ -711,7 +711,7 @@ ExtractError:
                 If InStr(strTitle, Me.Title) > 0 Then
                     ' If you want , check for an exact match.
                     If ExactMatch Then
-                        If Left(strTitle, Max(1, InStr(strTitle, vbNullChar) - 1)) = Me.Title Then
+                        If Split(strTitle, vbNullChar)(0) = Me.Title Then
                             ' Tell EnumWindows you have found 
                             ' what you are looking for and to
                             ' stop searching.
