@@ -537,6 +537,12 @@ Public Class PrintLabelQSL
         For i = 0 To dgvQsostoPrint.RowCount - 1
             If dgvQsostoPrint.Rows(i).Selected Then
                 index += 1
+                ' This counts selected rows, not filled slots. A sixth selected row stops the
+                ' loop before it is written over the fifth slot.
+                If index > 5 Then
+                    MsgBox("Only 5 rows max on Labels!", , "Max Label Entries Reached!")
+                    Exit For
+                End If
 
                 ' ClearLabel puts "-" into every date slot as a free marker. The first slot still
                 ' holding "-" takes this row. Writing the date replaces the marker, so the next
@@ -581,13 +587,6 @@ Public Class PrintLabelQSL
                 strData = dgvQsostoPrint.Rows(i).Cells(9).Value
                 LblMyCall.Text = strData
 
-            End If
-
-            ' This counts selected rows, not filled slots. It is checked at the end of each pass,
-            ' after the row has been handled.
-            If index > 5 Then
-                MsgBox("Only 5 rows max on Labels!", , "Max Label Entries Reached!")
-                Exit For
             End If
 
         Next
