@@ -45,6 +45,7 @@ Partial Public Class ContestmodeRTTY
                     Catch ex As Exception
                         MsgBox("Error Creating Log File. " + ex.ToString)
                         MessageBox.Show("Tutti i record sono stati creati regolarmente", "Ora puoi aprire la directory dove hai destinato il file.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
                     End Try
                 Else
                     ' Reached when the operator declines the delete. The existing file is kept and

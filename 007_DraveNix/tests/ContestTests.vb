@@ -163,6 +163,9 @@ Public Class ContestTests
         Dim adif = IO.File.ReadAllText(file)
         Assert.Contains("<CALL:6>DL1ABC", adif)
         Assert.Contains("<EOH>", adif)
+        ' A file that can't be created ends the export at its error box.
+        ContestDigitalFixture.Answer("Save", IO.Path.Combine(dir, New String("x"c, 300) & ".adi"))
+        f.ExportALLQSOsToolStripMenuItem.PerformClick()
         ContestDigitalFixture.Answer("Yes")
         f.DeleteALLRecordToolStripMenuItem.PerformClick()
         f.ProcessADIFString(adif)
