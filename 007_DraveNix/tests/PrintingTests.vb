@@ -89,20 +89,16 @@ Public Class PrintingTests
         MainWindowFixture.Exec("INSERT INTO TBLNewLog (OPCALL, MODE, QSO_DATE, TimeOFF, FreqID, RSTSENT, BAND, MyCalsign, QSLCSend) VALUES " &
             String.Join(", ", Enumerable.Range(1, 4).Select(Function(d) "('W" & d & "AA', 'CW', '2024041" & d & "', '1200', '14.030', '599', '20m', '" & MyCallSign & "', 'Y')")))
         Dim f = DraveNix.My.Forms.PrintLabelQSL
-        ' Answers the limit message box.
-        Dim closer As New Timer With {.Interval = 50}
-        AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList().ForEach(Sub(d) d.DialogResult = DialogResult.OK)
         Try
             f.Show()
             Assert.Equal(6, f.dgvQsostoPrint.RowCount)
             f.dgvQsostoPrint.SelectAll()
             f.MtabControl1.SelectedTab = f.TabPage2
-            closer.Start()
+            ContestDigitalFixture.Answer("OK")             ' the limit message box
             f.btnSelectedQsoonone.PerformClick()
             Dim fifth = CStr(f.dgvQsostoPrint.Rows(4).Cells(1).Value)
             Assert.Equal(Left(fifth, 4) & "/" & Mid(fifth, 5, 2) & "/" & Right(fifth, 2), f.LblDayQso4.Text)
         Finally
-            closer.Dispose()
             f.Close()
         End Try
     End Sub
