@@ -86,6 +86,10 @@ namespace RevitStack.Tests
                 Assert.Equal(new[] { m.Lamp1.Id.IntegerValue },
                     await Ids(h, new string[0], Rule("Load", OperatorType.And, CompareType.Greater, CW_StorageType.Double, "59.5")));
                 Assert.Empty(await Ids(h, new string[0], Rule("Load", OperatorType.And, CompareType.Less, CW_StorageType.Double, "60")));
+                // Equals on a double holds for a value that differs from the text only by rounding.
+                m.Lamp1.InitParameter(m.Load, 3 * 1.1);
+                Assert.Equal(new[] { m.Lamp1.Id.IntegerValue },
+                    await Ids(h, new string[0], Rule("Load", OperatorType.And, CompareType.Equals, CW_StorageType.Double, "3.3")));
             }
         }
 

@@ -86,7 +86,7 @@ namespace RevitInteractionLibrary.Filtering
                     // whatever the user's locale is.
                     return new FilterDoubleRule(
                         fvp, GetNumericRuleEvaluator(compareType),
-                        double.Parse(value, NumberStyles.Any, CultureInfo.InvariantCulture), double.Epsilon);
+                        double.Parse(value, NumberStyles.Any, CultureInfo.InvariantCulture), 0.000001);
 
                 case StorageType.String:
                     // The final false makes the string comparison case-insensitive.
