@@ -130,6 +130,9 @@ namespace RevitStack.Tests
                 var parameters = h.Get<IParameterController>();
                 Assert.Equal(new[] { "A-001", "A-002" }, (await parameters.GetParameterVariations("", h.M.AssetTag.Id.IntegerValue, new[] { "Furniture" })).Select(p => p.Value));
                 Assert.Equal(new[] { "L-001" }, (await parameters.GetParameterVariations("", h.M.AssetTag.Id.IntegerValue, new[] { "Lighting Fixtures" })).Select(p => p.Value));
+                // An ElementId value that names no element (the lamp has no level) is listed without a name.
+                var levels = await parameters.GetParameterVariations("", CW_BuiltInParameter.FAMILY_LEVEL_PARAM, new[] { "Furniture", "Lighting Fixtures" });
+                Assert.Equal(new[] { "Level 1", null }, levels.Select(p => p.HumanReadableValue));
             }
         }
 

@@ -343,7 +343,7 @@ namespace RevitInteractionLibrary.RevitInteractors
                                         Definition = cwParameter.Definition,
                                         GUID = cwParameter.GUID,
                                         HasValue = true,
-                                        HumanReadableValue = document.GetElement(paramElementIdValue).Name,
+                                        HumanReadableValue = document.GetElement(paramElementIdValue)?.Name,
                                         Value = paramElementIdValue.IntegerValue.ToString(),
                                         Id = new CW_ElementId(parameterId),
                                         IsReadOnly = cwParameter.IsReadOnly,
