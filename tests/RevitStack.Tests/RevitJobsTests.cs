@@ -275,6 +275,18 @@ namespace RevitStack.Tests
         }
 
         [Fact]
+        public void DownstreamElements_OfACircuitMemberAreNone()
+        {
+            using (var h = new RevitHost())
+            {
+                var d = h.M.Document;
+                var member = d.Add(new FamilyInstance(h.M.Lamp, new XYZ(1, 0, 0), h.M.Level1));
+                var circuit = d.Add(new Autodesk.Revit.DB.Electrical.ElectricalSystem("1", d.Add(new FamilyInstance(h.M.Lamp, XYZ.Zero, h.M.Level1)), new[] { member }, 100));
+                Assert.Empty(new RevitInteractionLibrary.RevitInteractors.MEPSystemRevitInteractor().GetDownstreamElements("", member.UniqueId, circuit.UniqueId));
+            }
+        }
+
+        [Fact]
         public async Task Management_SynchronizesAWorksharedDocument()
         {
             using (var h = new RevitHost())

@@ -110,12 +110,11 @@ namespace RevitInteractionLibrary.RevitInteractors
 						MEPSystem system = con.MEPSystem;
 						if (system != null && connector.MEPSystem != null && system.UniqueId == connector.MEPSystem.UniqueId)
 						{
-							// The linked connector comes from the argument connector, not from
-							// con, so every matching con in the loop follows the same link.
-							Connector linkedConnector = connector.GetMEPConnectorInfo().LinkedConnector;
-							// The id check stops the walk from following itself; termination still
-							// relies on flow not rising along the chain.
-							if (linkedConnector != null && linkedConnector.Id != connector.Id && linkedConnector.Flow <= connector.Flow)
+							// Each con in the loop follows its own link.
+							Connector linkedConnector = con.GetMEPConnectorInfo().LinkedConnector;
+							// The id checks stop the walk from going back: it takes the argument
+							// connector as the one it came in by, and a link to that leads back too.
+							if (linkedConnector != null && linkedConnector.Id != connector.Id && con.Id != connector.Id && linkedConnector.Flow <= connector.Flow)
 							{
 								IEnumerable<Connector> children = GetDownstreamConnectors(linkedConnector);
 
