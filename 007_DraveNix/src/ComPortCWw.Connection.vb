@@ -420,7 +420,7 @@ Partial Public Class ComPortCWw
                     Next i
                     TXWindow.Focus()
                 Else
-                    CWTx() 'Change to receive mode'
+                    CWRx() 'Change to receive mode'
                     TXWindow.Text = "" ' empty the TXWindow '
                     TXWindow.Focus()
                 End If

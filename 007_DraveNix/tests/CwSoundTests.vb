@@ -89,6 +89,9 @@ Public Class CwSoundTests
         CallPrivate(f, "TXWindow_KeyPress", f.TXWindow, New KeyPressEventArgs(ChrW(27)))
         Assert.Equal("A~[rx]~[ab]", Queued())
         CW.ModuleCW.Sending = False
+        f.TXWindow.Text = ""
+        f.btnSendCW_Click_1(f.btnSendCW, EventArgs.Empty) ' nothing to send: back to receive
+        Assert.Equal("~[rx]", Queued())
         f.Dispose()
     End Sub
 
