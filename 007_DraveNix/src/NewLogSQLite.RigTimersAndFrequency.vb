@@ -347,14 +347,14 @@ Partial Public Class NewLogSQLite
                                 Case "USB" : Rig2.Mode = RigParamX.PM_SSB_U
                                 Case "LSB" : Rig2.Mode = RigParamX.PM_SSB_L
                                 Case "CW" 'determine is USB or LSB CW
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_CW_U
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_CW_L
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
                                 Case "CW-R"  'determine is USB or LSB CW - Reversds CW-U is normaly your LSB, CW-L is using FSK or something
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_CW_L
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_CW_U
                                         Case Else
@@ -362,28 +362,28 @@ Partial Public Class NewLogSQLite
                                     End Select
 
                                 Case "DIGI-U"   'determine is USB or LSB DIG
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_DIG_U
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_DIG_L
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
                                 Case "DIGI-L"  'determine is USB or LSB CW - Reversds CW-U is normaly your LSB, CW-L is using FSK or something
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_DIG_L
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_DIG_U
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
                                 Case "RTTY"
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_DIG_U
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_DIG_L
                                         Case Else
                                             'if nothing is in the extended set to CW
                                     End Select
                                 Case "RTTY-R"  'determine is USB or LSB CW - Reversds CW-U is normaly your LSB, CW-L is using FSK or something
-                                    Select Case Radio1ModeBase
+                                    Select Case Radio2ModeBase
                                         Case "USB" : Rig2.Mode = RigParamX.PM_DIG_L
                                         Case "LSB" : Rig2.Mode = RigParamX.PM_DIG_U
                                         Case Else

@@ -316,6 +316,15 @@ Public Class MainWindowTests
         f.TXTFreqID.Text = "7074" & Module1.decimalSeparator & "000"
         Module1.Radio1ModeBase = ""
         Assert.Equal(OmniRig.RigParamX.PM_DIG_U, engine.Rig1.Mode)
+        ' radio 2 takes its sideband from its own setting
+        Module1.Rig2 = engine.Rig2
+        Module1.ActiveRadioNr = 2
+        Module1.Radio2ModeBase = "USB"
+        f.TXTMODE.Text = "CW"
+        f.TXTFreqID.Text = "7075" & Module1.decimalSeparator & "000"
+        Module1.Radio2ModeBase = ""
+        Module1.ActiveRadioNr = 1
+        Assert.Equal(OmniRig.RigParamX.PM_DIG_U, engine.Rig2.Mode)
     End Sub
 
     <Fact>
