@@ -235,10 +235,13 @@ Public Class LoggerConfigTests
 
     <Fact>
     Public Sub Config_BandPlanRowsAreStoredExportedAndReloaded()
-        Sql(DbModule.MiscconString, "DELETE FROM BandModes")
+        Sql(DbModule.MiscconString, "DELETE FROM BandModes; INSERT INTO BandModes VALUES (40, 'CW', 7000, 7040, '599', 'CW')")
         Dim c As New ConfigurationsOSH
         c.Show()
         DirectCast(c.TabPage3.Parent, TabControl).SelectedTab = c.TabPage3     ' Frequency Setup
+        Using New Answerer(DialogResult.OK)
+            c.btnDelete.PerformClick()                            ' the shown entry; closes the connection
+        End Using
         c.btnAddNew.PerformClick()
         c.txtBand.Text = "30" : c.txtMode.Text = "CW" : c.txtLowFreq.Text = "10100" : c.txtHighFreq.Text = "10130"
         c.txtReport.Text = "599" : c.txtRadioMode.Text = "CW"
@@ -391,6 +394,12 @@ Public Class LoggerConfigTests
         Assert.Equal("HPM", f.TxtOPNAME.Text)
         Assert.Equal("FN31pr", f.TxtGRIDSQUARE.Text)
         Assert.StartsWith("W1AW", f.TxtNote.Text)
+        f.TxtOPCALL.Text = "K2NOP"                                 ' a reply without latitude and longitude
+        Dim boxes = 0
+        Using New Answerer() With {.OnDialog = Sub() boxes += 1}
+            f.BtnCallLookup.PerformClick()
+        End Using
+        Assert.Equal({"Ann", "0"}, {f.TxtOPNAME.Text, CStr(boxes)})
     End Sub
 
     <Fact>
