@@ -84,6 +84,14 @@ Partial Public Class PrintALLQSOs
         Dim DotPOS As Short = 0
 
         For x = 0 To PrintLabelQSL.dgvQsostoPrint.RowCount - 1 Step 1
+            ' do not allow more that 24 entires
+            If x > 23 Then
+                ' 24 entried max. in sheet
+                MsgBox("Only 24 labels Max!", MsgBoxStyle.OkOnly, "Max Label Entries Reached!")
+                ' Checked before the row is filled, as the sheet has slots 0 to 23 only. Leaving
+                ' the loop keeps x at 24, so LabelsPrinted is 24 and no panel is hidden.
+                Exit For
+            End If
 
             ' Grid columns used: 1 date, 2 call, 3 UTC, 4 frequency, 5 mode, 6 RST, 9 own call.
             tstr = PrintLabelQSL.dgvQsostoPrint.Rows(x).Cells(1).Value ' DATE 
@@ -115,15 +123,6 @@ Partial Public Class PrintALLQSOs
             tstr = ConfigurationsOSH.TxtMYOPNAME.Text
             labelMyName(x).Text = tstr
 
-
-            ' do not allow more that 24 entires
-            If x > 23 Then
-                ' 24 entried max. in sheet
-                MsgBox("Only 24 labels Max!", MsgBoxStyle.OkOnly, "Max Label Entries Reached!")
-                ' The row at index x has already been filled here. Leaving the loop keeps x at 24,
-                ' so LabelsPrinted is 24 and no panel is hidden.
-                Exit For
-            End If
             ' increment row to be processed in DGV translator
         Next x
 

@@ -127,6 +127,16 @@ Public Class PrintingTests
             Assert.Equal("DL1AA", sheet.LabelDXCall(1).Text)
             Assert.Equal(CShort(2), sheet.LabelsPrinted)
             Assert.True(DarkPixels(PrintedPage(sheet.PrintDocument1), New Rectangle(0, 0, 400, 200)) > 300)
+            ' 25 rows: the sheet takes 24 and says so.
+            For i = 3 To 25
+                f.dgvQsostoPrint.Rows.Add("", "20240105", "W" & i & "AA", "1200", "14.030", "CW", "599", "20m", "", MyCallSign)
+            Next
+            sheet.Dispose()
+            ContestDigitalFixture.Answer("OK")             ' the limit message box
+            sheet = New PrintALLQSOs
+            sheet.Show()
+            Assert.Equal(CShort(24), sheet.LabelsPrinted)
+            Assert.Equal("W24AA", sheet.LabelDXCall(23).Text)
         Finally
             sheet.Dispose()
             f.Close()
