@@ -216,7 +216,7 @@ Public Class PrintLabelQSL
                 If (response = DialogResult.Yes) Then
                     Dim myProcess As ProcessStartInfo = New ProcessStartInfo("mspaint.exe")
                     myProcess.WindowStyle = ProcessWindowStyle.Minimized
-                    myProcess.Arguments = """" & pathSaveQSL & """" & "\" & System.IO.Path.GetFileName(saveFileQSL.FileName).ToString
+                    myProcess.Arguments = """" & saveFileQSL.FileName & """"
                     Process.Start(myProcess)
                 Else
                     Exit Sub

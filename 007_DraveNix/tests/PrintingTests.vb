@@ -84,6 +84,34 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub QslPictureSavedInAnotherFolder_OpensInPaintFromThere()
+        Dim f = OpenQslWindow()
+        Dim dir = MainWindowFixture.NewWorkDir(), saved = IO.Path.Combine(dir, "card.jpg"), opened = IO.Path.Combine(dir, "opened")
+        ' The paint program: it notes the file it is asked to open.
+        IO.File.WriteAllText(IO.Path.Combine(dir, "mspaint.exe"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & opened & ".tmp' && mv '" & opened & ".tmp' '" & opened & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(dir, "mspaint.exe")).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Dim yes As New Timer With {.Interval = 100}     ' answers "open it now?"
+        AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(d) d.DialogResult = DialogResult.Yes)
+        Try
+            f.PictureBox1.Image = New Bitmap(40, 20)
+            f.MtabControl1.SelectedTab = f.TabPage3
+            f.CheckBoxOpenImage.Checked = True
+            ContestDigitalFixture.Answer("Save", saved)
+            yes.Start()
+            f.BtnPicture.PerformClick()
+            Threading.SpinWait.SpinUntil(Function() IO.File.Exists(opened), 5000)
+            Assert.True(IO.File.Exists(saved))
+            Assert.Equal(saved, IO.File.ReadAllText(opened).Trim())
+        Finally
+            yes.Dispose()
+            Environment.SetEnvironmentVariable("PATH", path)
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SelectedQsosOnOneSticker_ASixthRowLeavesTheFifthSlotAsItWas()
         NewLog()
         MainWindowFixture.Exec("INSERT INTO TBLNewLog (OPCALL, MODE, QSO_DATE, TimeOFF, FreqID, RSTSENT, BAND, MyCalsign, QSLCSend) VALUES " &
