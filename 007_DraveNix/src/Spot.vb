@@ -80,6 +80,7 @@ Public Class Spot
             CQZone = Country.CQZone
             ITUZone = Country.IARUZone
             Continent = Country.Continent
+            CountryName = Country.Name
             CountryDescription = Country.CountryDescription()
             ' Joins country name, continent, CQ zone and ITU zone with " - ", in that order.
             DXinfo = CountryName & " - " & Continent & " - " & CQZone & " - " & ITUZone

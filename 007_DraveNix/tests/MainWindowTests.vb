@@ -164,6 +164,10 @@ Public Class MainWindowTests
         Assert.Equal(cq, ct.CQZONE.ToString())
         Assert.Equal(itu, ct.ITUZONE.ToString())
         Assert.Equal(dxcc.ToString(), ct.DXCC.ToString())
+        ' A cluster spot of that call carries the country's name too.
+        Dim sp As New Spot With {.Country = DbModule.Country, .CallSign = callsign}
+        Assert.NotEqual("", sp.CountryName)
+        Assert.Equal(DbModule.Country.Name & " - " & sp.Continent & " - " & cq & " - " & itu, sp.DXInfo)
     End Sub
 
     <Fact>
