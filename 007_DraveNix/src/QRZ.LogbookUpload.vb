@@ -218,6 +218,7 @@ Partial Public Class QRZ
             ' the file as it is now and tells the user.
             If NumQRZLogbookRecords > 1000 Then
                 DebugLog("QRZLogBook Upload Exiting to many records.", "")
+                ErrorTrap = True
                 Exit Sub
             End If
 
@@ -261,6 +262,7 @@ Partial Public Class QRZ
                            "The maximum number of qso's that can be uploaded" & vbCr &
                            "via this application is 1000. You will need to upload this file" & vbCr &
                            "using the Import ADIF file on the QRZ Logbook section.", vbOKOnly, "File to Large")
+                ErrorTrap = True
                 Exit Sub
             End If
 

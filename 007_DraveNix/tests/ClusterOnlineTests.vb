@@ -465,6 +465,10 @@ Public Class ClusterOnlineTests
         q.txtUploadADIFPathQRZ.Text = AdifFile(Rec("W1AW", "CW", "20M", "1200"), Rec("G4ABC", "SSB", "40M", "1300"))
         Click(q.cmbProcessandUpload)
         AssertRows({"N", "N"}, "SELECT QRZSent FROM TBLNewLog ORDER BY ID")
+        ' A file that grew past 1000 contacts after it was chosen is refused whole.
+        q.txtUploadADIFPathQRZ.Text = AdifFile(Enumerable.Repeat(Rec("W1AW", "CW", "20M", "1200"), 1001).ToArray())
+        Click(q.cmbProcessandUpload)
+        AssertRows({"N", "N"}, "SELECT QRZSent FROM TBLNewLog ORDER BY ID")
     End Sub
 
     <Fact>
