@@ -313,11 +313,11 @@ Public Class ContestSetup2
                                 Kill(AnswerString)
                             End If
                         End If
-                    End If
 
-                    ' The exports and the copy to the main database come before the delete below,
-                    ' because after it TBLcontest is empty.
-                    ExportContestADIF(AnswerString)
+                        ' The exports and the copy to the main database come before the delete below,
+                        ' because after it TBLcontest is empty.
+                        ExportContestADIF(AnswerString)
+                    End If
                 End If
 
                 ' Cabriilo File.
@@ -335,10 +335,10 @@ Public Class ContestSetup2
                                 Kill(AnswerString)
                             End If
                         End If
+
+
+                        Cabrillo2.CreateCabrilloFile(AnswerString)
                     End If
-
-
-                    Cabrillo2.CreateCabrilloFile(AnswerString)
                 End If
 
                 ' Save All Qso's to Main Sql database sections

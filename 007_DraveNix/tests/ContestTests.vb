@@ -122,6 +122,24 @@ Public Class ContestTests
         ContestDigitalFixture.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
         Assert.Equal(0, ContestDigitalFixture.Count("SELECT COUNT(*) FROM TBLcontest"))
         Assert.True(DraveNix.My.Forms.ContestmodeRTTY.Visible)
+        ' ADIF and Cabrillo exports asked for; a save dialog that is cancelled writes no file.
+        Dim file = IO.Path.Combine(dir, "before.adi")
+        For Each saves In {({"Save", "Cancel"}), ({"Cancel", "Cancel"})}
+            Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL")
+            Dim queue As New Queue(Of String)(saves), shown As Form = Nothing
+            Using t As New Timer With {.Interval = 20}
+                AddHandler t.Tick, Sub()
+                                       Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso (x.Modal OrElse x.GetType.Name.Contains("MessageBox")))
+                                       If d Is Nothing OrElse d Is shown Then Return
+                                       shown = d
+                                       ContestDigitalFixture.Answer(If(d.Text.StartsWith("Create"), "Yes", If(d.Text = "Save As", queue.Dequeue(), If(d.Text.StartsWith("Save Qso"), "No", "OK"))), file)
+                                   End Sub
+                ContestDigitalFixture.Answer("-")
+                t.Start()
+                ContestDigitalFixture.Ctl(Of Button)(f, "btnStartNewContest").PerformClick()
+            End Using
+            Assert.Contains("<CALL:6>DL1ABC", IO.File.ReadAllText(file))
+        Next
     End Sub
 
     <Fact>
