@@ -518,6 +518,7 @@ Public Class ClubLog
                 MsgBox("No records are flagged to be uploaded to Clublog!" & vbCrLf & "Upload routine aborted...", MsgBoxStyle.OkOnly, "No Records Found!")
                 oSWfile.Close()
                 command.Dispose()
+                command = New SQLiteCommand("", connection)
                 dataReader = Nothing
                 If File.Exists(strOutFileName) Then Kill(strOutFileName)
                 Exit Sub
@@ -525,6 +526,7 @@ Public Class ClubLog
             oSWfile.Close()
 
             command.Dispose()
+            command = New SQLiteCommand("", connection)
             dataReader = Nothing
 
             txtUploadADIFtoClublog.Text = Application.StartupPath & "\Clublog.adi"
@@ -540,6 +542,7 @@ Public Class ClubLog
             MsgBox("Error Creating Log File. " & ex.Message & vbCrLf & ex.StackTrace)
             DebugLog("ExportQsosfor Clublog Error", ex.Message & vbCrLf & ex.StackTrace)
             command.Dispose()
+            command = New SQLiteCommand("", connection)
             dataReader = Nothing
 
         End Try
