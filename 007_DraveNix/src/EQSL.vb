@@ -1147,6 +1147,7 @@ Public Class EQSL
                 ' includes a file the user chose to keep above.
                 sw.Close()
                 command.Dispose()
+                command = New SQLiteCommand("", connection)
                 dbReader = Nothing
                 If File.Exists(FileName) Then
                     Kill(FileName)
@@ -1155,6 +1156,7 @@ Public Class EQSL
             End If
             sw.Close()
             command.Dispose()
+            command = New SQLiteCommand("", connection)
             dbReader = Nothing
             ' This path does not update NumEQSLRecords. The upload timeout uses whatever value it
             ' already holds.
@@ -1174,6 +1176,7 @@ Public Class EQSL
             MsgBox("Error Creating Log File. " & ex.Message & vbCrLf & ex.StackTrace)
             DebugLog("ExportQsosfor eQSL Error", ex.Message & vbCrLf & ex.StackTrace)
             command.Dispose()
+            command = New SQLiteCommand("", connection)
             dbReader = Nothing
         End Try
 
