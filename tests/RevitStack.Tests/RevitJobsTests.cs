@@ -104,7 +104,10 @@ namespace RevitStack.Tests
             {
                 var parameters = h.Get<IParameterController>();
                 Assert.Contains(await parameters.GetElementParameters("", h.M.Desk1.UniqueId), p => p.Definition.Name == "Asset Tag" && p.Value == "A-001");
-                Assert.Equal("A-002", (await parameters.Get("", h.M.Chair1.UniqueId, "Asset Tag")).Value);
+                var assetTag = await parameters.Get("", h.M.Chair1.UniqueId, "Asset Tag");
+                Assert.Equal("A-002", assetTag.Value);
+                Assert.Equal("A-002", (await parameters.Get("", h.M.Chair1.UniqueId, assetTag.Definition)).Value);
+                Assert.Null(await parameters.Get("", "no-such-owner", assetTag.Definition));
                 var load = await parameters.Get("", "Load");
                 Assert.True(load.IsShared);
                 Assert.Equal(OfficeModel.LoadGuid, load.GUID);

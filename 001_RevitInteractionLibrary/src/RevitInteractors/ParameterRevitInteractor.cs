@@ -39,8 +39,8 @@ namespace RevitInteractionLibrary.RevitInteractors
             {
                 var ownerElement = document.GetElement(ownerUniqueId);
                 // Several parameters can share a name; the first whose ids match the definition is
-                // returned.
-                var parameters = ownerElement.GetParameters(cwDefinition.Name);
+                // returned. An owner that is not in the document has none.
+                var parameters = ownerElement?.GetParameters(cwDefinition.Name) ?? new List<Parameter>();
 
                 foreach (var param in parameters)
                 {
