@@ -71,6 +71,7 @@ Module DbModule
         Dim CurrentCountry As String = ""
         Dim FileName As String
         Dim FileNumber As Integer = 1
+        Dim tran As SQLiteTransaction = Nothing
 
         Try
             'Load the file data. If there is currently data in the table. Delete it along with existing master prefixes
@@ -114,10 +115,13 @@ Module DbModule
 
             FileOpen(FileNumber, FileName, OpenMode.Input, OpenAccess.Default, OpenShare.Shared)
 
+            ' The deletes, all inserts and the cache rebuild in InitializeCachedData run inside this
+            ' transaction on the same connection, so the caches see the new rows before the commit,
+            ' and a load that fails is rolled back with the old rows kept.
+            tran = connection.BeginTransaction
+
             'delete existing prefixtable data
             command.CommandText = "Delete from DXCC"
-            ' These deletes run before the transaction below begins, so they stand even when the
-            ' load that follows fails and is never committed.
             command.ExecuteNonQuery()
 
             command.CommandText = "Delete from Prefixes"
@@ -125,11 +129,6 @@ Module DbModule
 
             command.CommandText = "Delete from CtyPrefix"
             command.ExecuteNonQuery()
-
-            ' All inserts, and the cache rebuild in InitializeCachedData, run inside this
-            ' transaction on the same connection, so the caches see the new rows before the
-            ' commit.
-            Dim tran As SQLiteTransaction = connection.BeginTransaction
 
                 Do While Not EOF(FileNumber)  'Keep going until we reach the end of the line.
                     File = LineInput(FileNumber)
@@ -163,9 +162,11 @@ Module DbModule
             MsgBox("Reload of " & FileName & " complete. ", vbOKOnly)
 
         Catch ex As Exception
+            If tran IsNot Nothing Then tran.Rollback()
+            MsgBox("Reload of " & FileName & " failed. " & ex.Message, vbCritical)
         End Try
 
-        ' Errors in the block above end the load without a message and without a commit. This
+        ' Errors in the block above end the load with a message and without a commit. This
         ' block still closes the file. The early exits above return before reaching it, but none
         ' of them leaves the file open.
         Try

@@ -150,6 +150,12 @@ Public Class MainWindowTests
         ContestDigitalFixture.Answer("Open", MainWindowFixture.TestFile("wl_cty.dat"))
         DbModule.LoadCtyData()
         Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
+        ' A file that fails to load leaves the tables as they were.
+        Dim bad = IO.Path.Combine(Dir, "bad_cty.dat")
+        IO.File.WriteAllText(bad, "#JA: JA(X);" & vbCrLf)
+        ContestDigitalFixture.Answer("Open", bad)
+        DbModule.LoadCtyData()
+        Assert.Equal(5, MainWindowFixture.Count("SELECT COUNT(*) FROM DXCC"))
     End Sub
 
     <Theory>
