@@ -102,7 +102,7 @@ Partial Public Class NewLogSQLite
 
                 Case "QSO_DATE"
                     QsoData(29, 1) = ADIFData
-                Case "ANDRESS"
+                Case "ADDRESS"
                     QsoData(30, 1) = ADIFData
                 Case "DXCC"
                     QsoData(31, 1) = ADIFData

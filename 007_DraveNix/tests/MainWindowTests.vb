@@ -208,8 +208,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AdifFromAnotherProgram_FieldsLandInTheirColumns()
         Dim f As New NewLogSQLite
-        f.ProcessADIFString("<EOH><call:6>VK2ABC <band:3>40m <mode:3>SSB <freq:5>7.150 <qso_date:8>20261201 <time_on:4>0930 <gridsquare:6>QF56oc <name:3>Bob <comment:5>hello <eor>")
-        Assert.Equal("VK2ABC|40M|SSB|20261201|QF56OC|Bob", MainWindowFixture.Row("SELECT OPCALL, BAND, MODE, QSO_DATE, GridSquare, OPNAME FROM TBLNewLog"))
+        f.ProcessADIFString("<EOH><call:6>VK2ABC <band:3>40m <mode:3>SSB <freq:5>7.150 <qso_date:8>20261201 <time_on:4>0930 <gridsquare:6>QF56oc <name:3>Bob <address:10>1 Main St. <comment:5>hello <eor>")
+        Assert.Equal("VK2ABC|40M|SSB|20261201|QF56OC|Bob|1 Main St.", MainWindowFixture.Row("SELECT OPCALL, BAND, MODE, QSO_DATE, GridSquare, OPNAME, ADDRESS FROM TBLNewLog"))
     End Sub
 
     ''' <summary>
