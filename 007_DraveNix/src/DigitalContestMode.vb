@@ -141,11 +141,9 @@ Public Class DigitalContestMode
 
             Case MouseButtons.Left
                 ' activate band
-                If Not BandButtonsrtx1(index) = "Not Set" Then
-                    ' The stored text must convert to an Integer frequency in hertz, for example
-                    ' "14250000". The right-click input is stored without checking, and text that
-                    ' CInt cannot convert throws here.
-                    UncTMode = CInt(BandButtonsrtx1(index))
+                ' The stored text must be a whole frequency in hertz, for example "14250000". The
+                ' right-click input is stored without checking, so other text tunes nothing.
+                If Not BandButtonsrtx1(index) = "Not Set" AndAlso Integer.TryParse(BandButtonsrtx1(index), UncTMode) Then
                     ' The radio that gets tuned comes from ActiveRadioNr, not from the button
                     ' group clicked. While ActiveRadioNr is 0, nothing is tuned.
                     Select Case ActiveRadioNr
@@ -292,8 +290,7 @@ Public Class DigitalContestMode
 
             Case MouseButtons.Left
                 ' activate band
-                If Not BandButtonsrtx2(index) = "Not Set" Then
-                    UncTMode = CInt(BandButtonsrtx2(index))
+                If Not BandButtonsrtx2(index) = "Not Set" AndAlso Integer.TryParse(BandButtonsrtx2(index), UncTMode) Then
                     Select Case ActiveRadioNr
                         Case 1
                             Rig1.SetSimplexMode((UncTMode))
@@ -564,7 +561,8 @@ Public Class DigitalContestMode
     End Sub
     ''' <summary>
     ''' Each tick reads at most one received symbol, and -1 means the receive buffer is empty. When
-    ''' the decoder window no longer exists, the form closes itself.
+    ''' the decoder window no longer exists, the timer stops and the form closes itself, so the
+    ''' close confirmation is asked once.
     ''' </summary>
     Private Sub CWGetTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CWGetTimer.Tick
 
@@ -576,6 +574,7 @@ Public Class DigitalContestMode
         End If
 
         If IsWindow(cwGhw) = 0& Then
+            CWGetTimer.Enabled = False
             Me.Close()
         End If
 

@@ -261,6 +261,35 @@ Public Class ContestTests
         Assert.Equal("14080000", DraveNix.Module1.GetSettings("BandButtonrtx1" & CStr(f.btn20m.Tag), ""))
         ContestDigitalFixture.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(14080000, DraveNix.Module1.Rig1.FreqA)
+        ContestDigitalFixture.Answer("OK", "14080 kHz")
+        ContestDigitalFixture.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        ContestDigitalFixture.Invoke(f, "BtnBand_MouseDownrtx1", f.btn20m, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal(14080000, DraveNix.Module1.Rig1.FreqA)
+    End Sub
+
+    <Fact>
+    Public Sub DigitalContestMode_DecoderWindowGone_AsksOnceToClose()
+        Dim f = DraveNix.My.Forms.DigitalContestMode
+        f.Show()
+        Dim decoder As New Form
+        decoder.Show()
+        DraveNix.CW.ModuleCW.cwGhw = decoder.Handle.ToInt32
+        decoder.Dispose()
+        Dim asked As Integer
+        AddHandler f.FormClosing, Sub()
+                                      asked += 1
+                                      If asked > 3 Then f.CWGetTimer.Stop()
+                                  End Sub
+        ContestDigitalFixture.Answer("No")
+        f.CWGetTimer.Interval = 50
+        f.CWGetTimer.Start()
+        Dim sw = Stopwatch.StartNew
+        While sw.ElapsedMilliseconds < 2000
+            Application.DoEvents()
+        End While
+        DraveNix.CW.ModuleCW.cwGhw = 0
+        Assert.Equal(1, asked)
+        Assert.True(f.Visible)
     End Sub
 
     <Fact>
