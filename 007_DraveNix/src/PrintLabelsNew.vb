@@ -9,8 +9,8 @@ Public Class PrintLabelsNew
     Public Metrics As String = ""
     Public LabelsPrinted As Short = 0
     ''' <summary>
-    ''' Each array holds 76 entries (indices 0 to 75). Rows times labels across must not exceed 76,
-    ''' and the grid of contacts to print must not have more rows than labels drawn.
+    ''' Each array holds 76 entries (indices 0 to 75). Rows times labels across must not exceed 76.
+    ''' Contacts past the last label drawn are left off the sheet.
     ''' </summary>
     Dim pnLabel(75) As Panel
     Dim lblTitle(75) As Label
@@ -54,13 +54,13 @@ Public Class PrintLabelsNew
                 pnLabel(LabelCount).BackColor = Color.White
                 pnLabel(LabelCount).BorderStyle = BorderStyle.FixedSingle
                 If yVal = 0 Then
-                    pnLabel(LabelCount).Top = 1 + Val(txtTopMargin.Text)
+                    pnLabel(LabelCount).Top = 1 + Val(txtTopMargin.Text) * If(Metrics = "Inch", 96, 1 / 0.2646)
                 Else
                     ' Rows are stacked from the first panel's top with no gap between them.
                     pnLabel(LabelCount).Top = pnLabel(0).Top + pnLabel(LabelCount).Height * yVal
                 End If
                 If xVal = 0 Then
-                    pnLabel(LabelCount).Left = 1 + Val(txtLeftMargin.Text)
+                    pnLabel(LabelCount).Left = 1 + Val(txtLeftMargin.Text) * If(Metrics = "Inch", 96, 1 / 0.2646)
                 Else
                     ' For xVal above 0, the previous panel in LabelCount order is the one to the
                     ' left in the same row.
@@ -151,7 +151,7 @@ Public Class PrintLabelsNew
         Debug.Print(BasePanel.Width & "     " & BasePanel.Height)
 
         '-----------------------------------------------------------------
-        For RowIndex = 0 To PrintLabelQSL.dgvQsostoPrint.RowCount - 1
+        For RowIndex = 0 To Math.Min(PrintLabelQSL.dgvQsostoPrint.RowCount, LabelCount) - 1
             strUTC = CType(PrintLabelQSL.dgvQsostoPrint.Rows(RowIndex).Cells(1).Value, String)
             ' An eight-character yyyyMMdd value is shown as yyyy/MM/dd.
             strValue = Strings.Left(strUTC, 4) & "/" & Mid(strUTC, 5, 2) & "/" & Strings.Right(strUTC, 2)
@@ -186,8 +186,8 @@ Public Class PrintLabelsNew
             lblMyCall(RowIndex).Text = strData
 
         Next
-        ' When the loop ends, the loop variable equals the grid's row count, so this is the number
-        ' of filled labels. It is 0 when the grid is empty.
+        ' When the loop ends, the loop variable equals the grid's row count or the number of labels,
+        ' whichever is smaller, so this is the number of filled labels. It is 0 when the grid is empty.
         LabelsPrinted = RowIndex
 
 

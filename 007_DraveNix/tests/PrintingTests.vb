@@ -192,6 +192,15 @@ Public Class PrintingTests
             Assert.True(sheet.BasePanel.Height >= panels(3).Bottom AndAlso sheet.BasePanel.Width >= panels(2).Right)   ' the last row and column print
             Assert.True(panels(1).Visible And Not panels(2).Visible)
             Assert.Contains(panels(1).Controls.Cast(Of Control), Function(c) c.Text = "DL1AA")
+            ' One label 10 mm down and 5 mm in, for two contacts: the margins count in millimetres, and the label takes the first contact alone.
+            sheet.txtLabelsAcross.Text = "1"
+            sheet.txtLabelRows.Text = "1"
+            sheet.txtTopMargin.Text = "10"
+            sheet.txtLeftMargin.Text = "5"
+            sheet.Button1.PerformClick()
+            Dim label = sheet.BasePanel.Controls.Cast(Of Control).Single
+            Assert.Equal(New Point(CInt(1 + 5 / 0.2646), CInt(1 + 10 / 0.2646)), label.Location)
+            Assert.Equal(CShort(1), sheet.LabelsPrinted)
         Finally
             sheet.Dispose()
             f.Close()
