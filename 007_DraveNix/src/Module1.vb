@@ -1896,16 +1896,16 @@ ListError:
         Long1 = Long1 * 10
 
         ' The square digit is the digit before the decimal point of Long1 (53.646 gives "3"). The
-        ' fraction times 24 picks the subsquare: 0.646 * 24 = 15.5, rounded to 15, gives "P".
-        If InStr(Long1, ".") Then
-            Left2DecLong = InStr(Long1, ".")
+        ' fraction times 24 picks the subsquare: 0.646 * 24 = 15.5, truncated to 15, gives "P".
+        If InStr(Long1, decimalSeparator) Then
+            Left2DecLong = InStr(Long1, decimalSeparator)
             Long4 = Mid(Long1, (Left2DecLong - 1), 1)
             Long1 = Long1 - Int(Long1)
             Long1 = Long1 * 24
             If Longitude < 0 Then
-                Long2 = Chr(CInt(Long1 + 64))
+                Long2 = Chr(CInt(Int(Long1) + 65))
             Else
-                Long2 = Chr(CInt(Long1 + 65))
+                Long2 = Chr(CInt(Int(Long1) + 65))
             End If
         Else
             Long4 = Right(Long1, 1)
@@ -1918,8 +1918,8 @@ ListError:
 
         Lat1 = Lat1 * 10
 
-        If InStr(Lat1, ".") Then
-            Left2DecLat = InStr(Lat1, ".")
+        If InStr(Lat1, decimalSeparator) Then
+            Left2DecLat = InStr(Lat1, decimalSeparator)
             Lat3 = Mid(Lat1, (Left2DecLat - 1), 1)
             Lat1 = Lat1 - Int(Lat1)
             Lat1 = Lat1 * 24

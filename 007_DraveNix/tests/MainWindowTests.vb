@@ -201,6 +201,17 @@ Public Class MainWindowTests
         Assert.Equal(42.5, Module1.LatFromGrid("JN52"), 1)
         Assert.Equal(-11.0, Module1.LongFromGrid("JN52"), 1) ' west positive, as the country tables
         Assert.Equal("JN52", Module1.GridfromLatLon(42.5, -11.0).Substring(0, 4))
+        ' The subsquare letters, east and west, and with a decimal comma.
+        Assert.Equal("JN52MM", Module1.GridfromLatLon(42.5, -11.0))
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture, separator = Module1.decimalSeparator
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Module1.decimalSeparator = ","
+        Try
+            Assert.Equal("FN31PR", Module1.GridfromLatLon(41.729, 72.708))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Module1.decimalSeparator = separator
+        End Try
         Assert.Equal(270.0, Module1.Bearing(0, 0, 0, 10), 0) ' 10 degrees west
         Assert.Equal(1111.9, Module1.DistanceFrom(0, 0, 0, 10), 0)
     End Sub
