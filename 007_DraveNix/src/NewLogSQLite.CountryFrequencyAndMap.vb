@@ -46,6 +46,9 @@ Partial Public Class NewLogSQLite
 
             CSRead = command.ExecuteReader()
             While (CSRead.Read())
+                ' Each row starts from empty fields, so a field missing from it is not shown with
+                ' the value of the row before.
+                qsoDate = "" : TimeOn = "" : Mode = "" : band = "" : LotW = ""
                 If Not IsDBNull(CSRead.Item("OPCALL")) Then
                     If Not String.IsNullOrEmpty(CSRead.Item("OPCALL")) Then Call1 = CSRead.Item("OPCALL")
                 End If
@@ -363,8 +366,9 @@ Partial Public Class NewLogSQLite
     Public Function CleanInvalidXmlChars(valueOrAttribute As [String]) As String
         ' From xml spec (http://www.w3.org/TR/xml/#charsets)
         ' #x9 | #xA | #xD | [#x20-#xD7FF] | [#xE000-#xFFFD] | [#x10000-#x10FFFF]
-        ' any Unicode character, excluding the surrogate blocks, FFFE, and FFFF.
-        Static m_re As New Regex("[^\x09\x0A\x0D\x20-\xD7FF\xE000-\xFFFD\x10000-x10FFFF]")
+        ' any Unicode character, excluding the surrogate blocks, FFFE, and FFFF. A string holds
+        ' #x10000-#x10FFFF as surrogate pairs, so the surrogate range keeps them.
+        Static m_re As New Regex("[^\x09\x0A\x0D\x20-\uD7FF\uE000-\uFFFD\uD800-\uDFFF]")
         ' Matching characters are removed, not replaced. A null argument makes Regex.Replace
         ' throw.
         Return m_re.Replace(valueOrAttribute, "")

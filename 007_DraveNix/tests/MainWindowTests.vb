@@ -217,6 +217,11 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub N1MMText_KeepsLettersAboveLatin1AndDropsControlCharacters()
+        Assert.Equal("Jürgen Зоя 😀", New NewLogSQLite().CleanInvalidXmlChars("Jürgen Зоя" & ChrW(16) & " 😀"))
+    End Sub
+
+    <Fact>
     Public Sub AdifFromAnotherProgram_FieldsLandInTheirColumns()
         Dim f As New NewLogSQLite
         f.ProcessADIFString("<EOH><call:6>VK2ABC <band:3>40m <mode:3>SSB <freq:5>7.150 <qso_date:8>20261201 <time_on:4>0930 <gridsquare:6>QF56oc <name:3>Bob <address:10>1 Main St. <comment:5>hello <eor>")
@@ -286,9 +291,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub PreviousQsos_HeaderAndEachQsoStandOnTheirOwnLine()
         MainWindowFixture.Exec("INSERT INTO TBLNewLog (OPCALL, QSO_DATE, TimeON, MODE, BAND) VALUES ('DL1ABC', '20261201', '101500', 'CW', '20M'), ('DL1ABC', '20261205', '183000', 'SSB', '40M')")
+        MainWindowFixture.Exec("UPDATE TBLNewLog SET LOTWRcvd='Y' WHERE QSO_DATE='20261205'; INSERT INTO TBLNewLog (OPCALL, QSO_DATE, TimeON, BAND) VALUES ('DL1ABC', '20261101', '090000', '')")
         Dim f As New NewLogSQLite
         f.QsoBefore("DL1ABC")
         Assert.Equal({"Qso-Date", "2026/12/05", "2026/12/01"}, f.rtfQsoBefore.Lines.Take(3).Select(Function(l) l.Trim.Split(" "c)(0)))
+        ' Mode, band and LoTW of each row: a missing one is blank, an empty band is N.
+        Assert.Equal({"SSB|40M|Y", "CW|20M|", "|N|"}, f.rtfQsoBefore.Lines.Skip(1).Take(3).Select(Function(l) String.Join("|", l.Split("-"c).Select(Function(p) p.Trim).Where(Function(p, i) i = 2 OrElse i > 3))))
     End Sub
 
     <Fact>
