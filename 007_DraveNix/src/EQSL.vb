@@ -217,8 +217,8 @@ Public Class EQSL
             EQSLDownloadReportFilename = ReportFileName
             NumberofRecords = CountnumRecordsinFile(ReportFileName)
 
-            ' The date advances only after a successful download and in the two recognised-reply
-            ' branches below. The next normal download then asks only from today.
+            ' The date advances only after a successful download and in the no-entries branch below,
+            ' not when the login is refused. The next normal download then asks only from today.
             DateofLastDownload.CustomFormat = "yyyy-MM-dd"
             DateofLastDownload.Value = Now
             SaveSettings("LastEQSLQSODownload", DateofLastDownload.Value)
@@ -250,9 +250,6 @@ Public Class EQSL
             If returnValue > 0 Then
                 If CBool(GetSettings("SetOnTop", "True")) Then SetonTop(True, Me.Handle.ToInt64)
             End If
-            DateofLastDownload.CustomFormat = "yyyy-MM-dd"
-            DateofLastDownload.Value = Now
-            SaveSettings("LastEQSLQSODownload", DateofLastDownload.Value)
             eQslStatus.Text = "Processing Complete."
 
         Else

@@ -480,6 +480,11 @@ Public Class ClusterOnlineTests
         e.Show()
         Click(e.btnExportandUploadtoEqsl)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, eQSLSent FROM TBLNewLog ORDER BY ID")
+        ' A download refused for a wrong password leaves the last-download date as it was.
+        eQslPassword = "wrong"
+        Click(e.btnDownloadfromeQsl)
+        Assert.Equal("2009-01-01", GetSettings("LastEQSLQSODownload", "2009-01-01"))
+        eQslPassword = "secret"
         Click(e.btnDownloadfromeQsl)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, eQSLRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
