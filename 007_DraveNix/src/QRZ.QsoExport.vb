@@ -98,7 +98,7 @@ Partial Public Class QRZ
 
                     If IsDBNull(RdrQrzLog("OPNAME")) = False Then
                         If String.IsNullOrEmpty(RdrQrzLog("OPNAME")) = False Then
-                            AppendField("MY_NAME", RdrQrzLog("OPNAME"))
+                            AppendField("NAME", RdrQrzLog("OPNAME"))
                         End If
                     End If
 

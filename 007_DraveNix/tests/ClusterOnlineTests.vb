@@ -445,8 +445,11 @@ Public Class ClusterOnlineTests
         Dim q = DraveNix.My.MyProject.Forms.QRZ
         q.Show()
         QRZActiveLogbookKey = "k123"
+        Sql("UPDATE TBLNewLog SET OPNAME = 'Hiram' WHERE OPCALL = 'W1AW'")
         Click(q.Button2)
         AssertRows({"W1AW|Y|N", "G4ABC|Y|N"}, "SELECT OPCALL, QRZSent, QRZSend FROM TBLNewLog ORDER BY ID")
+        ' The contacted operator's name goes up as NAME.
+        Assert.Contains("<NAME:5>Hiram", File.ReadAllText(Path.Combine(S.StoreDir, "qrzlogbook.adi")))
         Click(q.btnQRZLogStatus)
         Assert.Equal("Qso Count: 2", DraveNix.My.MyProject.Forms.QRZStatusForm.QsoCount.Text)
     End Sub
