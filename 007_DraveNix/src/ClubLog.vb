@@ -829,6 +829,7 @@ Public Class ClubLog
 
         Catch ex As Exception
             ErrorTrapped = True
+            Uploading = False
             DebugLog("Error- Main.UploadtoClublog", ex.Message & vbCrLf & ex.StackTrace)
 
             Exit Sub
