@@ -1013,7 +1013,7 @@ L0:
                     End If
                     If IsDBNull(reader("OPNAME")) = False Then
                         If Not String.IsNullOrEmpty(CStr(reader("OPNAME"))) Then
-                            AppendField("MY_NAME", CStr(reader("OPNAME")))
+                            AppendField("NAME", CStr(reader("OPNAME")))
                         End If
                     End If
                     If IsDBNull(reader("CQZONE")) = False Then

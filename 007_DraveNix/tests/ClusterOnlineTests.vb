@@ -525,8 +525,11 @@ Public Class ClusterOnlineTests
     <Fact>
     Public Sub LotwExportSignsThroughTqslAndTheReportSyncConfirmsTheQsos()
         Dim l = OpenLotw()
+        Sql("UPDATE TBLNewLog SET OPNAME = 'Hiram' WHERE OPCALL = 'W1AW'")
         Click(l.cmdCreateExportFile0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWSent FROM TBLNewLog ORDER BY ID")
+        ' The contacted operator's name is exported as NAME.
+        Assert.Contains("<NAME:5>Hiram", File.ReadAllText(Path.Combine(Application.StartupPath, "LOTW.adi")))
         Click(l.cmbDownloadfromService0)
         AssertRows({"W1AW|Y", "G4ABC|Y"}, "SELECT OPCALL, LOTWRcvd FROM TBLNewLog ORDER BY ID")
     End Sub
