@@ -1902,11 +1902,7 @@ ListError:
             Long4 = Mid(Long1, (Left2DecLong - 1), 1)
             Long1 = Long1 - Int(Long1)
             Long1 = Long1 * 24
-            If Longitude < 0 Then
-                Long2 = Chr(CInt(Int(Long1) + 65))
-            Else
-                Long2 = Chr(CInt(Int(Long1) + 65))
-            End If
+            Long2 = Chr(CInt(Int(Long1) + 65))
         Else
             Long4 = Right(Long1, 1)
             Long2 = "A"
