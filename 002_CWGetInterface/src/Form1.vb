@@ -120,7 +120,7 @@ Public Class Form1
         Select Case m.Msg
             Case cwGmsg
                 ' lParam selects the field. lParam 0 is the toolbar group, where wParam carries
-                ' the action code.
+                ' the action code; any other wParam with lParam 0 is SAVE.
                 Select Case (m.LParam)
                     '*************a11111 toolbar icons
                     Case 0
@@ -150,6 +150,11 @@ Public Class Form1
 
                             Case 101
                                 txtMessages.Text = txtMessages.Text + vbCrLf + "PAUSE_ON message.  wParam is: " & m.WParam.ToString() & "  lParam is: " & m.LParam.ToString() & vbCrLf
+                                txtMessages.SelectionStart = Len(txtMessages.Text)   ' go to last line
+                                SendMessage(cwGhw, SendMsgToCwget, m.WParam, 1)
+
+                            Case Else
+                                txtMessages.Text = txtMessages.Text + vbCrLf + "SAVE message.  wParam is: " & m.WParam.ToString() & "  lParam is: " & m.LParam.ToString() & " ... " & Clipboard.GetText
                                 txtMessages.SelectionStart = Len(txtMessages.Text)   ' go to last line
                                 SendMessage(cwGhw, SendMsgToCwget, m.WParam, 1)
 
@@ -215,11 +220,6 @@ Public Class Form1
 
                     Case &H81
                         txtMessages.Text = txtMessages.Text + vbCrLf + "N message.  wParam is: " & m.WParam.ToString() & "  lParam is: " & m.LParam.ToString() & " ... " & Clipboard.GetText
-                        txtMessages.SelectionStart = Len(txtMessages.Text)   ' go to last line
-                        SendMessage(cwGhw, SendMsgToCwget, m.WParam, 1)
-
-                    Case &H0
-                        txtMessages.Text = txtMessages.Text + vbCrLf + "SAVE message.  wParam is: " & m.WParam.ToString() & "  lParam is: " & m.LParam.ToString() & " ... " & Clipboard.GetText
                         txtMessages.SelectionStart = Len(txtMessages.Text)   ' go to last line
                         SendMessage(cwGhw, SendMsgToCwget, m.WParam, 1)
 

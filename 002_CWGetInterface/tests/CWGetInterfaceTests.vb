@@ -141,6 +141,7 @@ Public Class CWGetInterfaceTests
     <InlineData(111, 0, "TX_ON message")>
     <InlineData(100, 0, "PAUSE_OFF message")>
     <InlineData(101, 0, "PAUSE_ON message")>
+    <InlineData(0, 0, "SAVE message")>
     <InlineData(0, 12, "CALL message")>
     <InlineData(0, 4, "CALL message")>
     <InlineData(0, 128, "NAME message")>
