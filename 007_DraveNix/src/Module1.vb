@@ -133,7 +133,7 @@ Module Module1
 
         On Error GoTo ExtractError
         Extract = ""
-        Parts = Split(TextIN, StartTag)
+        Parts = Split(TextIN, StartTag, 2)
         If IsArray(Parts) Then
             If Not UBound(Parts) < 1 Then
                 Extract = Parts(1)

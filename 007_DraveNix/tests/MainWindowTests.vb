@@ -217,6 +217,11 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ExtractGivesAllAfterTheFirstStartTagUpToTheEndTag()
+        Assert.Equal("DX K1ABC", Module1.Extract("CQ DX K1ABC"))
+    End Sub
+
+    <Fact>
     Public Sub N1MMText_KeepsLettersAboveLatin1AndDropsControlCharacters()
         Assert.Equal("Jürgen Зоя 😀", New NewLogSQLite().CleanInvalidXmlChars("Jürgen Зоя" & ChrW(16) & " 😀"))
     End Sub
