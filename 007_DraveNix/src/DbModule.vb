@@ -1321,8 +1321,8 @@ Module DbModule
 
     End Function
     ''' <summary>
-    ''' MultsPer picks the rule. 1 returns 0. 2 reruns the distinct query once for each queued value
-    ''' and adds each count to a running total. 3 counts a value only when its earliest contact by
+    ''' MultsPer picks the rule. 1 returns 0. 2 counts the distinct non-empty values on Band, or in
+    ''' the whole log when Band is empty. 3 counts a value only when its earliest contact by
     ''' QsoDate was on Band, so "EA" first worked on 20M and later on 40M counts for "20M" only.
     ''' </summary>
     Public Function CalculateTotalMultCountmpc(MultName As String, MultsPer As Int16, Optional Band As String = "") As Long
@@ -1394,9 +1394,10 @@ Module DbModule
 
 
                             command.CommandText = sqlCmd
+                            Multlng = 0
                             rdr = command.ExecuteReader
-                            If Not IsDBNull(rdr.Item(MultName)) Then
-                                While rdr.Read()
+                            While rdr.Read()
+                                If Not IsDBNull(rdr.Item("DXCCNum")) Then
                                     If rdr.Item("DXCCNum") <> "" Then
                                         Multlng = Multlng + 1
                                         If DebugEnabled Then
@@ -1404,8 +1405,8 @@ Module DbModule
                                                      rdr.Item("DXCCNum"))
                                         End If
                                     End If
-                                End While
-                            End If
+                                End If
+                            End While
                             CalculateTotalMultCountmpc = Multlng
                             command.Dispose()
                             rdr = Nothing

@@ -362,6 +362,17 @@ Public Class ContestTests
     End Sub
 
     <Fact>
+    Public Sub CQWPX_PerBandRule_PrefixCountsOnEachBand()
+        Dim r As New DraveNix.clsCQWPXRTTY With {.MultsPer = 2}
+        Insert("W1AW", "40M", "RTTY", 6, "5", "K", wpx:="W1")
+        Insert("W1XX", "20M", "RTTY", 3, "5", "K", wpx:="W1")
+        Insert("DL1ABC", "20M", "RTTY", 2, "14", "DL", wpx:="DL1")
+        r.CalculatePoints_Multipliers()
+        ' W1 on 40M, W1 and DL1 on 20M: 11 points x 3 prefixes
+        Assert.Equal("33--11--3--0--0--3", DraveNix.Module1.ScoreSummary)
+    End Sub
+
+    <Fact>
     Public Sub JARTS_ChosenByItsContestName_ScoresZonesCountriesStates()
         Dim f = OpenContestWindow("JARTSWWRTY")
         Assert.IsType(Of DraveNix.clsJARTSRTTY)(f.CClass)
