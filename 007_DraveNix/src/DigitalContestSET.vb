@@ -559,17 +559,17 @@ Public Class DigitalContestSET
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The ElseIf chain stops at the first marker whose test passes, so a
                 ' lower-numbered marker takes precedence.
-                If Int(e.X) = SigLevel0 Or Int(e.X) < SigLevel0 - 3 Or Int(e.X) < SigLevel0 + 3 Then
+                If Int(e.X) = SigLevel0 Or Int(e.X) > SigLevel0 - 3 And Int(e.X) < SigLevel0 + 3 Then
                     indicator = 1
-                ElseIf Int(e.X) = SigLevel1 Or Int(e.X) < SigLevel1 - 3 Or Int(e.X) < SigLevel1 + 3 Then
+                ElseIf Int(e.X) = SigLevel1 Or Int(e.X) > SigLevel1 - 3 And Int(e.X) < SigLevel1 + 3 Then
                     indicator = 2
-                ElseIf Int(e.X) = SigLevel2 Or Int(e.X) < SigLevel2 - 3 Or Int(e.X) < SigLevel2 + 3 Then
+                ElseIf Int(e.X) = SigLevel2 Or Int(e.X) > SigLevel2 - 3 And Int(e.X) < SigLevel2 + 3 Then
                     indicator = 3
-                ElseIf Int(e.X) = SigLevel3 Or Int(e.X) < SigLevel3 - 3 Or Int(e.X) < SigLevel3 + 3 Then
+                ElseIf Int(e.X) = SigLevel3 Or Int(e.X) > SigLevel3 - 3 And Int(e.X) < SigLevel3 + 3 Then
                     indicator = 4
-                ElseIf Int(e.X) = SigLevel4 Or Int(e.X) < SigLevel4 - 3 Or Int(e.X) < SigLevel4 + 3 Then
+                ElseIf Int(e.X) = SigLevel4 Or Int(e.X) > SigLevel4 - 3 And Int(e.X) < SigLevel4 + 3 Then
                     indicator = 5
-                ElseIf Int(e.X) = SigLevel5 Or Int(e.X) < SigLevel5 - 3 Or Int(e.X) < SigLevel5 + 3 Then
+                ElseIf Int(e.X) = SigLevel5 Or Int(e.X) > SigLevel5 - 3 And Int(e.X) < SigLevel5 + 3 Then
                     indicator = 6
                 End If
             End If

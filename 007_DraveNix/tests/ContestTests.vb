@@ -306,6 +306,21 @@ Public Class ContestTests
     End Sub
 
     <Fact>
+    Public Sub DigitalContestSettings_LevelMarkerMovesOnlyWhenPressedNearIt()
+        Dim s As New DraveNix.DigitalContestSET
+        s.Show()
+        Dim bar = ContestDigitalFixture.Ctl(Of PictureBox)(s, "pictlevel")
+        bar.Refresh()
+        ' Markers at 10, 60, 134, 192, 220, 240: a press at 100 is near none, one at 62 takes the one at 60
+        For Each x In {100, 62}
+            ContestDigitalFixture.Invoke(s, "pictlevel_MouseDown", bar, New MouseEventArgs(MouseButtons.Left, 1, x, 5, 0))
+            ContestDigitalFixture.Invoke(s, "pictlevel_MouseMove", bar, New MouseEventArgs(MouseButtons.Left, 1, 80, 5, 0))
+            ContestDigitalFixture.Invoke(s, "pictlevel_MouseUp", bar, New MouseEventArgs(MouseButtons.Left, 1, 80, 5, 0))
+        Next
+        Assert.Equal("A 10A 80A 134A 192A 220A 240", DraveNix.Module1.GetSettings("WaterfallWaterLevelSettings", ""))
+    End Sub
+
+    <Fact>
     Public Sub DigitalExpress_StartsTheProgramAtItsPath()
         Dim marker = IO.Path.Combine(dir, "started")
         Dim script = IO.Path.Combine(dir, "digex.sh")
