@@ -530,7 +530,7 @@ Partial Class LoggerOSH
                      If InStr(HisLatText, ".") <> 0 Or InStr(HisLonText, ".") <> 0 Then
                         ' they are in dd format
                         '    this checks to see if lat/lon are "0" and not found in one of the DB's
-                        If HisLatText <> 0 Or HisLonText <> 0 Then
+                        If Val(HisLatText) <> 0 Or Val(HisLonText) <> 0 Then
 
                            Dim temp() As String = Split(HisLatText, ".")
                            Dim right2 As String = If(temp.Length > 1, temp(1), "0")

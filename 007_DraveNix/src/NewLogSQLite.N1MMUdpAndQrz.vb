@@ -413,7 +413,7 @@ loopback:
                         Else
                             If InStr(lat1, ".") <> 0 Or InStr(long1, ".") <> 0 Then
                                 ' If both values are zero, lat and lon stay 0.
-                                If CDbl(lat1) <> 0 Or CDbl(long1) <> 0 Then
+                                If Val(lat1) <> 0 Or Val(long1) <> 0 Then
                                     Dim strArray As String() = Split(lat1, ".")
                                     Dim lt As String = If(strArray.Length > 1, strArray(1), "0")
 
@@ -434,7 +434,7 @@ loopback:
                                 dxLat = lat
                                 dxLong = lon
                                 lon = lon * -1
-                            Else
+                            ElseIf lat1 <> "" AndAlso long1 <> "" Then
                                 dxLat = CDbl(lat1)
                                 dxLong = CDbl(long1)
                                 lat = CDbl(lat1)

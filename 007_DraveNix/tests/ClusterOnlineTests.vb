@@ -19,7 +19,8 @@ Public Class StandInServers
         File.WriteAllText(Path.Combine(DataDir, "accounts.txt"), "dl1xyz secret" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "callbook.txt"), "call|fname|name|nickname|addr1|addr2|state|zip|country|grid|lat|lon" & vbLf &
                           "W1AW|Hiram|Maxim|HPM|225 Main St|Newington|CT|06111|United States|FN31pr|41.7|-72.7" & vbLf &
-                          "K2NOP|Ann|Lee||1 Elm St|Albany|NY|12207|United States|||" & vbLf)
+                          "K2NOP|Ann|Lee||1 Elm St|Albany|NY|12207|United States|||" & vbLf &
+                          "K3LAT|Bea|Ray||2 Oak St|Erie|PA|16501|United States||42.1|" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "spots.txt"), "K1TTT|14025.0|W1AW|CW up 1" & vbLf & "DL1ABC|7074.0|G4ABC|FT8 -12dB" & vbLf)
         File.WriteAllText(Path.Combine(DataDir, "logbooks.txt"), "k123|DL1XYZ|Main" & vbLf)
         Directory.CreateDirectory(Path.Combine(DataDir, "Download"))
@@ -436,6 +437,20 @@ Public Class ClusterOnlineTests
         f.DoLookup("k2nop")
         Assert.Contains("Albany", f.TXTNote.Text)
         Assert.Empty(Dialogs.Seen)
+    End Sub
+
+    <Fact>
+    Public Sub QrzLookupInTheMainWindowOfAStationWithoutGridOrLongitudeFillsTheNoteAndLatitude()
+        File.AppendAllText(Module1.iniFileName, "QRZUsername=dl1xyz" & vbLf & "QRZPassword=secret" & vbLf & "AlwaysUseQRZLookup=True" & vbLf)
+        AlwaysUseQRZLookup = True
+        Dim f As New NewLogSQLite
+        f.txtOPCALL.Text = "K2NOP"                                 ' no grid, latitude or longitude
+        MainWindowFixture.Invoke(f, "BtnCallLookup_Click", f, EventArgs.Empty)
+        Assert.Contains("Albany", f.TXTNote.Text)
+        f.txtOPCALL.Text = "K3LAT"                                 ' a latitude alone
+        MainWindowFixture.Invoke(f, "BtnCallLookup_Click", f, EventArgs.Empty)
+        Assert.Contains("Erie", f.TXTNote.Text)
+        Assert.Equal(42.1, Module1.HisLatitude)
     End Sub
 
     <Fact>

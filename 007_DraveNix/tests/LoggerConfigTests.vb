@@ -421,6 +421,9 @@ Public Class LoggerConfigTests
         Assert.InRange(Module1.HisLatitude, 41.5, 42.0)                 ' W1AW, FN31pr
         Assert.Equal("W1AW", rotor.TextBoxcCALL.Text)
         Assert.Equal(Format(Module1.HisHeading, "0"), rotor.TxtGradi.Text)
+        f.TxtOPCALL.Text = "K3LAT"                                 ' a reply with a latitude alone, no grid
+        f.BtnCallLookup.PerformClick()
+        Assert.Equal(42.1, Module1.HisLatitude)
     End Sub
 
     <Fact>
