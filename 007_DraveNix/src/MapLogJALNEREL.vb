@@ -53,7 +53,7 @@ Public Class MapLogJALNEREL
         Me.ShowHome = CBool(GetSettings("ShowHome", "False"))
         ShowHomeToolStripMenuItem.Checked = Me.ShowHome
         Me.ShowSType = CBool(GetSettings("ShowSType", "True"))
-        TelnetToolStripMenuItem.Checked = False
+        TelnetToolStripMenuItem.Checked = Me.ShowSType
         Me.ShowWType = CBool(GetSettings("ShowWType", "True"))
         WSJTXToolStripMenuItem.Checked = Me.ShowWType
         ' Colors are stored as Win32 integers written by ToWin32, so alpha is not kept; 65535
@@ -132,6 +132,7 @@ Public Class MapLogJALNEREL
                         ' Only types "S" and "W" are plotted; any other type is ignored.
                         Select Case ps.Type
                             Case "S" 'Telnet Spots
+                                If Not ShowSType Then Exit Sub
                                 Latitude = ps.Latitude
                                 ' Longitude is negated before plotting; home and the sun use the
                                 ' same flip.
@@ -147,6 +148,7 @@ Public Class MapLogJALNEREL
                                 Me.BeginInvoke(do_mapcoords, Latitude, Longitude, CallsignStr, SpotDesc, RadioMode, Sc)
 
                             Case "W"
+                                If Not ShowWType Then Exit Sub
                                 Latitude = ps.Latitude
                                 Longitude = -ps.Longitude
                                 CallsignStr = ps.CallSign

@@ -357,6 +357,17 @@ Public Class LoggerConfigTests
         Assert.Equal("K1ABC", DraveNix.My.MyProject.Forms.NewLogSQLite.txtOPCALL.Text.Trim)
         Assert.Equal(14025500, engine.Rig1.Freq)
         Assert.Equal(OmniRig.RigParamX.PM_CW_L, engine.Rig1.Mode)
+
+        ' Spot Type to Show: with Telnet unchecked only the WSJT-X spot is plotted again.
+        Sql(DbModule.MiscconString, "INSERT INTO Spots(Callsign, TimeStamp, Freq, Mode, Band, Comment, Latitude, Longitude, Type, RadioMode) " &
+            $"VALUES ('G4ABC', '{Module1.uTS(Module1.GMTNow())}', 14074.0, 'FT8', '20', 'CQ', 51.0, 1.0, 'W', 'USB')")
+        map.TelnetToolStripMenuItem.PerformClick()
+        until = Now.AddSeconds(20)
+        Do While spots().Count = 0 AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.StartsWith("G4ABC", Assert.Single(spots()).Name)
     End Sub
 
     <Fact>
