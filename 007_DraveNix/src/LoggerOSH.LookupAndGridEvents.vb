@@ -212,7 +212,7 @@ Partial Public Class LoggerOSH
                         ' InStr returns positions, so Or is true when either coordinate contains a
                         ' period.
                         If InStr(Lat, ".") Or InStr(Lon, ".") Then
-                            If Not CDbl(Lat) = 0 Or Not CDbl(Lon) = 0 Then
+                            If Not Val(Lat) = 0 Or Not Val(Lon) = 0 Then
                                 ' The fraction is cut to six digits and rejoined with
                                 ' decimalSeparator so that CDbl parses it under the current
                                 ' culture. "50.1234567" becomes 50.123456.

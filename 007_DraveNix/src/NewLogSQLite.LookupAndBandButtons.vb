@@ -165,7 +165,7 @@ Partial Public Class NewLogSQLite
                         Else
                             If InStr(HisLatitudeText, ".") Or InStr(HisLongitudeText, ".") Then
                                 ' A zero coordinate leaves the value at 0.
-                                If Not HisLatitudeText = 0 Then
+                                If Not Val(HisLatitudeText) = 0 Then
                                     If InStr(HisLatitudeText, ".") Then
                                         ' CDbl parses with the current culture, so the text is
                                         ' split at "." and rejoined with decimalSeparator. The
@@ -183,7 +183,7 @@ Partial Public Class NewLogSQLite
                                         HisNewLatitude = CDbl(HisLatitudeText)
                                     End If
                                 End If
-                                If Not HisLongitudeText = 0 Then
+                                If Not Val(HisLongitudeText) = 0 Then
                                     If InStr(HisLongitudeText, ".") Then
                                         Parts = Split(HisLongitudeText, ".")
                                         YLonga = Parts(1)

@@ -436,6 +436,8 @@ Public Class ClusterOnlineTests
         f.HamQTHLogin()
         f.DoLookup("k2nop")
         Assert.Contains("Albany", f.TXTNote.Text)
+        f.DoLookup("k3lat")                                         ' a latitude alone
+        Assert.Contains("Erie", f.TXTNote.Text)
         Assert.Empty(Dialogs.Seen)
     End Sub
 

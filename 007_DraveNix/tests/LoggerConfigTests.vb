@@ -411,6 +411,11 @@ Public Class LoggerConfigTests
             f.BtnCallLookup.PerformClick()
         End Using
         Assert.Equal({"Ann", "0"}, {f.TxtOPNAME.Text, CStr(boxes)})
+        f.TxtOPCALL.Text = "K3LAT"                                 ' a reply with a latitude alone
+        Using New Answerer() With {.OnDialog = Sub() boxes += 1}
+            f.BtnCallLookup.PerformClick()
+        End Using
+        Assert.Equal({"Bea", "0"}, {f.TxtOPNAME.Text, CStr(boxes)})
     End Sub
 
     <Fact>
